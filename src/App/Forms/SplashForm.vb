@@ -1,0 +1,5 @@
+Namespace App.Forms
+Public Class SplashForm
+
+End Class
+End Namespace

@@ -1,0 +1,196 @@
+Imports af
+Imports App.Panels
+Imports AppModel
+Imports Device.Protocol
+
+Namespace Dali
+	Partial Module DaliOperations
+		''' <summary>
+		''' Writes each non-empty timer box, then reads all the timers back. Val takes the leading
+		''' number, so "12x" gives 12. CByte rounds and fails outside 0 to 255, and the empty Catch
+		''' then skips the remaining writes and the read-back.
+		''' </summary>
+		Public Sub WriteEmergencyTimers()
+			Try
+				Dim UnitEmergency_Value As Byte
+				If ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text <> "" Then
+					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text))
+					CommandSet.SendCommand163Value(UnitEmergency_Value)
+					CommandSet.SendCommand193(1)
+					CommandSet.SendChannelCommand239(CommandSet.StatusFlagA)
+				End If
+				If ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text <> "" Then
+					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text))
+					' Raised to at least 1. ShowEmergencySettings shows values below 1 as an empty
+					' box, and an empty box writes nothing.
+					If UnitEmergency_Value < 1 Then
+						UnitEmergency_Value = 1
+					End If
+					CommandSet.SendCommand163Value(UnitEmergency_Value)
+					CommandSet.SendCommand193(1)
+					CommandSet.SendChannelCommand236(CommandSet.StatusFlagA)
+				End If
+				If ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text <> "" Then
+					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text))
+					' Capped at 97, the same cap ShowEmergencySettings applies.
+					If UnitEmergency_Value > 97 Then
+						UnitEmergency_Value = 97
+					End If
+					CommandSet.SendCommand163Value(UnitEmergency_Value)
+					CommandSet.SendCommand193(1)
+					CommandSet.SendChannelCommand237(CommandSet.StatusFlagA)
+				End If
+				If ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text <> "" Then
+					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text))
+					CommandSet.SendCommand163Value(UnitEmergency_Value)
+					CommandSet.SendCommand193(1)
+					CommandSet.SendChannelCommand238(CommandSet.StatusFlagA)
+				End If
+				WriteEmergencySettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+				ShowEmergencySettings(CommandSet.CurrentSlot)
+			Catch ex As Exception
+			End Try
+		End Sub
+
+		''' <summary>
+		''' Only reads, and only for type 1. Each value is selected with SendCommand163Value and
+		''' 193(1), then read with 242: 7 goes to sr, 0 and 1 to ss, 4 to su, 2 and 3 to st, 5 to sv
+		''' and 6 to sw. Other types keep their old values.
+		''' </summary>
+		Public Sub WriteEmergencySettings(ByVal buses As Byte, ByVal addr As Byte)
+			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			If CommandSet.ChannelStates(addr).sj = 1 Then
+				CommandSet.SendCommand163Value(7)
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.ChannelTimings(addr).sr = CommandSet.LastResult
+				CommandSet.SendCommand163Value(0)
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand242(buses)
+				Dim highByte As Integer
+				If CommandSet.LastResult >= 0 Then
+					highByte = CommandSet.LastResult
+					CommandSet.SendCommand163Value(1)
+					CommandSet.SendCommand193(1)
+					CommandSet.QueryChannelCommand242(buses)
+					If CommandSet.LastResult >= 0 Then
+						' The high byte comes from selector 0 and the low byte from selector 1.
+						' Example: 2 and 88 give 600. If either byte fails, its negative answer is
+						' stored.
+						CommandSet.ChannelTimings(addr).ss = highByte * 256 + CommandSet.LastResult
+					Else
+						CommandSet.ChannelTimings(addr).ss = CommandSet.LastResult
+					End If
+				Else
+					CommandSet.ChannelTimings(addr).ss = CommandSet.LastResult
+				End If
+				CommandSet.SendCommand163Value(4)
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.ChannelTimings(addr).su = CommandSet.LastResult
+				CommandSet.SendCommand163Value(2)
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand242(buses)
+				If CommandSet.LastResult >= 0 Then
+					highByte = CommandSet.LastResult
+					CommandSet.SendCommand163Value(3)
+					CommandSet.SendCommand193(1)
+					CommandSet.QueryChannelCommand242(buses)
+					If CommandSet.LastResult >= 0 Then
+						CommandSet.ChannelTimings(addr).st = highByte * 256 + CommandSet.LastResult
+					Else
+						CommandSet.ChannelTimings(addr).st = CommandSet.LastResult
+					End If
+				Else
+					CommandSet.ChannelTimings(addr).st = CommandSet.LastResult
+				End If
+				CommandSet.SendCommand163Value(5)
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.ChannelTimings(addr).sv = CommandSet.LastResult
+				CommandSet.SendCommand163Value(6)
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.ChannelTimings(addr).sw = CommandSet.LastResult
+			End If
+			MainFormHelper.HideWaitCircle()
+		End Sub
+
+		Public Sub ShowEmergencySettings(ByVal addr As Byte)
+			Dim value As Integer = CommandSet.ChannelTimings(addr).sr
+			If value < 0 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(0)
+			ElseIf value > 255 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(255)
+			Else
+				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(value)
+			End If
+			value = CommandSet.ChannelTimings(addr).ss
+			If value < 0 Then
+				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = CStr(0)
+			ElseIf value > 65535 Then
+				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = CStr(682.6)
+			Else
+				' Shown as value / 4 with two decimals. Example: 600 gives 150.
+				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = Math.Round(value / 4, 2).ToString()
+			End If
+			value = CommandSet.ChannelTimings(addr).su
+			' Values below 1 leave the box empty, so WriteEmergencyTimers skips this write.
+			If value < 1 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = ""
+			ElseIf value > 255 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = CStr(255)
+			Else
+				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = CStr(value)
+			End If
+			value = CommandSet.ChannelTimings(addr).st
+			If value < 0 Then
+				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = CStr(0)
+			ElseIf value > 65535 Then
+				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = CStr(682.6)
+			Else
+				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = Math.Round(value / 4, 2).ToString()
+			End If
+			value = CommandSet.ChannelTimings(addr).sv
+			If value < 1 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = ""
+			ElseIf value > 97 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = CStr(97)
+			Else
+				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = CStr(value)
+			End If
+			value = CommandSet.ChannelTimings(addr).sw
+			If value < 0 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = ""
+			ElseIf value > 255 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = CStr(255)
+			Else
+				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = CStr(value)
+			End If
+			value = CommandSet.ChannelTimings(addr).sq
+			If value < 0 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = ""
+			ElseIf value > 255 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = CStr(255)
+			Else
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = CStr(value)
+			End If
+			value = CommandSet.ChannelTimings(addr).ti
+			If value < 0 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = ""
+			ElseIf value > 255 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = CStr(255)
+			Else
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = CStr(value)
+			End If
+			value = CommandSet.ChannelTimings(addr).th
+			If value < 0 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = ""
+			ElseIf value > 255 Then
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = CStr(255)
+			Else
+				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = CStr(value)
+			End If
+		End Sub
+	End Module
+End Namespace

@@ -1,0 +1,140 @@
+Imports af
+Imports App.Panels
+Imports AppModel
+Imports Device.Protocol
+
+Namespace Dali
+	Partial Module DaliOperations
+		''' <summary>
+		''' Each ticked box writes its track bar level, and an unticked box writes 255. Writes and
+		''' read fields pair as 225 with tu, 228 with tx, 226 with tv and 227 with tw. The levels
+		''' are read back at the end.
+		''' </summary>
+		Public Sub WriteSwitchSettings()
+			Try
+				Dim level As Byte
+				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = True Then
+					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Value)
+				Else
+					level = 255
+				End If
+				CommandSet.SendCommand163Value(level)
+				CommandSet.SendCommand193(7)
+				CommandSet.SendChannelEchoCommand225(CommandSet.StatusFlagA)
+				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True Then
+					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value)
+				Else
+					level = 255
+				End If
+				CommandSet.SendCommand163Value(level)
+				CommandSet.SendCommand193(7)
+				CommandSet.SendChannelEchoCommand228(CommandSet.StatusFlagA)
+				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True Then
+					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value)
+				Else
+					level = 255
+				End If
+				CommandSet.SendCommand163Value(level)
+				CommandSet.SendCommand193(7)
+				CommandSet.SendChannelEchoCommand226(CommandSet.StatusFlagA)
+				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True Then
+					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value)
+				Else
+					level = 255
+				End If
+				CommandSet.SendCommand163Value(level)
+				CommandSet.SendCommand193(7)
+				CommandSet.SendChannelEchoCommand227(CommandSet.StatusFlagA)
+				ReadSwitchStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+				ShowSwitchStatus(CommandSet.CurrentSlot)
+			Catch ex As Exception
+			End Try
+		End Sub
+
+		''' <summary>
+		''' Only type 7 is read, and each query is preceded by SendCommand193(7).
+		''' </summary>
+		Public Sub ReadSwitchStatus(ByVal buses As Byte, ByVal addr As Byte)
+			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			If CommandSet.ChannelStates(addr).sj = 7 Then
+				CommandSet.SendCommand193(7)
+				CommandSet.QueryChannelRetryCommand240(buses)
+				CommandSet.ChannelRouteTable(addr).ua = CommandSet.LastResult
+				CommandSet.SendCommand193(7)
+				CommandSet.QueryChannelRetryCommand241(buses)
+				CommandSet.ChannelRouteTable(addr).tt = CommandSet.LastResult
+				CommandSet.SendCommand193(7)
+				CommandSet.QueryChannelRetryCommand242(buses)
+				CommandSet.ChannelRouteTable(addr).tu = CommandSet.LastResult
+				CommandSet.SendCommand193(7)
+				CommandSet.QueryChannelRetryCommand243(buses)
+				CommandSet.ChannelRouteTable(addr).tv = CommandSet.LastResult
+				CommandSet.SendCommand193(7)
+				CommandSet.QueryChannelRetryCommand244(buses)
+				CommandSet.ChannelRouteTable(addr).tw = CommandSet.LastResult
+				CommandSet.SendCommand193(7)
+				CommandSet.QueryChannelRetryCommand245(buses)
+				CommandSet.ChannelRouteTable(addr).tx = CommandSet.LastResult
+				CommandSet.SendCommand193(7)
+				CommandSet.QueryChannelRetryCommand247(buses)
+				CommandSet.ChannelRouteTable(addr).tz = CommandSet.LastResult
+			End If
+			MainFormHelper.HideWaitCircle()
+		End Sub
+
+		Public Sub ShowSwitchStatus(ByVal addr As Byte)
+			Dim UnitMin_Tresh As Integer = CommandSet.ChannelRouteTable(addr).tu
+			' Levels 1 and 3 treat 0 like 255 and untick the box, while levels 2 and 4 accept 0.
+			' Any value of 255 or negative unticks, matching the 255 that WriteSwitchSettings
+			' sends for an unticked box. TrackBar.Value throws outside its range, and this method
+			' has no Try.
+			If UnitMin_Tresh > 0 And UnitMin_Tresh < 255 Then
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Value = UnitMin_Tresh
+				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
+				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = True
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = True
+				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = True
+			Else
+				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = False
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = False
+				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = False
+			End If
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).tx
+			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value = UnitMin_Tresh
+				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
+				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = True
+				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = True
+			Else
+				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = False
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = False
+				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = False
+			End If
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).tv
+			If UnitMin_Tresh > 0 And UnitMin_Tresh < 255 Then
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value = UnitMin_Tresh
+				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
+				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = True
+				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = True
+			Else
+				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = False
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = False
+				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = False
+			End If
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).tw
+			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value = UnitMin_Tresh
+				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
+				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Enabled = True
+				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Enabled = True
+			Else
+				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = False
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Enabled = False
+				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Enabled = False
+			End If
+		End Sub
+	End Module
+End Namespace

@@ -1,0 +1,2018 @@
+Imports af
+Imports App.Formatting
+Imports App.Localization
+Imports App.Panels
+Imports AppModel
+Imports Device
+Imports Device.Protocol
+Imports Imaging
+
+Namespace Dali
+	Partial Module DaliOperations
+		''' <summary>
+		''' Addresses new devices by stepping a 24-bit search value one bit at a time, and returns
+		''' how many were addressed in this call (0 to 64). Subfunction 0 first frees all 64 slots
+		''' and hands out addresses from 0 upward. Subfunction 255 fills only free slots. Any other
+		''' value returns 0.
+		''' </summary>
+		Public Function CommissionDevices(ByVal subfunction As Byte) As Byte
+			Dim Temp_byte As Byte
+			DeviceIO.AppendDebugLog(StringTable.cax(38594) & subfunction & StringTable.cax(38634))
+			Dim a102_return_value As Byte = 0
+			' These two commands go out before subfunction is checked, so an unsupported
+			' subfunction that returns 0 below has already sent them.
+			CommandSet.SendExtendedCommand254Mode29(255)
+			CommandSet.SendCommand161Reset()
+			Dim restart As Byte
+			Dim restart_busy As Boolean
+			Dim index As Byte
+			' Subfunction 0 sends the commands with 255 and the 16 offset commands first, then
+			' marks every slot free with qu = -1. Subfunction 255 leaves the slots as they are and
+			' only starts the search with 255.
+			If subfunction = 0 Then
+				CommandSet.SendCommand5(255)
+				CommandSet.SendCommand163Value(255)
+				CommandSet.SendWideCommand128(255)
+				For index = 0 To 15
+					CommandSet.SendOffsetCommand112(255, index)
+					' DoEvents lets the window repaint between the 16 bus sends.
+					Application.DoEvents()
+				Next
+				CommandSet.SendWideCommand165(0)
+				CommandSet.SendWideCommand167Reset()
+				For index = 0 To 63
+					CommandSet.ChannelStates(index).qu = -1
+				Next
+			ElseIf subfunction = 255 Then
+				CommandSet.SendWideCommand165(255)
+				CommandSet.SendWideCommand167Reset()
+			Else
+				Return 0
+			End If
+			restart = 0
+			Dim B0_MSB As Byte
+			Dim B1_MID As Byte
+			Dim B2_LSB As Byte
+			Dim sb_bit1 As Byte
+			Dim sb_bit1_OR As Byte
+			Dim sb_bit1_OR_start As Byte
+			Dim Data0_OR As Byte
+			Do
+				DeviceIO.WaitMilliseconds(200)
+				' Passes after the first repeat the 165 and 167 pair, because each pass ends with
+				' SendCommand161Reset.
+				If restart > 0 Then
+					'Restart the search
+					CommandSet.SendWideCommand165(255)
+					CommandSet.SendWideCommand167Reset()
+				End If
+				DeviceIO.WaitMilliseconds(200)
+				restart_busy = True
+				' At most 64 devices are addressed in one call, matching the 64 ChannelStates
+				' slots. Each round of this loop addresses at most one device.
+				Do While a102_return_value < 64
+					' All three bytes restart at 0 and are sent before the bit steps, so every
+					' round searches the full range again.
+					B0_MSB = 0
+					B1_MID = 0
+					B2_LSB = 0
+					Data0_OR = 0
+					sb_bit1 = 0
+					sb_bit1_OR = 0
+					sb_bit1_OR_start = 128
+					DeviceIO.SendCommand(1, 177, B0_MSB)
+					DeviceIO.SendCommand(1, 179, B1_MID)
+					DeviceIO.SendCommand(1, 181, B2_LSB)
+					Dim ris As Integer = 1
+					' The 25 steps walk the value B0_MSB:B1_MID:B2_LSB from its top bit down.
+					' Steps 0-7 try the bits of B0_MSB (sent with 177), steps 8-15 those of B1_MID
+					' (179) and steps 16-23 those of B2_LSB (181). Step 24 only settles the last
+					' bit. The exponents B2_conta - 8 and B2_conta - 16 restart at bit 7 for each
+					' byte.
+					For B2_conta As Byte = 0 To 24
+						If restart_busy = False Then
+							Exit Do
+						End If
+						MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.cax(38654)) & StringTable.cax(38300) & a102_return_value)
+						' Three passes of 24 steps make 72 steps in all, so the bar reaches 100 at
+						' step 24 of the third pass. Example: restart 1, step 12 gives (24 + 12) *
+						' 100 / 72 = 50.
+						ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((restart * 24 + B2_conta) * 100 / 72)
+						If B2_conta = 24 Then
+							'if ris is positive, I have found a device to handle
+							'else ris is negative and I have stop the send
+							If ris < 0 Then
+								' The kept bits form the highest value that got no answer, so one
+								' is added to reach the next value up before the final check. A
+								' Byte cannot hold 255 + 1 without an overflow, so in that case
+								' B2_LSB is left as it stood after step 23.
+								If sb_bit1_OR <> 255 Then
+									B2_LSB = sb_bit1_OR + 1
+								End If
+								DeviceIO.SendCommand(1, 181, B2_LSB)
+							Else
+								' Here the last trial bit was dropped, so B2_LSB has bit 0 clear
+								' and is at most 254, and adding one cannot overflow. Example:
+								' kept bits 1010 1110 (174) give 175.
+								B2_LSB = B2_LSB + 1
+								DeviceIO.SendCommand(1, 181, B2_LSB)
+							End If
+						ElseIf B2_conta < 8 Then
+							' Each bit test is judged one step later, because ris holds the answer
+							' to the value sent in the previous step. A negative ris (no answer)
+							' keeps that bit by copying Data0_OR into B0_MSB first; any other ris
+							' drops it. Example: step 0 sends 128; if that got no answer, step 1
+							' sends 128 Or 64 = 192, otherwise 0 Or 64 = 64.
+							If ris < 0 Then
+								B0_MSB = Data0_OR
+								Data0_OR = B0_MSB Or (sb_bit1_OR_start / (2 ^ B2_conta))
+								DeviceIO.SendCommand(1, 177, Data0_OR)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							Else
+								Data0_OR = B0_MSB Or (sb_bit1_OR_start / (2 ^ B2_conta))
+								DeviceIO.SendCommand(1, 177, Data0_OR)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							End If
+						ElseIf B2_conta = 8 Then
+							' Step 8 first settles bit 0 of B0_MSB from the step 7 answer. It then
+							' sends 177 again with the settled byte, because the last value sent
+							' with 177 still carried the trial bit.
+							sb_bit1_OR_start = 128
+							If ris < 0 Then
+								B0_MSB = Data0_OR
+								sb_bit1 = B1_MID Or (sb_bit1_OR_start / (2 ^ (B2_conta - 8)))
+								DeviceIO.SendCommand(1, 177, B0_MSB)
+								DeviceIO.SendCommand(1, 179, sb_bit1)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							Else
+								sb_bit1 = B1_MID Or (sb_bit1_OR_start / (2 ^ (B2_conta - 8)))
+								DeviceIO.SendCommand(1, 177, B0_MSB)
+								DeviceIO.SendCommand(1, 179, sb_bit1)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							End If
+						ElseIf B2_conta < 16 And B2_conta > 8 Then
+							If ris < 0 Then
+								B1_MID = sb_bit1
+								sb_bit1 = B1_MID Or (sb_bit1_OR_start / (2 ^ (B2_conta - 8)))
+								DeviceIO.SendCommand(1, 179, sb_bit1)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							Else
+								sb_bit1 = B1_MID Or (sb_bit1_OR_start / (2 ^ (B2_conta - 8)))
+								DeviceIO.SendCommand(1, 179, sb_bit1)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							End If
+						ElseIf B2_conta = 16 Then
+							' Same hand-over as step 8: the settled B1_MID goes out with 179
+							' before the first trial bit of B2_LSB is sent with 181.
+							sb_bit1_OR_start = 128
+							If ris < 0 Then
+								B1_MID = sb_bit1
+								sb_bit1_OR = B2_LSB Or (sb_bit1_OR_start / (2 ^ (B2_conta - 16)))
+								DeviceIO.SendCommand(1, 179, B1_MID)
+								DeviceIO.SendCommand(1, 181, sb_bit1_OR)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							Else
+								sb_bit1_OR = B2_LSB Or (sb_bit1_OR_start / (2 ^ (B2_conta - 16)))
+								DeviceIO.SendCommand(1, 179, B1_MID)
+								DeviceIO.SendCommand(1, 181, sb_bit1_OR)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							End If
+						ElseIf B2_conta < 24 And B2_conta > 16 Then
+							If ris < 0 Then
+								B2_LSB = sb_bit1_OR
+								sb_bit1_OR = B2_LSB Or (sb_bit1_OR_start / (2 ^ (B2_conta - 16)))
+								DeviceIO.SendCommand(1, 181, sb_bit1_OR)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							Else
+								sb_bit1_OR = B2_LSB Or (sb_bit1_OR_start / (2 ^ (B2_conta - 16)))
+								DeviceIO.SendCommand(1, 181, sb_bit1_OR)
+								ris = DeviceIO.SendCommand(3, 169, 0)
+							End If
+						End If
+					Next
+					ris = DeviceIO.SendCommand(3, 169, 0)
+					' An answer of 255 to the check at the final value counts as a device found.
+					' Anything else ends this pass, since nothing is left to address.
+					If ris = 255 Then
+						If subfunction = 0 Then
+							' The address byte is the short address times two plus one. Example:
+							' the third device of this call (count 2) gets 5.
+							Temp_byte = CByte(a102_return_value * 2 + 1)
+						ElseIf subfunction = 255 Then
+							' Subfunction 255 keeps the slots already in use and takes the first
+							' slot whose qu is negative. The test for 63 comes after the free
+							' test, so a free slot 63 is still taken. The search stops only when
+							' all 64 slots are in use.
+							For index_func255 As Byte = 0 To 63
+								If CommandSet.ChannelStates(index_func255).qu < 0 Then
+									CommandSet.ChannelStates(index_func255).qu = index_func255
+									Temp_byte = CByte(index_func255 * 2 + 1)
+									Exit For
+								End If
+								If index_func255 = 63 Then
+									Exit Do
+								End If
+							Next
+						Else
+							Exit Do
+						End If
+						DeviceIO.SendCommand(1, 183, Temp_byte)
+						ris = DeviceIO.SendCommand(3, 185, Temp_byte)
+						' Only an answer of 255 to the check with 185 counts the device. Otherwise
+						' the count stays the same, so with subfunction 0 the next round offers
+						' the same address again.
+						If ris = 255 Then
+							'write terminate
+							DeviceIO.SendCommand(1, 171, 0)
+							a102_return_value = a102_return_value + 1
+							DeviceIO.AppendDebugLog(StringTable.cax(38716) & Temp_byte & StringTable.cax(38752))
+							DeviceIO.SendCommand(1, Temp_byte, 6)
+							' The 300 ms waits keep the three commands to the new address apart
+							' before the next search round starts.
+							DeviceIO.WaitMilliseconds(300)
+							DeviceIO.SendCommand(1, Temp_byte, 5)
+							DeviceIO.WaitMilliseconds(300)
+							DeviceIO.SendCommand(1, Temp_byte, 6)
+						End If
+					Else
+						Exit Do
+					End If
+				Loop
+				' Every pass ends with this reset, whether it stopped for lack of answers or at 64
+				' devices. Three passes always run.
+				CommandSet.SendCommand161Reset()
+				restart = restart + 1
+			Loop While restart < 3
+			' With no device addressed, only the reset is sent; the mode 30 command and the
+			' closing log lines are skipped.
+			If a102_return_value <= 0 Then
+				CommandSet.SendCommand161Reset()
+				Return 0
+			End If
+			CommandSet.SendExtendedCommand254Mode30(255)
+			DeviceIO.AppendDebugLog(StringTable.cax(38772) & a102_return_value & StringTable.cax(38788))
+			DeviceIO.AppendDebugLog(StringTable.cax(38594) & subfunction & StringTable.cax(38840))
+			Return a102_return_value
+		End Function
+
+		''' <summary>
+		''' With subfunction 1 and a status sub-tab showing, only that tab's block is read and
+		''' shown. Otherwise the whole device view is reloaded.
+		''' </summary>
+		Public Sub RefreshDeviceView(ByVal buses As Byte, ByVal subfunction As Byte)
+			Dim f As Integer
+			Dim index As Byte = 0
+			If subfunction = 1 Then
+				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
+					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
+						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
+							ReadDeviceStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ShowStatusFlags(CommandSet.CurrentSlot)
+							index = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
+							ReadPowerSupplyBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ShowPowerSupplyBlock(CommandSet.CurrentSlot)
+							index = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
+							ReadLuminaireBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ShowLuminaireBlock(CommandSet.CurrentSlot)
+							index = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
+							ReadMeasurementBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ShowMeasurementBlock(CommandSet.CurrentSlot)
+							index = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
+							ReadOperatingBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ShowOperatingBlock(CommandSet.CurrentSlot)
+							index = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
+							' For the emergency tab this call only queries the stored timer
+							' values; WriteEmergencySettings sends no writes.
+							WriteEmergencySettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ShowEmergencySettings(CommandSet.CurrentSlot)
+							index = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
+							ReadSwitchStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ShowSwitchStatus(CommandSet.CurrentSlot)
+							index = 1
+						End If
+					End If
+				End If
+			End If
+			' index is still 0 when subfunction is not 1 or no status sub-tab is selected, and
+			' then everything is read again.
+			If index = 0 Then
+				MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+				ReadDeviceDetails(CommandSet.StatusFlagA, CommandSet.CurrentSlot, subfunction)
+				ShowDeviceType(CommandSet.CurrentSlot)
+				ReadDeviceInfo(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+				ShowDeviceVersion(CommandSet.CurrentSlot)
+				' The image source follows the same order as the qx and qy texts in
+				' ReadDeviceDetails. It uses qw when qw holds the cax(38330) text, then qv cut
+				' before cax(36644), then qv whole.
+				If CommandSet.ChannelStates(CommandSet.CurrentSlot).qw.Contains(StringTable.cax(38330)) Then
+					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).qw)
+				ElseIf CommandSet.ChannelStates(CommandSet.CurrentSlot).qv.Contains(StringTable.cax(36644)) Then
+					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(CommandSet.CurrentSlot).qv, StringTable.cax(36644)))
+				Else
+					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).qv)
+				End If
+				' f is the device type that ReadDeviceDetails leaves at -1 or 0 to 8. It picks the
+				' tabs below and which settings loader runs.
+				f = CommandSet.ChannelStates(CommandSet.CurrentSlot).sj
+				' Types 0 to 8 use the common page; any other value, -1 included, goes to the NC
+				' page.
+				If (f >= 0 And f < 9) Then
+					ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102_A
+				Else
+					ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102_NC
+				End If
+				If f = 8 Then
+					ApplicationHost.Forms.MainForm.TabControlT102AGeneral.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AGeneral_T8
+				Else
+					ApplicationHost.Forms.MainForm.TabControlT102AGeneral.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AGeneral_T6
+				End If
+				If f = 1 Then
+					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T1
+				ElseIf f = 6 Then
+					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T6
+				ElseIf f = 7 Then
+					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T7
+				ElseIf f = 8 Then
+					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T8
+				Else
+					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_Tx
+				End If
+				' The emergency tab exists only for type 1 and the switch tab only for type 7.
+				' Contains stops a page being added twice, and removing a page that is not there
+				' does nothing.
+				If f = 1 Then
+					If Not ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_EM) Then
+						ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
+					End If
+				Else
+					ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
+				End If
+				If f = 7 Then
+					If Not ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_Relais) Then
+						ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
+					End If
+				Else
+					ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
+				End If
+				If f = 6 Then
+					ApplicationHost.Forms.MainForm.T102_Panel_Log_Linear.Visible = True
+				Else
+					ApplicationHost.Forms.MainForm.T102_Panel_Log_Linear.Visible = False
+				End If
+				' Type 8 has its own dimming loader; every other known type, 0 included, uses the
+				' level loader. A negative f loads neither, so the level controls keep their
+				' earlier contents.
+				If f = 8 Then
+					LoadDimmingSettings(subfunction)
+				ElseIf (f >= 0) Then
+					LoadLevelSettings(subfunction, CByte(f))
+				End If
+				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102A_General
+				MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr102)
+				' CommitSnapshot must come after all the reads above. They call NeedsRefresh, and
+				' once ra equals rt, later views skip the re-read until the identity changes or
+				' ResetSnapshots clears ra.
+				CommitSnapshot(CommandSet.CurrentSlot)
+				MainFormHelper.HideWaitCircle()
+			End If
+		End Sub
+
+		''' <summary>
+		''' Reads status, identity, group flags, device type and two name texts for addr, and
+		''' returns qu: addr when the status query answered, otherwise -1. subfunction forces only
+		''' the group flag read; everything after that follows NeedsRefresh(addr, 0).
+		''' </summary>
+		Public Function ReadDeviceDetails(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte) As Integer
+			CommandSet.QueryCommand144(buses)
+			CommandSet.ChannelStates(addr).ri = CommandSet.LastResult
+			If CommandSet.ChannelStates(addr).ri < 0 Then
+				CommandSet.ChannelStates(addr).qu = -1
+			Else
+				CommandSet.ChannelStates(addr).qu = addr
+			End If
+			Dim lowLevel, highLevel As Long
+			Dim index As Byte
+			Dim max_index_found As Integer
+			' The identity is read before any NeedsRefresh call, because NeedsRefresh compares
+			' this new rt with the committed ra.
+			Dim idHigh As Integer = CommandSet.QueryCommand194(buses)
+			Dim idLow As Integer
+			Dim idMid As Integer = CommandSet.QueryCommand195(buses)
+			idLow = CommandSet.QueryCommand196(buses)
+			If idHigh < 0 Then
+				idHigh = 0
+			End If
+			If idMid < 0 Then
+				idMid = 0
+			End If
+			If idLow < 0 Then
+				idLow = 0
+			End If
+			' A missing identity byte counts as 0. Example: 0x12, 0x34 and 0x56 give 0x123456 =
+			' 1193046. Three answers of 255 give &HFFFFFF, which NeedsRefresh always treats as
+			' changed.
+			CommandSet.ChannelStates(addr).rt = (idHigh << 16) + (idMid << 8) + idLow
+			If NeedsRefresh(addr, subfunction) <> 0 Then
+				CommandSet.QueryCommand192(buses)
+				lowLevel = CommandSet.LastResult
+				CommandSet.QueryCommand193(buses)
+				highLevel = CommandSet.LastResult
+				' rv holds 16 flags, one per button in ShowDeviceType, and is -1 if either byte is
+				' missing. Example: high 1 and low 128 give 384, which sets flags 7 and 8.
+				If lowLevel >= 0 And highLevel >= 0 Then
+					CommandSet.ChannelStates(addr).rv = CInt((highLevel << 8) + lowLevel)
+				Else
+					CommandSet.ChannelStates(addr).rv = -1
+				End If
+			End If
+			If NeedsRefresh(addr, 0) <> 0 Then
+				CommandSet.QueryCommand153(buses)
+				' An answer of 0 to 8 is the type itself. 255 means several types follow, read one
+				' at a time with 167. Anything else, no answer included, gives -1.
+				If (CommandSet.LastResult >= 0 And CommandSet.LastResult < 9) Or (CommandSet.LastResult = 255) Then
+					' sk is cleared first, so entries past the end of the list read below stay -1.
+					For index = 0 To 8
+						CommandSet.ChannelStates(addr).sk(index) = -1
+					Next
+					If (CommandSet.LastResult = 255) Then
+						max_index_found = -1
+						For index = 0 To 8
+							CommandSet.QueryCommand167(buses)
+							' 254 ends the list early; at most nine entries are read.
+							If CommandSet.LastResult = 254 Then
+								Exit For
+							End If
+							' The highest entry below 9 becomes sj and also overwrites sk(0).
+							' Example: a list of 1 and 6 gives sj 6. Entries of 9 or more are kept
+							' in sk but never chosen.
+							If (max_index_found < CommandSet.LastResult And CommandSet.LastResult < 9) Then max_index_found = CommandSet.LastResult
+							CommandSet.ChannelStates(addr).sk(index) = CommandSet.LastResult
+						Next
+						If max_index_found >= 0 And max_index_found < 9 Then
+							CommandSet.ChannelStates(addr).sj = max_index_found
+							CommandSet.ChannelStates(addr).sk(0) = max_index_found
+							CommandSet.ChannelStates(addr).qx = StringTable.cax(38330) & CStr(max_index_found + 1) & StringTable.cax(38340)
+						Else
+							CommandSet.ChannelStates(addr).sj = -1
+						End If
+					Else
+						CommandSet.ChannelStates(addr).sj = CommandSet.LastResult
+					End If
+				Else
+					CommandSet.ChannelStates(addr).sj = -1
+				End If
+				' RefreshCurrentTab uses CounterB to choose the dimming writer (8) or the level
+				' writer, so CounterB must take the sj set above.
+				CommandSet.CounterB = CommandSet.ChannelStates(addr).sj
+				Dim Temp_String_To_Write As String = ""
+				CommandSet.SendCommand195(2)
+				CommandSet.SendCommand163Value(12)
+				' The loop variable only limits the count to 12 reads; the start position is the
+				' 12 sent just before. A character equal to cax(38886), or a 0, ends the text. A
+				' negative answer discards what was read so far.
+				For position As Integer = 12 To 23
+					CommandSet.QueryCommand197(buses)
+					If CommandSet.LastResult > 0 Then
+						If CStr(Chr(CommandSet.LastResult)) = StringTable.cax(38886) Then
+							Exit For
+						End If
+						Temp_String_To_Write = Temp_String_To_Write & Chr(CommandSet.LastResult)
+					ElseIf CommandSet.LastResult >= 0 Then
+						Exit For
+					Else
+						Temp_String_To_Write = ""
+						Exit For
+					End If
+					Application.DoEvents()
+				Next
+				CommandSet.ChannelStates(addr).qv = Temp_String_To_Write
+				Temp_String_To_Write = ""
+				CommandSet.SendCommand195(2)
+				CommandSet.SendCommand163Value(24)
+				' Same rules as above, for at most 8 characters from position 24, stored in qw.
+				For position As Integer = 24 To 31
+					CommandSet.QueryCommand197(buses)
+					If CommandSet.LastResult > 0 Then
+						If CStr(Chr(CommandSet.LastResult)) = StringTable.cax(38886) Then
+							Exit For
+						End If
+						Temp_String_To_Write = Temp_String_To_Write & Chr(CommandSet.LastResult)
+					ElseIf CommandSet.LastResult >= 0 Then
+						Exit For
+					Else
+						Temp_String_To_Write = ""
+						Exit For
+					End If
+					Application.DoEvents()
+				Next
+				CommandSet.ChannelStates(addr).qw = Temp_String_To_Write
+				' For a valid type, the device texts are replaced by the group label and a type
+				' text ending in sj + 1 (type 6 gives 7), unless qw contains cax(38892). Without a
+				' valid type, both get fixed texts.
+				If CommandSet.ChannelStates(addr).sj >= 0 And CommandSet.ChannelStates(addr).sj < 9 Then
+					If Not CommandSet.ChannelStates(addr).qw.Contains(StringTable.cax(38892)) Then
+						CommandSet.ChannelStates(addr).qv = GetGroupName(CByte(CommandSet.ChannelStates(addr).sj))
+						CommandSet.ChannelStates(addr).qw = StringTable.cax(38330) & CStr(CommandSet.ChannelStates(addr).sj + 1)
+					End If
+				Else
+					CommandSet.ChannelStates(addr).qv = StringTable.cax(38906)
+					CommandSet.ChannelStates(addr).qw = StringTable.cax(38924)
+				End If
+				' qx and qy take their base text in the same order RefreshDeviceView uses for the
+				' image: qw first, then qv before cax(36644), then qv.
+				If CommandSet.ChannelStates(addr).qw.Contains(StringTable.cax(38330)) Then
+					CommandSet.ChannelStates(addr).qx = CommandSet.ChannelStates(addr).qw & StringTable.cax(38340)
+					CommandSet.ChannelStates(addr).qy = CommandSet.ChannelStates(addr).qw & StringTable.cax(38936)
+				ElseIf CommandSet.ChannelStates(addr).qv.Contains(StringTable.cax(36644)) Then
+					CommandSet.ChannelStates(addr).qx = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).qv, StringTable.cax(36644)) & StringTable.cax(38340)
+					CommandSet.ChannelStates(addr).qy = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).qv, StringTable.cax(36644)) & StringTable.cax(38936)
+				Else
+					CommandSet.ChannelStates(addr).qx = CommandSet.ChannelStates(addr).qv & StringTable.cax(38340)
+					CommandSet.ChannelStates(addr).qy = CommandSet.ChannelStates(addr).qv & StringTable.cax(38936)
+				End If
+			End If
+			Return CommandSet.ChannelStates(addr).qu
+		End Function
+
+		Public Sub ShowDeviceType(ByVal addr As Byte)
+			If CommandSet.ChannelStates(addr).sj < 0 Then
+				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = StringTable.cax(36178)
+			Else
+				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = CStr(CommandSet.ChannelStates(addr).sj)
+			End If
+			ShowStatusFlags(addr)
+			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Clear()
+			' The combo gets a single entry for the current slot and lists no other addresses.
+			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, CommandSet.CurrentSlot))
+			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.SelectedIndex = 0
+			Dim index As Byte
+			' Button n lights when bit n of rv is set. Example: rv 5 lights buttons 0 and 2. A
+			' negative rv (failed read) turns all 16 grey.
+			If CommandSet.ChannelStates(addr).rv < 0 Then
+				For index = 0 To 15
+					MainFormHelper.Tab102Buttons(index).BackColor = Color.Gainsboro
+					Application.DoEvents()
+				Next
+			Else
+				For index = 0 To 15
+					If (CommandSet.ChannelStates(addr).rv And (2 ^ index)) / (2 ^ index) = 1 Then
+						MainFormHelper.Tab102Buttons(index).BackColor = Color.SkyBlue
+					Else
+						MainFormHelper.Tab102Buttons(index).BackColor = Color.Gainsboro
+					End If
+					Application.DoEvents()
+				Next
+			End If
+		End Sub
+
+		''' <summary>
+		''' Everything here is read only when NeedsRefresh allows; otherwise the cached values stay.
+		''' </summary>
+		Public Sub ReadDeviceInfo(ByVal buses As Byte, ByVal addr As Byte)
+			If NeedsRefresh(addr, 0) <> 0 Then
+				CommandSet.QueryCommand151(buses)
+				CommandSet.ChannelStates(addr).si = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).qz = MainFormHelper.ReadValueString(102)
+				CommandSet.SendCommand195(0)
+				CommandSet.SendCommand163Value(0)
+				For index As UShort = 0 To 2
+					CommandSet.ChannelStates(addr).sl(index) = CommandSet.QueryCommand197(buses)
+				Next
+				' Each optional block is probed with 193 and 255 first. Only a positive answer
+				' leads to reading its length byte. Otherwise the length is set to -1, so
+				' ShowDeviceVersion hides that tab.
+				CommandSet.SendCommand193(49)
+				CommandSet.QueryCommand255(buses)
+				If CommandSet.LastResult > 0 Then
+					CommandSet.SendCommand195(201)
+					CommandSet.SendCommand163Value(0)
+					CommandSet.ChannelStates(addr).sa(0) = CommandSet.QueryCommand197(buses)
+				Else
+					CommandSet.ChannelStates(addr).sa(0) = -1
+				End If
+				CommandSet.SendCommand193(50)
+				CommandSet.QueryCommand255(buses)
+				If CommandSet.LastResult > 0 Then
+					CommandSet.SendCommand195(1)
+					CommandSet.SendCommand163Value(0)
+					CommandSet.ChannelStates(addr).rx(0) = CommandSet.QueryCommand197(buses)
+				Else
+					CommandSet.ChannelStates(addr).rx(0) = -1
+				End If
+				' The probe with 51 covers three lengths, read with 202, 203 and 204. All three
+				' become -1 together when the probe fails.
+				CommandSet.SendCommand193(51)
+				CommandSet.QueryCommand255(buses)
+				If CommandSet.LastResult > 0 Then
+					CommandSet.SendCommand195(202)
+					CommandSet.SendCommand163Value(0)
+					CommandSet.ChannelStates(addr).sb(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.SendCommand195(203)
+					CommandSet.SendCommand163Value(0)
+					CommandSet.ChannelStates(addr).sc(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.SendCommand195(204)
+					CommandSet.SendCommand163Value(0)
+					CommandSet.ChannelStates(addr).sd(0) = CommandSet.QueryCommand197(buses)
+				Else
+					CommandSet.ChannelStates(addr).sb(0) = -1
+					CommandSet.ChannelStates(addr).sc(0) = -1
+					CommandSet.ChannelStates(addr).sd(0) = -1
+				End If
+				CommandSet.SendCommand193(52)
+				CommandSet.QueryCommand255(buses)
+				If CommandSet.LastResult > 0 Then
+					CommandSet.SendCommand195(205)
+					CommandSet.SendCommand163Value(0)
+					CommandSet.ChannelStates(addr).se(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.SendCommand195(206)
+					CommandSet.SendCommand163Value(0)
+					CommandSet.ChannelStates(addr).sf(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.SendCommand195(207)
+					CommandSet.SendCommand163Value(0)
+					CommandSet.ChannelStates(addr).sg(0) = CommandSet.QueryCommand197(buses)
+				Else
+					CommandSet.ChannelStates(addr).se(0) = -1
+					CommandSet.ChannelStates(addr).sf(0) = -1
+					CommandSet.ChannelStates(addr).sg(0) = -1
+				End If
+			End If
+		End Sub
+
+		Public Sub ShowDeviceVersion(ByVal addr As Byte)
+			If CommandSet.ChannelStates(addr).si < 0 Then
+				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = StringTable.cax(36178)
+			Else
+				' si splits into si \ 4 and si Mod 4 around the cax(38948) text. Example: si 9
+				' gives 2 and 1.
+				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).si \ 4) & StringTable.cax(38948) & CStr(CommandSet.ChannelStates(addr).si Mod 4)
+			End If
+			ApplicationHost.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).qz
+			' All four block tabs are removed first, so the adds below never create a duplicate
+			' page.
+			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
+			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
+			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
+			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
+			' These thresholds match the minimum lengths in ReadPowerSupplyBlock (6),
+			' ReadLuminaireBlock (119), ReadMeasurementBlock (15) and ReadOperatingBlock (28, 32,
+			' 7). Keep them equal, or a tab can open on a block its reader refused to read.
+			If CommandSet.ChannelStates(addr).sa(0) >= 6 Then
+				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
+			End If
+			If CommandSet.ChannelStates(addr).rx(0) >= 119 Then
+				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
+			End If
+			If CommandSet.ChannelStates(addr).sb(0) >= 15 And CommandSet.ChannelStates(addr).sc(0) >= 15 And CommandSet.ChannelStates(addr).sd(0) >= 15 Then
+				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
+			End If
+			If CommandSet.ChannelStates(addr).se(0) >= 28 And CommandSet.ChannelStates(addr).sf(0) >= 32 And CommandSet.ChannelStates(addr).sg(0) >= 7 Then
+				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
+			End If
+		End Sub
+
+		Public Sub LoadLevelSettings(ByVal subfunction As Byte, ByVal deviceType As Byte)
+			ReadLightSettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot, subfunction, deviceType)
+			ShowLightSettings(CommandSet.CurrentSlot, deviceType)
+		End Sub
+
+		''' <summary>
+		''' rb, and tn for type 6, are read on every call. The other settings are read only when
+		''' NeedsRefresh(addr, subfunction) allows, so passing subfunction 1 forces a full read.
+		''' </summary>
+		Public Sub ReadLightSettings(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte, ByVal deviceType As Byte)
+			Dim index As Byte
+			If deviceType = 6 Then
+				CommandSet.SendCommand193(6)
+				CommandSet.QueryChannelCommand238Alt(buses)
+				CommandSet.ChannelLevelTable(addr).tn = CommandSet.LastResult
+			End If
+			CommandSet.QueryCommand160(buses)
+			CommandSet.ChannelStates(addr).rb = CommandSet.LastResult
+			If NeedsRefresh(addr, subfunction) <> 0 Then
+				CommandSet.QueryCommand154(buses)
+				' A positive answer is stored. Otherwise sh keeps its old value, raised to at
+				' least 1.
+				If CommandSet.LastResult > 0 Then
+					CommandSet.ChannelStates(addr).sh = CommandSet.LastResult
+				ElseIf CommandSet.ChannelStates(addr).sh < 1 Then
+					CommandSet.ChannelStates(addr).sh = 1
+				End If
+				CommandSet.QueryCommand161(buses)
+				CommandSet.ChannelStates(addr).rn = CommandSet.LastResult
+				CommandSet.QueryCommand162(buses)
+				CommandSet.ChannelStates(addr).rm = CommandSet.LastResult
+				CommandSet.QueryCommand163(buses)
+				CommandSet.ChannelStates(addr).rk = CommandSet.LastResult
+				CommandSet.QueryCommand164(buses)
+				CommandSet.ChannelStates(addr).rl = CommandSet.LastResult
+				CommandSet.QueryCommand165(buses)
+				' One answer carries two 4-bit fields: the high nibble goes to rp and the low
+				' nibble to ro. Example: 122 (0x7A) gives rp 7 and ro 10.
+				CommandSet.ChannelStates(addr).rp = CommandSet.LastResult \ 16
+				CommandSet.ChannelStates(addr).ro = CommandSet.LastResult Mod 16
+				For index = 0 To 15
+					' Progress runs from 0 to 100 over the 16 reads, as index * 100 / 15.
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
+					CommandSet.QueryOffsetCommand176(buses, index)
+					CommandSet.ChannelStates(addr).rw(index) = CommandSet.LastResult
+				Next
+			End If
+		End Sub
+
+		Public Sub ShowLightSettings(ByVal addr As Byte, ByVal deviceType As Byte)
+			Dim levelMode As Byte
+			Dim index As Byte
+			Try
+				If deviceType = 6 Then
+					' CByte fails on a negative tn, and the empty Catch then skips every control
+					' below. tn 0 selects log and 1 selects linear. Any other value clears both
+					' buttons and formats levels as log (levelMode 0).
+					levelMode = CByte(CommandSet.ChannelLevelTable(addr).tn)
+					If levelMode = 0 Then
+						ApplicationHost.Forms.MainForm.T207_RadioButton_Log.Checked = True
+					ElseIf levelMode = 1 Then
+						ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked = True
+					Else
+						levelMode = 0
+						ApplicationHost.Forms.MainForm.T207_RadioButton_Log.Checked = False
+						ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked = False
+					End If
+				Else
+					levelMode = 0
+				End If
+				ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Clear()
+				' Each combo is cleared and given only the current value. An out-of-range value,
+				' -1 included, leaves it empty.
+				If CommandSet.ChannelStates(addr).rn >= 0 And CommandSet.ChannelStates(addr).rn <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rn)))
+					ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Items.Clear()
+				If CommandSet.ChannelStates(addr).rm >= 0 And CommandSet.ChannelStates(addr).rm <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rm)))
+					ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Clear()
+				If CommandSet.ChannelStates(addr).rk >= 0 And CommandSet.ChannelStates(addr).rk <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rk)))
+					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Clear()
+				If CommandSet.ChannelStates(addr).rl >= 0 And CommandSet.ChannelStates(addr).rl <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rl)))
+					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Clear()
+				If CommandSet.ChannelStates(addr).rp >= 0 And CommandSet.ChannelStates(addr).rp <= 15 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).rp)))
+					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Clear()
+				If CommandSet.ChannelStates(addr).ro >= 0 And CommandSet.ChannelStates(addr).ro <= 15 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).ro)))
+					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.SelectedIndex = 0
+				End If
+				For index = 0 To 15
+					MainFormHelper.Tab207Combos(index).Items.Clear()
+					If CommandSet.ChannelStates(addr).rw(index) >= 0 And CommandSet.ChannelStates(addr).rw(index) <= 255 Then
+						MainFormHelper.Tab207Combos(index).Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rw(index))))
+						MainFormHelper.Tab207Combos(index).SelectedIndex = 0
+					End If
+					Application.DoEvents()
+				Next
+				' A level of 255 is not put on the track bar. A level of 0 shows the fixed
+				' cax(36730) text instead of a formatted value.
+				If CommandSet.ChannelStates(addr).rb >= 0 And CommandSet.ChannelStates(addr).rb < 255 Then
+					ApplicationHost.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).rb
+					If CommandSet.ChannelStates(addr).rb = 0 Then
+						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = StringTable.cax(36730)
+					ElseIf ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked Then
+						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(1, CByte(CommandSet.ChannelStates(addr).rb))
+					Else
+						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).rb))
+					End If
+				End If
+			Catch ex As Exception
+			End Try
+		End Sub
+
+		Public Sub LoadDimmingSettings(ByVal subfunction As Byte)
+			ReadDimmingSettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot, subfunction)
+			ShowDimmingSettings(CommandSet.CurrentSlot)
+		End Sub
+
+		''' <summary>
+		''' Paired reads of 250 then 152 give a 16-bit value. A missing byte, or a result of 0, is
+		''' stored as -1.
+		''' </summary>
+		Public Sub ReadDimmingSettings(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte)
+			Dim index As Byte
+			Dim highByte, lowByte As Long
+			CommandSet.QueryCommand160(buses)
+			CommandSet.ChannelStates(addr).rb = CommandSet.LastResult
+			' ug is read on every call, selected with 2; the other values are read only when
+			' NeedsRefresh allows.
+			CommandSet.SendCommand163Value(2)
+			CommandSet.SendCommand193(8)
+			CommandSet.QueryChannelReadCommand250(buses)
+			highByte = CommandSet.LastResult
+			CommandSet.QueryCommand152(buses)
+			lowByte = CommandSet.LastResult
+			' Example: high 1 and low 244 give 500. A 0 and 0 pair counts as no value, so 0 is
+			' never stored.
+			If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
+				CommandSet.ChannelMapTable(addr).ug = -1
+			Else
+				CommandSet.ChannelMapTable(addr).ug = highByte * 256 + lowByte
+			End If
+			If NeedsRefresh(addr, subfunction) <> 0 Then
+				CommandSet.QueryCommand154(buses)
+				If CommandSet.LastResult > 0 Then
+					CommandSet.ChannelStates(addr).sh = CommandSet.LastResult
+				ElseIf CommandSet.ChannelStates(addr).sh < 1 Then
+					CommandSet.ChannelStates(addr).sh = 1
+				End If
+				CommandSet.QueryCommand161(buses)
+				CommandSet.ChannelStates(addr).rn = CommandSet.LastResult
+				CommandSet.QueryCommand162(buses)
+				CommandSet.ChannelStates(addr).rm = CommandSet.LastResult
+				CommandSet.QueryCommand163(buses)
+				CommandSet.ChannelStates(addr).rk = CommandSet.LastResult
+				' This 226 read follows the rk query and is stored in uw. The same read after rl
+				' goes to uy, and after each offset it goes to uu(index). ShowDimmingSettings
+				' pairs them the same way, so keep each read right after its level query.
+				CommandSet.SendCommand163Value(226)
+				CommandSet.SendCommand193(8)
+				CommandSet.QueryChannelReadCommand250(buses)
+				highByte = CommandSet.LastResult
+				CommandSet.QueryCommand152(buses)
+				lowByte = CommandSet.LastResult
+				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
+					CommandSet.ChannelMapTable(addr).uw = -1
+				Else
+					CommandSet.ChannelMapTable(addr).uw = CInt(highByte * 256 + lowByte)
+				End If
+				CommandSet.QueryCommand164(buses)
+				CommandSet.ChannelStates(addr).rl = CommandSet.LastResult
+				CommandSet.SendCommand163Value(226)
+				CommandSet.SendCommand193(8)
+				CommandSet.QueryChannelReadCommand250(buses)
+				highByte = CommandSet.LastResult
+				CommandSet.QueryCommand152(buses)
+				lowByte = CommandSet.LastResult
+				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
+					CommandSet.ChannelMapTable(addr).uy = -1
+				Else
+					CommandSet.ChannelMapTable(addr).uy = CInt(highByte * 256 + lowByte)
+				End If
+				CommandSet.QueryCommand165(buses)
+				CommandSet.ChannelStates(addr).rp = CommandSet.LastResult \ 16
+				CommandSet.ChannelStates(addr).ro = CommandSet.LastResult Mod 16
+				' Selectors 129, 131, 128 and 130 fill ur, us, up and uq. ShowDimmingSettings
+				' turns ur and us into the bounds of the Tc track bar.
+				CommandSet.SendCommand163Value(129)
+				CommandSet.SendCommand193(8)
+				CommandSet.QueryChannelReadCommand250(buses)
+				highByte = CommandSet.LastResult
+				CommandSet.QueryCommand152(buses)
+				lowByte = CommandSet.LastResult
+				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
+					CommandSet.ChannelMapTable(addr).ur = -1
+				Else
+					CommandSet.ChannelMapTable(addr).ur = highByte * 256 + lowByte
+				End If
+				CommandSet.SendCommand163Value(131)
+				CommandSet.SendCommand193(8)
+				CommandSet.QueryChannelReadCommand250(buses)
+				highByte = CommandSet.LastResult
+				CommandSet.QueryCommand152(buses)
+				lowByte = CommandSet.LastResult
+				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
+					CommandSet.ChannelMapTable(addr).us = -1
+				Else
+					CommandSet.ChannelMapTable(addr).us = highByte * 256 + lowByte
+				End If
+				CommandSet.SendCommand163Value(128)
+				CommandSet.SendCommand193(8)
+				CommandSet.QueryChannelReadCommand250(buses)
+				highByte = CommandSet.LastResult
+				CommandSet.QueryCommand152(buses)
+				lowByte = CommandSet.LastResult
+				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
+					CommandSet.ChannelMapTable(addr).up = -1
+				Else
+					CommandSet.ChannelMapTable(addr).up = highByte * 256 + lowByte
+				End If
+				CommandSet.SendCommand163Value(130)
+				CommandSet.SendCommand193(8)
+				CommandSet.QueryChannelReadCommand250(buses)
+				highByte = CommandSet.LastResult
+				CommandSet.QueryCommand152(buses)
+				lowByte = CommandSet.LastResult
+				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
+					CommandSet.ChannelMapTable(addr).uq = -1
+				Else
+					CommandSet.ChannelMapTable(addr).uq = highByte * 256 + lowByte
+				End If
+				For index = 0 To 15
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
+					CommandSet.QueryOffsetCommand176(buses, index)
+					CommandSet.ChannelStates(addr).rw(index) = CommandSet.LastResult
+					CommandSet.SendCommand163Value(226)
+					CommandSet.SendCommand193(8)
+					CommandSet.QueryChannelReadCommand250(buses)
+					highByte = CommandSet.LastResult
+					CommandSet.QueryCommand152(buses)
+					lowByte = CommandSet.LastResult
+					If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
+						CommandSet.ChannelMapTable(addr).uu(index) = -1
+					Else
+						CommandSet.ChannelMapTable(addr).uu(index) = CInt(highByte * 256 + lowByte)
+					End If
+				Next
+			End If
+		End Sub
+
+		Public Sub ShowDimmingSettings(ByVal addr As Byte)
+			Dim index As Byte
+			Try
+				ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Clear()
+				If CommandSet.ChannelStates(addr).rn >= 0 And CommandSet.ChannelStates(addr).rn <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rn)))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Items.Clear()
+				If CommandSet.ChannelStates(addr).rm >= 0 And CommandSet.ChannelStates(addr).rm <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rm)))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Clear()
+				If CommandSet.ChannelStates(addr).rk >= 0 And CommandSet.ChannelStates(addr).rk <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rk)))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Clear()
+				If CommandSet.ChannelMapTable(addr).uw > 0 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).uw))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Clear()
+				If CommandSet.ChannelStates(addr).rl >= 0 And CommandSet.ChannelStates(addr).rl <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rl)))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Clear()
+				If CommandSet.ChannelMapTable(addr).uy > 0 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).uy))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Clear()
+				If CommandSet.ChannelStates(addr).rp >= 0 And CommandSet.ChannelStates(addr).rp <= 15 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).rp)))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Clear()
+				If CommandSet.ChannelStates(addr).ro >= 0 And CommandSet.ChannelStates(addr).ro <= 15 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).ro)))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Clear()
+				If CommandSet.ChannelMapTable(addr).ur > 0 Then
+					' un and uo are updated only when ur and us are positive. Otherwise the track
+					' bar bounds below keep their earlier values.
+					CommandSet.ChannelMapTable(addr).un = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).ur)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).ur))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Clear()
+				If CommandSet.ChannelMapTable(addr).us > 0 Then
+					CommandSet.ChannelMapTable(addr).uo = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).us)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).us))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Clear()
+				If CommandSet.ChannelMapTable(addr).up > 0 Then
+					CommandSet.ChannelMapTable(addr).ul = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).up)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).up))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.SelectedIndex = 0
+				End If
+				ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Clear()
+				If CommandSet.ChannelMapTable(addr).uq > 0 Then
+					CommandSet.ChannelMapTable(addr).um = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).uq)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).uq))
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.SelectedIndex = 0
+				End If
+				For index = 0 To 15
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
+					MainFormHelper.Tab209Combos(index).Items.Clear()
+					' Tab209Combos 0 to 15 hold the offset levels, and 16 to 31 hold the matching
+					' periods from uu.
+					MainFormHelper.Tab209Combos(index + 16).Items.Clear()
+					If CommandSet.ChannelStates(addr).rw(index) >= 0 And CommandSet.ChannelStates(addr).rw(index) <= 255 Then
+						MainFormHelper.Tab209Combos(index).Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rw(index))))
+						MainFormHelper.Tab209Combos(index).SelectedIndex = 0
+					End If
+					If CommandSet.ChannelMapTable(addr).uu(index) > 0 Then
+						MainFormHelper.Tab209Combos(index + 16).Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).uu(index)))
+						MainFormHelper.Tab209Combos(index + 16).SelectedIndex = 0
+					End If
+					Application.DoEvents()
+				Next
+				If CommandSet.ChannelStates(addr).rb >= 0 And CommandSet.ChannelStates(addr).rb < 255 Then
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Level.Value = CommandSet.ChannelStates(addr).rb
+					If CommandSet.ChannelStates(addr).rb = 0 Then
+						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = StringTable.cax(36730)
+					Else
+						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).rb))
+					End If
+				End If
+				' Only a positive ug moves the track bar; -1 leaves it where it was.
+				If CommandSet.ChannelMapTable(addr).ug > 0 Then
+					CommandSet.ChannelMapTable(addr).ud = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).ug)
+					' TrackBar.Value throws outside Minimum..Maximum, so ud is clamped into uo..un
+					' first. Example: ud 120 with uo 150 and un 370 becomes 150.
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelMapTable(addr).uo
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelMapTable(addr).un
+					If CommandSet.ChannelMapTable(addr).ud < CommandSet.ChannelMapTable(addr).uo Then
+						CommandSet.ChannelMapTable(addr).ud = CommandSet.ChannelMapTable(addr).uo
+					End If
+					If CommandSet.ChannelMapTable(addr).ud > CommandSet.ChannelMapTable(addr).un Then
+						CommandSet.ChannelMapTable(addr).ud = CommandSet.ChannelMapTable(addr).un
+					End If
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelMapTable(addr).ud
+					ApplicationHost.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelMapTable(addr).ud)
+				End If
+			Catch ex As Exception
+			End Try
+		End Sub
+
+		''' <summary>
+		''' Each value is sent with SendCommand163Value and then stored by the command that follows,
+		''' so each pair must stay together and in this order.
+		''' </summary>
+		Public Sub WriteLevelSettings(ByVal deviceType As Byte)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand42(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand43(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand45(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand44(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand46(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand47(CommandSet.StatusFlagA)
+			For a102WAddLevel_index As Byte = 0 To 15
+				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(a102WAddLevel_index * 100 / 15)
+				' An offset value of 255 uses command 80 instead of storing 255 with 64.
+				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.cax(36644)) = 255 Then
+					CommandSet.SendOffsetCommand80(CommandSet.StatusFlagA, a102WAddLevel_index)
+				Else
+					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.cax(36644)))
+					CommandSet.SendOffsetCommand64(CommandSet.StatusFlagA, a102WAddLevel_index)
+				End If
+			Next
+			' subfunction 1 makes NeedsRefresh return 1, so every setting is read back and the
+			' view shows what the device kept.
+			LoadLevelSettings(1, deviceType)
+		End Sub
+
+		Public Sub WriteDimmingSettings()
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand42(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand43(CommandSet.StatusFlagA)
+			Dim index As Byte
+			Dim period As Integer = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Text, StringTable.cax(36644))
+			DeviceIO.AppendDebugLog(StringTable.cax(38954) & CStr(period))
+			' A period is sent as two bytes: the high byte with 195 and the low byte with 163.
+			' Example: 500 gives 1 and 244. A period outside 0 to 65535 makes CByte fail, and this
+			' method has no Try.
+			CommandSet.SendCommand195(CByte(period \ 256))
+			CommandSet.SendCommand163Value(CByte(period Mod 256))
+			CommandSet.SendCommand193(8)
+			CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand45(CommandSet.StatusFlagA)
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.cax(36644))
+			DeviceIO.AppendDebugLog(StringTable.cax(38954) & CStr(period))
+			CommandSet.SendCommand195(CByte(period \ 256))
+			CommandSet.SendCommand163Value(CByte(period Mod 256))
+			CommandSet.SendCommand193(8)
+			CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand44(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand46(CommandSet.StatusFlagA)
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.cax(36644)))
+			CommandSet.SendWideCommand47(CommandSet.StatusFlagA)
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Text, StringTable.cax(36644))
+			CommandSet.SendCommand195(CByte(period \ 256))
+			CommandSet.SendCommand163Value(CByte(period Mod 256))
+			' The value given to SendCommand197AndStore picks which colour period 242 stores: 2
+			' for CoolLed, 3 for WarmLed, 0 for Coolest, 1 for Warmest.
+			CommandSet.SendCommand197AndStore(2)
+			CommandSet.SendCommand193(8)
+			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Text, StringTable.cax(36644))
+			CommandSet.SendCommand195(CByte(period \ 256))
+			CommandSet.SendCommand163Value(CByte(period Mod 256))
+			CommandSet.SendCommand197AndStore(3)
+			CommandSet.SendCommand193(8)
+			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Text, StringTable.cax(36644))
+			CommandSet.SendCommand195(CByte(period \ 256))
+			CommandSet.SendCommand163Value(CByte(period Mod 256))
+			CommandSet.SendCommand197AndStore(0)
+			CommandSet.SendCommand193(8)
+			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Text, StringTable.cax(36644))
+			CommandSet.SendCommand195(CByte(period \ 256))
+			CommandSet.SendCommand163Value(CByte(period Mod 256))
+			CommandSet.SendCommand197AndStore(1)
+			CommandSet.SendCommand193(8)
+			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
+			For index = 0 To 15
+				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
+				' A level of 255 sends command 80 and skips the period. Otherwise the period from
+				' combo index + 16 is written before the level.
+				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.cax(36644)) = 255 Then
+					CommandSet.SendOffsetCommand80(CommandSet.StatusFlagA, index)
+				Else
+					period = MainFormHelper.ParseIntBeforeMarker(MainFormHelper.Tab209Combos(index + 16).Text, StringTable.cax(36644))
+					DeviceIO.AppendDebugLog(StringTable.cax(38954) & CStr(period))
+					CommandSet.SendCommand195(CByte(period \ 256))
+					CommandSet.SendCommand163Value(CByte(period Mod 256))
+					CommandSet.SendCommand193(8)
+					CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
+					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.cax(36644)))
+					CommandSet.SendOffsetCommand64(CommandSet.StatusFlagA, index)
+				End If
+			Next
+			' Forced re-read, as in WriteLevelSettings.
+			LoadDimmingSettings(1)
+		End Sub
+
+		''' <summary>
+		''' Returns 1 when the stored data for addr must be read again. That happens when ra differs
+		''' from rt, ra was cleared to a negative value, rt is &amp;HFFFFFF, or the caller passes
+		''' subfunction &gt; 0. Only CommitSnapshot sets ra.
+		''' </summary>
+		Public Function NeedsRefresh(ByVal addr As Byte, ByVal subfunction As Byte) As Byte
+			'if the stored identity differs, read all data again
+			If Not (CommandSet.ChannelStates(addr).ra = CommandSet.ChannelStates(addr).rt) Or (CommandSet.ChannelStates(addr).ra < 0) Or (CommandSet.ChannelStates(addr).rt = &HFFFFFF) Or subfunction > 0 Then
+				Return 1
+			End If
+			Return 0
+		End Function
+
+		Public Sub CommitSnapshot(ByVal addr As Byte)
+			CommandSet.ChannelStates(addr).ra = CommandSet.ChannelStates(addr).rt
+		End Sub
+
+		''' <summary>
+		''' An addr of 64 or more clears all 64 slots; below 64, only that slot. Clearing ra makes
+		''' the next NeedsRefresh return 1.
+		''' </summary>
+		Public Sub ResetSnapshots(ByVal addr As Byte)
+			If addr < 64 Then
+				CommandSet.ChannelStates(addr).ra = -1
+			Else
+				For index As Byte = 0 To 63
+					CommandSet.ChannelStates(index).ra = -1
+				Next
+			End If
+		End Sub
+
+		''' <summary>
+		''' Same addressing rule as ResetSnapshots. qu = -1 marks a slot as free for
+		''' CommissionDevices with subfunction 255.
+		''' </summary>
+		Public Sub ResetDeviceMap(ByVal addr As Byte)
+			If addr < 64 Then
+				CommandSet.ChannelStates(addr).qu = -1
+			Else
+				For index As Byte = 0 To 63
+					CommandSet.ChannelStates(index).qu = -1
+				Next
+			End If
+		End Sub
+
+		Public Function GetGroupName(ByVal index As Byte) As String
+			' A Byte cannot be negative, so only 0 to 8 reach Labels. Other values get cax(38906),
+			' the same text ReadDeviceDetails uses for an unknown type.
+			If index >= 0 And index < 9 Then
+				Return MainFormHelper.Labels(index)
+			End If
+			Return StringTable.cax(38906)
+		End Function
+
+		Public Sub RefreshCurrentTab(ByVal subfunction As Byte)
+			' Only subfunction 1 to 127 writes anything; 0 and 128 to 255 do nothing.
+			If subfunction >= 1 And subfunction <= 127 Then
+				MainFormHelper.ShowWaitCircle(False, StringTable.cax(38974))
+				Dim active_function_status As Byte = 0
+				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
+					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
+						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
+							active_function_status = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
+							' Sends the checkbox state as 1 or 0 with QueryCommand199, then ticks
+							' the box only if the last answer was 1. Any other answer, including
+							' none, unticks it.
+							CommandSet.SendCommand195(201)
+							CommandSet.SendCommand163Value(2)
+							CommandSet.SendWideCommand129(CommandSet.StatusFlagA)
+							CommandSet.QueryCommand199(85)
+							CommandSet.SendCommand163Value(6)
+							If ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True Then
+								CommandSet.QueryCommand199(1)
+							Else
+								CommandSet.QueryCommand199(0)
+							End If
+							If CommandSet.LastResult = 1 Then
+								ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
+							Else
+								ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
+							End If
+							active_function_status = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
+							' These tabs hold read-only data. They are marked as handled so the
+							' level writers below do not run.
+							active_function_status = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
+							active_function_status = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
+							active_function_status = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
+							WriteEmergencyTimers()
+							active_function_status = 1
+						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
+							WriteSwitchSettings()
+							active_function_status = 1
+						End If
+					End If
+				End If
+				If active_function_status = 0 Then
+					' Outside the handled tabs, settings are written only when CounterA is 102.
+					' CounterB from ReadDeviceDetails picks the dimming writer (8) or the level
+					' writer.
+					If CommandSet.CounterA = 102 Then
+						If CommandSet.CounterB = 8 Then
+							WriteDimmingSettings()
+						Else
+							WriteLevelSettings(CByte(CommandSet.CounterB))
+						End If
+					End If
+				End If
+				MainFormHelper.HideWaitCircle()
+			End If
+		End Sub
+
+		''' <summary>
+		''' ri is read for every type; extra values are read only for type 1 (eight) and type 7
+		''' (one). Each query is preceded by its own SendCommand193 with the type.
+		''' </summary>
+		Public Sub ReadDeviceStatus(ByVal buses As Byte, ByVal addr As Byte)
+			CommandSet.QueryCommand144(buses)
+			CommandSet.ChannelStates(addr).ri = CommandSet.LastResult
+			If CommandSet.ChannelStates(addr).sj = 1 Then
+				MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand250(buses)
+				CommandSet.ChannelTimings(addr).so = CommandSet.LastResult
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand253(buses)
+				CommandSet.ChannelTimings(addr).tc = CommandSet.LastResult
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand252(buses)
+				CommandSet.ChannelTimings(addr).td = CommandSet.LastResult
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand241(buses)
+				CommandSet.ChannelTimings(addr).sn = CommandSet.LastResult
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand243(buses)
+				CommandSet.ChannelTimings(addr).sx = CommandSet.LastResult
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand244(buses)
+				CommandSet.ChannelTimings(addr).sy = CommandSet.LastResult
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand245(buses)
+				CommandSet.ChannelTimings(addr).sz = CommandSet.LastResult
+				CommandSet.SendCommand193(1)
+				CommandSet.QueryChannelCommand249(buses)
+				CommandSet.ChannelTimings(addr).ta = CommandSet.LastResult
+				MainFormHelper.HideWaitCircle()
+			ElseIf CommandSet.ChannelStates(addr).sj = 7 Then
+				MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+				CommandSet.SendCommand193(7)
+				CommandSet.QueryChannelRetryCommand241(buses)
+				CommandSet.ChannelRouteTable(addr).tt = CommandSet.LastResult
+				MainFormHelper.HideWaitCircle()
+			End If
+		End Sub
+
+		Public Sub ShowStatusFlags(ByVal addr As Byte)
+			Dim labels As Label()
+			Dim value As Short = CShort(CommandSet.ChannelStates(addr).ri)
+			labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status102_Gear_b0, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b1, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b2, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b3, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b4, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b5, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b6, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b7}
+			' A negative value (failed read) sets all eight labels to cax(36178); otherwise label
+			' n shows bit n. Example: 5 sets bits 0 and 2.
+			If value < 0 Then
+				For index As Integer = 0 To labels.Length - 1
+					labels(index).Text = StringTable.cax(36178)
+				Next
+			Else
+				For bit As Integer = 0 To 7
+					If (value And (1 << bit)) <> 0 Then
+						labels(bit).Text = StringTable.cax(38996)
+					Else
+						labels(bit).Text = StringTable.cax(39006)
+					End If
+				Next
+			End If
+			If CommandSet.ChannelStates(addr).sj = 1 Then
+				value = CShort(CommandSet.ChannelTimings(addr).so)
+				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b0, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b1, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b2, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b3, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b4, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b5, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b6, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b7}
+				If value < 0 Then
+					For index As Integer = 0 To labels.Length - 1
+						labels(index).Text = StringTable.cax(36178)
+					Next
+				Else
+					For bit As Integer = 0 To 7
+						If (value And (1 << bit)) <> 0 Then
+							labels(bit).Text = StringTable.cax(38996)
+						Else
+							labels(bit).Text = StringTable.cax(39006)
+						End If
+					Next
+				End If
+				value = CShort(CommandSet.ChannelTimings(addr).tc)
+				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b0, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b1, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b2, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b3, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b4, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b5, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b6, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b7}
+				If value < 0 Then
+					For index As Integer = 0 To labels.Length - 1
+						labels(index).Text = StringTable.cax(36178)
+					Next
+				Else
+					For bit As Integer = 0 To 7
+						If (value And (1 << bit)) <> 0 Then
+							labels(bit).Text = StringTable.cax(38996)
+						Else
+							labels(bit).Text = StringTable.cax(39006)
+						End If
+					Next
+				End If
+				value = CShort(CommandSet.ChannelTimings(addr).td)
+				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_Faults_b0, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b1, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b2, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b3, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b4, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b5, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b6, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b7}
+				If value < 0 Then
+					For index As Integer = 0 To labels.Length - 1
+						labels(index).Text = StringTable.cax(36178)
+					Next
+				Else
+					For bit As Integer = 0 To 7
+						If (value And (1 << bit)) <> 0 Then
+							labels(bit).Text = StringTable.cax(38996)
+						Else
+							labels(bit).Text = StringTable.cax(39006)
+						End If
+					Next
+				End If
+				value = CShort(CommandSet.ChannelTimings(addr).sn)
+				If value < 0 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.cax(36178)
+				ElseIf value > 254 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.cax(37266)
+				Else
+					' Scales 0 to 254 into a percentage with one decimal. Example: 127 gives 50.
+					' 255 shows a fixed text.
+					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = CStr(Math.Round(value * 100 / 254, 1)) & StringTable.cax(39014)
+				End If
+				value = CShort(CommandSet.ChannelTimings(addr).sx)
+				If value < 0 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.cax(36178)
+				ElseIf value > 254 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.cax(39022)
+				Else
+					' The raw value times 2. Example: 30 gives 60.
+					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = CStr(value * 2) & StringTable.cax(37822)
+				End If
+				value = CShort(CommandSet.ChannelTimings(addr).sy)
+				If value < 0 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.cax(36178)
+				ElseIf value > 254 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.cax(39042)
+				Else
+					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = CStr(value) & StringTable.cax(39058)
+				End If
+				value = CShort(CommandSet.ChannelTimings(addr).sz)
+				If value < 0 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.cax(36178)
+				ElseIf value > 254 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.cax(39066)
+				Else
+					' The raw value times 4. Example: 30 gives 120.
+					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = CStr(value * 4) & StringTable.cax(39058)
+				End If
+				value = CShort(CommandSet.ChannelTimings(addr).ta)
+				If value < 0 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.cax(36178)
+				ElseIf value > 254 Then
+					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.cax(39022)
+				Else
+					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.cax(37822)
+				End If
+			ElseIf CommandSet.ChannelStates(addr).sj = 7 Then
+				value = CShort(CommandSet.ChannelRouteTable(addr).tt)
+				If value < 0 Then
+					ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(36178)
+				Else
+					' Only bits 2 and 3 matter. And 12 leaves 0, 4, 8 or 12, each with its own
+					' text. Example: 13 gives 12.
+					value = CShort(value And 12)
+					If value = 0 Then
+						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(39084)
+					ElseIf value = 4 Then
+						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(39120)
+					ElseIf value = 8 Then
+						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(39158)
+					ElseIf value = 12 Then
+						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(39198)
+					End If
+				End If
+			End If
+		End Sub
+
+		Public Sub ReadPowerSupplyBlock(ByVal buses As Byte, ByVal addr As Byte)
+			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			CommandSet.SendCommand195(201)
+			CommandSet.SendCommand163Value(0)
+			CommandSet.ChannelStates(addr).sa(0) = CommandSet.QueryCommand197(buses)
+			Dim cnt As UShort
+			Dim length As Integer = CommandSet.ChannelStates(addr).sa(0)
+			' sa(0) is the block length. The rest is read only when at least 6 entries follow,
+			' because ShowPowerSupplyBlock reads up to sa(6). A shorter block leaves sa(1) onward
+			' holding earlier values.
+			If length >= 6 Then
+				For cnt = 1 To CUShort(length)
+					CommandSet.ChannelStates(addr).sa(cnt) = CommandSet.QueryCommand197(buses)
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
+				Next
+			End If
+			MainFormHelper.HideWaitCircle()
+		End Sub
+
+		Public Sub ShowPowerSupplyBlock(ByVal addr As Byte)
+			If CommandSet.ChannelStates(addr).sa(6) = 1 Then
+				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
+			Else
+				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
+			End If
+			' Values below 50 show cax(36178).
+			If CommandSet.ChannelStates(addr).sa(4) >= 50 Then
+				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).sa(4))
+			Else
+				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = StringTable.cax(36178)
+			End If
+			If CommandSet.ChannelStates(addr).sa(5) >= 50 Then
+				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = CStr(CommandSet.ChannelStates(addr).sa(5))
+			Else
+				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = StringTable.cax(36178)
+			End If
+		End Sub
+
+		Public Sub ReadLuminaireBlock(ByVal buses As Byte, ByVal addr As Byte)
+			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			CommandSet.SendCommand195(1)
+			CommandSet.SendCommand163Value(0)
+			CommandSet.ChannelStates(addr).rx(0) = CommandSet.QueryCommand197(buses)
+			Dim cnt As UShort
+			Dim length As Integer = CommandSet.ChannelStates(addr).rx(0)
+			' 119 is the last position ShowLuminaireBlock reads without checking rx(0). Later
+			' fields are checked against rx(0) one at a time.
+			If length >= 119 Then
+				For cnt = 1 To CUShort(length)
+					CommandSet.ChannelStates(addr).rx(cnt) = CommandSet.QueryCommand197(buses)
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
+				Next
+			End If
+			MainFormHelper.HideWaitCircle()
+		End Sub
+
+		Public Sub ShowLuminaireBlock(ByVal addr As Byte)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_gtin.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 3, 8)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_iden_num.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 9, 16)
+			ApplicationHost.Forms.MainForm.Label_B251_Format_id.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 17, 18)
+			' rx(19) up to 99 and rx(20) up to 53 are shown. Negative or larger values show
+			' cax(36178).
+			If CommandSet.ChannelStates(addr).rx(19) >= 0 And CommandSet.ChannelStates(addr).rx(20) >= 0 Then
+				If CommandSet.ChannelStates(addr).rx(19) <= 99 And CommandSet.ChannelStates(addr).rx(20) <= 53 Then
+					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).rx(19)) & StringTable.cax(36644) & CStr(CommandSet.ChannelStates(addr).rx(20)) & StringTable.cax(39240)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.cax(36178)
+				End If
+			Else
+				ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.cax(36178)
+			End If
+			' ToBase256String returns text that CULng parses for the range checks. 65535 or more
+			' shows cax(36178).
+			Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 21, 22))
+			If value > 65534UL Then
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = StringTable.cax(36178)
+			Else
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = CStr(value)
+			End If
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 23, 24))
+			If value > 65534UL Then
+				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = StringTable.cax(36178)
+			Else
+				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = CStr(value)
+			End If
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 25, 26))
+			' Only 90 to 480 is accepted.
+			If value < 90 Or value > 480 Then
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = StringTable.cax(36178)
+			Else
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = CStr(value)
+			End If
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 27, 28))
+			If value < 90 Or value > 480 Then
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = StringTable.cax(36178)
+			Else
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = CStr(value)
+			End If
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 29, 31))
+			If value > 16777214UL Then
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = StringTable.cax(36178)
+			Else
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = CStr(value)
+			End If
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 32, 32))
+			If value > 100 Then
+				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = StringTable.cax(36178)
+			Else
+				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = CStr(value)
+			End If
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 33, 34))
+			If value > 17000 Then
+				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = StringTable.cax(36178)
+			Else
+				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = CStr(value)
+			End If
+			ApplicationHost.Forms.MainForm.Label_B251_Light_distribution_type.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 35, 35)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_body_colour.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 36, 59)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_identification.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 60, 119)
+			' Each optional text is shown only when rx(0) reaches its last position (143, 175, 191
+			' or 193). A shorter block leaves the label's earlier text in place.
+			If CommandSet.ChannelStates(addr).rx(0) >= 143 Then
+				ApplicationHost.Forms.MainForm.Label_B251_Light_distribution.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 120, 143)
+			End If
+			If CommandSet.ChannelStates(addr).rx(0) >= 175 Then
+				ApplicationHost.Forms.MainForm.Label_B251_OEM_name.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 144, 175)
+			End If
+			If CommandSet.ChannelStates(addr).rx(0) >= 191 Then
+				ApplicationHost.Forms.MainForm.Label_B251_Customer_stocking_number.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 176, 191)
+			End If
+			If CommandSet.ChannelStates(addr).rx(0) >= 193 Then
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 192, 193))
+				If value > 65534UL Then
+					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = CStr(value)
+				End If
+			End If
+		End Sub
+
+		Public Sub ReadMeasurementBlock(ByVal buses As Byte, ByVal addr As Byte)
+			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			CommandSet.SendCommand195(202)
+			CommandSet.SendCommand163Value(0)
+			CommandSet.ChannelStates(addr).sb(0) = CommandSet.QueryCommand197(buses)
+			Dim cnt As UShort
+			Dim length As Integer = CommandSet.ChannelStates(addr).sb(0)
+			' Three parts, read with 202, 203 and 204, each need at least 15 entries, because
+			' ShowMeasurementBlock reads positions 4 to 15. Progress is split into 0-30, 30-60 and
+			' 60-100.
+			If length >= 15 Then
+				For cnt = 1 To CUShort(length)
+					CommandSet.ChannelStates(addr).sb(cnt) = CommandSet.QueryCommand197(buses)
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length)
+				Next
+			End If
+			CommandSet.SendCommand195(203)
+			CommandSet.SendCommand163Value(0)
+			CommandSet.ChannelStates(addr).sc(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).sc(0)
+			If length >= 15 Then
+				For cnt = 1 To CUShort(length)
+					CommandSet.ChannelStates(addr).sc(cnt) = CommandSet.QueryCommand197(buses)
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
+				Next
+			End If
+			CommandSet.SendCommand195(204)
+			CommandSet.SendCommand163Value(0)
+			CommandSet.ChannelStates(addr).sd(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).sd(0)
+			If length >= 15 Then
+				For cnt = 1 To CUShort(length)
+					CommandSet.ChannelStates(addr).sd(cnt) = CommandSet.QueryCommand197(buses)
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
+				Next
+			End If
+			MainFormHelper.HideWaitCircle()
+		End Sub
+
+		Public Sub ShowMeasurementBlock(ByVal addr As Byte)
+			' A failed conversion, such as CByte of a -1 scale, lands in the empty Catch and
+			' leaves the remaining labels unchanged.
+			Try
+				Dim scale As Byte
+				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sb, 12, 15))
+				' 4294967294 and 4294967295 count as no value.
+				If value > 4294967293UL Then
+					ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.cax(36178)
+				Else
+					' The scale byte, at position 11 for power and 4 for energy, is a power of
+					' ten. Scales 0 to 6 multiply, and 250 to 255 divide by 10 ^ (256 - scale).
+					' Example: 1234 with scale 254 gives 12.34. Any other scale shows cax(36178).
+					scale = CByte(CommandSet.ChannelStates(addr).sb(11))
+					If scale >= 0 And scale <= 6 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = CStr(value * 10 ^ scale)
+					ElseIf scale >= 250 And scale <= 255 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
+					Else
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.cax(36178)
+					End If
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sb, 5, 10))
+				If value > 4294967293UL Then
+					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.cax(36178)
+				Else
+					scale = CByte(CommandSet.ChannelStates(addr).sb(4))
+					If scale >= 0 And scale <= 6 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(value * 10 ^ scale)
+					ElseIf scale >= 250 And scale <= 255 Then
+						' Energy is also divided by 1000 and kept to six decimals. Example: 5000
+						' with scale 255 gives 5000 / (10 * 1000) = 0.5.
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
+					Else
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.cax(36178)
+					End If
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sc, 12, 15))
+				If value > 4294967293UL Then
+					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.cax(36178)
+				Else
+					scale = CByte(CommandSet.ChannelStates(addr).sc(11))
+					If scale >= 0 And scale <= 6 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(value * 10 ^ scale)
+					ElseIf scale >= 250 And scale <= 255 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
+					Else
+						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.cax(36178)
+					End If
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sc, 5, 10))
+				If value > 4294967293UL Then
+					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.cax(36178)
+				Else
+					scale = CByte(CommandSet.ChannelStates(addr).sc(4))
+					If scale >= 0 And scale <= 6 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(value * 10 ^ scale)
+					ElseIf scale >= 250 And scale <= 255 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
+					Else
+						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.cax(36178)
+					End If
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sd, 12, 15))
+				If value > 4294967293UL Then
+					ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.cax(36178)
+				Else
+					scale = CByte(CommandSet.ChannelStates(addr).sd(11))
+					If scale >= 0 And scale <= 6 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(value * 10 ^ scale)
+					ElseIf scale >= 250 And scale <= 255 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
+					Else
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.cax(36178)
+					End If
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sd, 5, 10))
+				If value > 4294967293UL Then
+					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.cax(36178)
+				Else
+					scale = CByte(CommandSet.ChannelStates(addr).sd(4))
+					If scale >= 0 And scale <= 6 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(value * 10 ^ scale)
+					ElseIf scale >= 250 And scale <= 255 Then
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
+					Else
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.cax(36178)
+					End If
+				End If
+			Catch ex As Exception
+			End Try
+		End Sub
+
+		Public Sub ReadOperatingBlock(ByVal buses As Byte, ByVal addr As Byte)
+			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			CommandSet.SendCommand195(205)
+			CommandSet.SendCommand163Value(0)
+			CommandSet.ChannelStates(addr).se(0) = CommandSet.QueryCommand197(buses)
+			Dim cnt As UShort
+			Dim length As Integer = CommandSet.ChannelStates(addr).se(0)
+			' Minimum lengths 28, 32 and 7 are the last positions ShowOperatingBlock reads from
+			' se, sf and sg.
+			If length >= 28 Then
+				For cnt = 1 To CUShort(length)
+					CommandSet.ChannelStates(addr).se(cnt) = CommandSet.QueryCommand197(buses)
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 0)
+				Next
+			End If
+			CommandSet.SendCommand195(206)
+			CommandSet.SendCommand163Value(0)
+			CommandSet.ChannelStates(addr).sf(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).sf(0)
+			If length >= 32 Then
+				For cnt = 1 To CUShort(length)
+					CommandSet.ChannelStates(addr).sf(cnt) = CommandSet.QueryCommand197(buses)
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
+				Next
+			End If
+			CommandSet.SendCommand195(207)
+			CommandSet.SendCommand163Value(0)
+			CommandSet.ChannelStates(addr).sg(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).sg(0)
+			If length >= 7 Then
+				For cnt = 1 To CUShort(length)
+					CommandSet.ChannelStates(addr).sg(cnt) = CommandSet.QueryCommand197(buses)
+					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
+				Next
+			End If
+			MainFormHelper.HideWaitCircle()
+		End Sub
+
+		Public Sub ShowOperatingBlock(ByVal addr As Byte)
+			Try
+				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 4, 7))
+				If value > 4294967294UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = StringTable.cax(36178)
+				Else
+					' Divided by 3600 and rounded to two decimals. Example: 5400 gives 1.5. The
+					' two on-time fields below use the same rule.
+					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = CStr(Math.Round(value / 3600, 2))
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 8, 10))
+				If value > 4294967294UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 11, 12))
+				If value > 65533UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = StringTable.cax(36178)
+				Else
+					' Shown in tenths: 2305 gives 230.5.
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = CStr(Math.Round(value / 10, 1))
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 13, 13))
+				If value > 253UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 14, 14))
+				If value > 100 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 15, 15))
+				' Flag fields accept only 0 or 1; counter fields accept values up to 254.
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 16, 16))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 17, 17))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 18, 18))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 19, 19))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 20, 20))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 21, 21))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 22, 22))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 23, 23))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 24, 24))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 25, 25))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 26, 26))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = CStr(value)
+				End If
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 27, 27))
+				If value > 253UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.cax(36178)
+				ElseIf value >= 60 Then
+					' Stored with an offset of 60, so 85 gives 25. Values below 60 show cax(36644)
+					' before 60 - value, so 50 gives that text followed by 10. CByte fails above
+					' 255 and ends the method in the Catch.
+					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = CStr(value - 60)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.cax(36644) & CStr(60 - value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 28, 28))
+				If value > 100 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 4, 6))
+				If value > 16777214UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 7, 9))
+				If value > 16777214UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 10, 13))
+				If value > 4294967294UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = CStr(Math.Round(value / 3600, 2))
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 14, 17))
+				If value > 4294967294UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = CStr(Math.Round(value / 3600, 2))
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 18, 19))
+				If value > 65533UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = CStr(Math.Round(value / 10, 1))
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 20, 21))
+				If value > 65533UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 22, 22))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 23, 23))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 24, 24))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 25, 25))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 26, 26))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 27, 27))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 28, 28))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 29, 29))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 30, 30))
+				If value > 1 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = CStr(value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 31, 31))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = CStr(value)
+				End If
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 32, 32))
+				If value > 253UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.cax(36178)
+				ElseIf value >= 60 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = CStr(value - 60)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.cax(36644) & CStr(60 - value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sg, 4, 4))
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = StringTable.cax(36178)
+				Else
+					' Scaled by 1000; the start count at the end of this method is scaled by 100.
+					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = CStr(value * 1000)
+				End If
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sg, 5, 5))
+				' This reference temperature rejects only 255, while the two temperatures above
+				' reject both 254 and 255.
+				If value > 254UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.cax(36178)
+				ElseIf value >= 60 Then
+					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = CStr(value - 60)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.cax(36644) & CStr(60 - value)
+				End If
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sg, 6, 7))
+				If value > 65534UL Then
+					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = StringTable.cax(36178)
+				Else
+					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = CStr(value * 100)
+				End If
+			Catch ex As Exception
+			End Try
+		End Sub
+	End Module
+End Namespace

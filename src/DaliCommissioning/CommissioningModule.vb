@@ -1,0 +1,1075 @@
+Imports App.Localization
+Imports App.Panels
+Imports App.PirV1
+Imports App.PirV2
+Imports AppModel
+Imports Device
+Imports Device.Protocol
+Imports Imaging
+Imports RotaryPanel
+Imports RotSwitchUi
+Imports SwitchBUi
+Imports SwitchUi
+
+Namespace DaliCommissioning
+Module CommissioningModule
+    'Search Control Gear
+    Public Function CommissionDevices(ByVal adx_low As Byte) As Byte
+        Dim newAddr As Byte
+
+        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39260) & adx_low & af.StringTable.GetText(38634))
+
+        Dim cg_count As Byte = 0
+        Call CommandSet.SendExtendedCommand254Mode29(&HFF)
+        Call CommandSet.SendDeviceCommand193Reset()
+        ' 255 starts from a full initialisation and clears all 64 recorded short addresses. 127
+        ' searches again and keeps them. Any other value returns 0 after only the two commands
+        ' above.
+        If adx_low = 255 Then
+            Call CommandSet.SendDeviceCommand193Value48(&HFF)
+            Call CommandSet.SendExtendedCommand254Mode20(&HFF)
+            Call CommandSet.SendDeviceCommand193Value49(&HFF)
+            Call CommandSet.SendDeviceCommand193Value50(&HFF)
+            Call CommandSet.SendExtendedCommand254Mode27(&HFF)
+            Call CommandSet.SendDeviceCommand193Value49(&HFF)
+            Call CommandSet.SendDeviceCommand193Value50(&HFF)
+            Call CommandSet.SendExtendedCommand254Mode28(&HFF)
+            Call CommandSet.SendDeviceCommand193Value1(&HFF)
+            Call CommandSet.SendDeviceCommand193Flag2()
+
+            For dg_low = 0 To 63
+                ' -1 marks a slot as free for a later 127 search.
+                CommandSet.ChannelLimitTable(dg_low).ShortAddress = -1              'Init short address
+            Next
+        ElseIf adx_low = 127 Then
+            Call CommandSet.SendDeviceCommand193Value1(&H7F)
+            Call CommandSet.SendDeviceCommand193Flag2()
+        Else
+            Return Nothing
+        End If
+
+        ' Three passes. Every pass after the first repeats the 127 initialisation, two 200 ms
+        ' waits precede each search, and each pass ends with a reset.
+        For i = 0 To 2
+
+            Call DeviceIO.WaitMilliseconds(200)
+
+            If i > 0 Then
+                Call CommandSet.SendDeviceCommand193Value1(&H7F)
+                Call CommandSet.SendDeviceCommand193Flag2()
+            End If
+            Call DeviceIO.WaitMilliseconds(200)
+
+
+            Dim searchActive = True
+            Dim dg_low As Byte
+            ' cg_count is not reset between passes, so the three passes together stop after 64
+            ' addressed gear. That matches the 64 table slots.
+            While cg_count < 64
+
+                Dim rr, rd, rh, rm, rr1, rs1, rt As Byte
+                rr = 0
+                rd = 0
+                rh = 0
+                rm = 0
+                rr1 = 0
+                rs1 = 0
+                ' rt is only ever 128. The shift comes from dividing by 2 raised to the step
+                ' within the byte. All search values restart at 0 for every device.
+                rt = 128
+
+                Call CommandSet.SendDeviceCommand193Value5(rr)
+                Call CommandSet.SendDeviceCommand193Value6(rs1)
+                Call CommandSet.SendDeviceCommand193Value7(rh)
+                ' Starts non-negative, so step 0 of each device can never keep a bit left over
+                ' from the previous device.
+                Dim reply As Integer = 1
+
+                'Search the long address of the control gear
+                For dg_high = 0 To 24
+
+                    If searchActive = False Then
+                        Exit While
+                    End If
+
+                    'Wait label
+                    Call MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(af.StringTable.GetText(39308)) & af.StringTable.GetText(38300) & cg_count)
+
+                    ' Progress spans all three passes, with 72 steps mapped to 0–100. Pass 1, step
+                    ' 12 gives 36 * 100 / 72 = 50; pass 2, step 24 gives exactly 100.
+                    ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (i * 24 + dg_high) * 100 / 72
+
+                    ' Step 24 turns the largest search value that got no answer into the smallest
+                    ' one that does. If the last trial (rh Or 1) answered, rh + 1 equals that
+                    ' trial. If it did not, the answer lies one above it: rr1 = &H3F gives rh =
+                    ' &H40. Only the low byte is adjusted.
+                    If dg_high = 24 Then
+                        If reply >= 0 Then
+                            rh = rh + 1
+                        ElseIf reply < 0 Then
+                            ' rr1 + 1 would be 256, which overflows the Byte and raises an
+                            ' OverflowException under VB's default overflow checking. In that case
+                            ' rh is left unchanged.
+                            If rr1 <> 255 Then
+                                rh = rr1 + 1
+                            End If
+                        End If
+                        Call CommandSet.SendDeviceCommand193Value7(rh)
+                        Exit For
+                    ElseIf dg_high < 8 Then
+                        If reply < 0 Then
+                            ' A negative result for the previous trial keeps that trial's bit, so
+                            ' the kept value becomes the trial before the next bit is tried. A
+                            ' non-negative result leaves rr as it is, which drops the bit.
+                            rr = rm                                                              'Save rm
+                            ' Tries the next bit of the high byte on top of the bits already kept
+                            ' in rr. 128 / 2^dg_high equals 128 >> dg_high, so dg_high = 3 gives
+                            ' 16, and rr = &H40 then yields rm = &H50. The quotient is always an
+                            ' exact power of two, so the Or stays integral.
+                            rm = rr Or rt / (2 ^ (dg_high))                                      'rm=rr|(rt>>dg_high)
+                            Call CommandSet.SendDeviceCommand193Value5(rm)                       'searchAddrH(rm)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        ElseIf reply >= 0 Then
+                            rm = rr Or rt / (2 ^ (dg_high))                                      'rm=rr|(rt>>dg_high)
+                            Call CommandSet.SendDeviceCommand193Value5(rm)                       'searchAddrH(rm)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        End If
+                    ElseIf dg_high = 8 Then
+                        rt = 128
+                        If reply < 0 Then
+                            rr = rm                                                              'Save rm
+                            ' Step 8 closes the high byte. It keeps or drops that byte's last bit
+                            ' (value 1), then tries bit 7 of the middle byte. It re-sends rr so
+                            ' the gear compares against the kept high byte and not against the
+                            ' last trial rm.
+                            rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
+                            Call CommandSet.SendDeviceCommand193Value5(rr)                       'searchAddrH(rr)
+                            Call CommandSet.SendDeviceCommand193Value6(rd)                       'searchAddrM(rd)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        ElseIf reply >= 0 Then
+                            rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
+                            Call CommandSet.SendDeviceCommand193Value5(rr)                       'searchAddrH(rr)
+                            Call CommandSet.SendDeviceCommand193Value6(rd)                       'searchAddrM(rd)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        End If
+                    ElseIf dg_high > 8 And dg_high < 16 Then
+                        If reply < 0 Then
+                            rs1 = rd                                                             'Save rs1
+                            rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
+                            Call CommandSet.SendDeviceCommand193Value6(rd)                       'searchAddrM(rd)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        ElseIf reply >= 0 Then
+                            rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
+                            Call CommandSet.SendDeviceCommand193Value6(rd)                       'searchAddrM(rd)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        End If
+                    ElseIf dg_high = 16 Then
+                        rt = 128
+                        If reply < 0 Then
+                            rs1 = rd                                                             'Save rs1
+                            ' Step 16 closes the middle byte in the same way: rs1 is re-sent as
+                            ' the kept value, then the top bit of the low byte is tried.
+                            rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
+                            Call CommandSet.SendDeviceCommand193Value6(rs1)                      'searchAddrM(rs1)
+                            Call CommandSet.SendDeviceCommand193Value7(rr1)                      'searchAddrL(rr1)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        ElseIf reply >= 0 Then
+                            rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
+                            Call CommandSet.SendDeviceCommand193Value6(rs1)                      'searchAddrM(rs1)
+                            Call CommandSet.SendDeviceCommand193Value7(rr1)                      'searchAddrL(rr1)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        End If
+                    ElseIf dg_high > 16 And dg_high < 24 Then
+                        If reply < 0 Then
+                            rh = rr1                                                             'Save rh
+                            rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
+                            Call CommandSet.SendDeviceCommand193Value7(rr1)                      'searchAddrL(rr1)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        ElseIf reply >= 0 Then
+                            rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
+                            Call CommandSet.SendDeviceCommand193Value7(rr1)                      'searchAddrL(rr1)
+                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            reply = CommandSet.LastResult
+                        End If
+                    End If
+
+                    ' Lets the UI repaint and run event handlers between bus frames, so handlers
+                    ' can run in the middle of the search.
+                    Call System.Windows.Forms.Application.DoEvents()
+                Next
+
+                Call CommandSet.QueryDeviceCommand193Flag3()                                     'Setup Command
+                reply = CommandSet.LastResult
+                ' Only 255 counts as a match. Any other result, including no answer, ends this
+                ' pass.
+                If reply = 255 Then
+                    If adx_low = 255 Then
+                        ' On the 255 path the table was cleared, so addresses are handed out from
+                        ' 0 in order of discovery. This path does not write the address into the
+                        ' table.
+                        newAddr = cg_count
+                    ElseIf adx_low = 127 Then
+                        'Next free short address
+                        For dg_low = 0 To 63
+                            ' On the 127 path, addresses already recorded in the table are
+                            ' skipped. The first free slot is claimed before the write and stays
+                            ' claimed even if verification fails. When all 64 slots are taken, the
+                            ' pass ends.
+                            If CommandSet.ChannelLimitTable(dg_low).ShortAddress < 0 Then
+                                CommandSet.ChannelLimitTable(dg_low).ShortAddress = dg_low
+                                newAddr = dg_low
+                                Exit For
+                            ElseIf dg_low = 63 Then
+                                Exit While
+                            End If
+                        Next
+                    Else
+                        Exit While
+                    End If
+
+                    Call CommandSet.SendDeviceCommand193Value8(newAddr)                          'Program Short Address (Write new address)
+                    Call CommandSet.QueryDeviceCommand193Value9(newAddr)                         'Verify Short Address
+                    reply = CommandSet.LastResult
+                    ' Flag4 is sent and the gear counted only after a verified write.
+                    If reply = 255 Then
+                        Call CommandSet.SendDeviceCommand193Flag4()
+                        cg_count = cg_count + 1
+                    End If
+
+                    Call System.Windows.Forms.Application.DoEvents()
+                Else
+                    Exit While
+                End If
+
+
+            End While
+            ' Each pass ends with a reset so the next pass starts from its own initialisation.
+            Call CommandSet.SendDeviceCommand193Reset()
+
+        Next
+
+        ' A result of 0 means either nothing was addressed or adx_low was unsupported. Mode30 is
+        ' sent only after at least one gear got an address.
+        If cg_count <= 0 Then Call CommandSet.SendDeviceCommand193Reset() : Return Nothing
+
+        Call CommandSet.SendExtendedCommand254Mode30(&HFF)
+        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(38772) & cg_count & af.StringTable.GetText(39374))
+        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39260) & adx_low & af.StringTable.GetText(38840))
+        Return cg_count
+    End Function
+
+    Public Sub ReadDeviceInfo()
+        Call MainFormHelper.ShowWaitCircle(False, af.StringTable.GetText(38862))
+
+        'Read Manufacturer
+        Dim gtinstr As String = ""
+        For dadx = 7 To 18
+            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
+            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39428) & dadx & af.StringTable.GetText(39492) & CommandSet.LastResult)
+            ' A 0 ends the manufacturer string and keeps what came before. A negative result
+            ' discards it, so the unknown text is shown.
+            If CommandSet.LastResult > 0 Then
+                gtinstr = gtinstr + Chr(CommandSet.LastResult)
+            ElseIf CommandSet.LastResult < 0 Then
+                gtinstr = ""
+                Exit For
+            Else
+                Exit For
+            End If
+
+            System.Windows.Forms.Application.DoEvents()
+        Next
+        If gtinstr = "" Then
+            ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = af.StringTable.GetText(36178)
+        Else
+            ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = gtinstr
+        End If
+
+        'Read Article number (bytes)
+        gtinstr = ""
+        For dadx = 19 To 22
+            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
+            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39506) & dadx & af.StringTable.GetText(39492) & CommandSet.LastResult)
+            ' Unlike the text fields, 0 is a valid byte here and does not end the number.
+            If CommandSet.LastResult >= 0 Then
+                ' Each byte becomes two hex digits, so &H0A gives "0A" where Hex alone gives "A".
+                ' Four bytes give eight digits.
+                gtinstr = gtinstr + Hex(CommandSet.LastResult \ 16)
+                gtinstr = gtinstr + Hex(CommandSet.LastResult Mod 16)
+            ElseIf CommandSet.LastResult < 0 Then
+                gtinstr = ""
+                Exit For
+            End If
+
+            System.Windows.Forms.Application.DoEvents()
+        Next
+        If gtinstr = "" Then
+            ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = af.StringTable.GetText(36178)
+        Else
+            ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = gtinstr
+        End If
+
+        'Read Product ASCII
+        gtinstr = ""
+        For dadx = 23 To 34
+            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
+            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39574) & dadx & af.StringTable.GetText(39492) & CommandSet.LastResult)
+            If CommandSet.LastResult > 0 Then
+                gtinstr = gtinstr + Chr(CommandSet.LastResult)
+            ElseIf CommandSet.LastResult < 0 Then
+                gtinstr = ""
+                Exit For
+            Else
+                Exit For
+            End If
+
+            System.Windows.Forms.Application.DoEvents()
+        Next
+        If gtinstr = "" Then
+            ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = af.StringTable.GetText(36178)
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, af.StringTable.GetText(39628))
+
+        Else
+            ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = gtinstr
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, af.StringTable.GetText(39646))
+        End If
+
+        'Read Firmware Version
+        gtinstr = ""
+        For dadx = 0 To 1
+            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
+            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39664) & dadx & af.StringTable.GetText(39492) & CommandSet.LastResult)
+            ' Two numbers joined by the separator, where 0 is a valid part. A failure at either
+            ' index clears the whole version.
+            If CommandSet.LastResult >= 0 Then
+                If dadx = 0 Then
+                    gtinstr = CommandSet.LastResult
+                Else
+                    gtinstr = gtinstr & af.StringTable.GetText(38948) & CommandSet.LastResult
+                End If
+            ElseIf CommandSet.LastResult < 0 Then
+                gtinstr = ""
+                Exit For
+            End If
+
+            System.Windows.Forms.Application.DoEvents()
+        Next
+        If gtinstr = "" Then
+            ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = af.StringTable.GetText(36178)
+        Else
+            ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = gtinstr
+        End If
+
+
+        'Internal power status
+        CommandSet.LastResult = DeviceIO.SendCommand(4, 11, 1)
+        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39736) & CommandSet.LastResult)
+        ' 0 and 1 are the only recognised states. Anything else, including a failed read, shows
+        ' the unknown text in black.
+        If CommandSet.LastResult = 0 Then
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = af.StringTable.GetText(39816)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Red
+        ElseIf CommandSet.LastResult = 1 Then
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = af.StringTable.GetText(39826)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Green
+        Else
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Black
+        End If
+
+
+        'DALI bus status
+        CommandSet.LastResult = DeviceIO.SendCommand(4, 11, 2)
+        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39834) & CommandSet.LastResult)
+        If CommandSet.LastResult = 0 Then
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = af.StringTable.GetText(39914)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Red
+        ElseIf CommandSet.LastResult = 1 Then
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = af.StringTable.GetText(39932)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Green
+        Else
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Black
+        End If
+
+        Call MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Controller)
+        Call MainFormHelper.HideWaitCircle()
+    End Sub
+
+    'Query Control Gear
+    Public Sub LoadSingleRegister(ByVal adx As Byte, ByVal dg As Byte)
+        ' Accepts addresses 0–127 and 255; anything else leaves the table untouched. dg is not
+        ' range-checked here.
+        If adx < 128 Or adx = 255 Then
+            Call CommandSet.SendPairedCommand199(3, 3)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            ' Stores the result as read, including a negative value from a failed query.
+            CommandSet.ChannelLimitTable(dg).StatusRegister = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveSingleRegister(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        If adx < 128 Or adx = 255 Then
+            Call CommandSet.SendPairedCommand199(3, 3)
+            Call CommandSet.QueryDeviceCommand193Value32(fa)
+            ' Only a non-negative reply replaces the cached value, so a failed write keeps the
+            ' last known one.
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).StatusRegister = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockOneSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' &H4 + fa with fa < 32 covers offsets &H04–&H23, ending just below block two at &H24.
+        If (adx < 128 Or adx = 255) And fa < 32 Then
+            Call CommandSet.SendPairedCommand199(3, &H4 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockOneSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 32 Then
+            Call CommandSet.SendPairedCommand199(3, &H4 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' Covers &H24–&H37 for fa < 20; block three starts at &H38.
+        If (adx < 128 Or adx = 255) And fa < 20 Then
+            Call CommandSet.SendPairedCommand199(3, &H24 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 20 Then
+            Call CommandSet.SendPairedCommand199(3, &H24 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' Covers &H38–&H4F; block four starts at &H50.
+        If (adx < 128 Or adx = 255) And fa < 24 Then
+            Call CommandSet.SendPairedCommand199(3, &H38 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 24 Then
+            Call CommandSet.SendPairedCommand199(3, &H38 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' Covers &H50–&H67; block five starts at &H68.
+        If (adx < 128 Or adx = 255) And fa < 24 Then
+            Call CommandSet.SendPairedCommand199(3, &H50 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 24 Then
+            Call CommandSet.SendPairedCommand199(3, &H50 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' Covers &H68–&H7F, the last of the five blocks in this layout.
+        If (adx < 128 Or adx = 255) And fa < 24 Then
+            Call CommandSet.SendPairedCommand199(3, &H68 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 24 Then
+            Call CommandSet.SendPairedCommand199(3, &H68 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Sends the same sequence as LoadSingleRegister.
+    ''' </summary>
+    Public Sub LoadStatusRegister(ByVal adx As Byte, ByVal dg As Byte)           'DALI-2 213
+        If adx < 128 Or adx = 255 Then
+            Call CommandSet.SendPairedCommand199(3, 3)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).StatusRegister = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveStatusRegister(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        If adx < 128 Or adx = 255 Then
+            Call CommandSet.SendPairedCommand199(3, 3)
+            Call CommandSet.QueryDeviceCommand193Value32(fa)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).StatusRegister = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    'DT8
+    Public Sub LoadBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' Uses the same offsets as LoadBlockOneSlot, &H04–&H23.
+        If (adx < 128 Or adx = 255) And fa < 32 Then
+            Call CommandSet.SendPairedCommand199(3, &H4 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 32 Then
+            Call CommandSet.SendPairedCommand199(3, &H4 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' This layout has 48 entries per block: &H24–&H53, with block three starting at &H54.
+        If (adx < 128 Or adx = 255) And fa < 48 Then
+            Call CommandSet.SendPairedCommand199(3, &H24 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 48 Then
+            Call CommandSet.SendPairedCommand199(3, &H24 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' Covers &H54–&H83; block four starts at &H84.
+        If (adx < 128 Or adx = 255) And fa < 48 Then
+            Call CommandSet.SendPairedCommand199(3, &H54 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 48 Then
+            Call CommandSet.SendPairedCommand199(3, &H54 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' Covers &H84–&HB3; block five starts at &HB4.
+        If (adx < 128 Or adx = 255) And fa < 48 Then
+            Call CommandSet.SendPairedCommand199(3, &H84 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 48 Then
+            Call CommandSet.SendPairedCommand199(3, &H84 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub LoadBlockFiveSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+        ' Covers &HB4–&HE3 for fa < 48.
+        If (adx < 128 Or adx = 255) And fa < 48 Then
+            Call CommandSet.SendPairedCommand199(3, &HB4 + fa)
+            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub SaveBlockFiveSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
+        If (adx < 128 Or adx = 255) And fa < 48 Then
+            Call CommandSet.SendPairedCommand199(3, &HB4 + fa)
+            Call CommandSet.QueryDeviceCommand193Value32(db)
+            If CommandSet.LastResult >= 0 Then
+                CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub ShowSelectedDeviceDetails(ByVal adx As Byte, ByVal dg As Byte)
+        Call MainFormHelper.ShowWaitCircle(False, af.StringTable.GetText(38862))
+
+        'Query device data
+        Call ReadDeviceDescriptor(CommandSet.StatusFlagA, CommandSet.CurrentSlot, dg)
+        Call ShowDeviceType(CommandSet.CurrentSlot)
+        Call ReadDeviceIdentity(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+        Call ShowDeviceVersionLabels(CommandSet.CurrentSlot)
+
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName.Contains(af.StringTable.GetText(36644)) Then
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName, af.StringTable.GetText(36644)))
+        Else
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName)
+        End If
+
+        'Query Addr103 according product
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39948) Then
+            RotaryPanelView.LoadRotaryPage(dg)
+        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 6) = af.StringTable.GetText(39958) Then
+            RotSwitchPanel.LoadRotSwitch(dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39974) Then
+            SwitchPageLoader.LoadSwitchTab(dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39990) Then
+            SwitchPageLoader.LoadSwitchTab(dg)
+        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = af.StringTable.GetText(40008) Then
+            SwitchBPageLoader.LoadSwitchBPage(af.StringTable.GetText(40020), dg)
+        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = af.StringTable.GetText(40048) Then
+            SwitchBPageLoader.LoadSwitchBPage(af.StringTable.GetText(40020), dg)
+        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = af.StringTable.GetText(40060) Then
+            SwitchBPageLoader.LoadSwitchBPage(af.StringTable.GetText(38148), dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40072) Then
+            PirPageModule.LoadPirPage(dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40082) Then
+            PirPageModuleV2.LoadPirPageByModel(af.StringTable.GetText(40096), dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40126) Then
+            PirPageModuleV2.LoadPirPageByModel(af.StringTable.GetText(37936), dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40142) Then
+            PirPageModuleV2.LoadPirPageByModel(af.StringTable.GetText(40158), dg)
+        Else
+            ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_T3x
+            Call MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr103)
+        End If
+
+        Call MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr103)
+        ' Must come after all reads, because marking earlier would make ReadDeviceIdentity skip
+        ' the bus. Until InvalidateCache runs or the reserve count changes, later calls for this
+        ' slot reuse the cached product data.
+        Call MarkCacheCurrent(CommandSet.CurrentSlot)
+
+        Call MainFormHelper.HideWaitCircle()
+    End Sub
+
+    'Save Addr103 settings according product
+    Public Sub RunSelectedDeviceCommand(ByVal dg_low As Byte)
+        ' Saves only for addresses 1–127, and only while CounterA is 103. Otherwise nothing is
+        ' shown or written.
+        If dg_low > 0 And dg_low < &H80 Then
+            Call MainFormHelper.ShowWaitCircle(False, af.StringTable.GetText(38974))
+
+            If CommandSet.CounterA = 103 Then
+                If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39974) Then
+                    SwitchPageLoader.SaveSwitchSettings()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39990) Then
+                    SwitchPageLoader.SaveSwitchSettings()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(af.StringTable.GetText(40008)) Then
+                    SwitchBPageLoader.SaveSwitchBSettings()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(af.StringTable.GetText(40048)) Then
+                    SwitchBPageLoader.SaveSwitchBSettings()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(af.StringTable.GetText(40060)) Then
+                    SwitchBPageLoader.SaveSwitchBSettings()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39948) Then
+                    RotaryPanelView.SaveRotarySettings()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39958) Then
+                    RotSwitchPanel.SaveToDevice()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40072) Then
+                    PirPageModule.SavePirConfig()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40082) Then
+                    PirPageModuleV2.SavePirConfigV2()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40126) Then
+                    PirPageModuleV2.SavePirConfigV2()
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40142) Then
+                    PirPageModuleV2.SavePirConfigV2()
+                End If
+
+            End If
+
+            Call MainFormHelper.HideWaitCircle()
+        End If
+
+    End Sub
+
+    'Device descriptor
+    Public Function ReadDeviceDescriptor(ByVal er1 As Byte, ByVal eq1 As Byte, ByVal dg As Byte) As Integer
+        Call CommandSet.QueryExtendedCommand254Mode48(er1)
+        CommandSet.ChannelLimitTable(eq1).DeviceTypeCode = CommandSet.LastResult
+        ' A failed device type query marks the slot as having no gear. Otherwise the slot index
+        ' itself is recorded as the short address.
+        If CommandSet.ChannelLimitTable(eq1).DeviceTypeCode < 0 Then
+            CommandSet.ChannelLimitTable(eq1).ShortAddress = -1                      'Reset Short Address
+        Else
+            CommandSet.ChannelLimitTable(eq1).ShortAddress = eq1                     'Save ShortAddr
+        End If
+
+        Dim tc_count_h, tc_count_m, tc_count_l As Integer
+
+        tc_count_h = CommandSet.QueryExtendedCommand254Mode57(er1)
+        tc_count_m = CommandSet.QueryExtendedCommand254Mode58(er1)
+        tc_count_l = CommandSet.QueryExtendedCommand254Mode59(er1)
+
+        If tc_count_h < 0 Then tc_count_h = 0
+        If tc_count_m < 0 Then tc_count_m = 0
+        If tc_count_l < 0 Then tc_count_l = 0
+
+        ' Builds a 24-bit count from three bytes: 1, 2 and 3 give 65536 + 512 + 3 = 66051. Failed
+        ' bytes count as 0, so &HFFFFFF only arises from three 255 replies.
+        CommandSet.ChannelLimitTable(eq1).ReserveCount = (tc_count_h << 16) + (tc_count_m << 8) + tc_count_l             'Save reserve count
+
+        'Availability mask
+        If IsRefreshNeeded(eq1, dg) Then
+            ' Long because m << 24 exceeds the Integer range once m is 128 or more.
+            Dim ra1, d, h, m As Long
+            Call CommandSet.QueryExtendedCommand254Mode65(er1)                        'Send Command
+            ra1 = CommandSet.LastResult
+
+            Call CommandSet.QueryExtendedCommand254Mode66(er1)                        'Send Command
+            d = CommandSet.LastResult
+
+            Call CommandSet.QueryExtendedCommand254Mode67(er1)                        'Send Command
+            h = CommandSet.LastResult
+
+            Call CommandSet.QueryExtendedCommand254Mode68(er1)                        'Send Command
+            m = CommandSet.LastResult
+
+            If ra1 >= 0 And d >= 0 And h >= 0 And m >= 0 Then
+                ' ra1 is the lowest byte and m the highest; bit n drives button n in
+                ' ShowDeviceType. If any byte fails, -1 is stored, which shows as all unavailable.
+                CommandSet.ChannelLimitTable(eq1).AvailabilityMask = (m << 24) + (h << 16) + (d << 8) + ra1
+            Else
+                CommandSet.ChannelLimitTable(eq1).AvailabilityMask = -1
+            End If
+        End If
+
+        'Product data
+        If IsRefreshNeeded(eq1, 0) Then
+
+            'GTIN
+            Call CommandSet.QueryExtendedCommand254Mode53(er1)                       'QueryStringLength
+            ' Zero or a failed query gives length 0, and the character loop is skipped.
+            If CommandSet.LastResult > 0 Then
+                CommandSet.ChannelLimitTable(eq1).GtinLength = CommandSet.LastResult          'GTIN-Length
+            Else
+                CommandSet.ChannelLimitTable(eq1).GtinLength = 0
+            End If
+
+            If CommandSet.ChannelLimitTable(eq1).GtinLength > 0 Then
+                For imin = 0 To CommandSet.ChannelLimitTable(eq1).GtinLength - 1
+                    Call CommandSet.QueryPairedExtendedCommand128(er1, imin)                  'QueryStringCharacter
+                    CommandSet.ChannelLimitTable(eq1).DeviceTypes(imin) = CommandSet.LastResult
+                    ' Always ends equal to the first entry read.
+                    CommandSet.CounterB = CommandSet.ChannelLimitTable(eq1).DeviceTypes(0)
+                Next
+
+            End If
+
+            'Query Product
+            Dim atr As String = ""
+            Call CommandSet.SendPairedCommand199(&H2, &H17)
+            For min = &H17 To &H22                                                       '23-34
+                Call CommandSet.QueryExtendedCommand254Mode60(er1)                        'Send Command
+                ' A byte equal to the terminator text, or a 0, ends the name and keeps what was
+                ' read. A failed read discards the whole name.
+                If CommandSet.LastResult > 0 Then
+                    If Chr(CommandSet.LastResult) = af.StringTable.GetText(38886) Then Exit For
+                    atr = atr + Chr(CommandSet.LastResult)
+                ElseIf CommandSet.LastResult < 0 Then
+                    atr = ""
+                    Exit For
+                Else
+                    Exit For
+                End If
+
+                System.Windows.Forms.Application.DoEvents()
+            Next
+
+            'Save Product
+            CommandSet.ChannelLimitTable(eq1).ProductName = atr
+            atr = ""
+
+            'Query Product Type
+            Call CommandSet.SendPairedCommand199(&H2, &H23)
+            ' Product type is at most eight characters.
+            For min = &H23 To &H2A                                                       '35-42
+                Call CommandSet.QueryExtendedCommand254Mode60(er1)                        'Send Command
+                If CommandSet.LastResult > 0 Then
+                    If Chr(CommandSet.LastResult) = af.StringTable.GetText(38886) Then Exit For
+                    atr = atr + Chr(CommandSet.LastResult)
+                ElseIf CommandSet.LastResult < 0 Then
+                    atr = ""
+                    Exit For
+                Else
+                    Exit For
+                End If
+
+                System.Windows.Forms.Application.DoEvents()
+            Next
+
+            'Save Product Type
+            CommandSet.ChannelLimitTable(eq1).ProductType = atr
+
+            ' When the marker is present, only the text before it names the files, so product
+            ' names that differ only after the marker share one file.
+            If CommandSet.ChannelLimitTable(eq1).ProductName.Contains(af.StringTable.GetText(36644)) Then
+                CommandSet.ChannelLimitTable(eq1).ProductFileName = MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(eq1).ProductName, af.StringTable.GetText(36644)) & af.StringTable.GetText(38340)
+                CommandSet.ChannelLimitTable(eq1).ProductImageFile = MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(eq1).ProductName, af.StringTable.GetText(36644)) & af.StringTable.GetText(38936)
+            Else
+                CommandSet.ChannelLimitTable(eq1).ProductFileName = CommandSet.ChannelLimitTable(eq1).ProductName & af.StringTable.GetText(38340)
+                CommandSet.ChannelLimitTable(eq1).ProductImageFile = CommandSet.ChannelLimitTable(eq1).ProductName & af.StringTable.GetText(38936)
+            End If
+            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(40208) & eq1 & af.StringTable.GetText(40222) & CommandSet.ChannelLimitTable(eq1).ProductFileName)
+        End If
+
+        Return CommandSet.ChannelLimitTable(eq1).ShortAddress
+    End Function
+
+    'Device identity
+    Public Sub ReadDeviceIdentity(ByVal dtrindex As Byte, ByVal addr As Byte)
+        If IsRefreshNeeded(addr, 0) Then
+            'Query version
+            Call CommandSet.QueryExtendedCommand254Mode52(dtrindex)
+            CommandSet.ChannelLimitTable(addr).VersionNumber = CommandSet.LastResult
+
+            CommandSet.ChannelLimitTable(addr).GtinText = MainFormHelper.ReadValueString(&H67)
+
+
+            'Manufacturer (ASCII)
+            Dim gtinstr As String = ""
+            ' Read only while its label is visible. Otherwise ManufacturerName stays empty and is
+            ' shown as unknown.
+            If ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Visible = True Then
+                Call CommandSet.SendPairedCommand199(2, 7)
+                For dadx = 7 To 18
+                    Call CommandSet.QueryExtendedCommand254Mode60(dtrindex)
+                    If CommandSet.LastResult > 0 Then
+                        If Chr(CommandSet.LastResult) = af.StringTable.GetText(38886) Then Exit For
+                        gtinstr = gtinstr + Chr(CommandSet.LastResult)
+                    ElseIf CommandSet.LastResult < 0 Then
+                        gtinstr = ""
+                        Exit For
+                    Else
+                        Exit For
+                    End If
+
+                    System.Windows.Forms.Application.DoEvents()
+                Next
+            End If
+            CommandSet.ChannelLimitTable(addr).ManufacturerName = gtinstr
+
+
+            'Query Article Number
+            gtinstr = ""
+            ' Read only while its label is visible. Otherwise ArticleNumber stays empty.
+            If ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Visible = True Then
+                Call CommandSet.SendPairedCommand199(2, 19)
+                For dadx = 19 To 22
+                    Call CommandSet.QueryExtendedCommand254Mode60(dtrindex)
+                    If CommandSet.LastResult >= 0 Then
+                        gtinstr = gtinstr + Hex(CommandSet.LastResult \ 16)
+                        gtinstr = gtinstr + Hex(CommandSet.LastResult Mod 16)
+                    ElseIf CommandSet.LastResult < 0 Then
+                        gtinstr = ""
+                        Exit For
+                    End If
+
+                    System.Windows.Forms.Application.DoEvents()
+                Next
+            End If
+            CommandSet.ChannelLimitTable(addr).ArticleNumber = gtinstr
+
+            'Query DT
+            Call CommandSet.QueryExtendedCommand254Mode48(dtrindex)
+            CommandSet.ChannelLimitTable(addr).DeviceTypeCode = CommandSet.LastResult
+
+        End If
+    End Sub
+
+    Public Sub ReadExtendedSetting(ByVal dtrindex As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal el As Byte)
+        'Query Name
+        If IsRefreshNeeded(addr, el) Then
+            Call CommandSet.QueryPairedExtendedCommand129(dtrindex, name)
+            CommandSet.ChannelLimitTable(addr).ExtendedSettings(name) = CommandSet.LastResult
+        End If
+    End Sub
+
+    Public Sub ReadGroupAssignments(ByVal dtrindex As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal el As Byte)
+        'Query settings
+        If IsRefreshNeeded(addr, el) Then
+            ' Read only when the DeviceTypes entry at index name is 1. Otherwise the buffer values
+            ' are left as they were.
+            If CommandSet.ChannelLimitTable(addr).DeviceTypes(name) = 1 Then
+                Call CommandSet.QueryPairedExtendedCommand11(dtrindex, name)
+                CommandSet.ChannelBufferTable(addr).Setting11(name) = CommandSet.LastResult
+                Call CommandSet.QueryPairedExtendedCommand13(dtrindex, name)
+                CommandSet.ChannelBufferTable(addr).Setting13(name) = CommandSet.LastResult
+                Call CommandSet.QueryPairedExtendedCommand10(dtrindex, name)
+                CommandSet.ChannelBufferTable(addr).Setting10(name) = CommandSet.LastResult
+                Call CommandSet.QueryPairedExtendedCommand12(dtrindex, name)
+                CommandSet.ChannelBufferTable(addr).Setting12(name) = CommandSet.LastResult
+                Call CommandSet.QueryPairedExtendedCommand14(dtrindex, name)
+                CommandSet.ChannelBufferTable(addr).Setting14(name) = CommandSet.LastResult
+                Call CommandSet.QueryPairedExtendedCommand15(dtrindex, name)
+                CommandSet.ChannelBufferTable(addr).Setting15(name) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub ReadDeviceFlags(ByVal dtrindex As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal el As Byte)
+        'Query flags
+        If IsRefreshNeeded(addr, el) Then
+            ' Read only when the DeviceTypes entry at index name is 3.
+            If CommandSet.ChannelLimitTable(addr).DeviceTypes(name) = 3 Then
+                Call CommandSet.QueryPairedExtendedCommand43(dtrindex, name)
+                CommandSet.ChannelFilterTable(addr).FlagValues(name) = CommandSet.LastResult
+            End If
+        End If
+    End Sub
+
+    Public Sub ShowDeviceType(ByVal dg As Byte)
+        If CommandSet.ChannelLimitTable(dg).DeviceTypes(0) < 0 Then
+            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = af.StringTable.GetText(36178)
+        Else
+            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.ChannelLimitTable(dg).DeviceTypes(0)
+        End If
+
+        If CommandSet.ChannelLimitTable(dg).ProductName = "" Then
+            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = af.StringTable.GetText(36178)
+        Else
+            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.ChannelLimitTable(dg).ProductName.ToString
+        End If
+
+        ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Clear()
+        ' Holds a single entry for the current slot and selects it.
+        ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, CommandSet.CurrentSlot))                                                       'Default Addr103
+        ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.SelectedIndex = 0
+
+        'Display Control Gear available status
+        If CommandSet.ChannelLimitTable(dg).AvailabilityMask < 0 Then
+            ' A negative mask means it could not be read, so every button shows as unavailable.
+            For dadx = 0 To 31
+                MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
+                System.Windows.Forms.Application.DoEvents()
+            Next
+        Else
+            For dadx = 0 To 31
+                ' Tests bit dadx. With a mask of 5, buttons 0 and 2 turn SkyBlue and the rest
+                ' Gainsboro.
+                If ((CommandSet.ChannelLimitTable(dg).AvailabilityMask And (2 ^ dadx)) / (2 ^ dadx)) = 1 Then
+                    MainFormHelper.Tab103Buttons(dadx).BackColor = Color.SkyBlue
+                Else
+                    MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
+                End If
+                System.Windows.Forms.Application.DoEvents()
+            Next
+        End If
+    End Sub
+
+    Public Sub ShowDeviceVersionLabels(ByVal dg As Byte)
+        'Device information
+        If (CommandSet.ChannelLimitTable(dg).VersionNumber < 0) Then
+            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = af.StringTable.GetText(36178)
+        Else
+            ' Splits the version into v \ 4 and v Mod 4, so 9 shows as 2 and 1 around the
+            ' separator.
+            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.ChannelLimitTable(dg).VersionNumber \ 4 & af.StringTable.GetText(38948) & CommandSet.ChannelLimitTable(dg).VersionNumber Mod 4
+        End If
+
+        ApplicationHost.Forms.MainForm.T103_Label_Gtin.Text = CommandSet.ChannelLimitTable(dg).GtinText
+
+
+        If CommandSet.ChannelLimitTable(dg).ManufacturerName = "" Then
+            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = af.StringTable.GetText(36178)
+        Else
+            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = CommandSet.ChannelLimitTable(dg).ManufacturerName
+        End If
+
+        If CommandSet.ChannelLimitTable(dg).ArticleNumber = "" Then
+            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = af.StringTable.GetText(36178)
+        Else
+            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = CommandSet.ChannelLimitTable(dg).ArticleNumber
+        End If
+    End Sub
+
+    Public Function IsRefreshNeeded(ByVal addr As Byte, ByVal el As Byte) As Byte
+        ' Returns 1 when the slot must be read from the bus. That is the case when the cache was
+        ' invalidated (-1), when the reserve count changed since MarkCacheCurrent, when the count
+        ' is &HFFFFFF, or when the caller forces it with el > 0. The Byte result is used as a
+        ' Boolean.
+        If (CommandSet.ChannelLimitTable(addr).CachedReserveCount <> CommandSet.ChannelLimitTable(addr).ReserveCount) Or (CommandSet.ChannelLimitTable(addr).CachedReserveCount < 0) Or (CommandSet.ChannelLimitTable(addr).ReserveCount = &HFFFFFF) Or (el > 0) Then
+            Return 1
+        Else
+            Return 0
+        End If
+    End Function
+
+    Public Sub InvalidateCache(ByVal dg As Byte)
+        ' Any dg of &H40 or more invalidates all 64 slots.
+        If dg < &H40 Then
+            CommandSet.ChannelLimitTable(dg).CachedReserveCount = -1
+        Else
+            For i = 0 To 63
+                CommandSet.ChannelLimitTable(i).CachedReserveCount = -1
+            Next
+        End If
+
+    End Sub
+
+    Public Sub MarkCacheCurrent(ByVal dg As Byte)
+        CommandSet.ChannelLimitTable(dg).CachedReserveCount = CommandSet.ChannelLimitTable(dg).ReserveCount
+    End Sub
+
+    Public Sub ClearDeviceIndexes(ByVal dg As Byte)
+        ' Any dg of &H40 or more clears all 64 slots.
+        If dg < &H40 Then
+            CommandSet.ChannelLimitTable(dg).ShortAddress = -1
+        Else
+            For i = 0 To 63
+                CommandSet.ChannelLimitTable(i).ShortAddress = -1
+            Next
+        End If
+    End Sub
+
+End Module
+End Namespace

@@ -1,0 +1,2131 @@
+Imports af
+
+Namespace Device.Protocol
+    Module CommandSet
+        Public ActiveModeA As Byte
+        Public ActiveModeB As Byte
+        ''' <summary>
+        ''' Shared by every query in this module, and each one overwrites it with its reply before
+        ''' logging. It therefore only ever holds the reply of the most recent query of any kind. A
+        ''' caller that needs the reply of a particular query should take it from that function's
+        ''' return value, which equals LastResult at the moment of return.
+        ''' </summary>
+        Public LastResult As Integer
+        ''' <summary>
+        ''' Used as the index into ChannelStates by SendCommand197AndStore. As a Byte it can hold 0
+        ''' to 255, but the tables below accept only 0 to 64.
+        ''' </summary>
+        Public CurrentSlot As Byte
+        Public StatusFlagA As Byte
+        Public CounterA As Integer
+        Public CounterB As Integer
+        Public StatusFlagB As Byte
+        Public StatusFlagC As Byte
+        ''' <summary>
+        ''' Every per-channel table here is declared with upper bound 64, giving 65 entries indexed
+        ''' 0 to 64, so an index valid in one table is valid in all. Declaring an array of a class
+        ''' type allocates only references. Each entry starts as Nothing and must be assigned a New
+        ''' instance before its fields are read or written.
+        ''' </summary>
+        Public ChannelStates(64) As ChannelState
+        Public ChannelTimings(64) As ChannelTiming
+        Public ChannelLevelTable(64) As ChannelLevels
+        Public ChannelRouteTable(64) As ChannelRoute
+        Public ChannelMapTable(64) As ChannelMap
+        Public ChannelLimitTable(64) As ChannelLimits
+        Public ChannelBufferTable(64) As ChannelBuffers
+        Public ChannelFilterTable(64) As ChannelFilters
+        Public ChannelWindowTable(64) As ChannelWindow
+
+        ''' <summary>
+        ''' Sends the caller's address minus one, but the log line shows the address as passed in.
+        ''' For example, address 5 goes out as 4 and is logged as 5. The subtraction is done in
+        ''' Integer, so address 0 gives -1, and under the default overflow checking CByte throws
+        ''' OverflowException before anything is sent or logged. The value byte goes through
+        ''' unchanged.
+        ''' </summary>
+        Public Sub SendPairedCommandA(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendCommand(1, CByte(address - 1), value)
+            ' The log entry is written only after SendCommand returns, so an exception from the
+            ' send leaves no log line for that attempt. Concatenating a Byte with & writes it as
+            ' decimal text, so address 5 appears as "5".
+            DeviceIO.AppendDebugLog(StringTable.GetString(420) & address & StringTable.GetString(460) & value & StringTable.GetString(478))
+        End Sub
+
+        ''' <summary>
+        ''' Fixed-code family SendCommand0 to SendCommand12. Each passes 1 as the first argument,
+        ''' the caller's address second and the code in its name third, then logs the address
+        ''' between two fragments of its own. The call discards SendCommand's return value.
+        ''' SendCommand5(163) sends (1, 163, 5), the same call SendCommand163Value(5) makes, so log
+        ''' wording is the only difference between such pairs.
+        ''' </summary>
+        Public Sub SendCommand0(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(486) & address & StringTable.GetString(524))
+        End Sub
+
+        Public Sub SendCommand1(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 1)
+            DeviceIO.AppendDebugLog(StringTable.GetString(548) & address & StringTable.GetString(584))
+        End Sub
+
+        Public Sub SendCommand2(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 2)
+            DeviceIO.AppendDebugLog(StringTable.GetString(608) & address & StringTable.GetString(648))
+        End Sub
+
+        Public Sub SendCommand3(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 3)
+            DeviceIO.AppendDebugLog(StringTable.GetString(672) & address & StringTable.GetString(718))
+        End Sub
+
+        Public Sub SendCommand4(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 4)
+            DeviceIO.AppendDebugLog(StringTable.GetString(742) & address & StringTable.GetString(792))
+        End Sub
+
+        Public Sub SendCommand5(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 5)
+            DeviceIO.AppendDebugLog(StringTable.GetString(816) & address & StringTable.GetString(880))
+        End Sub
+
+        Public Sub SendCommand6(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 6)
+            DeviceIO.AppendDebugLog(StringTable.GetString(904) & address & StringTable.GetString(968))
+        End Sub
+
+        Public Sub SendCommand7(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 7)
+            DeviceIO.AppendDebugLog(StringTable.GetString(992) & address & StringTable.GetString(1058))
+        End Sub
+
+        Public Sub SendCommand8(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 8)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1082) & address & StringTable.GetString(1142))
+        End Sub
+
+        Public Sub SendCommand9(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 9)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1166) & address & StringTable.GetString(1238))
+        End Sub
+
+        Public Sub SendCommand10(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 10)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1262) & address & StringTable.GetString(1342))
+        End Sub
+
+        Public Sub SendCommand11(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 11)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1368) & address & StringTable.GetString(1428))
+        End Sub
+
+        Public Sub SendCommand12(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 12)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1454) & address & StringTable.GetString(1518))
+        End Sub
+
+        ''' <summary>
+        ''' Adds 16 to the value before sending, so the byte sent lies in 16 to 255 and never
+        ''' matches the codes 0 to 12 used by SendCommand0 to SendCommand12. Value 5 is sent as 21.
+        ''' A value above 239 makes CByte throw OverflowException before anything is sent.
+        ''' </summary>
+        Public Sub SendPairedCommandB(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendCommand(1, address, CByte(value + 16))
+            ' The log recomputes value + 16 as an Integer instead of reusing the sent byte. The
+            ' two agree whenever the send above did not throw.
+            DeviceIO.AppendDebugLog(StringTable.GetString(1544) & address & StringTable.GetString(1606) & (value + 16) & StringTable.GetString(478))
+        End Sub
+
+        ''' <summary>
+        ''' Wide family: same shape as SendCommandN but with 2 as the first DeviceIO argument. The
+        ''' codes covered are 32 to 37, 42 to 48, 128 and 129. Because the first argument differs,
+        ''' SendWideCommand32 is not the same call as SendPairedCommandB with value 16, even though
+        ''' both carry the byte 32.
+        ''' </summary>
+        Public Sub SendWideCommand32(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 32)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1630) & address & StringTable.GetString(1674))
+        End Sub
+
+        Public Sub SendWideCommand33(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 33)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1724) & address & StringTable.GetString(1810))
+        End Sub
+
+        Public Sub SendWideCommand34(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 34)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1860) & address & StringTable.GetString(1944))
+        End Sub
+
+        Public Sub SendWideCommand35(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 35)
+            DeviceIO.AppendDebugLog(StringTable.GetString(1994) & address & StringTable.GetString(2064))
+        End Sub
+
+        Public Sub SendWideCommand36(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 36)
+            DeviceIO.AppendDebugLog(StringTable.GetString(2124) & address & StringTable.GetString(2192))
+        End Sub
+
+        Public Sub SendWideCommand37(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 37)
+            DeviceIO.AppendDebugLog(StringTable.GetString(2252) & address & StringTable.GetString(2316))
+        End Sub
+
+        Public Sub SendWideCommand42(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 42)
+            DeviceIO.AppendDebugLog(StringTable.GetString(2366) & address & StringTable.GetString(2426))
+        End Sub
+
+        Public Sub SendWideCommand43(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 43)
+            DeviceIO.AppendDebugLog(StringTable.GetString(2486) & address & StringTable.GetString(2546))
+        End Sub
+
+        Public Sub SendWideCommand44(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 44)
+            DeviceIO.AppendDebugLog(StringTable.GetString(2606) & address & StringTable.GetString(2688))
+        End Sub
+
+        Public Sub SendWideCommand45(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 45)
+            DeviceIO.AppendDebugLog(StringTable.GetString(2748) & address & StringTable.GetString(2818))
+        End Sub
+
+        Public Sub SendWideCommand46(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 46)
+            DeviceIO.AppendDebugLog(StringTable.GetString(2878) & address & StringTable.GetString(2938))
+        End Sub
+
+        Public Sub SendWideCommand47(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 47)
+            DeviceIO.AppendDebugLog(StringTable.GetString(2998) & address & StringTable.GetString(3058))
+        End Sub
+
+        Public Sub SendWideCommand48(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 48)
+            DeviceIO.AppendDebugLog(StringTable.GetString(3118) & address & StringTable.GetString(3196))
+        End Sub
+
+        ''' <summary>
+        ''' Offset family with bases 64, 80, 96 and 112. The caller's value is added to the base
+        ''' before sending: value 3 with base 64 goes out as 67. The accepted value ranges are 0 to
+        ''' 191, 0 to 175, 0 to 159 and 0 to 143; anything larger throws OverflowException from
+        ''' CByte. With values 0 to 15 the four results stay in separate bands (64 to 79, 80 to 95,
+        ''' 96 to 111, 112 to 127). Larger values run into the next band: SendOffsetCommand64 with
+        ''' value 16 sends 80, the same call as SendOffsetCommand80 with value 0.
+        ''' </summary>
+        Public Sub SendOffsetCommand64(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendCommand(2, address, CByte(value + 64))
+            DeviceIO.AppendDebugLog(StringTable.GetString(3256) & address & StringTable.GetString(3308) & (value + 64) & StringTable.GetString(3332))
+        End Sub
+
+        Public Sub SendOffsetCommand80(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendCommand(2, address, CByte(value + 80))
+            DeviceIO.AppendDebugLog(StringTable.GetString(3374) & address & StringTable.GetString(3442) & (value + 80) & StringTable.GetString(3466))
+        End Sub
+
+        Public Sub SendOffsetCommand96(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendCommand(2, address, CByte(value + 96))
+            DeviceIO.AppendDebugLog(StringTable.GetString(3498) & address & StringTable.GetString(3556) & (value + 96) & StringTable.GetString(3466))
+        End Sub
+
+        ''' <summary>
+        ''' With value 16 or 17 this sends 128 or 129 with first argument 2, which is exactly what
+        ''' SendWideCommand128 and SendWideCommand129 send for the same address. Only the log
+        ''' wording tells the two apart.
+        ''' </summary>
+        Public Sub SendOffsetCommand112(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendCommand(2, address, CByte(value + 112))
+            DeviceIO.AppendDebugLog(StringTable.GetString(3580) & address & StringTable.GetString(3650) & (value + 112) & StringTable.GetString(3466))
+        End Sub
+
+        Public Sub SendWideCommand128(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 128)
+            DeviceIO.AppendDebugLog(StringTable.GetString(3676) & address & StringTable.GetString(3746))
+        End Sub
+
+        Public Sub SendWideCommand129(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 129)
+            DeviceIO.AppendDebugLog(StringTable.GetString(3808) & address & StringTable.GetString(3882))
+        End Sub
+
+        ''' <summary>
+        ''' Query family: first argument 3, and SendCommand's return value is stored in LastResult,
+        ''' logged and returned. The log must follow the send because the entry includes the reply.
+        ''' The codes covered are 144 to 168, 170, 192 to 197 and 255.
+        ''' </summary>
+        Public Function QueryCommand144(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 144)
+            DeviceIO.AppendDebugLog(StringTable.GetString(3934) & address & StringTable.GetString(3994) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand145(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 145)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4034) & address & StringTable.GetString(4122) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand146(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 146)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4162) & address & StringTable.GetString(4234) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand147(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 147)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4274) & address & StringTable.GetString(4348) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand148(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 148)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4388) & address & StringTable.GetString(4458) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand149(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 149)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4498) & address & StringTable.GetString(4568) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand150(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 150)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4608) & address & StringTable.GetString(4698) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand151(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 151)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4738) & address & StringTable.GetString(4814) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand152(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 152)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4854) & address & StringTable.GetString(4926) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand153(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 153)
+            DeviceIO.AppendDebugLog(StringTable.GetString(4966) & address & StringTable.GetString(5036) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand154(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 154)
+            DeviceIO.AppendDebugLog(StringTable.GetString(5076) & address & StringTable.GetString(5156) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand155(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 155)
+            DeviceIO.AppendDebugLog(StringTable.GetString(5196) & address & StringTable.GetString(5270) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand156(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 156)
+            DeviceIO.AppendDebugLog(StringTable.GetString(5310) & address & StringTable.GetString(5382) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand157(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 157)
+            DeviceIO.AppendDebugLog(StringTable.GetString(5422) & address & StringTable.GetString(5494) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand158(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 158)
+            DeviceIO.AppendDebugLog(StringTable.GetString(5534) & address & StringTable.GetString(5610) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand159(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 159)
+            ' This entry and QueryCommand197's end with their own closing fragments rather than
+            ' the 478 fragment shared by the other queries. Anything parsing the debug log should
+            ' not rely on one common ending.
+            DeviceIO.AppendDebugLog(StringTable.GetString(5650) & address & StringTable.GetString(5732) & LastResult & StringTable.GetString(5772))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand160(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 160)
+            DeviceIO.AppendDebugLog(StringTable.GetString(5812) & address & StringTable.GetString(5884) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand161(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 161)
+            DeviceIO.AppendDebugLog(StringTable.GetString(5924) & address & StringTable.GetString(5990) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand162(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 162)
+            DeviceIO.AppendDebugLog(StringTable.GetString(6030) & address & StringTable.GetString(6096) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand163(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 163)
+            DeviceIO.AppendDebugLog(StringTable.GetString(6136) & address & StringTable.GetString(6212) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand164(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 164)
+            DeviceIO.AppendDebugLog(StringTable.GetString(6252) & address & StringTable.GetString(6340) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand165(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 165)
+            DeviceIO.AppendDebugLog(StringTable.GetString(6380) & address & StringTable.GetString(6466) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand166(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 166)
+            DeviceIO.AppendDebugLog(StringTable.GetString(6506) & address & StringTable.GetString(6606) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand167(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 167)
+            DeviceIO.AppendDebugLog(StringTable.GetString(6646) & address & StringTable.GetString(6726) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand168(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 168)
+            DeviceIO.AppendDebugLog(StringTable.GetString(6766) & address & StringTable.GetString(6850) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand170(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 170)
+            DeviceIO.AppendDebugLog(StringTable.GetString(6890) & address & StringTable.GetString(6978) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Adds 176 to the value, so only values 0 to 79 are accepted (255 minus 176). Value 4 is
+        ''' sent as 180. A larger value makes CByte throw OverflowException before the query is
+        ''' sent, and LastResult then keeps the previous reply. Values 16 to 21 produce 192 to 197
+        ''' and value 79 produces 255. These are exactly the calls QueryCommand192 to
+        ''' QueryCommand197 and QueryCommand255 make for the same address.
+        ''' </summary>
+        Public Function QueryOffsetCommand176(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, CByte(value + 176))
+            DeviceIO.AppendDebugLog(StringTable.GetString(7018) & address & StringTable.GetString(7096) & (value + 176) & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand192(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 192)
+            DeviceIO.AppendDebugLog(StringTable.GetString(7142) & address & StringTable.GetString(7210) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand193(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 193)
+            DeviceIO.AppendDebugLog(StringTable.GetString(7250) & address & StringTable.GetString(7320) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand194(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 194)
+            DeviceIO.AppendDebugLog(StringTable.GetString(7360) & address & StringTable.GetString(7440) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand195(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 195)
+            DeviceIO.AppendDebugLog(StringTable.GetString(7480) & address & StringTable.GetString(7560) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand196(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 196)
+            DeviceIO.AppendDebugLog(StringTable.GetString(7600) & address & StringTable.GetString(7680) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand197(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 197)
+            DeviceIO.AppendDebugLog(StringTable.GetString(7720) & address & StringTable.GetString(7796) & LastResult & StringTable.GetString(7836))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand255(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 255)
+            DeviceIO.AppendDebugLog(StringTable.GetString(7866) & address & StringTable.GetString(7960) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' From here to SendCommand201 there is no address parameter. The fixed number sits in
+        ''' DeviceIO's address position and the caller's value, or 0, in the code position. This is
+        ''' the reverse of the per-address wrappers above, so the same triple can be produced from
+        ''' either side. QueryCommand199(144) and QueryCommand144(199) both send (3, 199, 144).
+        ''' </summary>
+        Public Sub SendCommand161Reset()
+            DeviceIO.SendCommand(1, 161, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8000))
+        End Sub
+
+        Public Sub SendCommand163Value(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 163, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8080) & value & StringTable.GetString(478))
+        End Sub
+
+        Public Sub SendWideCommand165(ByVal value As Byte)
+            DeviceIO.SendCommand(2, 165, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8144) & value & StringTable.GetString(3466))
+        End Sub
+
+        Public Sub SendWideCommand167Reset()
+            DeviceIO.SendCommand(2, 167, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8220))
+        End Sub
+
+        ''' <summary>
+        ''' Sends 0 in the third position. It overwrites LastResult like the per-address queries.
+        ''' </summary>
+        Public Function QueryCommand169() As Integer
+            LastResult = DeviceIO.SendCommand(3, 169, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8324) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Sub SendCommand171Reset()
+            DeviceIO.SendCommand(1, 171, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8412))
+        End Sub
+
+        Public Sub SendCommand173Reset()
+            DeviceIO.SendCommand(1, 173, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8490))
+        End Sub
+
+        Public Sub SendCommand177(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 177, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8560) & value & StringTable.GetString(478))
+        End Sub
+
+        Public Sub SendCommand179(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 179, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8638) & value & StringTable.GetString(478))
+        End Sub
+
+        Public Sub SendCommand181(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 181, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8716) & value & StringTable.GetString(478))
+        End Sub
+
+        Public Sub SendCommand183(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 183, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8794) & value & StringTable.GetString(478))
+        End Sub
+
+        ''' <summary>
+        ''' The caller's value fills the third position of a query, and the log shows it before the
+        ''' reply using the same middle fragment as QueryOffsetCommand176.
+        ''' </summary>
+        Public Function QueryCommand185(ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, 185, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8892) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryCommand187() As Integer
+            LastResult = DeviceIO.SendCommand(3, 187, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(8988) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Sub SendCommand193(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 193, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9100) & value & StringTable.GetString(478))
+        End Sub
+
+        Public Sub SendCommand195(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 195, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9192) & value & StringTable.GetString(478))
+        End Sub
+
+        ''' <summary>
+        ''' Sends and logs like the other number-first wrappers, then records the value as Mode of
+        ''' the ChannelStates entry selected by CurrentSlot. That entry must already hold a
+        ''' ChannelState, and CurrentSlot must be 0 to 64. Otherwise the store throws
+        ''' NullReferenceException or IndexOutOfRangeException after the command has already gone
+        ''' out and been logged.
+        ''' </summary>
+        Public Sub SendCommand197AndStore(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 197, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9256) & value & StringTable.GetString(478))
+            ' This write comes after SendCommand and AppendDebugLog have both returned, so an
+            ' exception from either leaves the stored Mode at its previous value. Values stored
+            ' this way always lie in 0 to 255 because the parameter is a Byte.
+            ChannelStates(CurrentSlot).Mode = value
+        End Sub
+
+        ''' <summary>
+        ''' The log closes with the same fragment as QueryCommand197 rather than the common 478
+        ''' ending.
+        ''' </summary>
+        Public Function QueryCommand199(ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, 199, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9320) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(7836))
+            Return LastResult
+        End Function
+
+        Public Sub SendCommand201(ByVal value As Byte)
+            DeviceIO.SendCommand(1, 201, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9418) & value & StringTable.GetString(7836))
+        End Sub
+
+        ''' <summary>
+        ''' Channel send family 224 to 240, all with first argument 2. The Alt and Echo variants
+        ''' further down send identical arguments for the codes they share, so only the opening log
+        ''' fragment tells them apart.
+        ''' </summary>
+        Public Sub SendChannelCommand224(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 224)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9534) & address & StringTable.GetString(9588))
+        End Sub
+
+        Public Sub SendChannelCommand225(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 225)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9640) & address & StringTable.GetString(9698))
+        End Sub
+
+        Public Sub SendChannelCommand226(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 226)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9750) & address & StringTable.GetString(9838))
+        End Sub
+
+        Public Sub SendChannelCommand227(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 227)
+            DeviceIO.AppendDebugLog(StringTable.GetString(9890) & address & StringTable.GetString(9976))
+        End Sub
+
+        Public Sub SendChannelCommand228(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 228)
+            DeviceIO.AppendDebugLog(StringTable.GetString(10028) & address & StringTable.GetString(10114))
+        End Sub
+
+        Public Sub SendChannelCommand229(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 229)
+            DeviceIO.AppendDebugLog(StringTable.GetString(10166) & address & StringTable.GetString(10228))
+        End Sub
+
+        Public Sub SendChannelCommand230(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 230)
+            DeviceIO.AppendDebugLog(StringTable.GetString(10280) & address & StringTable.GetString(10382))
+        End Sub
+
+        Public Sub SendChannelCommand231(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 231)
+            DeviceIO.AppendDebugLog(StringTable.GetString(10434) & address & StringTable.GetString(10536))
+        End Sub
+
+        Public Sub SendChannelCommand232(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 232)
+            DeviceIO.AppendDebugLog(StringTable.GetString(10588) & address & StringTable.GetString(10662))
+        End Sub
+
+        Public Sub SendChannelCommand233(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 233)
+            DeviceIO.AppendDebugLog(StringTable.GetString(10714) & address & StringTable.GetString(10800))
+        End Sub
+
+        Public Sub SendChannelCommand234(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 234)
+            DeviceIO.AppendDebugLog(StringTable.GetString(10852) & address & StringTable.GetString(10958))
+        End Sub
+
+        Public Sub SendChannelCommand235(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 235)
+            DeviceIO.AppendDebugLog(StringTable.GetString(11010) & address & StringTable.GetString(11114))
+        End Sub
+
+        Public Sub SendChannelCommand236(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 236)
+            DeviceIO.AppendDebugLog(StringTable.GetString(11166) & address & StringTable.GetString(11266))
+        End Sub
+
+        Public Sub SendChannelCommand237(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 237)
+            DeviceIO.AppendDebugLog(StringTable.GetString(11318) & address & StringTable.GetString(11418))
+        End Sub
+
+        Public Sub SendChannelCommand238(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 238)
+            DeviceIO.AppendDebugLog(StringTable.GetString(11470) & address & StringTable.GetString(11570))
+        End Sub
+
+        Public Sub SendChannelCommand239(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 239)
+            DeviceIO.AppendDebugLog(StringTable.GetString(11622) & address & StringTable.GetString(11702))
+        End Sub
+
+        Public Sub SendChannelCommand240(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 240)
+            DeviceIO.AppendDebugLog(StringTable.GetString(11754) & address & StringTable.GetString(11838))
+        End Sub
+
+        ''' <summary>
+        ''' Channel query family 241 to 254, first argument 3. The Alt, Retry and Read variants of
+        ''' these codes reuse both the arguments and the closing log fragment.
+        ''' </summary>
+        Public Function QueryChannelCommand241(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 241)
+            DeviceIO.AppendDebugLog(StringTable.GetString(11890) & address & StringTable.GetString(11974) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand242(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 242)
+            DeviceIO.AppendDebugLog(StringTable.GetString(12014) & address & StringTable.GetString(12104) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand243(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 243)
+            DeviceIO.AppendDebugLog(StringTable.GetString(12144) & address & StringTable.GetString(12240) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand244(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 244)
+            DeviceIO.AppendDebugLog(StringTable.GetString(12280) & address & StringTable.GetString(12374) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand245(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 245)
+            DeviceIO.AppendDebugLog(StringTable.GetString(12414) & address & StringTable.GetString(12520) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand246(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 246)
+            DeviceIO.AppendDebugLog(StringTable.GetString(12560) & address & StringTable.GetString(12646) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand247(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 247)
+            DeviceIO.AppendDebugLog(StringTable.GetString(12686) & address & StringTable.GetString(12798) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand248(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 248)
+            DeviceIO.AppendDebugLog(StringTable.GetString(12838) & address & StringTable.GetString(12950) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand249(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 249)
+            DeviceIO.AppendDebugLog(StringTable.GetString(12990) & address & StringTable.GetString(13074) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand250(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 250)
+            DeviceIO.AppendDebugLog(StringTable.GetString(13114) & address & StringTable.GetString(13198) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand251(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 251)
+            DeviceIO.AppendDebugLog(StringTable.GetString(13238) & address & StringTable.GetString(13310) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand252(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 252)
+            DeviceIO.AppendDebugLog(StringTable.GetString(13350) & address & StringTable.GetString(13434) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand253(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 253)
+            DeviceIO.AppendDebugLog(StringTable.GetString(13474) & address & StringTable.GetString(13562) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand254(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 254)
+            DeviceIO.AppendDebugLog(StringTable.GetString(13602) & address & StringTable.GetString(13696) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Sends exactly the same arguments as SendChannelCommand224 and ends its log line with the
+        ''' same fragment. Only the opening log text differs, so the two calls have the same effect
+        ''' on the bus.
+        ''' </summary>
+        Public Sub SendChannelCommand224Alt(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 224)
+            DeviceIO.AppendDebugLog(StringTable.GetString(13736) & address & StringTable.GetString(9588))
+        End Sub
+
+        ''' <summary>
+        ''' Same arguments as SendChannelCommand227 and SendChannelEchoCommand227, but this variant
+        ''' has its own closing log fragment.
+        ''' </summary>
+        Public Sub SendChannelCommand227Alt(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 227)
+            DeviceIO.AppendDebugLog(StringTable.GetString(13824) & address & StringTable.GetString(13908))
+        End Sub
+
+        Public Sub SendChannelCommand228Alt(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 228)
+            DeviceIO.AppendDebugLog(StringTable.GetString(13970) & address & StringTable.GetString(14050))
+        End Sub
+
+        ''' <summary>
+        ''' Uses first argument 3 with code 237 and returns the reply. SendChannelCommand237 and
+        ''' SendChannelReadCommand237 carry the same code with first arguments 2 and 1, so these
+        ''' three calls are not interchangeable. The same holds for the 238 and 240 Alt queries.
+        ''' </summary>
+        Public Function QueryChannelCommand237Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 237)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14112) & address & StringTable.GetString(14202) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand238Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 238)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14242) & address & StringTable.GetString(14324) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand240Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 240)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14364) & address & StringTable.GetString(14436) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Same arguments and closing fragment as QueryChannelCommand241; only the opening log text
+        ''' differs. The other Alt queries for 244, 245, 247 to 250, 253 and 254 follow this
+        ''' pattern, and each one overwrites LastResult.
+        ''' </summary>
+        Public Function QueryChannelCommand241Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 241)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14476) & address & StringTable.GetString(11974) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand244Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 244)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14560) & address & StringTable.GetString(12374) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand245Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 245)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14642) & address & StringTable.GetString(12520) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand247Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 247)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14724) & address & StringTable.GetString(12798) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand248Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 248)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14812) & address & StringTable.GetString(12950) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand249Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 249)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14900) & address & StringTable.GetString(13074) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand250Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 250)
+            DeviceIO.AppendDebugLog(StringTable.GetString(14990) & address & StringTable.GetString(13198) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand253Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 253)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15102) & address & StringTable.GetString(13562) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelCommand254Alt(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 254)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15186) & address & StringTable.GetString(13696) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Echo family 224 to 229: arguments and closing log fragments match SendChannelCommand224
+        ''' to 229 exactly.
+        ''' </summary>
+        Public Sub SendChannelEchoCommand224(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 224)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15278) & address & StringTable.GetString(9588))
+        End Sub
+
+        Public Sub SendChannelEchoCommand225(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 225)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15366) & address & StringTable.GetString(9698))
+        End Sub
+
+        Public Sub SendChannelEchoCommand226(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 226)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15466) & address & StringTable.GetString(9838))
+        End Sub
+
+        Public Sub SendChannelEchoCommand227(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 227)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15568) & address & StringTable.GetString(9976))
+        End Sub
+
+        Public Sub SendChannelEchoCommand228(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 228)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15672) & address & StringTable.GetString(10114))
+        End Sub
+
+        Public Sub SendChannelEchoCommand229(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 229)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15778) & address & StringTable.GetString(10228))
+        End Sub
+
+        ''' <summary>
+        ''' Each function in this family makes a single SendCommand call, with the same arguments as
+        ''' the QueryChannelCommand of the same code. Any repetition is up to the caller. The codes
+        ''' covered are 240 to 247, 249 and 250.
+        ''' </summary>
+        Public Function QueryChannelRetryCommand240(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 240)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15880) & address & StringTable.GetString(14436) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand241(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 241)
+            DeviceIO.AppendDebugLog(StringTable.GetString(15952) & address & StringTable.GetString(11974) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand242(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 242)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16034) & address & StringTable.GetString(12104) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand243(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 243)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16120) & address & StringTable.GetString(12240) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand244(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 244)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16208) & address & StringTable.GetString(12374) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand245(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 245)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16298) & address & StringTable.GetString(12520) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand246(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 246)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16390) & address & StringTable.GetString(12646) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand247(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 247)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16478) & address & StringTable.GetString(12798) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand249(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 249)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16552) & address & StringTable.GetString(13074) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelRetryCommand250(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 250)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16642) & address & StringTable.GetString(13198) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Read family 224 to 238 passes 1 as the first argument, whereas SendChannelCommand224 to
+        ''' 238 pass 2 for the same codes. From 240 on the Read sends pass 2.
+        ''' SendChannelReadCommand240 then makes the same call as SendChannelCommand240, including
+        ''' the closing log fragment.
+        ''' </summary>
+        Public Sub SendChannelReadCommand224(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 224)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16754) & address & StringTable.GetString(16850))
+        End Sub
+
+        Public Sub SendChannelReadCommand225(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 225)
+            DeviceIO.AppendDebugLog(StringTable.GetString(16878) & address & StringTable.GetString(16974))
+        End Sub
+
+        Public Sub SendChannelReadCommand226(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 226)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17002) & address & StringTable.GetString(17062))
+        End Sub
+
+        Public Sub SendChannelReadCommand227(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 227)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17090) & address & StringTable.GetString(17174))
+        End Sub
+
+        Public Sub SendChannelReadCommand228(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 228)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17202) & address & StringTable.GetString(17290))
+        End Sub
+
+        Public Sub SendChannelReadCommand229(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 229)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17318) & address & StringTable.GetString(17402))
+        End Sub
+
+        Public Sub SendChannelReadCommand230(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 230)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17430) & address & StringTable.GetString(17518))
+        End Sub
+
+        Public Sub SendChannelReadCommand231(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 231)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17546) & address & StringTable.GetString(17660))
+        End Sub
+
+        Public Sub SendChannelReadCommand232(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 232)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17688) & address & StringTable.GetString(17798))
+        End Sub
+
+        Public Sub SendChannelReadCommand233(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 233)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17826) & address & StringTable.GetString(17936))
+        End Sub
+
+        Public Sub SendChannelReadCommand234(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 234)
+            DeviceIO.AppendDebugLog(StringTable.GetString(17964) & address & StringTable.GetString(18072))
+        End Sub
+
+        Public Sub SendChannelReadCommand235(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 235)
+            DeviceIO.AppendDebugLog(StringTable.GetString(18100) & address & StringTable.GetString(18196))
+        End Sub
+
+        Public Sub SendChannelReadCommand236(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 236)
+            DeviceIO.AppendDebugLog(StringTable.GetString(18224) & address & StringTable.GetString(18320))
+        End Sub
+
+        Public Sub SendChannelReadCommand237(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 237)
+            DeviceIO.AppendDebugLog(StringTable.GetString(18348) & address & StringTable.GetString(18448))
+        End Sub
+
+        Public Sub SendChannelReadCommand238(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 238)
+            DeviceIO.AppendDebugLog(StringTable.GetString(18476) & address & StringTable.GetString(18568))
+        End Sub
+
+        Public Sub SendChannelReadCommand240(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 240)
+            DeviceIO.AppendDebugLog(StringTable.GetString(18596) & address & StringTable.GetString(11838))
+        End Sub
+
+        Public Sub SendChannelReadCommand241(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 241)
+            DeviceIO.AppendDebugLog(StringTable.GetString(18676) & address & StringTable.GetString(18776))
+        End Sub
+
+        Public Sub SendChannelReadCommand242(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 242)
+            DeviceIO.AppendDebugLog(StringTable.GetString(18828) & address & StringTable.GetString(18938))
+        End Sub
+
+        Public Sub SendChannelReadCommand243(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 243)
+            DeviceIO.AppendDebugLog(StringTable.GetString(18990) & address & StringTable.GetString(19086))
+        End Sub
+
+        ''' <summary>
+        ''' Same code as SendChannelReadCommand243, but first argument 1 instead of 2. The two
+        ''' variants are distinct calls.
+        ''' </summary>
+        Public Sub SendChannelReadCommand243Single(ByVal address As Byte)
+            DeviceIO.SendCommand(1, address, 243)
+            DeviceIO.AppendDebugLog(StringTable.GetString(19138) & address & StringTable.GetString(19252))
+        End Sub
+
+        Public Sub SendChannelReadCommand245(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 245)
+            DeviceIO.AppendDebugLog(StringTable.GetString(19280) & address & StringTable.GetString(19386))
+        End Sub
+
+        Public Sub SendChannelReadCommand246(ByVal address As Byte)
+            DeviceIO.SendCommand(2, address, 246)
+            DeviceIO.AppendDebugLog(StringTable.GetString(19438) & address & StringTable.GetString(19526))
+        End Sub
+
+        ''' <summary>
+        ''' QueryChannelReadCommand247 to 252 send the same arguments and use the same closing
+        ''' fragments as QueryChannelCommand247 to 252.
+        ''' </summary>
+        Public Function QueryChannelReadCommand247(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 247)
+            DeviceIO.AppendDebugLog(StringTable.GetString(19578) & address & StringTable.GetString(12798) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelReadCommand248(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 248)
+            DeviceIO.AppendDebugLog(StringTable.GetString(19674) & address & StringTable.GetString(12950) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelReadCommand249(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 249)
+            DeviceIO.AppendDebugLog(StringTable.GetString(19756) & address & StringTable.GetString(13074) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelReadCommand250(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 250)
+            DeviceIO.AppendDebugLog(StringTable.GetString(19852) & address & StringTable.GetString(13198) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelReadCommand251(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 251)
+            DeviceIO.AppendDebugLog(StringTable.GetString(19932) & address & StringTable.GetString(13310) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryChannelReadCommand252(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendCommand(3, address, 252)
+            DeviceIO.AppendDebugLog(StringTable.GetString(20016) & address & StringTable.GetString(13434) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Extended family: SendExtendedCommand takes four numbers, here with 254 third and the
+        ''' mode fourth. Modes 0, 1, 16, 17 and 20 to 33 are sent with first argument 2. Modes 48 to
+        ''' 72 are queries with first argument 3 and store their reply in LastResult.
+        ''' </summary>
+        Public Sub SendExtendedCommand254Mode0(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(20102) & address & StringTable.GetString(20172))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode1(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 1)
+            DeviceIO.AppendDebugLog(StringTable.GetString(20252) & address & StringTable.GetString(20328))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode16(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 16)
+            DeviceIO.AppendDebugLog(StringTable.GetString(20408) & address & StringTable.GetString(20460))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode17(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 17)
+            DeviceIO.AppendDebugLog(StringTable.GetString(20542) & address & StringTable.GetString(20618))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode20(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 20)
+            DeviceIO.AppendDebugLog(StringTable.GetString(20700) & address & StringTable.GetString(20776))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode21(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 21)
+            DeviceIO.AppendDebugLog(StringTable.GetString(20858) & address & StringTable.GetString(20938))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode22(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 22)
+            DeviceIO.AppendDebugLog(StringTable.GetString(21020) & address & StringTable.GetString(21112))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode23(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 23)
+            DeviceIO.AppendDebugLog(StringTable.GetString(21194) & address & StringTable.GetString(21288))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode24(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 24)
+            DeviceIO.AppendDebugLog(StringTable.GetString(21370) & address & StringTable.GetString(21440))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode25(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 25)
+            DeviceIO.AppendDebugLog(StringTable.GetString(21522) & address & StringTable.GetString(21606))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode26(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 26)
+            DeviceIO.AppendDebugLog(StringTable.GetString(21688) & address & StringTable.GetString(21774))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode27(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 27)
+            DeviceIO.AppendDebugLog(StringTable.GetString(21856) & address & StringTable.GetString(21950))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode28(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 28)
+            DeviceIO.AppendDebugLog(StringTable.GetString(22032) & address & StringTable.GetString(22128))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode29(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 29)
+            DeviceIO.AppendDebugLog(StringTable.GetString(22210) & address & StringTable.GetString(22284))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode30(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 30)
+            DeviceIO.AppendDebugLog(StringTable.GetString(22366) & address & StringTable.GetString(22438))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode31(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 31)
+            DeviceIO.AppendDebugLog(StringTable.GetString(22520) & address & StringTable.GetString(22616))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode32(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 32)
+            DeviceIO.AppendDebugLog(StringTable.GetString(22698) & address & StringTable.GetString(22796))
+        End Sub
+
+        Public Sub SendExtendedCommand254Mode33(ByVal address As Byte)
+            DeviceIO.SendExtendedCommand(2, address, 254, 33)
+            DeviceIO.AppendDebugLog(StringTable.GetString(22878) & address & StringTable.GetString(22962))
+        End Sub
+
+        ''' <summary>
+        ''' Query counterpart of the Mode wrappers: the reply of SendExtendedCommand is kept in
+        ''' LastResult, logged and returned. Modes 48 to 51 here use first argument 3, while
+        ''' SendPairedExtendedCommand48 to 51 with value 254 would send first argument 2, so those
+        ''' do not coincide.
+        ''' </summary>
+        Public Function QueryExtendedCommand254Mode48(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 48)
+            DeviceIO.AppendDebugLog(StringTable.GetString(23044) & address & StringTable.GetString(23116) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode49(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 49)
+            DeviceIO.AppendDebugLog(StringTable.GetString(23186) & address & StringTable.GetString(23288) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode50(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 50)
+            DeviceIO.AppendDebugLog(StringTable.GetString(23358) & address & StringTable.GetString(23440) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode51(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 51)
+            DeviceIO.AppendDebugLog(StringTable.GetString(23510) & address & StringTable.GetString(23598) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode52(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 52)
+            DeviceIO.AppendDebugLog(StringTable.GetString(23668) & address & StringTable.GetString(23742) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode53(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 53)
+            DeviceIO.AppendDebugLog(StringTable.GetString(23812) & address & StringTable.GetString(23896) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode54(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 54)
+            DeviceIO.AppendDebugLog(StringTable.GetString(23966) & address & StringTable.GetString(24036) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode55(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 55)
+            DeviceIO.AppendDebugLog(StringTable.GetString(24106) & address & StringTable.GetString(24176) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode56(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 56)
+            DeviceIO.AppendDebugLog(StringTable.GetString(24246) & address & StringTable.GetString(24316) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode57(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 57)
+            DeviceIO.AppendDebugLog(StringTable.GetString(24386) & address & StringTable.GetString(24464) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode58(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 58)
+            DeviceIO.AppendDebugLog(StringTable.GetString(24534) & address & StringTable.GetString(24612) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode59(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 59)
+            DeviceIO.AppendDebugLog(StringTable.GetString(24682) & address & StringTable.GetString(24760) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode60(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 60)
+            DeviceIO.AppendDebugLog(StringTable.GetString(24830) & address & StringTable.GetString(24904) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode61(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 61)
+            DeviceIO.AppendDebugLog(StringTable.GetString(24974) & address & StringTable.GetString(25074) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode62(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 62)
+            DeviceIO.AppendDebugLog(StringTable.GetString(25144) & address & StringTable.GetString(25218) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode63(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 63)
+            DeviceIO.AppendDebugLog(StringTable.GetString(25288) & address & StringTable.GetString(25386) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode64(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 64)
+            DeviceIO.AppendDebugLog(StringTable.GetString(25456) & address & StringTable.GetString(25530) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode65(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 65)
+            DeviceIO.AppendDebugLog(StringTable.GetString(25600) & address & StringTable.GetString(25680) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode66(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 66)
+            DeviceIO.AppendDebugLog(StringTable.GetString(25750) & address & StringTable.GetString(25832) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode67(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 67)
+            DeviceIO.AppendDebugLog(StringTable.GetString(25902) & address & StringTable.GetString(25986) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode68(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 68)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26056) & address & StringTable.GetString(26140) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode69(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 69)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26210) & address & StringTable.GetString(26304) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode70(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 70)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26374) & address & StringTable.GetString(26458) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode71(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 71)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26528) & address & StringTable.GetString(26620) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryExtendedCommand254Mode72(ByVal address As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 72)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26690) & address & StringTable.GetString(26758) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' In the paired extended wrappers the caller's value goes in the third position and the
+        ''' fixed code in the fourth. These are the same positions that carry 254 and the mode
+        ''' number in the SendExtendedCommand254 wrappers above. Passing 254 as the value therefore
+        ''' reproduces a Mode call whenever the first argument and code match.
+        ''' SendPairedExtendedCommandA0(a, 254) equals SendExtendedCommand254Mode0(a), and
+        ''' SendPairedExtendedCommand33(a, 254) equals SendExtendedCommand254Mode33(a).
+        ''' QueryPairedExtendedCommand60 to 63 with 254 equal QueryExtendedCommand254Mode60 to 63.
+        ''' </summary>
+        Public Sub SendPairedExtendedCommand97(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 97)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26828) & address & StringTable.GetString(26898) & value & StringTable.GetString(26924))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand98(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 98)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26978) & address & StringTable.GetString(26898) & value & StringTable.GetString(27042))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand99(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 99)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27096) & address & StringTable.GetString(26898) & value & StringTable.GetString(27162))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand100(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 100)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27216) & address & StringTable.GetString(26898) & value & StringTable.GetString(27304))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand101(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 101)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27360) & address & StringTable.GetString(26898) & value & StringTable.GetString(27436))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand102(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 102)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27492) & address & StringTable.GetString(26898) & value & StringTable.GetString(27568))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand103(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 103)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27624) & address & StringTable.GetString(26898) & value & StringTable.GetString(27692))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand104(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 104)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27748) & address & StringTable.GetString(26898) & value & StringTable.GetString(27816))
+        End Sub
+
+        ''' <summary>
+        ''' Paired extended queries for codes 128 to 132, 134 and 136 to 146. The value in the third
+        ''' position and the code in the fourth are logged around the shared middle fragment before
+        ''' the reply.
+        ''' </summary>
+        Public Function QueryPairedExtendedCommand128(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 128)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27872) & address & StringTable.GetString(26898) & value & StringTable.GetString(27946) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand129(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 129)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27990) & address & StringTable.GetString(26898) & value & StringTable.GetString(28058) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand130(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 130)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28102) & address & StringTable.GetString(26898) & value & StringTable.GetString(28178) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand131(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 131)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28222) & address & StringTable.GetString(26898) & value & StringTable.GetString(28300) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand132(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 132)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28344) & address & StringTable.GetString(26898) & value & StringTable.GetString(28420) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand134(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 134)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28464) & address & StringTable.GetString(26898) & value & StringTable.GetString(28544) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand136(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 136)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28588) & address & StringTable.GetString(26898) & value & StringTable.GetString(28680) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand137(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 137)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28724) & address & StringTable.GetString(26898) & value & StringTable.GetString(28804) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand138(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 138)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28848) & address & StringTable.GetString(26898) & value & StringTable.GetString(28928) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand139(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 139)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28972) & address & StringTable.GetString(26898) & value & StringTable.GetString(29044) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand140(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 140)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29088) & address & StringTable.GetString(26898) & value & StringTable.GetString(29158) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand141(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 141)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29202) & address & StringTable.GetString(26898) & value & StringTable.GetString(29284) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand142(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 142)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29328) & address & StringTable.GetString(26898) & value & StringTable.GetString(29400) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand143(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 143)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29444) & address & StringTable.GetString(26898) & value & StringTable.GetString(29526) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand144(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 144)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29570) & address & StringTable.GetString(26898) & value & StringTable.GetString(29650) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand145(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 145)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29694) & address & StringTable.GetString(26898) & value & StringTable.GetString(29776) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand146(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 146)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29820) & address & StringTable.GetString(26898) & value & StringTable.GetString(29904) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' In the 193 group, 193 occupies the address position, a sub-code the third and the
+        ''' caller's value or 0 the fourth. The first argument is set per sub-code and does not
+        ''' follow from whether a value is passed. Reset and Flag4 use 1 while Flag2 and Value1 use
+        ''' 2. Value5 to Value8, Value33 and Value48 to Value51 use 1, and sub-codes 3, 9, 10 and 32
+        ''' are queries with 3.
+        ''' </summary>
+        Public Sub SendDeviceCommand193Reset()
+            DeviceIO.SendExtendedCommand(1, 193, 0, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29948))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value1(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, 193, 1, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30058) & value & StringTable.GetString(3466))
+        End Sub
+
+        Public Sub SendDeviceCommand193Flag2()
+            DeviceIO.SendExtendedCommand(2, 193, 2, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30162))
+        End Sub
+
+        ''' <summary>
+        ''' Sends 0 as the fourth argument; only the reply is logged. QueryDeviceCommand193Flag10
+        ''' follows the same pattern.
+        ''' </summary>
+        Public Function QueryDeviceCommand193Flag3() As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, 193, 3, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30294) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Sub SendDeviceCommand193Flag4()
+            DeviceIO.SendExtendedCommand(1, 193, 4, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30410))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value5(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 5, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30518) & value & StringTable.GetString(30624))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value6(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 6, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30634) & value & StringTable.GetString(30624))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value7(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 7, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30740) & value & StringTable.GetString(30624))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value8(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 8, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30846) & value & StringTable.GetString(30624))
+        End Sub
+
+        ''' <summary>
+        ''' The caller's value is the fourth argument, logged before the reply. The sub-code 9 in
+        ''' the third position is fixed.
+        ''' </summary>
+        Public Function QueryDeviceCommand193Value9(ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, 193, 9, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(30972) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryDeviceCommand193Flag10() As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, 193, 10, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(31096) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryDeviceCommand193Value32(ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, 193, 32, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(31238) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Sub SendDeviceCommand193Value33(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 33, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(31366) & value & StringTable.GetString(30624))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value48(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 48, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(31512) & value & StringTable.GetString(30624))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value49(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 49, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(31606) & value & StringTable.GetString(30624))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value50(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 50, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(31700) & value & StringTable.GetString(30624))
+        End Sub
+
+        Public Sub SendDeviceCommand193Value51(ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 193, 51, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(31794) & value & StringTable.GetString(30624))
+        End Sub
+
+        ''' <summary>
+        ''' The index goes in the third position and the value in the fourth. Both are logged,
+        ''' separated by the fragment that SendPairedCommand199 and 201 also use.
+        ''' QueryPairedCommand197 goes through SendExtendedCommand, unlike SendCommand197AndStore,
+        ''' and does not touch ChannelStates.
+        ''' </summary>
+        Public Function QueryPairedCommand197(ByVal index As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, 197, index, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(31908) & index & StringTable.GetString(32010) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' SendPairedCommand199 and 201 use first argument 1 and send four numbers. QueryCommand199
+        ''' and SendCommand201 above send only three through SendCommand, so the index-taking forms
+        ''' are distinct calls.
+        ''' </summary>
+        Public Sub SendPairedCommand199(ByVal index As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 199, index, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32032) & index & StringTable.GetString(32010) & value & StringTable.GetString(30624))
+        End Sub
+
+        Public Sub SendPairedCommand201(ByVal index As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, 201, index, value)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32114) & index & StringTable.GetString(32010) & value & StringTable.GetString(30624))
+        End Sub
+
+        ''' <summary>
+        ''' Codes 0 to 3 go in the fourth position with first argument 2. A0 and A1 with value 254
+        ''' coincide with SendExtendedCommand254Mode0 and Mode1 for the same address.
+        ''' </summary>
+        Public Sub SendPairedExtendedCommandA0(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32196) & address & StringTable.GetString(26898) & value & StringTable.GetString(32266))
+        End Sub
+
+        Public Sub SendPairedExtendedCommandA1(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 1)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32318) & address & StringTable.GetString(26898) & value & StringTable.GetString(32390))
+        End Sub
+
+        Public Sub SendPairedExtendedCommandA2(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 2)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32442) & address & StringTable.GetString(26898) & value & StringTable.GetString(32514))
+        End Sub
+
+        Public Sub SendPairedExtendedCommandA3(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 3)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32566) & address & StringTable.GetString(26898) & value & StringTable.GetString(32636))
+        End Sub
+
+        ''' <summary>
+        ''' Paired extended queries for codes 10 to 15. Each stores its reply in LastResult before
+        ''' logging it.
+        ''' </summary>
+        Public Function QueryPairedExtendedCommand10(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 10)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32688) & address & StringTable.GetString(26898) & value & StringTable.GetString(32764) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand11(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 11)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32806) & address & StringTable.GetString(26898) & value & StringTable.GetString(32890) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand12(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 12)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32932) & address & StringTable.GetString(26898) & value & StringTable.GetString(33010) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand13(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 13)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33052) & address & StringTable.GetString(26898) & value & StringTable.GetString(33138) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand14(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 14)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33180) & address & StringTable.GetString(26898) & value & StringTable.GetString(33258) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand15(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 15)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33300) & address & StringTable.GetString(26898) & value & StringTable.GetString(33376) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Within codes 32 to 38, this wrapper and SendPairedExtendedCommand36 pass 1 as the first
+        ''' argument. Codes 33 to 35, 37 and 38 pass 2, so the first argument cannot be inferred
+        ''' from the code.
+        ''' </summary>
+        Public Sub SendPairedExtendedCommand32(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, address, value, 32)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33418) & address & StringTable.GetString(26898) & value & StringTable.GetString(33488))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand33(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 33)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33518) & address & StringTable.GetString(26898) & value & StringTable.GetString(33588))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand34(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 34)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33642) & address & StringTable.GetString(26898) & value & StringTable.GetString(33716))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand35(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 35)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33770) & address & StringTable.GetString(26898) & value & StringTable.GetString(33848))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand36(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(1, address, value, 36)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33902) & address & StringTable.GetString(26898) & value & StringTable.GetString(33978))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand37(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 37)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34032) & address & StringTable.GetString(26898) & value & StringTable.GetString(34112))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand38(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 38)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34166) & address & StringTable.GetString(26898) & value & StringTable.GetString(34238))
+        End Sub
+
+        ''' <summary>
+        ''' Paired extended queries for codes 41 to 47, same shape as the 10 to 15 group.
+        ''' </summary>
+        Public Function QueryPairedExtendedCommand41(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 41)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34292) & address & StringTable.GetString(26898) & value & StringTable.GetString(34388) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand42(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 42)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34430) & address & StringTable.GetString(26898) & value & StringTable.GetString(34514) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand43(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 43)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34556) & address & StringTable.GetString(26898) & value & StringTable.GetString(34632) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand44(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 44)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34674) & address & StringTable.GetString(26898) & value & StringTable.GetString(34756) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand45(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 45)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34798) & address & StringTable.GetString(26898) & value & StringTable.GetString(34872) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand46(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 46)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34914) & address & StringTable.GetString(26898) & value & StringTable.GetString(34992) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand47(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 47)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35034) & address & StringTable.GetString(26898) & value & StringTable.GetString(35104) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Codes 48 to 51 are sent with first argument 2, while the Mode48 to Mode51 wrappers are
+        ''' queries with 3, so these never reproduce them.
+        ''' </summary>
+        Public Sub SendPairedExtendedCommand48(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 48)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35146) & address & StringTable.GetString(26898) & value & StringTable.GetString(35220))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand49(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 49)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35274) & address & StringTable.GetString(26898) & value & StringTable.GetString(35344))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand50(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 50)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35398) & address & StringTable.GetString(26898) & value & StringTable.GetString(35476))
+        End Sub
+
+        Public Sub SendPairedExtendedCommand51(ByVal address As Byte, ByVal value As Byte)
+            DeviceIO.SendExtendedCommand(2, address, value, 51)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35530) & address & StringTable.GetString(26898) & value & StringTable.GetString(35608))
+        End Sub
+
+        ''' <summary>
+        ''' Codes 60 to 63 are queries with first argument 3. With value 254 each makes exactly the
+        ''' call of QueryExtendedCommand254Mode60 to 63.
+        ''' </summary>
+        Public Function QueryPairedExtendedCommand60(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 60)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35662) & address & StringTable.GetString(26898) & value & StringTable.GetString(35744) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand61(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 61)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35786) & address & StringTable.GetString(26898) & value & StringTable.GetString(35868) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand62(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 62)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35910) & address & StringTable.GetString(26898) & value & StringTable.GetString(35988) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        Public Function QueryPairedExtendedCommand63(ByVal address As Byte, ByVal value As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 63)
+            DeviceIO.AppendDebugLog(StringTable.GetString(36030) & address & StringTable.GetString(26898) & value & StringTable.GetString(36104) & LastResult & StringTable.GetString(478))
+            Return LastResult
+        End Function
+
+        ''' <summary>
+        ''' Per-slot record held in ChannelStates. It holds public fields only, and the one field
+        ''' written in this module is Mode, by SendCommand197AndStore.
+        ''' </summary>
+        Public Class ChannelState
+            ''' <summary>
+            ''' Starts at -1, not the Integer default of 0, so a freshly created record cannot be
+            ''' mistaken for one holding slot 0, the first valid index of ChannelStates.
+            ''' </summary>
+            Public SlotIndex As Integer = -1
+            Public NameOne As String
+            Public NameTwo As String
+            Public NameThree As String
+            Public NameFour As String
+            Public NameFive As String
+            ''' <summary>
+            ''' Starts at -1, while StampLongB and StampLongC start at the Long default of 0.
+            ''' </summary>
+            Public StampLongA As Long = -1
+            Public Timeout As Integer
+            Public DelayA As Integer
+            Public DelayB As Integer
+            Public DelayC As Integer
+            Public StampLongB As Long
+            Public LevelA As Integer
+            Public LevelB As Integer
+            Public LevelC As Integer
+            ''' <summary>
+            ''' Every new instance starts with 222. SendCommand197AndStore later overwrites it with
+            ''' a byte in 0 to 255.
+            ''' </summary>
+            Public Mode As Integer = 222
+            Public GainA As Integer
+            Public GainB As Integer
+            Public OffsetA As Integer
+            Public OffsetB As Integer
+            Public CountA As Integer
+            Public CountB As Integer
+            Public CountC As Integer
+            Public CountD As Integer
+            Public CountE As Integer
+            Public StampLongC As Long
+            Public FlagA As Integer
+            Public FlagB As Integer
+            ''' <summary>
+            ''' Upper bound 16 gives 17 entries, indices 0 to 16.
+            ''' </summary>
+            Public TableA(16) As Integer
+            ''' <summary>
+            ''' Upper bound 256 gives 257 entries, so every Byte value 0 to 255 is a valid index.
+            ''' The twelve tables of this size take 12 × 257 × 4 = 12,336 bytes per record, and
+            ''' filling all 65 ChannelStates entries allocates about 802,000 bytes for them alone.
+            ''' Each instance gets its own arrays.
+            ''' </summary>
+            Public TableB(256) As Integer
+            Public TableC(256) As Integer
+            Public TableD(256) As Integer
+            Public TableE(256) As Integer
+            Public TableF(256) As Integer
+            Public TableG(256) As Integer
+            Public TableH(256) As Integer
+            Public TableI(256) As Integer
+            Public TableJ(256) As Integer
+            Public TableK(256) As Integer
+            Public IndexA As Integer
+            Public IndexB As Integer
+            Public IndexC As Integer
+            Public TableL(256) As Integer
+            Public TableM(256) As Integer
+        End Class
+
+        ''' <summary>
+        ''' Plain record with no initialisers, so every field of a new instance is 0.
+        ''' </summary>
+        Public Class ChannelTiming
+            Public StartA As Integer
+            Public StartB As Integer
+            Public StartC As Integer
+            Public StartD As Integer
+            Public StepA As Integer
+            Public StepB As Integer
+            Public StepC As Integer
+            Public StepD As Integer
+            Public LimitA As Integer
+            Public LimitB As Integer
+            Public LimitC As Integer
+            Public LimitD As Integer
+            Public SpanA As Integer
+            Public SpanB As Integer
+            Public SpanC As Integer
+            Public SpanD As Integer
+            Public WidthA As Integer
+            Public WidthB As Integer
+            Public WidthC As Integer
+            Public WidthD As Integer
+            Public HeightA As Integer
+            Public HeightB As Integer
+            Public HeightC As Integer
+            Public HeightD As Integer
+        End Class
+
+        Public Class ChannelLevels
+            Public LevelA As Integer
+            Public LevelB As Integer
+            Public LevelC As Integer
+            Public LevelD As Integer
+            Public LevelE As Integer
+            Public LevelF As Integer
+            Public LevelG As Integer
+            Public LevelH As Integer
+            Public LevelI As Integer
+        End Class
+
+        Public Class ChannelRoute
+            Public RouteA As Integer
+            Public RouteB As Integer
+            Public RouteC As Integer
+            Public RouteD As Integer
+            Public RouteE As Integer
+            Public RouteF As Integer
+            Public RouteG As Integer
+            Public RouteH As Integer
+        End Class
+
+        ''' <summary>
+        ''' Mixes Integer and Long fields. TableA and TableB each hold 17 entries, indices 0 to 16,
+        ''' allocated per instance.
+        ''' </summary>
+        Public Class ChannelMap
+            Public MapA As Integer
+            Public MapB As Integer
+            Public MapC As Integer
+            Public StampA As Long
+            Public StampB As Long
+            Public StampC As Long
+            Public MapD As Integer
+            Public MapE As Integer
+            Public MapF As Integer
+            Public MapG As Integer
+            Public MapH As Integer
+            Public MapI As Integer
+            Public MapJ As Integer
+            Public MapK As Integer
+            Public StampD As Long
+            Public StampE As Long
+            Public StampF As Long
+            Public StampG As Long
+            Public TableA(16) As Integer
+            Public TableB(16) As Integer
+            Public MapL As Integer
+            Public MapM As Integer
+            Public MapN As Integer
+            Public MapO As Integer
+        End Class
+
+        ''' <summary>
+        ''' BoundA and StampA start at -1 and ModeA at 222, the same starting values as SlotIndex,
+        ''' StampLongA and Mode in ChannelState. Arrays with bound 32 hold 33 entries and those with
+        ''' bound 48 hold 49.
+        ''' </summary>
+        Public Class ChannelLimits
+            Public BoundA As Integer = -1
+            Public NameA As String
+            Public NameB As String
+            Public NameC As String
+            Public NameD As String
+            Public NameE As String
+            Public NameF As String
+            Public NameG As String
+            Public StampA As Long = -1
+            Public BoundB As Integer
+            Public ArrayA(32) As Integer
+            Public ArrayB(48) As Integer
+            Public ArrayC(48) As Integer
+            Public ArrayD(48) As Integer
+            Public ArrayE(48) As Integer
+            Public StampB As Long
+            Public ModeA As Integer = 222
+            Public ModeB As Integer
+            Public ModeC As Integer
+            Public ArrayF(32) As Integer
+            Public ArrayG(32) As Integer
+            Public CountA As Integer
+            Public StampC As Long
+            Public StampD As Long
+            Public CountB As Integer
+            Public CountC As Integer
+            Public CountD As Integer
+            Public ArrayH(32) As Integer
+            Public ArrayI(32) As Integer
+            Public ArrayJ(32) As Integer
+            Public ArrayK(32) As Integer
+            Public ArrayL(32) As Integer
+            Public ArrayM(32) As Integer
+            ''' <summary>
+            ''' The only Long array in the record, with 33 entries like the Integer arrays beside
+            ''' it.
+            ''' </summary>
+            Public LongArray(32) As Long
+            Public ArrayN(32) As Integer
+            Public CountE As Integer
+            Public CountF As Integer
+            Public ArrayO(32) As Integer
+            Public ArrayP(32) As Integer
+            Public CountG As Integer
+        End Class
+
+        ''' <summary>
+        ''' Seven arrays of 33 entries each, indices 0 to 32, allocated when an instance is created.
+        ''' ChannelFilters and ChannelWindow below follow the same layout with eight arrays.
+        ''' </summary>
+        Public Class ChannelBuffers
+            Public BufferA(32) As Integer
+            Public BufferB(32) As Integer
+            Public BufferC(32) As Integer
+            Public BufferD(32) As Integer
+            Public BufferE(32) As Integer
+            Public BufferF(32) As Integer
+            Public BufferG(32) As Integer
+        End Class
+
+        Public Class ChannelFilters
+            Public FilterA(32) As Integer
+            Public FilterB(32) As Integer
+            Public FilterC(32) As Integer
+            Public FilterD(32) As Integer
+            Public FilterE(32) As Integer
+            Public FilterF(32) As Integer
+            Public FilterG(32) As Integer
+            Public FilterH(32) As Integer
+        End Class
+
+        Public Class ChannelWindow
+            Public WindowA(32) As Integer
+            Public WindowB(32) As Integer
+            Public WindowC(32) As Integer
+            Public WindowD(32) As Integer
+            Public WindowE(32) As Integer
+            Public WindowF(32) As Integer
+            Public WindowG(32) As Integer
+            Public WindowH(32) As Integer
+        End Class
+
+        ''' <summary>
+        ''' Six arrays of 33 entries each, indices 0 to 32, allocated per instance.
+        ''' </summary>
+        Public Class ChannelCalibration
+            Public CalibrationA(32) As Integer
+            Public CalibrationB(32) As Integer
+            Public CalibrationC(32) As Integer
+            Public CalibrationD(32) As Integer
+            Public CalibrationE(32) As Integer
+            Public CalibrationF(32) As Integer
+        End Class
+    End Module
+End Namespace

@@ -1,0 +1,185 @@
+Imports Device
+Imports Device.Protocol
+Imports App.Panels
+
+Namespace DeviceTester
+Public Class MainForm
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+
+        RichTextBoxDebug2.Text = ""
+    End Sub
+
+    Private Sub Button_read_bank_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_read_bank.Click
+        Dim ffds As Byte
+        Dim temp As Byte
+
+        ' Bank n maps to the odd value 2n+1, so bank 3 gives 7 and an empty box gives 1. A bank
+        ' above 127 overflows the Byte and throws, and this handler has no Try.
+        Dim par As Byte = Val(TextBox_read_bank.Text) * 2 + 1
+
+        '0xc7
+        DeviceIO.SendExtendedCommand(1, 199, 0, 2)
+
+        ' The first read, after the select with 0 and 2, gives the upper bound of the outer loop.
+        CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, par, 254, 60)
+        temp = CByte(CommandSet.LastResult)
+
+        Dim i As Byte
+
+        ' Bounds are inclusive, so a result of 4 scans i = 0 to 4.
+        For i = 0 To temp
+            DeviceIO.SendExtendedCommand(1, 199, i, 0)
+
+            CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, par, 254, 60)
+
+            ' An i whose reply is zero is skipped and adds no blank line to the log.
+            If (CommandSet.LastResult > 0) Then
+
+                ffds = CByte(CommandSet.LastResult)
+                Dim w As Byte
+
+                ' The reply after selecting w = 0 is the last w to dump, inclusive.
+                For w = 0 To ffds
+                    DeviceIO.SendExtendedCommand(1, 199, i, w)
+
+                    CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, par, 254, 60)
+
+                    DeviceIO.AppendDebugLog("j= " & CStr(i) & " linea= " & CStr(w) & " data= " & CStr(CommandSet.LastResult))
+
+                Next
+
+                DeviceIO.AppendDebugLog("")
+
+            End If
+
+        Next
+    End Sub
+
+    Private Sub Button_t1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_t1.Click
+        CommandSet.StatusFlagA = 1
+        CommandSet.CurrentSlot = 0
+        Dim ff_hextools As Byte = 22
+
+        ' The closing block at the end repeats these two pairs in reverse order.
+        CommandSet.SendPairedCommand199(2, ff_hextools)
+        CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+        CommandSet.SendPairedCommand199(3, ff_hextools)
+        CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+
+        DeviceIO.AppendDebugLog("")
+
+        CommandSet.SendDeviceCommand193Value1(CommandSet.CurrentSlot)
+        CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+
+        CommandSet.SendPairedCommand199(3, 2)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+        CommandSet.QueryDeviceCommand193Value32(85)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+        CommandSet.SendPairedCommand199(3, ff_hextools)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+        CommandSet.QueryDeviceCommand193Value32(253)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+
+        DeviceIO.AppendDebugLog("")
+
+        CommandSet.SendPairedCommand199(3, ff_hextools)
+        CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+        CommandSet.SendPairedCommand199(2, ff_hextools)
+        CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+
+    End Sub
+
+    Private Sub Button_t2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_t2.Click
+        RichTextBoxDebug2.Text = ""
+
+
+        Try
+            Dim bk As Byte = Val(TextBox1.Text) * 2 + 1
+            Dim c As Byte = Val(TextBox2.Text)
+            Dim d As Byte = Val(TextBox3.Text)
+            Dim dat As Byte = Val(TextBox4.Text)
+
+            MainFormHelper.SendChannelLevel(bk)
+
+            Dim i As Byte = 0
+
+            ' Scans 0 to 127, 128 reads in all. The Do form stops once i reaches 128, so the Byte
+            ' counter never overflows.
+            Do
+                CommandSet.SendPairedCommand199(3, i)
+                CommandSet.QueryExtendedCommand254Mode60(bk)
+
+                i = i + 1
+            Loop While i <= 127
+
+            MainFormHelper.ResetOutputs()
+        Catch EX As Exception
+            ' Outputs are reset on both paths, including when a bank overflows the Byte.
+            MainFormHelper.ResetOutputs()
+        End Try
+
+    End Sub
+
+    Private Sub Button_t3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_t3.Click
+        CommandSet.QueryCommand160(1)
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
+
+        Try
+            Dim bk As Byte = Val(TextBox1.Text) * 2 + 1
+            Dim c As Byte = Val(TextBox2.Text)
+            Dim d As Byte = Val(TextBox3.Text)
+            Dim dat As Byte = Val(TextBox4.Text)
+
+            ' Only banks 0 to 63 pass this check. Banks 64 to 127 do nothing, and banks above 127
+            ' throw, which the Catch ignores.
+            If bk < 128 Then
+                MainFormHelper.SendChannelLevel(bk)
+
+                CommandSet.SendPairedCommand199(c, d)
+
+                CommandSet.QueryExtendedCommand254Mode60(bk)
+
+                TextBox5.Text = CommandSet.LastResult
+                MainFormHelper.ResetOutputs()
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+        Try
+            Dim bk As Byte = Val(TextBox1.Text) * 2 + 1
+            Dim c As Byte = Val(TextBox2.Text)
+            Dim d As Byte = Val(TextBox3.Text)
+            Dim dat As Byte = Val(TextBox4.Text)
+
+            If bk < 128 Then
+                MainFormHelper.SendChannelLevel(bk)
+
+                CommandSet.SendPairedCommand199(c, d)
+
+                ' The value comes from the second Cmd box, and the reply shows in the Byte box.
+                CommandSet.QueryDeviceCommand193Value32(dat)
+                TextBox5.Text = CommandSet.LastResult
+                MainFormHelper.ResetOutputs()
+            End If
+
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+End Class
+End Namespace

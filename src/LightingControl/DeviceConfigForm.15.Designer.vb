@@ -1,0 +1,72 @@
+Namespace LightingControl
+Partial Class DeviceConfigForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label_Status202_OperatingMode_b7 As System.Windows.Forms.Label
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_OperatingMode_b6 As System.Windows.Forms.Label
+    Friend WithEvents Label132 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_OperatingMode_b5 As System.Windows.Forms.Label
+    Friend WithEvents Label140 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_OperatingMode_b4 As System.Windows.Forms.Label
+    Friend WithEvents Label148 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_OperatingMode_b3 As System.Windows.Forms.Label
+    Friend WithEvents Label152 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_OperatingMode_b2 As System.Windows.Forms.Label
+    Friend WithEvents Label159 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_OperatingMode_b1 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_OperatingMode_b0 As System.Windows.Forms.Label
+    Friend WithEvents Label165 As System.Windows.Forms.Label
+    Friend WithEvents Label168 As System.Windows.Forms.Label
+    Friend WithEvents Label173 As System.Windows.Forms.Label
+    Friend WithEvents A102A_GroupBox_Status_T1_EmLightStatus As System.Windows.Forms.GroupBox
+    Friend WithEvents Label_Status202_LightingStatus_b7 As System.Windows.Forms.Label
+    Friend WithEvents Label178 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_LightingStatus_b6 As System.Windows.Forms.Label
+    Friend WithEvents Label184 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_LightingStatus_b5 As System.Windows.Forms.Label
+    Friend WithEvents Label192 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_LightingStatus_b4 As System.Windows.Forms.Label
+    Friend WithEvents Label194 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_LightingStatus_b3 As System.Windows.Forms.Label
+    Friend WithEvents Label198 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_LightingStatus_b2 As System.Windows.Forms.Label
+    Friend WithEvents Label206 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_LightingStatus_b1 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_LightingStatus_b0 As System.Windows.Forms.Label
+    Friend WithEvents Label219 As System.Windows.Forms.Label
+    Friend WithEvents Label220 As System.Windows.Forms.Label
+    Friend WithEvents Label221 As System.Windows.Forms.Label
+    Friend WithEvents A102A_GroupBox_Status_T1_AdditionalInfo As System.Windows.Forms.GroupBox
+    Friend WithEvents Label_Status202_RatedDuration As System.Windows.Forms.Label
+    Friend WithEvents Label229 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_TotalLampBurningHours As System.Windows.Forms.Label
+    Friend WithEvents Label231 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_LampBurningHours As System.Windows.Forms.Label
+    Friend WithEvents Label233 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_TimeSpanDurationTest As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_BatteryChargingState As System.Windows.Forms.Label
+    Friend WithEvents Label237 As System.Windows.Forms.Label
+    Friend WithEvents Label238 As System.Windows.Forms.Label
+    Friend WithEvents Label239 As System.Windows.Forms.Label
+    Friend WithEvents A102A_GroupBox_Status_T1_Faults As System.Windows.Forms.GroupBox
+    Friend WithEvents Label_Status202_Faults_b7 As System.Windows.Forms.Label
+    Friend WithEvents Label241 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_Faults_b6 As System.Windows.Forms.Label
+    Friend WithEvents Label243 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_Faults_b5 As System.Windows.Forms.Label
+    Friend WithEvents Label245 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_Faults_b4 As System.Windows.Forms.Label
+    Friend WithEvents Label250 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_Faults_b3 As System.Windows.Forms.Label
+    Friend WithEvents Label252 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_Faults_b2 As System.Windows.Forms.Label
+    Friend WithEvents Label254 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_Faults_b1 As System.Windows.Forms.Label
+    Friend WithEvents Label_Status202_Faults_b0 As System.Windows.Forms.Label
+    Friend WithEvents Label257 As System.Windows.Forms.Label
+    Friend WithEvents Label258 As System.Windows.Forms.Label
+    Friend WithEvents Label259 As System.Windows.Forms.Label
+    Friend WithEvents T202_Button_ResetLampBurningHours As System.Windows.Forms.Button
+End Class
+End Namespace

@@ -1,0 +1,641 @@
+Imports af
+Imports App.Formatting
+Imports App.Localization
+Imports App.Panels
+Imports Dali
+Imports Device
+Imports Device.Protocol
+Imports RotSwitchUi
+Imports SwitchBUi
+
+Namespace LightingControl
+Partial Public Class DeviceConfigForm
+    Inherits Form
+
+    ''' <summary>
+    ''' Rebuilds the 256 level items each time the box gets focus, then re-selects the entry whose
+    ''' text matches what was shown before.
+    ''' </summary>
+    Private Sub PopulateLevelItems(sender As Object, e As EventArgs) Handles Pir_ComboBox_LihtControl.Enter
+        Dim TempComboBox As ComboBox = CType(sender, ComboBox)
+        Dim TempText As String
+        Dim TempLevelText As String
+        Dim TempIndex As Integer
+        Dim TempLevelIndex As Integer
+
+        TempText = TempComboBox.Text
+        TempComboBox.Items.Clear()
+        For TempIndex = 0 To 255 Step 1
+            TempLevelText = StringTable.cax(36658) & CStr(TempIndex) & StringTable.cax(37924)
+            TempComboBox.Items.Add(TempLevelText)
+            If TempLevelText = TempText Then
+                TempLevelIndex = TempIndex
+            End If
+        Next
+        ' With no exact match, such as typed or empty text, TempLevelIndex stays 0 and the first
+        ' item replaces the text.
+        TempComboBox.SelectedIndex = TempLevelIndex
+    End Sub
+
+    Private Sub NotifyT102Refresh(sender As Object, e As EventArgs) Handles Ctrl_ComboBox_T102Addr.Enter
+        MainFormHelper.FillComboBoxExtended(102, sender)
+    End Sub
+
+    Private Sub ApplyT102Settings(sender As Object, e As EventArgs) Handles G102_Button_T102Save.Click
+        Dim TempLevel As Byte
+
+        MainFormHelper.ShowWaitCircle(False, StringTable.cax(38974))
+        TempLevel = CommandSet.StatusFlagA
+        ' Only a StatusFlagA from 129 to 159 sends anything. Outside that range the wait circle
+        ' still opens and closes, but nothing goes on the bus.
+        If TempLevel >= 129 And TempLevel <= 159 Then
+            WaitCircle_ProgressBar.Value = 100
+            If G102_ComboBox_T102MaxLevel.Text <> "" Then
+                ' Each setting goes out as a pair: the parsed value first, then the command for
+                ' TempLevel. Keep each pair together and in this order. An empty combo skips its
+                ' pair, so that setting is not sent.
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MaxLevel.Text, StringTable.cax(36644)))
+                CommandSet.SendWideCommand42(TempLevel)
+            End If
+            If G102_ComboBox_T102MinLevel.Text <> "" Then
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MinLevel.Text, StringTable.cax(36644)))
+                CommandSet.SendWideCommand43(TempLevel)
+            End If
+            If G102_ComboBox_T102PowerOnlevel.Text <> "" Then
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102PowerOnlevel.Text, StringTable.cax(36644)))
+                CommandSet.SendWideCommand45(TempLevel)
+            End If
+            If G102_ComboBox_T102SystemFailureLevel.Text <> "" Then
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102SystemFailureLevel.Text, StringTable.cax(36644)))
+                CommandSet.SendWideCommand44(TempLevel)
+            End If
+            If G102_ComboBox_T102FadeTime.Text <> "" Then
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeTime.Text, StringTable.cax(36644)))
+                CommandSet.SendWideCommand46(TempLevel)
+            End If
+            If G102_ComboBox_T102FadeRate.Text <> "" Then
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeRate.Text, StringTable.cax(36644)))
+                CommandSet.SendWideCommand47(TempLevel)
+            End If
+        End If
+        MainFormHelper.HideWaitCircle()
+    End Sub
+
+    Private Sub SetModeFh(sender As Object, e As EventArgs) Handles G102_Button_T102Up.Click
+        CommandSet.SendCommand1(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SetModeFi(sender As Object, e As EventArgs) Handles G102_Button_T102Down.Click
+        CommandSet.SendCommand2(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SetModeFj(sender As Object, e As EventArgs) Handles G102_Button_T102StepUp.Click
+        CommandSet.SendCommand3(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SetModeFk(sender As Object, e As EventArgs) Handles G102_Button_T102StepDown.Click
+        CommandSet.SendCommand4(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SetModeFo(sender As Object, e As EventArgs) Handles G102_Button_T102OnAndStepUp.Click
+        CommandSet.SendCommand8(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SetModeFn(sender As Object, e As EventArgs) Handles G102_Button_T102StepDownAndOff.Click
+        CommandSet.SendCommand7(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SetLevelFull(sender As Object, e As EventArgs) Handles G102_Button_T102Max.Click
+        ' &HFE is 254, the highest value these buttons send; Min sends 1 and Off sends 0.
+        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, &HFE)
+    End Sub
+
+    Private Sub SetLevelOne(sender As Object, e As EventArgs) Handles G102_Button_T102Min.Click
+        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 1)
+    End Sub
+
+    Private Sub SetLevelOff2(sender As Object, e As EventArgs) Handles G102_Button_T102Off.Click
+        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 0)
+    End Sub
+
+    Private Sub SetLevelFromTrackBar2(sender As Object, e As EventArgs) Handles G102_Button_T102Send.Click
+        ' Sends the track bar's current value whether or not the label was updated.
+        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, G102_TrackBar_T102Level.Value)
+    End Sub
+
+    Private Sub ApplySceneFromCombo(sender As Object, e As EventArgs) Handles G102_Button_T102Recall.Click
+        Dim TempScene As Byte
+
+        ' Takes the two characters from position 8, so the scene number is read correctly only
+        ' while the prefix used in PopulateSceneItems fills exactly seven characters. Val stops at
+        ' the end of the digits, so "3" and "12" both work. An empty box gives scene 0.
+        TempScene = Val(Mid(G102_ComboBox_T102Scene.Text, 8, 2))
+        CommandSet.SendPairedCommandB(CommandSet.StatusFlagA, TempScene)
+    End Sub
+
+    Private Sub UpdateLevelLabel3(sender As Object, e As EventArgs) Handles G102_TrackBar_T102Level.Scroll
+        ' Scroll fires only on user movement, so setting Value in code leaves this label
+        ' unchanged.
+        G102_Label_T102Level.Text = MainFormHelper.FormatValue(0, G102_TrackBar_T102Level.Value)
+    End Sub
+
+    Private Sub PopulateSceneItems(sender As Object, e As EventArgs) Handles G102_ComboBox_T102Scene.Enter
+        Dim TempText As String
+        Dim TempSceneText As String
+        Dim TempIndex As Integer
+        Dim TempSceneIndex As Integer
+
+        TempText = G102_ComboBox_T102Scene.Text
+        G102_ComboBox_T102Scene.Items.Clear()
+        ' 16 scenes, numbered 0 to 15.
+        For TempIndex = 0 To 15 Step 1
+            TempSceneText = StringTable.cax(98418) & CStr(TempIndex)
+            G102_ComboBox_T102Scene.Items.Add(TempSceneText)
+            If TempSceneText = TempText Then
+                TempSceneIndex = TempIndex
+            End If
+        Next
+        ' With no match, scene 0 is selected.
+        G102_ComboBox_T102Scene.SelectedIndex = TempSceneIndex
+    End Sub
+
+    Private Sub SwitchAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103SwitchBApp.Selected
+        ' StatusFlagB is shared with the rotary-switch tabs, which add 2 to their index; this tab
+        ' writes its own index unchanged.
+        CommandSet.StatusFlagB = TabControlT103SwitchBApp.SelectedIndex
+        SwitchBPageLoader.RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        DeviceIO.AppendDebugLog(StringTable.cax(98436) & CStr(CommandSet.StatusFlagB))
+    End Sub
+
+    Private Sub NotifyT102Reload(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_DesAddr4.Enter, Switch_B_ComboBox_DesAddr3.Enter,
+                                                                       Switch_B_ComboBox_DesAddr2.Enter, Switch_B_ComboBox_DesAddr1.Enter
+        MainFormHelper.FillComboBoxExtended(102, sender)
+    End Sub
+
+    Private Sub PopulateModeItems(ByVal Type As String, ByVal ComboBox As ComboBox)
+        Dim TempText As String = ""
+        Dim TempText1 As String
+        Dim TempIndex1 As Integer
+        Dim TempIndex2 As Integer
+
+        TempText1 = ComboBox.Text
+        ComboBox.Items.Clear()
+
+        If Type.Equals(StringTable.cax(50884)) Then
+            ' The position in this chain is the item index that SelectedIndex uses, so entries
+            ' must keep this order. Items 11 to 26 carry the suffixes 0 to 15.
+            For TempIndex1 = 0 To 27 Step 1
+                If TempIndex1 = 0 Then
+                    TempText = StringTable.cax(36306)
+                ElseIf TempIndex1 = 1 Then
+                    TempText = StringTable.cax(36402)
+                ElseIf TempIndex1 = 2 Then
+                    TempText = StringTable.cax(36414)
+                ElseIf TempIndex1 = 3 Then
+                    TempText = StringTable.cax(36424)
+                ElseIf TempIndex1 = 4 Then
+                    TempText = StringTable.cax(36438)
+                ElseIf TempIndex1 = 5 Then
+                    TempText = StringTable.cax(36458)
+                ElseIf TempIndex1 = 6 Then
+                    TempText = StringTable.cax(36482)
+                ElseIf TempIndex1 = 7 Then
+                    TempText = StringTable.cax(36520)
+                ElseIf TempIndex1 = 8 Then
+                    TempText = StringTable.cax(36558)
+                ElseIf TempIndex1 = 9 Then
+                    TempText = StringTable.cax(36598)
+                ElseIf TempIndex1 = 10 Then
+                    TempText = StringTable.cax(36350)
+                ElseIf TempIndex1 >= 11 And TempIndex1 <= 26 Then
+                    TempText = StringTable.cax(36320) & CStr(TempIndex1 - 11)
+                ElseIf TempIndex1 = 27 Then
+                    TempText = StringTable.cax(36292)
+                End If
+                ComboBox.Items.Add(TempText)
+                If TempText = TempText1 Then
+                    TempIndex2 = TempIndex1
+                End If
+            Next
+            ComboBox.SelectedIndex = TempIndex2
+        ElseIf Type.Equals(StringTable.cax(53866)) Then
+            ' Holds the same 28 entries as the branch above plus one more at index 28. The texts
+            ' at 27 and 28 are the two that PopulateSecondaryItems checks for.
+            For TempIndex1 = 0 To 28 Step 1
+                If TempIndex1 = 0 Then
+                    TempText = StringTable.cax(36306)
+                ElseIf TempIndex1 = 1 Then
+                    TempText = StringTable.cax(36402)
+                ElseIf TempIndex1 = 2 Then
+                    TempText = StringTable.cax(36414)
+                ElseIf TempIndex1 = 3 Then
+                    TempText = StringTable.cax(36424)
+                ElseIf TempIndex1 = 4 Then
+                    TempText = StringTable.cax(36438)
+                ElseIf TempIndex1 = 5 Then
+                    TempText = StringTable.cax(36458)
+                ElseIf TempIndex1 = 6 Then
+                    TempText = StringTable.cax(36482)
+                ElseIf TempIndex1 = 7 Then
+                    TempText = StringTable.cax(36520)
+                ElseIf TempIndex1 = 8 Then
+                    TempText = StringTable.cax(36558)
+                ElseIf TempIndex1 = 9 Then
+                    TempText = StringTable.cax(36598)
+                ElseIf TempIndex1 = 10 Then
+                    TempText = StringTable.cax(36350)
+                ElseIf TempIndex1 >= 11 And TempIndex1 <= 26 Then
+                    TempText = StringTable.cax(36320) & CStr(TempIndex1 - 11)
+                ElseIf TempIndex1 = 27 Then
+                    TempText = StringTable.cax(36292)
+                ElseIf TempIndex1 = 28 Then
+                    TempText = StringTable.cax(36282)
+                End If
+                ComboBox.Items.Add(TempText)
+                If TempText = TempText1 Then
+                    TempIndex2 = TempIndex1
+                End If
+            Next
+            ComboBox.SelectedIndex = TempIndex2
+        Else
+            ' Any other Type leaves a single item and selects it.
+            TempText = StringTable.cax(36306)
+            ComboBox.Items.Add(TempText)
+            ComboBox.SelectedIndex = 0
+        End If
+    End Sub
+
+    Private Sub PopulateSecondaryItems(ByVal ComboBox1 As ComboBox, ByVal ComboBox2 As ComboBox)
+        Dim TempText1, TempText2 As String
+        Dim TempIndex1, TempIndex2 As Integer
+
+        ' Only the two texts matched here refill ComboBox2; for any other selection its items stay
+        ' as they were.
+        If ComboBox1.Text = StringTable.cax(36292) Then
+            TempText1 = ComboBox2.Text
+            ComboBox2.Items.Clear()
+            ' 255 entries, levels 0 to 254.
+            For TempIndex1 = 0 To 254 Step 1
+                TempText2 = MainFormHelper.BuildLevelText(TempIndex1)
+                ComboBox2.Items.Add(TempText2)
+                If TempText2 = TempText1 Then
+                    TempIndex2 = TempIndex1
+                End If
+            Next
+            ComboBox2.SelectedIndex = TempIndex2
+        ElseIf ComboBox1.Text = StringTable.cax(36282) Then
+            TempText1 = ComboBox2.Text
+            ComboBox2.Items.Clear()
+            For TempIndex1 = 0 To 70 Step 1
+                ' Item i is (i + 20) * 100, so the 71 entries run 2000, 2100 … 9000, and index 0
+                ' is 2000.
+                TempText2 = StringTable.cax(36658) & CStr((TempIndex1 + 20) * 100) & StringTable.cax(36632)
+                ComboBox2.Items.Add(TempText2)
+                If TempText2 = TempText1 Then
+                    TempIndex2 = TempIndex1
+                End If
+            Next
+            ComboBox2.SelectedIndex = TempIndex2
+        End If
+    End Sub
+
+    Private Sub UpdateVisibility(ByVal Type As String, ByVal ComboBox1 As ComboBox, ByVal ComboBox2 As ComboBox)
+        ' Long-press boxes pass 50884 and show ComboBox2 for one text only. Short-press boxes pass
+        ' 53866 and also show it for a second text. Type is matched with Contains here and with
+        ' Equals in PopulateModeItems.
+        If Type.Contains(StringTable.cax(50884)) Then
+            If ComboBox1.Text.Contains(StringTable.cax(36664)) Then
+                ComboBox2.Visible = True
+            ElseIf ComboBox1.Text.Contains(StringTable.cax(36650)) Then
+                ComboBox2.Visible = False
+            Else
+                ComboBox2.Visible = False
+            End If
+        ElseIf Type.Contains(StringTable.cax(53866)) Then
+            If ComboBox1.Text.Contains(StringTable.cax(36664)) Then
+                ComboBox2.Visible = True
+            ElseIf ComboBox1.Text.Contains(StringTable.cax(36650)) Then
+                ComboBox2.Visible = True
+            Else
+                ComboBox2.Visible = False
+            End If
+        Else
+            ComboBox2.Visible = False
+        End If
+    End Sub
+
+    Private Sub PopulateModeShortItems(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort1.Enter, Switch_B_ComboBox_CommShort3.Enter
+        ' Short-press boxes get the 29-entry list. The long-press boxes at 317 get the 28-entry
+        ' list.
+        PopulateModeItems(StringTable.cax(53866), sender)
+    End Sub
+
+    Private Sub PopulateCommShort1Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort2.Enter
+        ' This box's items depend on the current choice in CommShort1 and are rebuilt each time
+        ' the box is entered.
+        PopulateSecondaryItems(Switch_B_ComboBox_CommShort1, sender)
+    End Sub
+
+    Private Sub PopulateCommShort3Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort4.Enter
+        PopulateSecondaryItems(Switch_B_ComboBox_CommShort3, sender)
+    End Sub
+
+    Private Sub UpdateCommShort2Visibility(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort1.TextChanged
+        UpdateVisibility(StringTable.cax(53866), sender, Switch_B_ComboBox_CommShort2)
+    End Sub
+
+    Private Sub UpdateCommShort4Visibility(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort3.TextChanged
+        UpdateVisibility(StringTable.cax(53866), sender, Switch_B_ComboBox_CommShort4)
+    End Sub
+
+    Private Sub PopulateModeLongItems(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong1.Enter, Switch_B_ComboBox_CommLong3.Enter
+        PopulateModeItems(StringTable.cax(50884), sender)
+    End Sub
+
+    Private Sub PopulateCommLong1Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong2.Enter
+        PopulateSecondaryItems(Switch_B_ComboBox_CommLong1, sender)
+    End Sub
+
+    Private Sub PopulateCommLong3Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong4.Enter
+        PopulateSecondaryItems(Switch_B_ComboBox_CommLong3, sender)
+    End Sub
+
+    Private Sub UpdateCommLong2Visibility(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong1.TextChanged
+        UpdateVisibility(StringTable.cax(50884), sender, Switch_B_ComboBox_CommLong2)
+    End Sub
+
+    Private Sub UpdateCommLong4Visibility(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong3.TextChanged
+        UpdateVisibility(StringTable.cax(50884), sender, Switch_B_ComboBox_CommLong4)
+    End Sub
+
+    Private Sub SwitchRotAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103RotSwitchApp.Selected
+        ' Rotary-switch indices are shifted by 2 in the shared StatusFlagB, so the first rotary
+        ' tab gives 2.
+        CommandSet.StatusFlagB = TabControlT103RotSwitchApp.SelectedIndex + 2
+        RotSwitchPanel.RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        DeviceIO.AppendDebugLog(StringTable.cax(98436) & CStr(CommandSet.StatusFlagB))
+    End Sub
+
+    Private Sub NotifyT102Sync(sender As Object, e As EventArgs) Handles RotSwitch_ComboBox_DesAddr8.Enter, RotSwitch_ComboBox_DesAddr7.Enter, RotSwitch_ComboBox_DesAddr6.Enter, RotSwitch_ComboBox_DesAddr5.Enter,
+                                                                     RotSwitch_ComboBox_DesAddr4.Enter, RotSwitch_ComboBox_DesAddr3.Enter, RotSwitch_ComboBox_DesAddr2.Enter, RotSwitch_ComboBox_DesAddr1.Enter
+        MainFormHelper.FillComboBoxExtended(102, sender)
+    End Sub
+
+    Private Sub ClearLocalizeList(sender As Object, e As EventArgs) Handles Localize_Button_Clear.Click
+        Localize_ListBox.Items.Clear()
+        ' After Clear the list still holds one entry taken from the table.
+        Localize_ListBox.Items.Add(StringTable.cax(97586))
+    End Sub
+
+    Private Sub HighlightCancelButton(sender As Object, e As EventArgs) Handles WaitCircle_Button_Cancel.Click
+        WaitCircle_Button_Cancel.ForeColor = Color.Red
+    End Sub
+
+    Private Sub NoOpHandlerA(sender As Object, e As EventArgs) Handles Switch_B_CheckBox_ToggleAB.Click
+
+    End Sub
+
+    Private Sub NoOpHandlerB(sender As Object, e As EventArgs) Handles Switch_B_CheckBox_ToggleCD.Click
+
+    End Sub
+
+    Private Sub ToggleCommandBPanel(sender As Object, e As EventArgs) Handles Switch_B_CheckBox_ToggleAB.CheckedChanged
+        ' The command B panel can be used only while ToggleAB is checked; unchecking disables it
+        ' without clearing its values.
+        If Switch_B_CheckBox_ToggleAB.Checked Then
+            Switch_B_Panel_CommandB.Enabled = True
+        Else
+            Switch_B_Panel_CommandB.Enabled = False
+        End If
+    End Sub
+
+    Private Sub ToggleCommandDPanel(sender As Object, e As EventArgs) Handles Switch_B_CheckBox_ToggleCD.CheckedChanged
+        If Switch_B_CheckBox_ToggleCD.Checked Then
+            Switch_B_Panel_CommandD.Enabled = True
+        Else
+            Switch_B_Panel_CommandD.Enabled = False
+        End If
+    End Sub
+
+    Private Sub AcceptDigitsOnly(sender As Object, e As KeyPressEventArgs) Handles Pir_TextBox_LihtControl.KeyPress
+        ' Control characters pass so Backspace still works. Pasted text does not go through this
+        ' filter, so the TextChanged handler clamps the value.
+        If Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub ResetLihtRange(sender As Object, e As EventArgs) Handles Pir_TextBox_LihtControl.TextChanged
+        ' 0 to 65535 is the full unsigned 16-bit range.
+        ValueFormatter.ClampTextToRange(Pir_TextBox_LihtControl, 0, 65535)
+    End Sub
+
+    Private Sub CheckAppCtrlState(sender As Object, e As EventArgs) Handles Pir_CheckBox_AppCtrlEnable.CheckedChanged
+        If Not (Pir_CheckBox_AppCtrlEnable.Checked) Then
+
+        End If
+    End Sub
+
+    Private Sub ApplyT102Address(sender As Object, e As EventArgs) Handles Ctrl_Button_T102FactorySetting.Click
+        Dim TempDevAddr As String = Ctrl_ComboBox_T102Addr.Text
+        Dim UID As Byte
+        If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.cax(36306)) Then
+            If Ctrl_CheckBox_ResetNvmT102.Checked Or Ctrl_CheckBox_DelectAddrT102.Checked Then
+                ' The wait circle opens only when a box is ticked, but HideWaitCircle at the end
+                ' runs either way.
+                MainFormHelper.ShowWaitCircle(False, StringTable.cax(38974))
+            End If
+            ' A UID of 0 sends nothing.
+            UID = MainFormHelper.ParseCodeByte(102, TempDevAddr)
+            If UID > 0 And UID <= 255 Then
+                WaitCircle_ProgressBar.Value = 100
+                If Ctrl_CheckBox_ResetNvmT102.Checked Then
+                    CommandSet.SendWideCommand32(UID)
+                    ' LogAndWait(700) keeps a pause between the NVM reset and any later command,
+                    ' such as the address delete below.
+                    DeviceIO.LogAndWait(700)
+                End If
+                If Ctrl_CheckBox_DelectAddrT102.Checked Then
+                    ' 255 is sent as the value just before the command for UID; keep this order.
+                    CommandSet.SendCommand163Value(255)
+                    CommandSet.SendWideCommand128(UID)
+                End If
+            End If
+            MainFormHelper.HideWaitCircle()
+        End If
+    End Sub
+
+    Private Sub NotifyT103Refresh(sender As Object, e As EventArgs) Handles Ctrl_ComboBox_T103Addr.Enter
+        MainFormHelper.FillComboBoxExtended(103, sender)
+    End Sub
+
+    Private Sub ApplyT103Address(sender As Object, e As EventArgs) Handles Ctrl_Button_T103FactorySetting.Click
+        Dim TempDevAddr As String = Ctrl_ComboBox_T103Addr.Text
+        Dim UID As Byte
+        If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.cax(36306)) Then
+            If Ctrl_CheckBox_ResetNvmT103.Checked Or Ctrl_CheckBox_DelectAddrT103.Checked Then
+                MainFormHelper.ShowWaitCircle(False, StringTable.cax(38974))
+            End If
+            UID = MainFormHelper.ParseCodeByte(103, TempDevAddr)
+            If UID > 0 And UID <= 255 Then
+                WaitCircle_ProgressBar.Value = 100
+                If Ctrl_CheckBox_ResetNvmT103.Checked Then
+                    ' Same sequence as the T102 reset, using the extended command set.
+                    CommandSet.SendExtendedCommand254Mode16(UID)
+                    DeviceIO.LogAndWait(700)
+                End If
+                If Ctrl_CheckBox_DelectAddrT103.Checked Then
+                    ' 255 goes out before the address command for UID, as in the T102 path.
+                    CommandSet.SendDeviceCommand193Value48(255)
+                    CommandSet.SendExtendedCommand254Mode20(UID)
+                End If
+            End If
+            MainFormHelper.HideWaitCircle()
+        End If
+    End Sub
+
+    Private Sub ShowT102TabData(sender As Object, e As TabControlEventArgs) Handles A102A_GroupBox_Status.Selected
+        ' Each tab reads its block for StatusFlagA into CurrentSlot before showing it, so the
+        ' display reflects the read just made.
+        If e.TabPage Is TabControlT102A_Status Then
+            DaliOperations.ReadDeviceStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ShowStatusFlags(CommandSet.CurrentSlot)
+        ElseIf e.TabPage Is TabControlT102A_B250 Then
+            DaliOperations.ReadPowerSupplyBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ShowPowerSupplyBlock(CommandSet.CurrentSlot)
+        ElseIf e.TabPage Is TabControlT102A_B251 Then
+            DaliOperations.ReadLuminaireBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ShowLuminaireBlock(CommandSet.CurrentSlot)
+        ElseIf e.TabPage Is TabControlT102A_B252 Then
+            DaliOperations.ReadMeasurementBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ShowMeasurementBlock(CommandSet.CurrentSlot)
+        ElseIf e.TabPage Is TabControlT102A_B253 Then
+            DaliOperations.ReadOperatingBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ShowOperatingBlock(CommandSet.CurrentSlot)
+        ElseIf e.TabPage Is TabControlT102A_EM Then
+            DaliOperations.WriteEmergencySettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ShowEmergencySettings(CommandSet.CurrentSlot)
+        ElseIf e.TabPage Is TabControlT102A_Relais Then
+            DaliOperations.ReadSwitchStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ShowSwitchStatus(CommandSet.CurrentSlot)
+        End If
+    End Sub
+
+    Private Sub ShowLanguageMenuAtControl(sender As Object, e As EventArgs) Handles APP_Button_Language.Click
+        Dim TempPoint As System.Drawing.Point
+        ' Both members are called late-bound through CallByName and are named from the table. If
+        ' sender lacks either one, this fails at run time. The first call gets Point(0, value of
+        ' the second member), and its result goes to Show, which expects screen coordinates.
+        TempPoint = CType(CallByName(sender, StringTable.cax(98236), CallType.Get, New System.Drawing.Point(0, CInt(CallByName(sender, StringTable.cax(98266), CallType.Get)))), System.Drawing.Point)
+        ContextMenuStrip_Language.Show(TempPoint)
+    End Sub
+
+    Private Sub OpenManualPage1(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        ' Applies a UI language; no page is opened.
+        UiTextLocalizer.ApplyLanguageToUi(StringTable.cax(95864))
+    End Sub
+
+    Private Sub OpenManualPage2(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+        UiTextLocalizer.ApplyLanguageToUi(StringTable.cax(98492))
+    End Sub
+
+    Private Sub SendCommandIy(sender As Object, e As EventArgs) Handles T202_Button_ResetLampBurningHours.Click
+        ' Each emergency button sends SendCommand193(1) just before its channel command; keep the
+        ' two together and in this order.
+        CommandSet.SendCommand193(1)
+        CommandSet.SendChannelCommand232(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SendCommandIt(sender As Object, e As EventArgs) Handles T202_Button_FunctionStart.Click
+        CommandSet.SendCommand193(1)
+        CommandSet.SendChannelCommand227(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SendCommandIv(sender As Object, e As EventArgs) Handles T202_Button_FunctionStop.Click
+        CommandSet.SendCommand193(1)
+        CommandSet.SendChannelCommand229(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SendCommandIu(sender As Object, e As EventArgs) Handles T202_Button_DurationStart.Click
+        CommandSet.SendCommand193(1)
+        CommandSet.SendChannelCommand228(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SendCommandIvAlt(sender As Object, e As EventArgs) Handles T202_Button_DurationStop.Click
+        CommandSet.SendCommand193(1)
+        ' Sends the same command 229 as the function-stop button.
+        CommandSet.SendChannelCommand229(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SendCommandIq(sender As Object, e As EventArgs) Handles T202_Button_GotoInhibitMode.Click
+        CommandSet.SendCommand193(1)
+        CommandSet.SendChannelCommand225(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SendCommandIp(sender As Object, e As EventArgs) Handles T202_Button_GotoRestMode.Click
+        CommandSet.SendCommand193(1)
+        CommandSet.SendChannelCommand224(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SendCommandIr(sender As Object, e As EventArgs) Handles T202_Button_TerminateInhibitRestMode.Click
+        CommandSet.SendCommand193(1)
+        CommandSet.SendChannelCommand226(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub SendCommandJg(sender As Object, e As EventArgs) Handles T202_Button_Identify.Click
+        CommandSet.SendCommand193(1)
+        CommandSet.SendChannelCommand240(CommandSet.StatusFlagA)
+    End Sub
+
+    Private Sub AcceptDigitsOnlyB(sender As Object, e As KeyPressEventArgs) Handles T202_TextBox_ProlongTime.KeyPress, T202_TextBox_TestDelayTime.KeyPress, T202_TextBox_FunctionInterval.KeyPress,
+                                                                              T202_TextBox_EmergencyMaxLevel.KeyPress, T202_TextBox_EmergencyMinLevel.KeyPress, T202_TextBox_EmergencyLevel.KeyPress, T202_TextBox_DurationInterval.KeyPress
+        ' Applies to every T202 numeric box; the ranges are enforced by each box's own TextChanged
+        ' handler.
+        If Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then  'the Char only can be number & Control
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub ConfigureProlongTime(sender As Object, e As EventArgs) Handles T202_TextBox_ProlongTime.TextChanged
+        ' Same 0 to 255 range as the test delay, but passes 0.5 and 1 where the test delay passes
+        ' 1 and 0.
+        ValueFormatter.ClampAndFormatText(T202_TextBox_ProlongTime, 0, 255, T202_Label_ProlongTime, 0.5, 1, (StringTable.cax(36658) & UiTextLocalizer.TranslateText(StringTable.cax(74760))))
+    End Sub
+
+    Private Sub ValidateFunctionInterval(sender As Object, e As EventArgs) Handles T202_TextBox_FunctionInterval.TextChanged
+        ' The function interval must be at least 1, so 0 is not accepted.
+        ValueFormatter.ClampTextToRange(T202_TextBox_FunctionInterval, 1, 255)
+    End Sub
+
+    Private Sub ValidateDurationInterval(sender As Object, e As EventArgs) Handles T202_TextBox_DurationInterval.TextChanged
+        ' The duration interval is limited to 1 to 97, tighter than the function interval's 1 to
+        ' 255.
+        ValueFormatter.ClampTextToRange(T202_TextBox_DurationInterval, 1, 97)
+    End Sub
+
+    Private Sub ConfigureTestDelay(sender As Object, e As EventArgs) Handles T202_TextBox_TestDelayTime.TextChanged
+        ' Errors are swallowed here, so the label can keep its previous text.
+        Try
+            ' Zero shows a fixed label and skips the clamp. Empty text takes this path too,
+            ' because Val gives 0.
+            If Val(T202_TextBox_TestDelayTime.Text) = 0 Then
+                T202_Label_TestDelayTime.Text = StringTable.cax(98500) & UiTextLocalizer.TranslateText(StringTable.cax(74760))
+                Exit Sub
+            End If
+            ValueFormatter.ClampAndFormatText(T202_TextBox_TestDelayTime, 0, 255, T202_Label_TestDelayTime, 1, 0, (StringTable.cax(36658) & UiTextLocalizer.TranslateText(StringTable.cax(76676))))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ToggleLevelOneControls(sender As Object, e As EventArgs) Handles T208_CheckBox_DimUpSwitchOn.CheckedChanged
+        ' The track bar and its label are enabled and disabled together.
+        If T208_CheckBox_DimUpSwitchOn.Checked Then
+            T208_TrackBar_Level_1.Enabled = True
+            T208_Label_Level_1.Enabled = True
+        Else
+            T208_TrackBar_Level_1.Enabled = False
+            T208_Label_Level_1.Enabled = False
+        End If
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,298 @@
+Imports AppModel
+Imports App.Panels
+Imports Device
+Imports Device.Protocol
+Imports DaliCommissioning
+Imports af
+
+Namespace RotaryPanel
+Module RotaryPanelView
+
+
+    ''' <summary>
+    ''' Selects the rotary tab, reads flags and settings for the current slot and shows page 0. The
+    ''' progress bar goes to 50 and then 100 as the two pages load.
+    ''' </summary>
+    Sub LoadRotaryPage(ByVal refreshMode As Byte)
+
+        ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_Rot
+
+        ' A negative vq is treated as not read, so the box is cleared rather than tested.
+        ' Otherwise bit &H8 drives the box.
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).vq >= 0 Then
+            If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).vq And &H8) Then
+                ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = True
+            Else
+                ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
+            End If
+        Else
+            ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
+        End If
+
+        CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
+
+        ' The query returns its answer through LastResult. It is kept in vz so the table matches
+        ' the checkbox.
+        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).vz = CommandSet.LastResult
+        ' Only 255 ticks the box. Any other result clears it.
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).vz = 255 Then
+            ApplicationHost.Forms.MainForm.Rot_CheckBox_PowerCycEnable.Checked = True
+        Else
+            ApplicationHost.Forms.MainForm.Rot_CheckBox_PowerCycEnable.Checked = False
+        End If
+
+        For pageIndex As Byte = 0 To 1
+            ' Example: pageIndex 0 gives 100 / 2 = 50, and pageIndex 1 gives 200 / 2 = 100.
+            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = ((pageIndex + 1) * 100) / 2
+            WriteChannelConfig(CommandSet.StatusFlagA, CommandSet.CurrentSlot, pageIndex, refreshMode)
+        Next pageIndex
+
+        ' The display always starts on page 0 after a load. The save writes the target entries of
+        ' page StatusFlagB.
+        CommandSet.StatusFlagB = 0
+        RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+    End Sub
+
+
+    ''' <summary>
+    ''' Reads the single register, block-one slots 0 to 7 and two block-two entries for the page.
+    ''' Example: page 1 reads entries 4 and 5.
+    ''' </summary>
+    Sub WriteChannelConfig(ByVal bus As Byte, ByVal slot As Byte, ByVal page As Byte, ByVal refreshMode As Byte)
+
+        ' Returns at once when IsRefreshNeeded gives 0, leaving the table values already held.
+        If CommissioningModule.IsRefreshNeeded(slot, refreshMode) = 0 Then
+            Exit Sub
+        End If
+
+        CommissioningModule.LoadSingleRegister(bus, slot)
+        CommissioningModule.LoadBlockOneSlot(bus, slot, 0)
+        CommissioningModule.LoadBlockOneSlot(bus, slot, 1)
+        CommissioningModule.LoadBlockOneSlot(bus, slot, 2)
+        CommissioningModule.LoadBlockOneSlot(bus, slot, 3)
+        CommissioningModule.LoadBlockOneSlot(bus, slot, 4)
+        CommissioningModule.LoadBlockOneSlot(bus, slot, 5)
+        CommissioningModule.LoadBlockOneSlot(bus, slot, 6)
+        CommissioningModule.LoadBlockOneSlot(bus, slot, 7)
+        CommissioningModule.LoadBlockTwoEntry(bus, slot, page * 4 + 0)
+        CommissioningModule.LoadBlockTwoEntry(bus, slot, page * 4 + 1)
+
+    End Sub
+
+    ''' <summary>
+    ''' Copies the table values for the slot into the controls. Each combo holds at most one item,
+    ''' the current value.
+    ''' </summary>
+    Sub RefreshRotaryControls(ByVal slot As Byte, ByVal page As Byte)
+
+        Dim cmbb As ComboBox
+        Dim i As Integer = 0
+        Dim value As Integer
+
+        ' Only two target-address combos are filled, from entries page * 4 and page * 4 + 1.
+        For i = 0 To 1
+
+            If i = 0 Then
+                cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1
+            ElseIf i = 1 Then
+                cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2
+            ElseIf i = 2 Then
+                cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr3
+            Else
+                cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr4
+            End If
+
+            value = CommandSet.ChannelLimitTable(slot).vk(page * 4 + i)
+
+            cmbb.Items.Clear()
+            cmbb.Items.Add(MainFormHelper.DescribeValue(102, value))
+            cmbb.SelectedIndex = 0
+
+        Next i
+
+        ' A negative vi leaves the radios and sync boxes as they were. Bits &H1, &H2 and &H4 match
+        ' the bits SaveRotarySettings adds up.
+        If CommandSet.ChannelLimitTable(slot).vi >= 0 Then
+
+            If (CommandSet.ChannelLimitTable(slot).vi And &H1) Then
+                ApplicationHost.Forms.MainForm.Rot_Radio_PressOnOff.Checked = False
+                ApplicationHost.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = True
+            Else
+                ApplicationHost.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = False
+                ApplicationHost.Forms.MainForm.Rot_Radio_PressOnOff.Checked = True
+            End If
+
+
+            If (CommandSet.ChannelLimitTable(slot).vi And &H2) Then
+                ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = True
+            Else
+                ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = False
+            End If
+
+            If (CommandSet.ChannelLimitTable(slot).vi And &H4) Then
+                ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = True
+            Else
+                ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = False
+            End If
+
+        End If
+
+        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep
+        value = CommandSet.ChannelLimitTable(slot).vj(0)
+        cmbb.Items.Clear()
+        ' Colour-temperature values are stored in hundreds. Example: a stored 27 shows as 2700. A
+        ' negative value leaves the combo empty.
+        If value >= 0 Then
+            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(36632))
+            cmbb.SelectedIndex = 0
+        End If
+
+        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest
+        value = CommandSet.ChannelLimitTable(slot).vj(1)
+        cmbb.Items.Clear()
+        If value >= 0 Then
+            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(36632))
+            cmbb.SelectedIndex = 0
+        End If
+
+        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest
+        value = CommandSet.ChannelLimitTable(slot).vj(2)
+        cmbb.Items.Clear()
+        If value >= 0 Then
+            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(36632))
+            cmbb.SelectedIndex = 0
+        End If
+
+        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime
+        value = CommandSet.ChannelLimitTable(slot).vj(3)
+        cmbb.Items.Clear()
+        If value >= 0 Then
+            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(38002))
+            cmbb.SelectedIndex = 0
+        End If
+
+        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep
+        value = CommandSet.ChannelLimitTable(slot).vj(4)
+        cmbb.Items.Clear()
+        ' Level step is shown only in 1 to 100 and minimum level only in 0 to 100. Out-of-range
+        ' values leave the combo empty.
+        If value <= 100 And value >= 1 Then
+            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 1) & StringTable.cax(36638))
+            cmbb.SelectedIndex = 0
+        End If
+
+        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel
+        value = CommandSet.ChannelLimitTable(slot).vj(5)
+        cmbb.Items.Clear()
+        If value <= 100 And value >= 0 Then
+            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 1) & StringTable.cax(36638))
+            cmbb.SelectedIndex = 0
+        End If
+
+        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc
+        value = CommandSet.ChannelLimitTable(slot).vj(6)
+        cmbb.Items.Clear()
+        If value >= 0 Then
+            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(36632))
+            cmbb.SelectedIndex = 0
+        End If
+
+        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel
+        value = CommandSet.ChannelLimitTable(slot).vj(7)
+        cmbb.Items.Clear()
+        If value >= 0 Then
+            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 1) & StringTable.cax(36638))
+            cmbb.SelectedIndex = 0
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes the edited settings to the current slot and then reads them back. The progress bar
+    ''' moves through 10, 20, 70, 90 and 100.
+    ''' </summary>
+    Sub SaveRotarySettings()
+
+        Dim value As Integer
+
+        MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
+        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
+
+        ' Builds the mode byte: +1 for the LuxTc press mode, +2 for sync dim speed, +4 for sync
+        ' level/Tc. Example: all three set gives 7.
+        value = 0
+
+        If ApplicationHost.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = True Then
+            value = value + 1
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = True Then
+            value = value + 2
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = True Then
+            value = value + 4
+        End If
+
+        CommissioningModule.SaveSingleRegister(CommandSet.StatusFlagA, CommandSet.CurrentSlot, value)
+        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
+
+        ' A slot is written only when its combo text carries the unit string, so an empty combo is
+        ' never sent. Val reads the number and / 100 undoes the display scale. Example: 2700 gives
+        ' 27.
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text.Contains(StringTable.cax(36632)) Then
+            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text) / 100)
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text.Contains(StringTable.cax(36632)) Then
+            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text) / 100)
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text.Contains(StringTable.cax(36632)) Then
+            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text) / 100)
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text.Contains(StringTable.cax(38002)) Then
+            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text) / 100)
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text.Contains(StringTable.cax(36638)) Then
+            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text) / 1)
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text.Contains(StringTable.cax(36638)) Then
+            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text) / 1)
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text.Contains(StringTable.cax(36632)) Then
+            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text) / 100)
+        End If
+
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text.Contains(StringTable.cax(36638)) Then
+            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text) / 1)
+        End If
+
+
+        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
+
+        ' The entry indices match the ones RefreshRotaryControls reads for page StatusFlagB.
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
+
+        CommandSet.SendExtendedCommand254Mode33(CommandSet.StatusFlagA)
+        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
+
+        ' After the closing command, the code pauses, resets the outputs and reads back with
+        ' refresh mode 1, so the display shows what the device reports.
+        DeviceIO.WaitMilliseconds(500)
+        MainFormHelper.ResetOutputs()
+        DeviceIO.WaitMilliseconds(100)
+        WriteChannelConfig(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+        RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+
+        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
+
+    End Sub
+
+End Module
+End Namespace

@@ -1,0 +1,225 @@
+Imports af
+Imports App.Panels
+Imports DaliCommissioning
+Imports Device
+Imports Device.Protocol
+
+Namespace SwitchUi
+''' <summary>
+''' Fills the switch tab from the device and writes one group of entries back. Each group owns four
+''' consecutive entries: four destination addresses, the short command at offset 0 and the long
+''' command at offset 1.
+''' </summary>
+Module SwitchPageLoader
+
+    '---------------------------------------------------------------------------------
+    Sub ResetLayout()
+
+    End Sub
+    '---------------------------------------------------------------------------------
+
+    '---------------------------------------------------------------------------------
+    Sub LoadSwitchTab(ByVal tTg As Byte)
+        ' Any exception ends the load silently, leaving the controls as far as they were filled.
+        Try
+            My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_Switch
+
+            'AppCtrl Status
+            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).AddrAppCtrl >= 0 Then
+                ' Bit &H8 of AddrAppCtrl ticks the checkbox. A negative AddrAppCtrl always leaves
+                ' it cleared.
+                If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).AddrAppCtrl And &H8) = &H8 Then
+                    My.Forms.MainForm.Switch_CheckBox_AppCtrlEnable.Checked = True
+                Else
+                    My.Forms.MainForm.Switch_CheckBox_AppCtrlEnable.Checked = False
+                End If
+            Else
+                My.Forms.MainForm.Switch_CheckBox_AppCtrlEnable.Checked = False
+            End If
+
+            'Power Cycle Timer Status
+            Call CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
+            ' The query result is stored in the table before it is tested. Only 255 counts as
+            ' enabled; any other value clears the box.
+            CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).MemPwrCycTimer = CommandSet.LastResult
+            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).MemPwrCycTimer = 255 Then
+                My.Forms.MainForm.Switch_CheckBox_PowerCycEnable.Checked = True
+            Else
+                My.Forms.MainForm.Switch_CheckBox_PowerCycEnable.Checked = False
+            End If
+
+            For t As Byte = 0 To 3
+                ' Progress steps through 25, 50, 75 and 100 for the four groups.
+                My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((t + 1) * 100) / 4
+                WriteSwitchSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, t, tTg)
+            Next
+
+            'Refresh AppTab
+            CommandSet.StatusFlagB = My.Forms.MainForm.TabControlT103SwitchApp.SelectedIndex
+            RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    '---------------------------------------------------------------------------------
+
+    '---------------------------------------------------------------------------------
+    Sub WriteSwitchSlot(ByVal tType As Byte, ByVal tTg As Byte, ByVal tOrderNum As Byte, ByVal tTtg As Byte)
+        Dim tCode As Byte
+
+        ' Nothing is read unless IsRefreshNeeded returns nonzero for this slot and tTtg.
+        If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
+            ' Group tOrderNum starts at entry tOrderNum * 4, so group 2 reads entries 8 to 11.
+            tCode = CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 0)
+            tCode = CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 1)
+            tCode = CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 2)
+            tCode = CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 3)
+
+            ' Blocks three to five read only offsets 0 and 1, the short and the long command.
+            tCode = CommissioningModule.LoadBlockThreeEntry(tType, tTg, (tOrderNum * 4) + 0)
+            tCode = CommissioningModule.LoadBlockThreeEntry(tType, tTg, (tOrderNum * 4) + 1)
+
+            tCode = CommissioningModule.LoadBlockFourEntry(tType, tTg, (tOrderNum * 4) + 0)
+            tCode = CommissioningModule.LoadBlockFourEntry(tType, tTg, (tOrderNum * 4) + 1)
+
+            tCode = CommissioningModule.LoadBlockFiveEntry(tType, tTg, (tOrderNum * 4) + 0)
+            tCode = CommissioningModule.LoadBlockFiveEntry(tType, tTg, (tOrderNum * 4) + 1)
+        End If
+    End Sub
+    '---------------------------------------------------------------------------------
+
+    '---------------------------------------------------------------------------------
+    Sub RefreshSwitchComboBoxes(ByVal tType As Byte, ByVal tTg As Byte)
+        ResetLayout()
+
+        Dim CmbBox As ComboBox
+        Dim CmbBox2 As ComboBox
+        Dim tTempData As Integer
+        Dim tTempData2 As Integer
+
+        'Destination
+        For t As Byte = 0 To 3
+            If t = 0 Then
+                CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr1
+            ElseIf t = 1 Then
+                CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr2
+            ElseIf t = 2 Then
+                CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr3
+            Else
+                CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr4
+            End If
+            ' tTg selects the group, so tTg = 1 reads destinations 4 to 7.
+            tTempData = CommandSet.ChannelLimitTable(tType).MemDesAddr(tTg * 4 + t)
+            CmbBox.Items.Clear()
+            ' Code 102 must match the code ParseCodeByte uses on save, so the shown text parses
+            ' back to the same address.
+            CmbBox.Items.Add(MainFormHelper.DescribeValue(102, tTempData))
+            CmbBox.SelectedIndex = 0
+        Next
+
+        'Command 1 (Short)
+        CmbBox = My.Forms.MainForm.Switch_ComboBox_CommShort1
+        CmbBox2 = My.Forms.MainForm.Switch_ComboBox_CommShort2
+        tTempData = CommandSet.ChannelLimitTable(tType).MemCmd(tTg * 4 + 0)
+        tTempData2 = CommandSet.ChannelLimitTable(tType).MemValue(tTg * 4 + 0)
+        CmbBox.Items.Clear()
+        CmbBox2.Items.Clear()
+        ' Bit &H8 is tested before &H4, so a command with both bits set takes this branch.
+        If (tTempData And &H8) > 0 Then
+            CmbBox.Items.Add(StringTable.gcsText(36282))
+            CmbBox.SelectedIndex = 0
+            ' A zero value adds no item, so the value box stays visible but empty. The &H4 branch
+            ' below also accepts zero.
+            If tTempData2 > 0 Then
+                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36650), tTempData2))
+                CmbBox2.SelectedIndex = 0
+            End If
+            CmbBox2.Visible = True
+        ElseIf (tTempData And &H4) > 0 Then
+            CmbBox.Items.Add(StringTable.gcsText(36292))
+            CmbBox.SelectedIndex = 0
+            If tTempData2 >= 0 Then
+                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36664), tTempData2))
+                CmbBox2.SelectedIndex = 0
+            End If
+            CmbBox2.Visible = True
+        Else
+            ' The stored value is shown only for command &H2. Any other command is displayed with
+            ' &HFF.
+            If tTempData <> &H2 Then tTempData2 = &HFF
+
+            CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(38128), tTempData2))
+            CmbBox.SelectedIndex = 0
+            CmbBox2.Visible = False
+        End If
+
+        'Command 2 (Long)
+        CmbBox = My.Forms.MainForm.Switch_ComboBox_CommLong1
+        CmbBox2 = My.Forms.MainForm.Switch_ComboBox_CommLong2
+        tTempData = CommandSet.ChannelLimitTable(tType).MemCmd(tTg * 4 + 1)
+        tTempData2 = CommandSet.ChannelLimitTable(tType).MemValue(tTg * 4 + 1)
+        CmbBox.Items.Clear()
+        CmbBox2.Items.Clear()
+        ' With bit &H8 the long command boxes get no item and the value box is hidden.
+        If (tTempData And &H8) > 0 Then
+            CmbBox2.Visible = False
+        ElseIf (tTempData And &H4) > 0 Then
+            CmbBox.Items.Add(StringTable.gcsText(36292))
+            CmbBox.SelectedIndex = 0
+            If tTempData2 >= 0 Then
+                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36664), tTempData2))
+                CmbBox2.SelectedIndex = 0
+            End If
+            CmbBox2.Visible = True
+        Else
+            If tTempData <> &H2 Then tTempData2 = &HFF
+
+            CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(38128), tTempData2))
+            CmbBox.SelectedIndex = 0
+            CmbBox2.Visible = False
+        End If
+    End Sub
+    '---------------------------------------------------------------------------------
+
+    '---------------------------------------------------------------------------------
+    Sub SaveSwitchSettings()
+
+        ' Only the group selected by StatusFlagB is written. The other groups keep their device
+        ' contents.
+        MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
+
+        ' Offsets follow the read layout, with destinations at 0 to 3 of the group.
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr3.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr4.Text))
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
+
+        ' Block three takes the mode code from the command text alone. Block four below combines
+        ' the command and value texts.
+        CommissioningModule.SaveBlockThreeEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text))
+        CommissioningModule.SaveBlockThreeEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text))
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
+
+        CommissioningModule.SaveBlockFourEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0,
+                              MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text, My.Forms.MainForm.Switch_ComboBox_CommShort2.Text))
+        CommissioningModule.SaveBlockFourEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1,
+                              MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text, My.Forms.MainForm.Switch_ComboBox_CommLong2.Text))
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
+
+        ' Fixed pauses of 500 ms before and 100 ms after ResetOutputs come before the read-back.
+        Call DeviceIO.WaitMilliseconds(500)
+        Call MainFormHelper.ResetOutputs()
+        Call DeviceIO.WaitMilliseconds(100)
+
+        ' Passing 1 as tTtg reads the saved group back before the boxes are redrawn from the
+        ' table.
+        Call WriteSwitchSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+        Call RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
+    End Sub
+    '---------------------------------------------------------------------------------
+End Module
+End Namespace

@@ -1,0 +1,323 @@
+Imports Device
+Imports Device.Protocol
+Imports App.Panels
+Imports App.DeviceTree
+Imports App.Localization
+Imports Dali
+Imports DaliCommissioning
+
+Namespace Sync.Workflows
+    Module SyncModule
+        '*********************************************************************************************************************************************************
+
+        Public Sub RunFullSync() '讀回所有面板內容
+            Try
+                ' Any tab other than Controller is replaced by Home before the read starts.
+                If My.Forms.MainForm.TabControlForm.SelectedTab.Equals(My.Forms.MainForm.App_TabPage_Controller) = False Then
+                    MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Home)
+                End If
+
+                MainFormHelper.ShowWaitCircle(True, "")
+                DeviceIO.AppendDebugLog(StringTable.GetString(38206))
+
+                ' The tree is rebuilt from scratch, so nodes from an earlier sync do not remain.
+                DeviceTreeHelper.ClearDeviceNodes()
+
+                '讀回故障指示器
+                Dim oDataOutNumber As Integer = 0
+                Dim i, oPanels, oTimes, oReadFlag, oTargetMID, IndicateIndex, ErrorIndex As Byte, ngIndicateIndex, ErrorMode As Integer
+
+                DaliOperations.ResetDeviceMap(&HFF)
+                DaliOperations.ResetSnapshots(&HFF)
+
+                oTimes = &H1
+                ' The first pass reads all 64 slots. The second pass re-reads only slots whose
+                ' Address is still negative after the first pass.
+                For oPanels = 0 To oTimes
+                    For i = 0 To 63
+                        ' The Cancel button turning red is the cancel signal. Exit For leaves only
+                        ' the slot loop, so the next pass starts and exits at once.
+                        If My.Forms.MainForm.WaitCircle_Button_Cancel.ForeColor = Color.Red Then Exit For
+                        If oPanels > 0 Then
+                            If CommandSet.ChannelStates(i).Address < 0 Then oReadFlag = 1 Else oReadFlag = 0
+                        Else
+                            oReadFlag = 1
+                        End If
+
+                        If oReadFlag > 0 Then
+                            MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38250)) + StringTable.GetString(38300) + CStr(oDataOutNumber))
+
+                            Application.DoEvents()
+
+                            ' Lamps fill the bar from 0 to 30, 15 per pass. For example, i = 32 on
+                            ' the first pass gives 32 * 15 / 63 = 7.6, which is stored as 8.
+                            My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((i) * 15 / 63) + (oPanels * 15)
+
+                            ' These reset values are set before the query, so a slot that gives no
+                            ' reply keeps a negative Address and is retried on the second pass.
+                            CommandSet.ChannelStates(i).Address = -1 : CommandSet.ChannelStates(i).DisplayName = "" : CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38310)
+
+                            ' The bus address is twice the slot plus one, so slot 5 is queried at
+                            ' 11 and slot 63 at 127.
+                            oTargetMID = ((2 * i) + 1)
+                            CommandSet.QueryCommand153(oTargetMID)
+                            ' Results 0 to 8 are a single group index and &HFF means automatic.
+                            ' Any other result skips the device, so it gets no tree node.
+                            If (CommandSet.LastResult >= 0 And CommandSet.LastResult < &H9) Or CommandSet.LastResult = &HFF Then '如果沒有錯誤
+                                For IndicateIndex = 0 To 8
+                                    CommandSet.ChannelStates(i).GroupValues(IndicateIndex) = -1
+                                Next
+
+                                If CommandSet.LastResult = &HFF Then '使用自動 
+
+                                    ngIndicateIndex = -1
+
+                                    ' Each of the nine queries fills one GroupValues entry. &HFE
+                                    ' stops the loop early, and ngIndicateIndex keeps the largest
+                                    ' result below 9.
+                                    For IndicateIndex = 0 To 8
+                                        CommandSet.QueryCommand167(oTargetMID)
+                                        If CommandSet.LastResult = &HFE Then '停止使用感應器 (因為執行過程中，被改變))
+                                            Exit For
+                                        ElseIf ngIndicateIndex < CommandSet.LastResult And CommandSet.LastResult < &H9 Then
+                                            ngIndicateIndex = CommandSet.LastResult
+                                        End If
+                                        CommandSet.ChannelStates(i).GroupValues(IndicateIndex) = CommandSet.LastResult
+                                    Next
+
+                                    If ngIndicateIndex >= 0 And ngIndicateIndex < &H9 Then
+                                        CommandSet.ChannelStates(i).GroupIndex = ngIndicateIndex
+                                        ' The shown number is one-based, so index 0 is displayed
+                                        ' as 1.
+                                        CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38330) + CStr(ngIndicateIndex + 1) + StringTable.GetString(38340)
+                                    Else
+                                        CommandSet.ChannelStates(i).GroupIndex = -1
+                                    End If
+                                Else '使用單一
+                                    CommandSet.ChannelStates(i).GroupIndex = CommandSet.LastResult
+                                    CommandSet.ChannelStates(i).GroupValues(0) = CommandSet.LastResult
+
+                                    If CommandSet.LastResult < &H9 Then CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38330) + CStr(CommandSet.LastResult + 1) + StringTable.GetString(38340)
+                                End If
+
+                                If DaliOperations.ReadDeviceDetails(oTargetMID, i, 0) >= 0 Then
+                                    ' Devices whose TypeName contains this text are labelled with
+                                    ' their group name, and the others with their DisplayName.
+                                    If CommandSet.ChannelStates(i).TypeName.Contains(StringTable.GetString(38330)) Then
+                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), DaliOperations.GetGroupName(CommandSet.ChannelStates(i).GroupIndex), CommandSet.ChannelStates(i).StatusText)
+                                    Else
+                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), CommandSet.ChannelStates(i).DisplayName, CommandSet.ChannelStates(i).StatusText)
+                                    End If
+
+                                    oDataOutNumber += 1
+
+                                    '***********************
+                                    'Indicate
+                                    '***********************
+                                    CommandSet.QueryCommand192(oTargetMID)
+                                    ErrorMode = CommandSet.LastResult
+                                    ' Zero or a negative result adds no child nodes.
+                                    If ErrorMode > 0 Then
+                                        For ErrorIndex = 0 To 7
+                                            ' Dividing the masked value by 2^ErrorIndex gives 1
+                                            ' only when that bit is set. For example, ErrorMode 5
+                                            ' adds nodes for bits 0 and 2.
+                                            If ((ErrorMode And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(i), StringTable.GetString(38360) & CStr(ErrorIndex), CommandSet.ChannelStates(i).DisplayName)
+                                            End If
+                                            Application.DoEvents()
+                                        Next
+                                    End If
+                                    '***********************
+                                    'Error
+                                    '***********************
+                                    CommandSet.QueryCommand193(oTargetMID)
+                                    ErrorMode = CommandSet.LastResult
+                                    If ErrorMode > 0 Then
+                                        For ErrorIndex = 0 To 7
+                                            If ((ErrorMode And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
+                                                ' Error bits are numbered from 8, so indicator nodes
+                                                ' use suffixes 0 to 7 and error nodes use 8 to 15
+                                                ' under the same device.
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(i), StringTable.GetString(38360) & CStr(ErrorIndex + 8), CommandSet.ChannelStates(i).DisplayName)
+                                            End If
+                                            Application.DoEvents()
+                                        Next
+                                    End If
+                                End If
+                            End If
+                        End If
+                        Application.DoEvents()
+                    Next
+                Next
+
+                ' Clearing the signal here means the input-device read still runs after a
+                ' cancelled lamp read.
+                My.Forms.MainForm.WaitCircle_Button_Cancel.ForeColor = Color.Black
+
+                CommissioningModule.ClearDeviceIndexes(&HFF)
+                CommissioningModule.InvalidateCache(&HFF)
+                Dim oInputNumber As Integer = 0
+
+                oTimes = &H1
+                For oPanels = 0 To oTimes
+                    For i = 0 To 63
+                        If My.Forms.MainForm.WaitCircle_Button_Cancel.ForeColor = Color.Red Then Exit For
+                        If oPanels > 0 Then
+                            If CommandSet.ChannelLimitTable(i).Address < 0 Then oReadFlag = 1 Else oReadFlag = 0
+                        Else
+                            oReadFlag = 1
+                        End If
+
+                        If oReadFlag > 0 Then
+                            MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38368)) + StringTable.GetString(38300) + CStr(oInputNumber))
+
+                            ' Input devices use the 55 to 85 range of the bar, after the lamp
+                            ' range.
+                            My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((i) * 15 / 63) + (oPanels * 15) + 55
+
+                            CommandSet.ChannelLimitTable(i).Address = -1 : CommandSet.ChannelLimitTable(i).DisplayName = "" : CommandSet.ChannelLimitTable(i).StatusText = StringTable.GetString(38422)
+                            oTargetMID = ((2 * i) + 1)
+                            CommandSet.QueryExtendedCommand254Mode48(oTargetMID)
+                            CommandSet.ChannelLimitTable(i).DeviceType = CommandSet.LastResult
+                            ' A negative type means no reply, so the slot is skipped and counted
+                            ' as empty.
+                            If CommandSet.ChannelLimitTable(i).DeviceType >= 0 Then
+                                If CommissioningModule.ReadDeviceDescriptor(oTargetMID, i, 0) >= 0 Then
+                                    DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38442) & CStr(i), CommandSet.ChannelLimitTable(i).DisplayName, CommandSet.ChannelLimitTable(i).StatusText)
+                                    oInputNumber += 1
+                                    If CommandSet.ChannelLimitTable(i).EventMask > 0 Then
+                                        For ErrorIndex = 0 To 31
+                                            ' EventMask is tested over 32 bits, unlike the 8-bit
+                                            ' indicator and error masks.
+                                            If ((CommandSet.ChannelLimitTable(i).EventMask And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CStr(i), StringTable.GetString(38450) & CStr(ErrorIndex), CommandSet.ChannelLimitTable(i).DisplayName)
+                                            End If
+                                            Application.DoEvents()
+                                        Next
+                                    End If
+                                End If
+                                Application.DoEvents()
+                            End If
+                        End If
+                    Next
+                Next
+
+                DeviceIO.AppendDebugLog(StringTable.GetString(38458))
+
+                MainFormHelper.HideWaitCircle()
+            Catch ex As Exception
+                MainFormHelper.HideWaitCircle()
+            End Try
+        End Sub
+
+        Public Sub HandleCommand(ByVal command As String, ByVal mode As Byte) '驅動面板物件啷STR
+            ' Commands are ignored while the tab control is disabled.
+            If My.Forms.MainForm.TabControlForm.Enabled = True Then
+                Application.DoEvents()
+                ' The first two characters choose the device kind. Mid(command, 3, 3) reads up to
+                ' three digits of slot number, and Val gives 0 when no digits follow.
+                If Left(command, 2) = StringTable.GetString(38504) Then
+                    If mode = 1 Then                                                                        '本機選動
+                        ' A mode 1 selection of this kind sets slot 255.
+                        CommandSet.CurrentSlot = 255
+                        CommandSet.StatusFlagA = 255
+                        CommandSet.CounterA = 101
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.StatusFlagA)
+                    End If
+
+                    If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
+
+                    Else
+                        CommissioningModule.ReadDeviceInfo()
+                    End If
+                ElseIf Left(command, 2) = StringTable.GetString(38352) Then                                                          '單一裝置
+                    ' A mode 0 value reported by a device is handled only when it matches the slot
+                    ' the user last selected.
+                    If mode = 0 Then '接收來自裝置的數值
+                        ' The empty Then branch continues only on a match; otherwise the sub
+                        ' exits.
+                        If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
+                    ElseIf mode = 1 Then
+                        CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
+                        ' This uses the same address form as the sync loop, so slot 3 gives 7.
+                        CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 1
+                        ' CounterA records which handler RouteByte should use for later bytes: 102
+                        ' for lamp views and 103 for input devices.
+                        CommandSet.CounterA = 102
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.StatusFlagA)
+                    End If
+
+                    If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
+                        CommandSet.SendCommand6(&HFF)
+                        CommandSet.SendCommand5(CommandSet.StatusFlagA)
+                    Else
+                        DaliOperations.RefreshDeviceView(CommandSet.StatusFlagA, &H0)
+                    End If
+                ElseIf Left(command, 2) = StringTable.GetString(38360) Then                                                          '單一裝置
+                    If mode = 0 Then '接收來自裝置的數值
+                        If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
+                    ElseIf mode = 1 Then
+                        CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
+                        ' This adds 128 on top of the single-device form, so slot 3 gives 135 here
+                        ' instead of 7.
+                        CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 129
+                        CommandSet.CounterA = 102
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CStr(CommandSet.StatusFlagA))
+                    End If
+
+                    If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
+                        CommandSet.SendCommand6(&HFF)
+                        CommandSet.SendCommand5(CommandSet.StatusFlagA)
+                    Else
+                        MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Group102)
+                    End If
+                ElseIf Left(command, 2) = StringTable.GetString(38442) Then                                                          '單一裝置
+                    If mode = 0 Then '接收來自裝置的數值
+                        If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
+                    ElseIf mode = 1 Then
+                        CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
+                        CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 1
+                        CommandSet.CounterA = 103
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.StatusFlagA)
+                    End If
+
+                    If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
+                        ' With the checkbox set, the command goes straight to the bus instead of
+                        ' opening a view.
+                        CommandSet.SendExtendedCommand254Mode0(CommandSet.StatusFlagA)
+                        DeviceIO.SendCommand(6, 1, 1)
+                    Else
+                        CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, &H0)
+                    End If
+                ElseIf Left(command, 2) = StringTable.GetString(38450) Then                                                          '單一裝置
+                    If mode = 0 Then '接收來自裝置的數值
+                        If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
+                    ElseIf mode = 1 Then
+                        CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
+                        CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 129
+                        CommandSet.CounterA = 103
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.StatusFlagA)
+                    End If
+
+                    If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
+                        CommandSet.SendExtendedCommand254Mode0(CommandSet.StatusFlagA)
+                        DeviceIO.SendCommand(6, 1, 1)
+                    Else
+                        MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Group103)
+                    End If
+                End If
+            End If
+        End Sub
+
+        Public Sub RouteByte(ByVal value As Byte) '驅動單一面板
+            ' Values other than 102 and 103, including the 101 set for the first command kind,
+            ' drop the byte.
+            If CommandSet.CounterA = 102 Then
+                DaliOperations.RefreshCurrentTab(value)
+            ElseIf CommandSet.CounterA = 103 Then
+                CommissioningModule.RunSelectedDeviceCommand(value)
+            End If
+        End Sub
+    End Module
+End Namespace
