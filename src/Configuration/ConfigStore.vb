@@ -349,7 +349,7 @@ Module ConfigStore
             '############################################
             '2. set inside values
             '############################################
-            AddPrimaryValueIfMissing("SETTING_KEY", "SETTING_VALUE")
+            AddPrimaryValueIfMissing("language", "English")
 
         Catch ex As Exception
         End Try

@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 Imports App.Panels
 Imports AppModel
 Imports Device.Protocol
@@ -58,7 +58,7 @@ Namespace Dali
 		''' and 6 to sw. Other types keep their old values.
 		''' </summary>
 		Public Sub WriteEmergencySettings(ByVal buses As Byte, ByVal addr As Byte)
-			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			If CommandSet.ChannelStates(addr).sj = 1 Then
 				CommandSet.SendCommand163Value(7)
 				CommandSet.SendCommand193(1)

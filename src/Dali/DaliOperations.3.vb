@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 Imports App.Panels
 Imports AppModel
 Imports Device.Protocol
@@ -55,7 +55,7 @@ Namespace Dali
 		''' Only type 7 is read, and each query is preceded by SendCommand193(7).
 		''' </summary>
 		Public Sub ReadSwitchStatus(ByVal buses As Byte, ByVal addr As Byte)
-			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			If CommandSet.ChannelStates(addr).sj = 7 Then
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand240(buses)

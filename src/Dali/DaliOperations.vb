@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 Imports App.Formatting
 Imports App.Localization
 Imports App.Panels
@@ -17,7 +17,7 @@ Namespace Dali
 		''' </summary>
 		Public Function CommissionDevices(ByVal subfunction As Byte) As Byte
 			Dim Temp_byte As Byte
-			DeviceIO.AppendDebugLog(StringTable.cax(38594) & subfunction & StringTable.cax(38634))
+			DeviceIO.AppendDebugLog(StringTable.GetString(38594) & subfunction & StringTable.GetString(38634))
 			Dim a102_return_value As Byte = 0
 			' These two commands go out before subfunction is checked, so an unsupported
 			' subfunction that returns 0 below has already sent them.
@@ -93,7 +93,7 @@ Namespace Dali
 						If restart_busy = False Then
 							Exit Do
 						End If
-						MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.cax(38654)) & StringTable.cax(38300) & a102_return_value)
+						MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38654)) & StringTable.GetString(38300) & a102_return_value)
 						' Three passes of 24 steps make 72 steps in all, so the bar reaches 100 at
 						' step 24 of the third pass. Example: restart 1, step 12 gives (24 + 12) *
 						' 100 / 72 = 50.
@@ -225,7 +225,7 @@ Namespace Dali
 							'write terminate
 							DeviceIO.SendCommand(1, 171, 0)
 							a102_return_value = a102_return_value + 1
-							DeviceIO.AppendDebugLog(StringTable.cax(38716) & Temp_byte & StringTable.cax(38752))
+							DeviceIO.AppendDebugLog(StringTable.GetString(38716) & Temp_byte & StringTable.GetString(38752))
 							DeviceIO.SendCommand(1, Temp_byte, 6)
 							' The 300 ms waits keep the three commands to the new address apart
 							' before the next search round starts.
@@ -250,8 +250,8 @@ Namespace Dali
 				Return 0
 			End If
 			CommandSet.SendExtendedCommand254Mode30(255)
-			DeviceIO.AppendDebugLog(StringTable.cax(38772) & a102_return_value & StringTable.cax(38788))
-			DeviceIO.AppendDebugLog(StringTable.cax(38594) & subfunction & StringTable.cax(38840))
+			DeviceIO.AppendDebugLog(StringTable.GetString(38772) & a102_return_value & StringTable.GetString(38788))
+			DeviceIO.AppendDebugLog(StringTable.GetString(38594) & subfunction & StringTable.GetString(38840))
 			Return a102_return_value
 		End Function
 
@@ -302,7 +302,7 @@ Namespace Dali
 			' index is still 0 when subfunction is not 1 or no status sub-tab is selected, and
 			' then everything is read again.
 			If index = 0 Then
-				MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				ReadDeviceDetails(CommandSet.StatusFlagA, CommandSet.CurrentSlot, subfunction)
 				ShowDeviceType(CommandSet.CurrentSlot)
 				ReadDeviceInfo(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
@@ -310,10 +310,10 @@ Namespace Dali
 				' The image source follows the same order as the qx and qy texts in
 				' ReadDeviceDetails. It uses qw when qw holds the cax(38330) text, then qv cut
 				' before cax(36644), then qv whole.
-				If CommandSet.ChannelStates(CommandSet.CurrentSlot).qw.Contains(StringTable.cax(38330)) Then
+				If CommandSet.ChannelStates(CommandSet.CurrentSlot).qw.Contains(StringTable.GetString(38330)) Then
 					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).qw)
-				ElseIf CommandSet.ChannelStates(CommandSet.CurrentSlot).qv.Contains(StringTable.cax(36644)) Then
-					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(CommandSet.CurrentSlot).qv, StringTable.cax(36644)))
+				ElseIf CommandSet.ChannelStates(CommandSet.CurrentSlot).qv.Contains(StringTable.GetString(36644)) Then
+					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(CommandSet.CurrentSlot).qv, StringTable.GetString(36644)))
 				Else
 					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).qv)
 				End If
@@ -457,7 +457,7 @@ Namespace Dali
 						If max_index_found >= 0 And max_index_found < 9 Then
 							CommandSet.ChannelStates(addr).sj = max_index_found
 							CommandSet.ChannelStates(addr).sk(0) = max_index_found
-							CommandSet.ChannelStates(addr).qx = StringTable.cax(38330) & CStr(max_index_found + 1) & StringTable.cax(38340)
+							CommandSet.ChannelStates(addr).qx = StringTable.GetString(38330) & CStr(max_index_found + 1) & StringTable.GetString(38340)
 						Else
 							CommandSet.ChannelStates(addr).sj = -1
 						End If
@@ -479,7 +479,7 @@ Namespace Dali
 				For position As Integer = 12 To 23
 					CommandSet.QueryCommand197(buses)
 					If CommandSet.LastResult > 0 Then
-						If CStr(Chr(CommandSet.LastResult)) = StringTable.cax(38886) Then
+						If CStr(Chr(CommandSet.LastResult)) = StringTable.GetString(38886) Then
 							Exit For
 						End If
 						Temp_String_To_Write = Temp_String_To_Write & Chr(CommandSet.LastResult)
@@ -499,7 +499,7 @@ Namespace Dali
 				For position As Integer = 24 To 31
 					CommandSet.QueryCommand197(buses)
 					If CommandSet.LastResult > 0 Then
-						If CStr(Chr(CommandSet.LastResult)) = StringTable.cax(38886) Then
+						If CStr(Chr(CommandSet.LastResult)) = StringTable.GetString(38886) Then
 							Exit For
 						End If
 						Temp_String_To_Write = Temp_String_To_Write & Chr(CommandSet.LastResult)
@@ -516,25 +516,25 @@ Namespace Dali
 				' text ending in sj + 1 (type 6 gives 7), unless qw contains cax(38892). Without a
 				' valid type, both get fixed texts.
 				If CommandSet.ChannelStates(addr).sj >= 0 And CommandSet.ChannelStates(addr).sj < 9 Then
-					If Not CommandSet.ChannelStates(addr).qw.Contains(StringTable.cax(38892)) Then
+					If Not CommandSet.ChannelStates(addr).qw.Contains(StringTable.GetString(38892)) Then
 						CommandSet.ChannelStates(addr).qv = GetGroupName(CByte(CommandSet.ChannelStates(addr).sj))
-						CommandSet.ChannelStates(addr).qw = StringTable.cax(38330) & CStr(CommandSet.ChannelStates(addr).sj + 1)
+						CommandSet.ChannelStates(addr).qw = StringTable.GetString(38330) & CStr(CommandSet.ChannelStates(addr).sj + 1)
 					End If
 				Else
-					CommandSet.ChannelStates(addr).qv = StringTable.cax(38906)
-					CommandSet.ChannelStates(addr).qw = StringTable.cax(38924)
+					CommandSet.ChannelStates(addr).qv = StringTable.GetString(38906)
+					CommandSet.ChannelStates(addr).qw = StringTable.GetString(38924)
 				End If
 				' qx and qy take their base text in the same order RefreshDeviceView uses for the
 				' image: qw first, then qv before cax(36644), then qv.
-				If CommandSet.ChannelStates(addr).qw.Contains(StringTable.cax(38330)) Then
-					CommandSet.ChannelStates(addr).qx = CommandSet.ChannelStates(addr).qw & StringTable.cax(38340)
-					CommandSet.ChannelStates(addr).qy = CommandSet.ChannelStates(addr).qw & StringTable.cax(38936)
-				ElseIf CommandSet.ChannelStates(addr).qv.Contains(StringTable.cax(36644)) Then
-					CommandSet.ChannelStates(addr).qx = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).qv, StringTable.cax(36644)) & StringTable.cax(38340)
-					CommandSet.ChannelStates(addr).qy = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).qv, StringTable.cax(36644)) & StringTable.cax(38936)
+				If CommandSet.ChannelStates(addr).qw.Contains(StringTable.GetString(38330)) Then
+					CommandSet.ChannelStates(addr).qx = CommandSet.ChannelStates(addr).qw & StringTable.GetString(38340)
+					CommandSet.ChannelStates(addr).qy = CommandSet.ChannelStates(addr).qw & StringTable.GetString(38936)
+				ElseIf CommandSet.ChannelStates(addr).qv.Contains(StringTable.GetString(36644)) Then
+					CommandSet.ChannelStates(addr).qx = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).qv, StringTable.GetString(36644)) & StringTable.GetString(38340)
+					CommandSet.ChannelStates(addr).qy = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).qv, StringTable.GetString(36644)) & StringTable.GetString(38936)
 				Else
-					CommandSet.ChannelStates(addr).qx = CommandSet.ChannelStates(addr).qv & StringTable.cax(38340)
-					CommandSet.ChannelStates(addr).qy = CommandSet.ChannelStates(addr).qv & StringTable.cax(38936)
+					CommandSet.ChannelStates(addr).qx = CommandSet.ChannelStates(addr).qv & StringTable.GetString(38340)
+					CommandSet.ChannelStates(addr).qy = CommandSet.ChannelStates(addr).qv & StringTable.GetString(38936)
 				End If
 			End If
 			Return CommandSet.ChannelStates(addr).qu
@@ -542,7 +542,7 @@ Namespace Dali
 
 		Public Sub ShowDeviceType(ByVal addr As Byte)
 			If CommandSet.ChannelStates(addr).sj < 0 Then
-				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = CStr(CommandSet.ChannelStates(addr).sj)
 			End If
@@ -646,11 +646,11 @@ Namespace Dali
 
 		Public Sub ShowDeviceVersion(ByVal addr As Byte)
 			If CommandSet.ChannelStates(addr).si < 0 Then
-				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = StringTable.GetString(36178)
 			Else
 				' si splits into si \ 4 and si Mod 4 around the cax(38948) text. Example: si 9
 				' gives 2 and 1.
-				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).si \ 4) & StringTable.cax(38948) & CStr(CommandSet.ChannelStates(addr).si Mod 4)
+				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).si \ 4) & StringTable.GetString(38948) & CStr(CommandSet.ChannelStates(addr).si Mod 4)
 			End If
 			ApplicationHost.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).qz
 			' All four block tabs are removed first, so the adds below never create a duplicate
@@ -791,7 +791,7 @@ Namespace Dali
 				If CommandSet.ChannelStates(addr).rb >= 0 And CommandSet.ChannelStates(addr).rb < 255 Then
 					ApplicationHost.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).rb
 					If CommandSet.ChannelStates(addr).rb = 0 Then
-						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = StringTable.cax(36730)
+						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = StringTable.GetString(36730)
 					ElseIf ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked Then
 						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(1, CByte(CommandSet.ChannelStates(addr).rb))
 					Else
@@ -1027,7 +1027,7 @@ Namespace Dali
 				If CommandSet.ChannelStates(addr).rb >= 0 And CommandSet.ChannelStates(addr).rb < 255 Then
 					ApplicationHost.Forms.MainForm.T209_TrackBar_Level.Value = CommandSet.ChannelStates(addr).rb
 					If CommandSet.ChannelStates(addr).rb = 0 Then
-						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = StringTable.cax(36730)
+						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = StringTable.GetString(36730)
 					Else
 						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).rb))
 					End If
@@ -1057,25 +1057,25 @@ Namespace Dali
 		''' so each pair must stay together and in this order.
 		''' </summary>
 		Public Sub WriteLevelSettings(ByVal deviceType As Byte)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand42(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand43(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand45(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand44(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand46(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand47(CommandSet.StatusFlagA)
 			For a102WAddLevel_index As Byte = 0 To 15
 				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(a102WAddLevel_index * 100 / 15)
 				' An offset value of 255 uses command 80 instead of storing 255 with 64.
-				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.cax(36644)) = 255 Then
+				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)) = 255 Then
 					CommandSet.SendOffsetCommand80(CommandSet.StatusFlagA, a102WAddLevel_index)
 				Else
-					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.cax(36644)))
+					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)))
 					CommandSet.SendOffsetCommand64(CommandSet.StatusFlagA, a102WAddLevel_index)
 				End If
 			Next
@@ -1085,13 +1085,13 @@ Namespace Dali
 		End Sub
 
 		Public Sub WriteDimmingSettings()
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand42(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand43(CommandSet.StatusFlagA)
 			Dim index As Byte
-			Dim period As Integer = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Text, StringTable.cax(36644))
-			DeviceIO.AppendDebugLog(StringTable.cax(38954) & CStr(period))
+			Dim period As Integer = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Text, StringTable.GetString(36644))
+			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
 			' A period is sent as two bytes: the high byte with 195 and the low byte with 163.
 			' Example: 500 gives 1 and 244. A period outside 0 to 65535 makes CByte fail, and this
 			' method has no Try.
@@ -1099,21 +1099,21 @@ Namespace Dali
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand193(8)
 			CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand45(CommandSet.StatusFlagA)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.cax(36644))
-			DeviceIO.AppendDebugLog(StringTable.cax(38954) & CStr(period))
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.GetString(36644))
+			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand193(8)
 			CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand44(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand46(CommandSet.StatusFlagA)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.cax(36644)))
+			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
 			CommandSet.SendWideCommand47(CommandSet.StatusFlagA)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Text, StringTable.cax(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			' The value given to SendCommand197AndStore picks which colour period 242 stores: 2
@@ -1121,19 +1121,19 @@ Namespace Dali
 			CommandSet.SendCommand197AndStore(2)
 			CommandSet.SendCommand193(8)
 			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Text, StringTable.cax(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand197AndStore(3)
 			CommandSet.SendCommand193(8)
 			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Text, StringTable.cax(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand197AndStore(0)
 			CommandSet.SendCommand193(8)
 			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Text, StringTable.cax(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand197AndStore(1)
@@ -1143,16 +1143,16 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 				' A level of 255 sends command 80 and skips the period. Otherwise the period from
 				' combo index + 16 is written before the level.
-				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.cax(36644)) = 255 Then
+				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)) = 255 Then
 					CommandSet.SendOffsetCommand80(CommandSet.StatusFlagA, index)
 				Else
-					period = MainFormHelper.ParseIntBeforeMarker(MainFormHelper.Tab209Combos(index + 16).Text, StringTable.cax(36644))
-					DeviceIO.AppendDebugLog(StringTable.cax(38954) & CStr(period))
+					period = MainFormHelper.ParseIntBeforeMarker(MainFormHelper.Tab209Combos(index + 16).Text, StringTable.GetString(36644))
+					DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
 					CommandSet.SendCommand195(CByte(period \ 256))
 					CommandSet.SendCommand163Value(CByte(period Mod 256))
 					CommandSet.SendCommand193(8)
 					CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
-					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.cax(36644)))
+					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)))
 					CommandSet.SendOffsetCommand64(CommandSet.StatusFlagA, index)
 				End If
 			Next
@@ -1211,13 +1211,13 @@ Namespace Dali
 			If index >= 0 And index < 9 Then
 				Return MainFormHelper.Labels(index)
 			End If
-			Return StringTable.cax(38906)
+			Return StringTable.GetString(38906)
 		End Function
 
 		Public Sub RefreshCurrentTab(ByVal subfunction As Byte)
 			' Only subfunction 1 to 127 writes anything; 0 and 128 to 255 do nothing.
 			If subfunction >= 1 And subfunction <= 127 Then
-				MainFormHelper.ShowWaitCircle(False, StringTable.cax(38974))
+				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
 				Dim active_function_status As Byte = 0
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
 					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
@@ -1284,7 +1284,7 @@ Namespace Dali
 			CommandSet.QueryCommand144(buses)
 			CommandSet.ChannelStates(addr).ri = CommandSet.LastResult
 			If CommandSet.ChannelStates(addr).sj = 1 Then
-				MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand250(buses)
 				CommandSet.ChannelTimings(addr).so = CommandSet.LastResult
@@ -1311,7 +1311,7 @@ Namespace Dali
 				CommandSet.ChannelTimings(addr).ta = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			ElseIf CommandSet.ChannelStates(addr).sj = 7 Then
-				MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand241(buses)
 				CommandSet.ChannelRouteTable(addr).tt = CommandSet.LastResult
@@ -1327,14 +1327,14 @@ Namespace Dali
 			' n shows bit n. Example: 5 sets bits 0 and 2.
 			If value < 0 Then
 				For index As Integer = 0 To labels.Length - 1
-					labels(index).Text = StringTable.cax(36178)
+					labels(index).Text = StringTable.GetString(36178)
 				Next
 			Else
 				For bit As Integer = 0 To 7
 					If (value And (1 << bit)) <> 0 Then
-						labels(bit).Text = StringTable.cax(38996)
+						labels(bit).Text = StringTable.GetString(38996)
 					Else
-						labels(bit).Text = StringTable.cax(39006)
+						labels(bit).Text = StringTable.GetString(39006)
 					End If
 				Next
 			End If
@@ -1343,14 +1343,14 @@ Namespace Dali
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b0, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b1, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b2, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b3, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b4, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b5, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b6, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
-						labels(index).Text = StringTable.cax(36178)
+						labels(index).Text = StringTable.GetString(36178)
 					Next
 				Else
 					For bit As Integer = 0 To 7
 						If (value And (1 << bit)) <> 0 Then
-							labels(bit).Text = StringTable.cax(38996)
+							labels(bit).Text = StringTable.GetString(38996)
 						Else
-							labels(bit).Text = StringTable.cax(39006)
+							labels(bit).Text = StringTable.GetString(39006)
 						End If
 					Next
 				End If
@@ -1358,14 +1358,14 @@ Namespace Dali
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b0, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b1, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b2, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b3, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b4, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b5, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b6, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
-						labels(index).Text = StringTable.cax(36178)
+						labels(index).Text = StringTable.GetString(36178)
 					Next
 				Else
 					For bit As Integer = 0 To 7
 						If (value And (1 << bit)) <> 0 Then
-							labels(bit).Text = StringTable.cax(38996)
+							labels(bit).Text = StringTable.GetString(38996)
 						Else
-							labels(bit).Text = StringTable.cax(39006)
+							labels(bit).Text = StringTable.GetString(39006)
 						End If
 					Next
 				End If
@@ -1373,84 +1373,84 @@ Namespace Dali
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_Faults_b0, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b1, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b2, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b3, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b4, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b5, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b6, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
-						labels(index).Text = StringTable.cax(36178)
+						labels(index).Text = StringTable.GetString(36178)
 					Next
 				Else
 					For bit As Integer = 0 To 7
 						If (value And (1 << bit)) <> 0 Then
-							labels(bit).Text = StringTable.cax(38996)
+							labels(bit).Text = StringTable.GetString(38996)
 						Else
-							labels(bit).Text = StringTable.cax(39006)
+							labels(bit).Text = StringTable.GetString(39006)
 						End If
 					Next
 				End If
 				value = CShort(CommandSet.ChannelTimings(addr).sn)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.cax(37266)
+					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(37266)
 				Else
 					' Scales 0 to 254 into a percentage with one decimal. Example: 127 gives 50.
 					' 255 shows a fixed text.
-					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = CStr(Math.Round(value * 100 / 254, 1)) & StringTable.cax(39014)
+					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = CStr(Math.Round(value * 100 / 254, 1)) & StringTable.GetString(39014)
 				End If
 				value = CShort(CommandSet.ChannelTimings(addr).sx)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.cax(39022)
+					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(39022)
 				Else
 					' The raw value times 2. Example: 30 gives 60.
-					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = CStr(value * 2) & StringTable.cax(37822)
+					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
 				value = CShort(CommandSet.ChannelTimings(addr).sy)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.cax(39042)
+					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(39042)
 				Else
-					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = CStr(value) & StringTable.cax(39058)
+					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = CStr(value) & StringTable.GetString(39058)
 				End If
 				value = CShort(CommandSet.ChannelTimings(addr).sz)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.cax(39066)
+					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(39066)
 				Else
 					' The raw value times 4. Example: 30 gives 120.
-					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = CStr(value * 4) & StringTable.cax(39058)
+					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = CStr(value * 4) & StringTable.GetString(39058)
 				End If
 				value = CShort(CommandSet.ChannelTimings(addr).ta)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.cax(39022)
+					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(39022)
 				Else
-					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.cax(37822)
+					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
 			ElseIf CommandSet.ChannelStates(addr).sj = 7 Then
 				value = CShort(CommandSet.ChannelRouteTable(addr).tt)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(36178)
 				Else
 					' Only bits 2 and 3 matter. And 12 leaves 0, 4, 8 or 12, each with its own
 					' text. Example: 13 gives 12.
 					value = CShort(value And 12)
 					If value = 0 Then
-						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(39084)
+						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39084)
 					ElseIf value = 4 Then
-						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(39120)
+						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39120)
 					ElseIf value = 8 Then
-						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(39158)
+						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39158)
 					ElseIf value = 12 Then
-						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.cax(39198)
+						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39198)
 					End If
 				End If
 			End If
 		End Sub
 
 		Public Sub ReadPowerSupplyBlock(ByVal buses As Byte, ByVal addr As Byte)
-			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(201)
 			CommandSet.SendCommand163Value(0)
 			CommandSet.ChannelStates(addr).sa(0) = CommandSet.QueryCommand197(buses)
@@ -1478,17 +1478,17 @@ Namespace Dali
 			If CommandSet.ChannelStates(addr).sa(4) >= 50 Then
 				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).sa(4))
 			Else
-				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = StringTable.GetString(36178)
 			End If
 			If CommandSet.ChannelStates(addr).sa(5) >= 50 Then
 				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = CStr(CommandSet.ChannelStates(addr).sa(5))
 			Else
-				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = StringTable.GetString(36178)
 			End If
 		End Sub
 
 		Public Sub ReadLuminaireBlock(ByVal buses As Byte, ByVal addr As Byte)
-			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(1)
 			CommandSet.SendCommand163Value(0)
 			CommandSet.ChannelStates(addr).rx(0) = CommandSet.QueryCommand197(buses)
@@ -1513,55 +1513,55 @@ Namespace Dali
 			' cax(36178).
 			If CommandSet.ChannelStates(addr).rx(19) >= 0 And CommandSet.ChannelStates(addr).rx(20) >= 0 Then
 				If CommandSet.ChannelStates(addr).rx(19) <= 99 And CommandSet.ChannelStates(addr).rx(20) <= 53 Then
-					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).rx(19)) & StringTable.cax(36644) & CStr(CommandSet.ChannelStates(addr).rx(20)) & StringTable.cax(39240)
+					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).rx(19)) & StringTable.GetString(36644) & CStr(CommandSet.ChannelStates(addr).rx(20)) & StringTable.GetString(39240)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
 				End If
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
 			End If
 			' ToBase256String returns text that CULng parses for the range checks. 65535 or more
 			' shows cax(36178).
 			Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 21, 22))
 			If value > 65534UL Then
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 23, 24))
 			If value > 65534UL Then
-				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 25, 26))
 			' Only 90 to 480 is accepted.
 			If value < 90 Or value > 480 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 27, 28))
 			If value < 90 Or value > 480 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 29, 31))
 			If value > 16777214UL Then
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 32, 32))
 			If value > 100 Then
-				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 33, 34))
 			If value > 17000 Then
-				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = StringTable.cax(36178)
+				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = CStr(value)
 			End If
@@ -1582,7 +1582,7 @@ Namespace Dali
 			If CommandSet.ChannelStates(addr).rx(0) >= 193 Then
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 192, 193))
 				If value > 65534UL Then
-					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = CStr(value)
 				End If
@@ -1590,7 +1590,7 @@ Namespace Dali
 		End Sub
 
 		Public Sub ReadMeasurementBlock(ByVal buses As Byte, ByVal addr As Byte)
-			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(202)
 			CommandSet.SendCommand163Value(0)
 			CommandSet.ChannelStates(addr).sb(0) = CommandSet.QueryCommand197(buses)
@@ -1636,7 +1636,7 @@ Namespace Dali
 				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sb, 12, 15))
 				' 4294967294 and 4294967295 count as no value.
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
 				Else
 					' The scale byte, at position 11 for power and 4 for energy, is a power of
 					' ten. Scales 0 to 6 multiply, and 250 to 255 divide by 10 ^ (256 - scale).
@@ -1647,12 +1647,12 @@ Namespace Dali
 					ElseIf scale >= 250 And scale <= 255 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.cax(36178)
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sb, 5, 10))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).sb(4))
 					If scale >= 0 And scale <= 6 Then
@@ -1662,12 +1662,12 @@ Namespace Dali
 						' with scale 255 gives 5000 / (10 * 1000) = 0.5.
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.cax(36178)
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sc, 12, 15))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).sc(11))
 					If scale >= 0 And scale <= 6 Then
@@ -1675,12 +1675,12 @@ Namespace Dali
 					ElseIf scale >= 250 And scale <= 255 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.cax(36178)
+						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sc, 5, 10))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).sc(4))
 					If scale >= 0 And scale <= 6 Then
@@ -1688,12 +1688,12 @@ Namespace Dali
 					ElseIf scale >= 250 And scale <= 255 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.cax(36178)
+						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sd, 12, 15))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).sd(11))
 					If scale >= 0 And scale <= 6 Then
@@ -1701,12 +1701,12 @@ Namespace Dali
 					ElseIf scale >= 250 And scale <= 255 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.cax(36178)
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sd, 5, 10))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).sd(4))
 					If scale >= 0 And scale <= 6 Then
@@ -1714,7 +1714,7 @@ Namespace Dali
 					ElseIf scale >= 250 And scale <= 255 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.cax(36178)
+						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.GetString(36178)
 					End If
 				End If
 			Catch ex As Exception
@@ -1722,7 +1722,7 @@ Namespace Dali
 		End Sub
 
 		Public Sub ReadOperatingBlock(ByVal buses As Byte, ByVal addr As Byte)
-			MainFormHelper.ShowWaitCircle(False, StringTable.cax(38862))
+			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(205)
 			CommandSet.SendCommand163Value(0)
 			CommandSet.ChannelStates(addr).se(0) = CommandSet.QueryCommand197(buses)
@@ -1763,7 +1763,7 @@ Namespace Dali
 			Try
 				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 4, 7))
 				If value > 4294967294UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = StringTable.GetString(36178)
 				Else
 					' Divided by 3600 and rounded to two decimals. Example: 5400 gives 1.5. The
 					' two on-time fields below use the same rule.
@@ -1771,226 +1771,226 @@ Namespace Dali
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 8, 10))
 				If value > 4294967294UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 11, 12))
 				If value > 65533UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = StringTable.GetString(36178)
 				Else
 					' Shown in tenths: 2305 gives 230.5.
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = CStr(Math.Round(value / 10, 1))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 13, 13))
 				If value > 253UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 14, 14))
 				If value > 100 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 15, 15))
 				' Flag fields accept only 0 or 1; counter fields accept values up to 254.
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 16, 16))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 17, 17))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 18, 18))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 19, 19))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 20, 20))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 21, 21))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 22, 22))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 23, 23))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 24, 24))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 25, 25))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 26, 26))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = CStr(value)
 				End If
 				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 27, 27))
 				If value > 253UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
 					' Stored with an offset of 60, so 85 gives 25. Values below 60 show cax(36644)
 					' before 60 - value, so 50 gives that text followed by 10. CByte fails above
 					' 255 and ends the method in the Catch.
 					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = CStr(value - 60)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.cax(36644) & CStr(60 - value)
+					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 28, 28))
 				If value > 100 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 4, 6))
 				If value > 16777214UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 7, 9))
 				If value > 16777214UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 10, 13))
 				If value > 4294967294UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = CStr(Math.Round(value / 3600, 2))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 14, 17))
 				If value > 4294967294UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 18, 19))
 				If value > 65533UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = CStr(Math.Round(value / 10, 1))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 20, 21))
 				If value > 65533UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 22, 22))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 23, 23))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 24, 24))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 25, 25))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 26, 26))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 27, 27))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 28, 28))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 29, 29))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 30, 30))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 31, 31))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = CStr(value)
 				End If
 				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 32, 32))
 				If value > 253UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = CStr(value - 60)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.cax(36644) & CStr(60 - value)
+					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sg, 4, 4))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = StringTable.GetString(36178)
 				Else
 					' Scaled by 1000; the start count at the end of this method is scaled by 100.
 					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = CStr(value * 1000)
@@ -1999,15 +1999,15 @@ Namespace Dali
 				' This reference temperature rejects only 255, while the two temperatures above
 				' reject both 254 and 255.
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = CStr(value - 60)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.cax(36644) & CStr(60 - value)
+					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sg, 6, 7))
 				If value > 65534UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = StringTable.cax(36178)
+					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = CStr(value * 100)
 				End If

@@ -17,7 +17,7 @@ Module CommissioningModule
     Public Function CommissionDevices(ByVal adx_low As Byte) As Byte
         Dim newAddr As Byte
 
-        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39260) & adx_low & af.StringTable.GetText(38634))
+        Call DeviceIO.AppendDebugLog(StringTable.GetString(39260) & adx_low & StringTable.GetString(38634))
 
         Dim cg_count As Byte = 0
         Call CommandSet.SendExtendedCommand254Mode29(&HFF)
@@ -93,7 +93,7 @@ Module CommissioningModule
                     End If
 
                     'Wait label
-                    Call MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(af.StringTable.GetText(39308)) & af.StringTable.GetText(38300) & cg_count)
+                    Call MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(39308)) & StringTable.GetString(38300) & cg_count)
 
                     ' Progress spans all three passes, with 72 steps mapped to 0–100. Pass 1, step
                     ' 12 gives 36 * 100 / 72 = 50; pass 2, step 24 gives exactly 100.
@@ -262,19 +262,19 @@ Module CommissioningModule
         If cg_count <= 0 Then Call CommandSet.SendDeviceCommand193Reset() : Return Nothing
 
         Call CommandSet.SendExtendedCommand254Mode30(&HFF)
-        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(38772) & cg_count & af.StringTable.GetText(39374))
-        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39260) & adx_low & af.StringTable.GetText(38840))
+        Call DeviceIO.AppendDebugLog(StringTable.GetString(38772) & cg_count & StringTable.GetString(39374))
+        Call DeviceIO.AppendDebugLog(StringTable.GetString(39260) & adx_low & StringTable.GetString(38840))
         Return cg_count
     End Function
 
     Public Sub ReadDeviceInfo()
-        Call MainFormHelper.ShowWaitCircle(False, af.StringTable.GetText(38862))
+        Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 
         'Read Manufacturer
         Dim gtinstr As String = ""
         For dadx = 7 To 18
             CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
-            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39428) & dadx & af.StringTable.GetText(39492) & CommandSet.LastResult)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(39428) & dadx & StringTable.GetString(39492) & CommandSet.LastResult)
             ' A 0 ends the manufacturer string and keeps what came before. A negative result
             ' discards it, so the unknown text is shown.
             If CommandSet.LastResult > 0 Then
@@ -289,7 +289,7 @@ Module CommissioningModule
             System.Windows.Forms.Application.DoEvents()
         Next
         If gtinstr = "" Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = StringTable.GetString(36178)
         Else
             ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = gtinstr
         End If
@@ -298,7 +298,7 @@ Module CommissioningModule
         gtinstr = ""
         For dadx = 19 To 22
             CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
-            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39506) & dadx & af.StringTable.GetText(39492) & CommandSet.LastResult)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(39506) & dadx & StringTable.GetString(39492) & CommandSet.LastResult)
             ' Unlike the text fields, 0 is a valid byte here and does not end the number.
             If CommandSet.LastResult >= 0 Then
                 ' Each byte becomes two hex digits, so &H0A gives "0A" where Hex alone gives "A".
@@ -313,7 +313,7 @@ Module CommissioningModule
             System.Windows.Forms.Application.DoEvents()
         Next
         If gtinstr = "" Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = StringTable.GetString(36178)
         Else
             ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = gtinstr
         End If
@@ -322,7 +322,7 @@ Module CommissioningModule
         gtinstr = ""
         For dadx = 23 To 34
             CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
-            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39574) & dadx & af.StringTable.GetText(39492) & CommandSet.LastResult)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(39574) & dadx & StringTable.GetString(39492) & CommandSet.LastResult)
             If CommandSet.LastResult > 0 Then
                 gtinstr = gtinstr + Chr(CommandSet.LastResult)
             ElseIf CommandSet.LastResult < 0 Then
@@ -335,26 +335,26 @@ Module CommissioningModule
             System.Windows.Forms.Application.DoEvents()
         Next
         If gtinstr = "" Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = af.StringTable.GetText(36178)
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, af.StringTable.GetText(39628))
+            ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = StringTable.GetString(36178)
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, StringTable.GetString(39628))
 
         Else
             ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = gtinstr
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, af.StringTable.GetText(39646))
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, StringTable.GetString(39646))
         End If
 
         'Read Firmware Version
         gtinstr = ""
         For dadx = 0 To 1
             CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
-            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39664) & dadx & af.StringTable.GetText(39492) & CommandSet.LastResult)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(39664) & dadx & StringTable.GetString(39492) & CommandSet.LastResult)
             ' Two numbers joined by the separator, where 0 is a valid part. A failure at either
             ' index clears the whole version.
             If CommandSet.LastResult >= 0 Then
                 If dadx = 0 Then
                     gtinstr = CommandSet.LastResult
                 Else
-                    gtinstr = gtinstr & af.StringTable.GetText(38948) & CommandSet.LastResult
+                    gtinstr = gtinstr & StringTable.GetString(38948) & CommandSet.LastResult
                 End If
             ElseIf CommandSet.LastResult < 0 Then
                 gtinstr = ""
@@ -364,7 +364,7 @@ Module CommissioningModule
             System.Windows.Forms.Application.DoEvents()
         Next
         If gtinstr = "" Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = StringTable.GetString(36178)
         Else
             ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = gtinstr
         End If
@@ -372,32 +372,32 @@ Module CommissioningModule
 
         'Internal power status
         CommandSet.LastResult = DeviceIO.SendCommand(4, 11, 1)
-        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39736) & CommandSet.LastResult)
+        Call DeviceIO.AppendDebugLog(StringTable.GetString(39736) & CommandSet.LastResult)
         ' 0 and 1 are the only recognised states. Anything else, including a failed read, shows
         ' the unknown text in black.
         If CommandSet.LastResult = 0 Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = af.StringTable.GetText(39816)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(39816)
             ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Red
         ElseIf CommandSet.LastResult = 1 Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = af.StringTable.GetText(39826)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(39826)
             ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Green
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(36178)
             ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Black
         End If
 
 
         'DALI bus status
         CommandSet.LastResult = DeviceIO.SendCommand(4, 11, 2)
-        Call DeviceIO.AppendDebugLog(af.StringTable.GetText(39834) & CommandSet.LastResult)
+        Call DeviceIO.AppendDebugLog(StringTable.GetString(39834) & CommandSet.LastResult)
         If CommandSet.LastResult = 0 Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = af.StringTable.GetText(39914)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(39914)
             ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Red
         ElseIf CommandSet.LastResult = 1 Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = af.StringTable.GetText(39932)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(39932)
             ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Green
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(36178)
             ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Black
         End If
 
@@ -642,7 +642,7 @@ Module CommissioningModule
     End Sub
 
     Public Sub ShowSelectedDeviceDetails(ByVal adx As Byte, ByVal dg As Byte)
-        Call MainFormHelper.ShowWaitCircle(False, af.StringTable.GetText(38862))
+        Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 
         'Query device data
         Call ReadDeviceDescriptor(CommandSet.StatusFlagA, CommandSet.CurrentSlot, dg)
@@ -650,35 +650,35 @@ Module CommissioningModule
         Call ReadDeviceIdentity(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
         Call ShowDeviceVersionLabels(CommandSet.CurrentSlot)
 
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName.Contains(af.StringTable.GetText(36644)) Then
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName, af.StringTable.GetText(36644)))
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName.Contains(StringTable.GetString(36644)) Then
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName, StringTable.GetString(36644)))
         Else
             ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName)
         End If
 
         'Query Addr103 according product
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39948) Then
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39948) Then
             RotaryPanelView.LoadRotaryPage(dg)
-        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 6) = af.StringTable.GetText(39958) Then
+        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 6) = StringTable.GetString(39958) Then
             RotSwitchPanel.LoadRotSwitch(dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39974) Then
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39974) Then
             SwitchPageLoader.LoadSwitchTab(dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39990) Then
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39990) Then
             SwitchPageLoader.LoadSwitchTab(dg)
-        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = af.StringTable.GetText(40008) Then
-            SwitchBPageLoader.LoadSwitchBPage(af.StringTable.GetText(40020), dg)
-        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = af.StringTable.GetText(40048) Then
-            SwitchBPageLoader.LoadSwitchBPage(af.StringTable.GetText(40020), dg)
-        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = af.StringTable.GetText(40060) Then
-            SwitchBPageLoader.LoadSwitchBPage(af.StringTable.GetText(38148), dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40072) Then
+        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40008) Then
+            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(40020), dg)
+        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40048) Then
+            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(40020), dg)
+        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40060) Then
+            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40072) Then
             PirPageModule.LoadPirPage(dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40082) Then
-            PirPageModuleV2.LoadPirPageByModel(af.StringTable.GetText(40096), dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40126) Then
-            PirPageModuleV2.LoadPirPageByModel(af.StringTable.GetText(37936), dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40142) Then
-            PirPageModuleV2.LoadPirPageByModel(af.StringTable.GetText(40158), dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40082) Then
+            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40096), dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40126) Then
+            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(37936), dg)
+        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40142) Then
+            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40158), dg)
         Else
             ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_T3x
             Call MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr103)
@@ -698,30 +698,30 @@ Module CommissioningModule
         ' Saves only for addresses 1–127, and only while CounterA is 103. Otherwise nothing is
         ' shown or written.
         If dg_low > 0 And dg_low < &H80 Then
-            Call MainFormHelper.ShowWaitCircle(False, af.StringTable.GetText(38974))
+            Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
 
             If CommandSet.CounterA = 103 Then
-                If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39974) Then
+                If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39974) Then
                     SwitchPageLoader.SaveSwitchSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39990) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39990) Then
                     SwitchPageLoader.SaveSwitchSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(af.StringTable.GetText(40008)) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40008)) Then
                     SwitchBPageLoader.SaveSwitchBSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(af.StringTable.GetText(40048)) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40048)) Then
                     SwitchBPageLoader.SaveSwitchBSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(af.StringTable.GetText(40060)) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40060)) Then
                     SwitchBPageLoader.SaveSwitchBSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39948) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39948) Then
                     RotaryPanelView.SaveRotarySettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(39958) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39958) Then
                     RotSwitchPanel.SaveToDevice()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40072) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40072) Then
                     PirPageModule.SavePirConfig()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40082) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40082) Then
                     PirPageModuleV2.SavePirConfigV2()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40126) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40126) Then
                     PirPageModuleV2.SavePirConfigV2()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = af.StringTable.GetText(40142) Then
+                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40142) Then
                     PirPageModuleV2.SavePirConfigV2()
                 End If
 
@@ -813,7 +813,7 @@ Module CommissioningModule
                 ' A byte equal to the terminator text, or a 0, ends the name and keeps what was
                 ' read. A failed read discards the whole name.
                 If CommandSet.LastResult > 0 Then
-                    If Chr(CommandSet.LastResult) = af.StringTable.GetText(38886) Then Exit For
+                    If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
                     atr = atr + Chr(CommandSet.LastResult)
                 ElseIf CommandSet.LastResult < 0 Then
                     atr = ""
@@ -835,7 +835,7 @@ Module CommissioningModule
             For min = &H23 To &H2A                                                       '35-42
                 Call CommandSet.QueryExtendedCommand254Mode60(er1)                        'Send Command
                 If CommandSet.LastResult > 0 Then
-                    If Chr(CommandSet.LastResult) = af.StringTable.GetText(38886) Then Exit For
+                    If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
                     atr = atr + Chr(CommandSet.LastResult)
                 ElseIf CommandSet.LastResult < 0 Then
                     atr = ""
@@ -852,14 +852,14 @@ Module CommissioningModule
 
             ' When the marker is present, only the text before it names the files, so product
             ' names that differ only after the marker share one file.
-            If CommandSet.ChannelLimitTable(eq1).ProductName.Contains(af.StringTable.GetText(36644)) Then
-                CommandSet.ChannelLimitTable(eq1).ProductFileName = MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(eq1).ProductName, af.StringTable.GetText(36644)) & af.StringTable.GetText(38340)
-                CommandSet.ChannelLimitTable(eq1).ProductImageFile = MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(eq1).ProductName, af.StringTable.GetText(36644)) & af.StringTable.GetText(38936)
+            If CommandSet.ChannelLimitTable(eq1).ProductName.Contains(StringTable.GetString(36644)) Then
+                CommandSet.ChannelLimitTable(eq1).ProductFileName = MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(eq1).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38340)
+                CommandSet.ChannelLimitTable(eq1).ProductImageFile = MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(eq1).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38936)
             Else
-                CommandSet.ChannelLimitTable(eq1).ProductFileName = CommandSet.ChannelLimitTable(eq1).ProductName & af.StringTable.GetText(38340)
-                CommandSet.ChannelLimitTable(eq1).ProductImageFile = CommandSet.ChannelLimitTable(eq1).ProductName & af.StringTable.GetText(38936)
+                CommandSet.ChannelLimitTable(eq1).ProductFileName = CommandSet.ChannelLimitTable(eq1).ProductName & StringTable.GetString(38340)
+                CommandSet.ChannelLimitTable(eq1).ProductImageFile = CommandSet.ChannelLimitTable(eq1).ProductName & StringTable.GetString(38936)
             End If
-            Call DeviceIO.AppendDebugLog(af.StringTable.GetText(40208) & eq1 & af.StringTable.GetText(40222) & CommandSet.ChannelLimitTable(eq1).ProductFileName)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(40208) & eq1 & StringTable.GetString(40222) & CommandSet.ChannelLimitTable(eq1).ProductFileName)
         End If
 
         Return CommandSet.ChannelLimitTable(eq1).ShortAddress
@@ -884,7 +884,7 @@ Module CommissioningModule
                 For dadx = 7 To 18
                     Call CommandSet.QueryExtendedCommand254Mode60(dtrindex)
                     If CommandSet.LastResult > 0 Then
-                        If Chr(CommandSet.LastResult) = af.StringTable.GetText(38886) Then Exit For
+                        If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
                         gtinstr = gtinstr + Chr(CommandSet.LastResult)
                     ElseIf CommandSet.LastResult < 0 Then
                         gtinstr = ""
@@ -969,13 +969,13 @@ Module CommissioningModule
 
     Public Sub ShowDeviceType(ByVal dg As Byte)
         If CommandSet.ChannelLimitTable(dg).DeviceTypes(0) < 0 Then
-            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = StringTable.GetString(36178)
         Else
             ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.ChannelLimitTable(dg).DeviceTypes(0)
         End If
 
         If CommandSet.ChannelLimitTable(dg).ProductName = "" Then
-            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = StringTable.GetString(36178)
         Else
             ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.ChannelLimitTable(dg).ProductName.ToString
         End If
@@ -1009,24 +1009,24 @@ Module CommissioningModule
     Public Sub ShowDeviceVersionLabels(ByVal dg As Byte)
         'Device information
         If (CommandSet.ChannelLimitTable(dg).VersionNumber < 0) Then
-            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = StringTable.GetString(36178)
         Else
             ' Splits the version into v \ 4 and v Mod 4, so 9 shows as 2 and 1 around the
             ' separator.
-            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.ChannelLimitTable(dg).VersionNumber \ 4 & af.StringTable.GetText(38948) & CommandSet.ChannelLimitTable(dg).VersionNumber Mod 4
+            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.ChannelLimitTable(dg).VersionNumber \ 4 & StringTable.GetString(38948) & CommandSet.ChannelLimitTable(dg).VersionNumber Mod 4
         End If
 
         ApplicationHost.Forms.MainForm.T103_Label_Gtin.Text = CommandSet.ChannelLimitTable(dg).GtinText
 
 
         If CommandSet.ChannelLimitTable(dg).ManufacturerName = "" Then
-            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = StringTable.GetString(36178)
         Else
             ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = CommandSet.ChannelLimitTable(dg).ManufacturerName
         End If
 
         If CommandSet.ChannelLimitTable(dg).ArticleNumber = "" Then
-            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = af.StringTable.GetText(36178)
+            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = StringTable.GetString(36178)
         Else
             ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = CommandSet.ChannelLimitTable(dg).ArticleNumber
         End If

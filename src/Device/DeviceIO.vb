@@ -4,7 +4,9 @@ Namespace Device
 Module DeviceIO
     Public LastPortName As String
     Public LastCommandCode, LastOperand1, LastOperand2 As Byte
-    Public Declare Function timeGetTime Lib "winmm.dll" () As Long
+    Public Function timeGetTime() As Long
+        Return DateTime.Now.Ticks \ TimeSpan.TicksPerMillisecond
+    End Function
     Public Declare Function timeBeginPeriod Lib "winmm.dll" (ByVal period As Integer) As Long
     Public Declare Function timeEndPeriod Lib "winmm.dll" (ByVal period As Integer) As Long
     ''' <summary>
@@ -23,7 +25,7 @@ Module DeviceIO
         Dim deadline As Long
         deadline = DeviceIO.timeGetTime() + milliseconds
 
-        AppendDebugLog(af.StringTable.cax(37284) & CStr(milliseconds))
+        AppendDebugLog(StringTable.GetString(37284) & CStr(milliseconds))
 
         While DeviceIO.timeGetTime() < deadline
             Application.DoEvents()
@@ -35,7 +37,7 @@ Module DeviceIO
         ' The line count is read before the append, so it is the line index where this message
         ' starts.
         lineCount = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.GetLineFromCharIndex(AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.TextLength)
-        AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text & af.StringTable.cax(37306) & DateTime.Now.ToString(af.StringTable.cax(37316)) & af.StringTable.cax(37344) & CStr(lineCount) & af.StringTable.cax(37352) & message
+        AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text & StringTable.GetString(37306) & DateTime.Now.ToString(StringTable.GetString(37316)) & StringTable.GetString(37344) & CStr(lineCount) & StringTable.GetString(37352) & message
         AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.SelectionStart = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.TextLength
         AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.ScrollToCaret()
         Application.DoEvents()
@@ -56,12 +58,12 @@ Module DeviceIO
                 If AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.IsOpen Then
                     Try
                         AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Close()
-                        AppendDebugLog(portName & af.StringTable.cax(37368))
+                        AppendDebugLog(portName & StringTable.GetString(37368))
                     Catch ex As Exception
-                        AppendDebugLog(portName & af.StringTable.cax(37422))
+                        AppendDebugLog(portName & StringTable.GetString(37422))
                     End Try
                 Else
-                    AppendDebugLog(portName & af.StringTable.cax(37478))
+                    AppendDebugLog(portName & StringTable.GetString(37478))
                 End If
                 If Not AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.IsOpen Then
                     Try
@@ -75,23 +77,23 @@ Module DeviceIO
                         AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Open()
                     Catch exx As Exception
                         AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Close()
-                        AppendDebugLog(portName & af.StringTable.cax(37500))
+                        AppendDebugLog(portName & StringTable.GetString(37500))
                     End Try
 
                 End If
                 If AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.IsOpen Then
-                    AppendDebugLog(portName & af.StringTable.cax(37518))
+                    AppendDebugLog(portName & StringTable.GetString(37518))
                     Try
                         response = SendCommand(4, 10, 23)
-                        AppendDebugLog(portName & af.StringTable.cax(37538) & CStr(response))
+                        AppendDebugLog(portName & StringTable.GetString(37538) & CStr(response))
                         ' The probe is command 4 with operands 10 and 23. A port counts as the
                         ' adapter only when the reply is 84. If none answers, LastPortName stays
                         ' as it was.
                         If response = 84 Then
                             LastPortName = portName
                             Dim nodeText As String
-                            nodeText = af.StringTable.cax(37560) & portName & af.StringTable.cax(37582)
-                            App.DeviceTree.DeviceTreeHelper.CreateNode(af.StringTable.cax(37588), af.StringTable.cax(37602), nodeText, af.StringTable.cax(37616))
+                            nodeText = StringTable.GetString(37560) & portName & StringTable.GetString(37582)
+                            App.DeviceTree.DeviceTreeHelper.CreateNode(StringTable.GetString(37588), StringTable.GetString(37602), nodeText, StringTable.GetString(37616))
                             Exit For
                         End If
                     Catch e2 As Exception
@@ -112,12 +114,12 @@ Module DeviceIO
             If AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.IsOpen Then
                 Try
                     AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Close()
-                    DeviceIO.AppendDebugLog(portName & af.StringTable.cax(37368))
+                    DeviceIO.AppendDebugLog(portName & StringTable.GetString(37368))
                 Catch ex As Exception
-                    DeviceIO.AppendDebugLog(portName & af.StringTable.cax(37422))
+                    DeviceIO.AppendDebugLog(portName & StringTable.GetString(37422))
                 End Try
             Else
-                DeviceIO.AppendDebugLog(portName & af.StringTable.cax(37478))
+                DeviceIO.AppendDebugLog(portName & StringTable.GetString(37478))
             End If
 
             If Not AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.IsOpen Then
@@ -130,17 +132,17 @@ Module DeviceIO
                     AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Open()
                 Catch ex As Exception
                     AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Close()
-                    DeviceIO.AppendDebugLog(portName & af.StringTable.cax(37500))
+                    DeviceIO.AppendDebugLog(portName & StringTable.GetString(37500))
                 End Try
             End If
             DeviceIO.LogAndWait(100)
             If AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.IsOpen Then
-                DeviceIO.AppendDebugLog(portName & af.StringTable.cax(37518))
+                DeviceIO.AppendDebugLog(portName & StringTable.GetString(37518))
                 Try
                     ' This probe goes through SendCommand, so it replaces the saved last command
                     ' with 4, 10, 23.
                     response = SendCommand(4, 10, 23)
-                    DeviceIO.AppendDebugLog(portName & af.StringTable.cax(37538) & CStr(response))
+                    DeviceIO.AppendDebugLog(portName & StringTable.GetString(37538) & CStr(response))
                     If response = 84 Then
                         DeviceIO.LogAndWait(100)
                         Exit For
@@ -177,7 +179,7 @@ Module DeviceIO
             End If
             Return -1
         Catch ex As Exception
-            DeviceIO.AppendDebugLog(af.StringTable.cax(37632) & CStr(Err.Number))
+            DeviceIO.AppendDebugLog(StringTable.GetString(37632) & CStr(Err.Number))
             ' After an exception the port is reopened and the last saved command 3 or 4 frame is
             ' sent again. A caller still polling may then read the reply to that resent frame.
             ReopenPort()
@@ -243,7 +245,7 @@ Module DeviceIO
                     DeviceIO.WaitMilliseconds(30)
             End Select
         Catch ex As Exception
-            DeviceIO.AppendDebugLog(af.StringTable.cax(37668) & CStr(Err.Number))
+            DeviceIO.AppendDebugLog(StringTable.GetString(37668) & CStr(Err.Number))
             Err.Clear()
             result = -1
         End Try
@@ -283,7 +285,7 @@ Module DeviceIO
         End Select
         Exit Function
 ErrorHandler:
-        DeviceIO.AppendDebugLog(af.StringTable.cax(37704) & CStr(Err.Number))
+        DeviceIO.AppendDebugLog(StringTable.GetString(37704) & CStr(Err.Number))
         Err.Clear()
     End Function
 
@@ -315,7 +317,7 @@ ErrorHandler:
         AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Write(Chr(startByte) & Chr(header) & Chr(low1) & Chr(low2) & Chr(checksum))
         Exit Sub
 ErrorHandler:
-        DeviceIO.AppendDebugLog(af.StringTable.cax(37742) & CStr(Err.Number))
+        DeviceIO.AppendDebugLog(StringTable.GetString(37742) & CStr(Err.Number))
         Err.Clear()
     End Sub
     Private Sub WriteExtendedCommandFrame(ByVal command As Byte, ByVal operand1 As Byte, ByVal operand2 As Byte, ByVal operand3 As Byte)
@@ -342,7 +344,7 @@ ErrorHandler:
         AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Write(Chr(startByte) & Chr(header) & Chr(low1) & Chr(low2) & Chr(low3) & Chr(checksum))
         Exit Sub
 ErrorHandler:
-        DeviceIO.AppendDebugLog(af.StringTable.cax(37780) & CStr(Err.Number))
+        DeviceIO.AppendDebugLog(StringTable.GetString(37780) & CStr(Err.Number))
         Err.Clear()
     End Sub
 End Module

@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 Imports App.DeviceTree
 Imports App.Panels
 Imports DaliCommissioning

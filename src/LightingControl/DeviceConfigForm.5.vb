@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 Imports App.Formatting
 Imports App.Localization
 Imports App.Panels
@@ -26,7 +26,7 @@ Partial Public Class DeviceConfigForm
         TempText = TempComboBox.Text
         TempComboBox.Items.Clear()
         For TempIndex = 0 To 255 Step 1
-            TempLevelText = StringTable.cax(36658) & CStr(TempIndex) & StringTable.cax(37924)
+            TempLevelText = StringTable.GetString(36658) & CStr(TempIndex) & StringTable.GetString(37924)
             TempComboBox.Items.Add(TempLevelText)
             If TempLevelText = TempText Then
                 TempLevelIndex = TempIndex
@@ -44,7 +44,7 @@ Partial Public Class DeviceConfigForm
     Private Sub ApplyT102Settings(sender As Object, e As EventArgs) Handles G102_Button_T102Save.Click
         Dim TempLevel As Byte
 
-        MainFormHelper.ShowWaitCircle(False, StringTable.cax(38974))
+        MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
         TempLevel = CommandSet.StatusFlagA
         ' Only a StatusFlagA from 129 to 159 sends anything. Outside that range the wait circle
         ' still opens and closes, but nothing goes on the bus.
@@ -54,27 +54,27 @@ Partial Public Class DeviceConfigForm
                 ' Each setting goes out as a pair: the parsed value first, then the command for
                 ' TempLevel. Keep each pair together and in this order. An empty combo skips its
                 ' pair, so that setting is not sent.
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MaxLevel.Text, StringTable.cax(36644)))
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MaxLevel.Text, StringTable.GetString(36644)))
                 CommandSet.SendWideCommand42(TempLevel)
             End If
             If G102_ComboBox_T102MinLevel.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MinLevel.Text, StringTable.cax(36644)))
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MinLevel.Text, StringTable.GetString(36644)))
                 CommandSet.SendWideCommand43(TempLevel)
             End If
             If G102_ComboBox_T102PowerOnlevel.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102PowerOnlevel.Text, StringTable.cax(36644)))
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102PowerOnlevel.Text, StringTable.GetString(36644)))
                 CommandSet.SendWideCommand45(TempLevel)
             End If
             If G102_ComboBox_T102SystemFailureLevel.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102SystemFailureLevel.Text, StringTable.cax(36644)))
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102SystemFailureLevel.Text, StringTable.GetString(36644)))
                 CommandSet.SendWideCommand44(TempLevel)
             End If
             If G102_ComboBox_T102FadeTime.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeTime.Text, StringTable.cax(36644)))
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeTime.Text, StringTable.GetString(36644)))
                 CommandSet.SendWideCommand46(TempLevel)
             End If
             If G102_ComboBox_T102FadeRate.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeRate.Text, StringTable.cax(36644)))
+                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeRate.Text, StringTable.GetString(36644)))
                 CommandSet.SendWideCommand47(TempLevel)
             End If
         End If
@@ -149,7 +149,7 @@ Partial Public Class DeviceConfigForm
         G102_ComboBox_T102Scene.Items.Clear()
         ' 16 scenes, numbered 0 to 15.
         For TempIndex = 0 To 15 Step 1
-            TempSceneText = StringTable.cax(98418) & CStr(TempIndex)
+            TempSceneText = StringTable.GetString(98418) & CStr(TempIndex)
             G102_ComboBox_T102Scene.Items.Add(TempSceneText)
             If TempSceneText = TempText Then
                 TempSceneIndex = TempIndex
@@ -164,7 +164,7 @@ Partial Public Class DeviceConfigForm
         ' writes its own index unchanged.
         CommandSet.StatusFlagB = TabControlT103SwitchBApp.SelectedIndex
         SwitchBPageLoader.RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
-        DeviceIO.AppendDebugLog(StringTable.cax(98436) & CStr(CommandSet.StatusFlagB))
+        DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CStr(CommandSet.StatusFlagB))
     End Sub
 
     Private Sub NotifyT102Reload(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_DesAddr4.Enter, Switch_B_ComboBox_DesAddr3.Enter,
@@ -181,36 +181,36 @@ Partial Public Class DeviceConfigForm
         TempText1 = ComboBox.Text
         ComboBox.Items.Clear()
 
-        If Type.Equals(StringTable.cax(50884)) Then
+        If Type.Equals(StringTable.GetString(50884)) Then
             ' The position in this chain is the item index that SelectedIndex uses, so entries
             ' must keep this order. Items 11 to 26 carry the suffixes 0 to 15.
             For TempIndex1 = 0 To 27 Step 1
                 If TempIndex1 = 0 Then
-                    TempText = StringTable.cax(36306)
+                    TempText = StringTable.GetString(36306)
                 ElseIf TempIndex1 = 1 Then
-                    TempText = StringTable.cax(36402)
+                    TempText = StringTable.GetString(36402)
                 ElseIf TempIndex1 = 2 Then
-                    TempText = StringTable.cax(36414)
+                    TempText = StringTable.GetString(36414)
                 ElseIf TempIndex1 = 3 Then
-                    TempText = StringTable.cax(36424)
+                    TempText = StringTable.GetString(36424)
                 ElseIf TempIndex1 = 4 Then
-                    TempText = StringTable.cax(36438)
+                    TempText = StringTable.GetString(36438)
                 ElseIf TempIndex1 = 5 Then
-                    TempText = StringTable.cax(36458)
+                    TempText = StringTable.GetString(36458)
                 ElseIf TempIndex1 = 6 Then
-                    TempText = StringTable.cax(36482)
+                    TempText = StringTable.GetString(36482)
                 ElseIf TempIndex1 = 7 Then
-                    TempText = StringTable.cax(36520)
+                    TempText = StringTable.GetString(36520)
                 ElseIf TempIndex1 = 8 Then
-                    TempText = StringTable.cax(36558)
+                    TempText = StringTable.GetString(36558)
                 ElseIf TempIndex1 = 9 Then
-                    TempText = StringTable.cax(36598)
+                    TempText = StringTable.GetString(36598)
                 ElseIf TempIndex1 = 10 Then
-                    TempText = StringTable.cax(36350)
+                    TempText = StringTable.GetString(36350)
                 ElseIf TempIndex1 >= 11 And TempIndex1 <= 26 Then
-                    TempText = StringTable.cax(36320) & CStr(TempIndex1 - 11)
+                    TempText = StringTable.GetString(36320) & CStr(TempIndex1 - 11)
                 ElseIf TempIndex1 = 27 Then
-                    TempText = StringTable.cax(36292)
+                    TempText = StringTable.GetString(36292)
                 End If
                 ComboBox.Items.Add(TempText)
                 If TempText = TempText1 Then
@@ -218,38 +218,38 @@ Partial Public Class DeviceConfigForm
                 End If
             Next
             ComboBox.SelectedIndex = TempIndex2
-        ElseIf Type.Equals(StringTable.cax(53866)) Then
+        ElseIf Type.Equals(StringTable.GetString(53866)) Then
             ' Holds the same 28 entries as the branch above plus one more at index 28. The texts
             ' at 27 and 28 are the two that PopulateSecondaryItems checks for.
             For TempIndex1 = 0 To 28 Step 1
                 If TempIndex1 = 0 Then
-                    TempText = StringTable.cax(36306)
+                    TempText = StringTable.GetString(36306)
                 ElseIf TempIndex1 = 1 Then
-                    TempText = StringTable.cax(36402)
+                    TempText = StringTable.GetString(36402)
                 ElseIf TempIndex1 = 2 Then
-                    TempText = StringTable.cax(36414)
+                    TempText = StringTable.GetString(36414)
                 ElseIf TempIndex1 = 3 Then
-                    TempText = StringTable.cax(36424)
+                    TempText = StringTable.GetString(36424)
                 ElseIf TempIndex1 = 4 Then
-                    TempText = StringTable.cax(36438)
+                    TempText = StringTable.GetString(36438)
                 ElseIf TempIndex1 = 5 Then
-                    TempText = StringTable.cax(36458)
+                    TempText = StringTable.GetString(36458)
                 ElseIf TempIndex1 = 6 Then
-                    TempText = StringTable.cax(36482)
+                    TempText = StringTable.GetString(36482)
                 ElseIf TempIndex1 = 7 Then
-                    TempText = StringTable.cax(36520)
+                    TempText = StringTable.GetString(36520)
                 ElseIf TempIndex1 = 8 Then
-                    TempText = StringTable.cax(36558)
+                    TempText = StringTable.GetString(36558)
                 ElseIf TempIndex1 = 9 Then
-                    TempText = StringTable.cax(36598)
+                    TempText = StringTable.GetString(36598)
                 ElseIf TempIndex1 = 10 Then
-                    TempText = StringTable.cax(36350)
+                    TempText = StringTable.GetString(36350)
                 ElseIf TempIndex1 >= 11 And TempIndex1 <= 26 Then
-                    TempText = StringTable.cax(36320) & CStr(TempIndex1 - 11)
+                    TempText = StringTable.GetString(36320) & CStr(TempIndex1 - 11)
                 ElseIf TempIndex1 = 27 Then
-                    TempText = StringTable.cax(36292)
+                    TempText = StringTable.GetString(36292)
                 ElseIf TempIndex1 = 28 Then
-                    TempText = StringTable.cax(36282)
+                    TempText = StringTable.GetString(36282)
                 End If
                 ComboBox.Items.Add(TempText)
                 If TempText = TempText1 Then
@@ -259,7 +259,7 @@ Partial Public Class DeviceConfigForm
             ComboBox.SelectedIndex = TempIndex2
         Else
             ' Any other Type leaves a single item and selects it.
-            TempText = StringTable.cax(36306)
+            TempText = StringTable.GetString(36306)
             ComboBox.Items.Add(TempText)
             ComboBox.SelectedIndex = 0
         End If
@@ -271,7 +271,7 @@ Partial Public Class DeviceConfigForm
 
         ' Only the two texts matched here refill ComboBox2; for any other selection its items stay
         ' as they were.
-        If ComboBox1.Text = StringTable.cax(36292) Then
+        If ComboBox1.Text = StringTable.GetString(36292) Then
             TempText1 = ComboBox2.Text
             ComboBox2.Items.Clear()
             ' 255 entries, levels 0 to 254.
@@ -283,13 +283,13 @@ Partial Public Class DeviceConfigForm
                 End If
             Next
             ComboBox2.SelectedIndex = TempIndex2
-        ElseIf ComboBox1.Text = StringTable.cax(36282) Then
+        ElseIf ComboBox1.Text = StringTable.GetString(36282) Then
             TempText1 = ComboBox2.Text
             ComboBox2.Items.Clear()
             For TempIndex1 = 0 To 70 Step 1
                 ' Item i is (i + 20) * 100, so the 71 entries run 2000, 2100 … 9000, and index 0
                 ' is 2000.
-                TempText2 = StringTable.cax(36658) & CStr((TempIndex1 + 20) * 100) & StringTable.cax(36632)
+                TempText2 = StringTable.GetString(36658) & CStr((TempIndex1 + 20) * 100) & StringTable.GetString(36632)
                 ComboBox2.Items.Add(TempText2)
                 If TempText2 = TempText1 Then
                     TempIndex2 = TempIndex1
@@ -303,18 +303,18 @@ Partial Public Class DeviceConfigForm
         ' Long-press boxes pass 50884 and show ComboBox2 for one text only. Short-press boxes pass
         ' 53866 and also show it for a second text. Type is matched with Contains here and with
         ' Equals in PopulateModeItems.
-        If Type.Contains(StringTable.cax(50884)) Then
-            If ComboBox1.Text.Contains(StringTable.cax(36664)) Then
+        If Type.Contains(StringTable.GetString(50884)) Then
+            If ComboBox1.Text.Contains(StringTable.GetString(36664)) Then
                 ComboBox2.Visible = True
-            ElseIf ComboBox1.Text.Contains(StringTable.cax(36650)) Then
+            ElseIf ComboBox1.Text.Contains(StringTable.GetString(36650)) Then
                 ComboBox2.Visible = False
             Else
                 ComboBox2.Visible = False
             End If
-        ElseIf Type.Contains(StringTable.cax(53866)) Then
-            If ComboBox1.Text.Contains(StringTable.cax(36664)) Then
+        ElseIf Type.Contains(StringTable.GetString(53866)) Then
+            If ComboBox1.Text.Contains(StringTable.GetString(36664)) Then
                 ComboBox2.Visible = True
-            ElseIf ComboBox1.Text.Contains(StringTable.cax(36650)) Then
+            ElseIf ComboBox1.Text.Contains(StringTable.GetString(36650)) Then
                 ComboBox2.Visible = True
             Else
                 ComboBox2.Visible = False
@@ -327,7 +327,7 @@ Partial Public Class DeviceConfigForm
     Private Sub PopulateModeShortItems(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort1.Enter, Switch_B_ComboBox_CommShort3.Enter
         ' Short-press boxes get the 29-entry list. The long-press boxes at 317 get the 28-entry
         ' list.
-        PopulateModeItems(StringTable.cax(53866), sender)
+        PopulateModeItems(StringTable.GetString(53866), sender)
     End Sub
 
     Private Sub PopulateCommShort1Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort2.Enter
@@ -341,15 +341,15 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub UpdateCommShort2Visibility(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort1.TextChanged
-        UpdateVisibility(StringTable.cax(53866), sender, Switch_B_ComboBox_CommShort2)
+        UpdateVisibility(StringTable.GetString(53866), sender, Switch_B_ComboBox_CommShort2)
     End Sub
 
     Private Sub UpdateCommShort4Visibility(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort3.TextChanged
-        UpdateVisibility(StringTable.cax(53866), sender, Switch_B_ComboBox_CommShort4)
+        UpdateVisibility(StringTable.GetString(53866), sender, Switch_B_ComboBox_CommShort4)
     End Sub
 
     Private Sub PopulateModeLongItems(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong1.Enter, Switch_B_ComboBox_CommLong3.Enter
-        PopulateModeItems(StringTable.cax(50884), sender)
+        PopulateModeItems(StringTable.GetString(50884), sender)
     End Sub
 
     Private Sub PopulateCommLong1Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong2.Enter
@@ -361,11 +361,11 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub UpdateCommLong2Visibility(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong1.TextChanged
-        UpdateVisibility(StringTable.cax(50884), sender, Switch_B_ComboBox_CommLong2)
+        UpdateVisibility(StringTable.GetString(50884), sender, Switch_B_ComboBox_CommLong2)
     End Sub
 
     Private Sub UpdateCommLong4Visibility(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong3.TextChanged
-        UpdateVisibility(StringTable.cax(50884), sender, Switch_B_ComboBox_CommLong4)
+        UpdateVisibility(StringTable.GetString(50884), sender, Switch_B_ComboBox_CommLong4)
     End Sub
 
     Private Sub SwitchRotAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103RotSwitchApp.Selected
@@ -373,7 +373,7 @@ Partial Public Class DeviceConfigForm
         ' tab gives 2.
         CommandSet.StatusFlagB = TabControlT103RotSwitchApp.SelectedIndex + 2
         RotSwitchPanel.RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
-        DeviceIO.AppendDebugLog(StringTable.cax(98436) & CStr(CommandSet.StatusFlagB))
+        DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CStr(CommandSet.StatusFlagB))
     End Sub
 
     Private Sub NotifyT102Sync(sender As Object, e As EventArgs) Handles RotSwitch_ComboBox_DesAddr8.Enter, RotSwitch_ComboBox_DesAddr7.Enter, RotSwitch_ComboBox_DesAddr6.Enter, RotSwitch_ComboBox_DesAddr5.Enter,
@@ -384,7 +384,7 @@ Partial Public Class DeviceConfigForm
     Private Sub ClearLocalizeList(sender As Object, e As EventArgs) Handles Localize_Button_Clear.Click
         Localize_ListBox.Items.Clear()
         ' After Clear the list still holds one entry taken from the table.
-        Localize_ListBox.Items.Add(StringTable.cax(97586))
+        Localize_ListBox.Items.Add(StringTable.GetString(97586))
     End Sub
 
     Private Sub HighlightCancelButton(sender As Object, e As EventArgs) Handles WaitCircle_Button_Cancel.Click
@@ -439,11 +439,11 @@ Partial Public Class DeviceConfigForm
     Private Sub ApplyT102Address(sender As Object, e As EventArgs) Handles Ctrl_Button_T102FactorySetting.Click
         Dim TempDevAddr As String = Ctrl_ComboBox_T102Addr.Text
         Dim UID As Byte
-        If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.cax(36306)) Then
+        If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.GetString(36306)) Then
             If Ctrl_CheckBox_ResetNvmT102.Checked Or Ctrl_CheckBox_DelectAddrT102.Checked Then
                 ' The wait circle opens only when a box is ticked, but HideWaitCircle at the end
                 ' runs either way.
-                MainFormHelper.ShowWaitCircle(False, StringTable.cax(38974))
+                MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
             End If
             ' A UID of 0 sends nothing.
             UID = MainFormHelper.ParseCodeByte(102, TempDevAddr)
@@ -472,9 +472,9 @@ Partial Public Class DeviceConfigForm
     Private Sub ApplyT103Address(sender As Object, e As EventArgs) Handles Ctrl_Button_T103FactorySetting.Click
         Dim TempDevAddr As String = Ctrl_ComboBox_T103Addr.Text
         Dim UID As Byte
-        If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.cax(36306)) Then
+        If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.GetString(36306)) Then
             If Ctrl_CheckBox_ResetNvmT103.Checked Or Ctrl_CheckBox_DelectAddrT103.Checked Then
-                MainFormHelper.ShowWaitCircle(False, StringTable.cax(38974))
+                MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
             End If
             UID = MainFormHelper.ParseCodeByte(103, TempDevAddr)
             If UID > 0 And UID <= 255 Then
@@ -526,17 +526,17 @@ Partial Public Class DeviceConfigForm
         ' Both members are called late-bound through CallByName and are named from the table. If
         ' sender lacks either one, this fails at run time. The first call gets Point(0, value of
         ' the second member), and its result goes to Show, which expects screen coordinates.
-        TempPoint = CType(CallByName(sender, StringTable.cax(98236), CallType.Get, New System.Drawing.Point(0, CInt(CallByName(sender, StringTable.cax(98266), CallType.Get)))), System.Drawing.Point)
+        TempPoint = CType(CallByName(sender, StringTable.GetString(98236), CallType.Get, New System.Drawing.Point(0, CInt(CallByName(sender, StringTable.GetString(98266), CallType.Get)))), System.Drawing.Point)
         ContextMenuStrip_Language.Show(TempPoint)
     End Sub
 
     Private Sub OpenManualPage1(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
         ' Applies a UI language; no page is opened.
-        UiTextLocalizer.ApplyLanguageToUi(StringTable.cax(95864))
+        UiTextLocalizer.ApplyLanguageToUi(StringTable.GetString(95864))
     End Sub
 
     Private Sub OpenManualPage2(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
-        UiTextLocalizer.ApplyLanguageToUi(StringTable.cax(98492))
+        UiTextLocalizer.ApplyLanguageToUi(StringTable.GetString(98492))
     End Sub
 
     Private Sub SendCommandIy(sender As Object, e As EventArgs) Handles T202_Button_ResetLampBurningHours.Click
@@ -599,7 +599,7 @@ Partial Public Class DeviceConfigForm
     Private Sub ConfigureProlongTime(sender As Object, e As EventArgs) Handles T202_TextBox_ProlongTime.TextChanged
         ' Same 0 to 255 range as the test delay, but passes 0.5 and 1 where the test delay passes
         ' 1 and 0.
-        ValueFormatter.ClampAndFormatText(T202_TextBox_ProlongTime, 0, 255, T202_Label_ProlongTime, 0.5, 1, (StringTable.cax(36658) & UiTextLocalizer.TranslateText(StringTable.cax(74760))))
+        ValueFormatter.ClampAndFormatText(T202_TextBox_ProlongTime, 0, 255, T202_Label_ProlongTime, 0.5, 1, (StringTable.GetString(36658) & UiTextLocalizer.TranslateText(StringTable.GetString(74760))))
     End Sub
 
     Private Sub ValidateFunctionInterval(sender As Object, e As EventArgs) Handles T202_TextBox_FunctionInterval.TextChanged
@@ -619,10 +619,10 @@ Partial Public Class DeviceConfigForm
             ' Zero shows a fixed label and skips the clamp. Empty text takes this path too,
             ' because Val gives 0.
             If Val(T202_TextBox_TestDelayTime.Text) = 0 Then
-                T202_Label_TestDelayTime.Text = StringTable.cax(98500) & UiTextLocalizer.TranslateText(StringTable.cax(74760))
+                T202_Label_TestDelayTime.Text = StringTable.GetString(98500) & UiTextLocalizer.TranslateText(StringTable.GetString(74760))
                 Exit Sub
             End If
-            ValueFormatter.ClampAndFormatText(T202_TextBox_TestDelayTime, 0, 255, T202_Label_TestDelayTime, 1, 0, (StringTable.cax(36658) & UiTextLocalizer.TranslateText(StringTable.cax(76676))))
+            ValueFormatter.ClampAndFormatText(T202_TextBox_TestDelayTime, 0, 255, T202_Label_TestDelayTime, 1, 0, (StringTable.GetString(36658) & UiTextLocalizer.TranslateText(StringTable.GetString(76676))))
         Catch ex As Exception
         End Try
     End Sub

@@ -4,13 +4,13 @@ Module PirSettingsPage
         Dim index As Integer
         My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_Pir
 
-        If features.Contains(StringTable.cie(39102)) Then
+        If features.Contains(StringTable.GetString(39102)) Then
             My.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = True
         Else
             My.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = False
         End If
 
-        If features.Contains(StringTable.cie(39128)) Then
+        If features.Contains(StringTable.GetString(39128)) Then
             My.Forms.MainForm.A103_Label_Pir_App_Sensitivity.Visible = True
             My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = True
         Else
@@ -18,7 +18,7 @@ Module PirSettingsPage
             My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = False
         End If
 
-        If features.Contains(StringTable.cie(39154)) Then
+        If features.Contains(StringTable.GetString(39154)) Then
             If My.Forms.MainForm.TabControlT103Pir.TabPages.Contains(My.Forms.MainForm.TabControlT103Pir_Inputs) = False Then
                 My.Forms.MainForm.TabControlT103Pir.TabPages.Add(My.Forms.MainForm.TabControlT103Pir_Inputs)
             End If
@@ -57,14 +57,14 @@ Module PirSettingsPage
         ' Group 0 is passed here, while SavePirSettings passes eu. Both stay equal only while eu
         ' is 0.
         WritePirConfigBlocks(DeviceState.er, DeviceState.eq, 0, readMode)
-        If features.Contains(StringTable.cie(39154)) Then
+        If features.Contains(StringTable.GetString(39154)) Then
             WritePirInputBlock(DeviceState.er, DeviceState.eq, 0, readMode)
         End If
 
         ' The page always loads group 0. eu holds the group that SavePirSettings writes back.
         DeviceState.eu = 0
         PopulatePirControls(DeviceState.eq, DeviceState.eu)
-        If features.Contains(StringTable.cie(39154)) Then
+        If features.Contains(StringTable.GetString(39154)) Then
             PopulatePirInputControls(DeviceState.eq, DeviceState.eu)
         End If
     End Sub
@@ -153,9 +153,9 @@ Module PirSettingsPage
             ' 10.
             remainder = value Mod 6
             value = value \ 6
-            combo.Items.Add(StringTable.cie(36686) & CStr(value) & StringTable.cie(38988))
+            combo.Items.Add(StringTable.GetString(36686) & CStr(value) & StringTable.GetString(38988))
             combo.SelectedIndex = 0
-            secondsCombo.Items.Add(StringTable.cie(36686) & CStr(remainder * 10) & StringTable.cie(39000))
+            secondsCombo.Items.Add(StringTable.GetString(36686) & CStr(remainder * 10) & StringTable.GetString(39000))
             secondsCombo.SelectedIndex = 0
         End If
 
@@ -174,9 +174,9 @@ Module PirSettingsPage
                 secondsCombo.Items.Clear()
                 remainder = value Mod 6
                 value = value \ 6
-                combo.Items.Add(StringTable.cie(36686) & CStr(value) & StringTable.cie(38988))
+                combo.Items.Add(StringTable.GetString(36686) & CStr(value) & StringTable.GetString(38988))
                 combo.SelectedIndex = 0
-                secondsCombo.Items.Add(StringTable.cie(36686) & CStr(remainder * 10) & StringTable.cie(39000))
+                secondsCombo.Items.Add(StringTable.GetString(36686) & CStr(remainder * 10) & StringTable.GetString(39000))
                 secondsCombo.SelectedIndex = 0
                 My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = False
             End If
@@ -194,7 +194,7 @@ Module PirSettingsPage
             combo.Items.Add(DeviceSession.yl(CByte(value)))
             combo.SelectedIndex = 0
         ElseIf value = 16 Then
-            combo.Items.Add(StringTable.cie(39012))
+            combo.Items.Add(StringTable.GetString(39012))
             combo.SelectedIndex = 0
         End If
 
@@ -210,9 +210,9 @@ Module PirSettingsPage
         ' Values up to 100 are shown with a suffix. SavePirSettings treats text without that
         ' suffix as 255.
         If value <= 100 Then
-            combo.Items.Add(StringTable.cie(36686) & CStr(value + 0) & StringTable.cie(36638))
+            combo.Items.Add(StringTable.GetString(36686) & CStr(value + 0) & StringTable.GetString(36638))
         Else
-            combo.Items.Add(StringTable.cie(37684))
+            combo.Items.Add(StringTable.GetString(37684))
         End If
         combo.SelectedIndex = 0
 
@@ -253,12 +253,12 @@ Module PirSettingsPage
                         End If
                         ' For example, bytes 3 and 32 with a shift of 2 give (3 * 256 + 32) >> 2 =
                         ' 200. The shift from vj(8) is clamped to 0..12.
-                        My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.cie(36686) & CStr(value >> remainder)
+                        My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36686) & CStr(value >> remainder)
                         Exit For
                     Else
                         ' If the first read fails, the label shows only the prefix and the search
                         ' stops.
-                        My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.cie(36686)
+                        My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36686)
                         Exit For
                     End If
                 End If
@@ -286,19 +286,19 @@ Module PirSettingsPage
         DeviceParameters.adm(DeviceState.er, DeviceState.eq, CByte(value))
         ' The save path strips only the suffix before Val, so the text built in
         ' PopulatePirControls must keep the number directly after the prefix.
-        value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.cie(38988), "")) / 1)
-        part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.cie(39000), "")) / 10)
+        value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(38988), "")) / 1)
+        part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(39000), "")) / 10)
         ' The sum must fit in a byte or CByte throws. Any sum of 255 reads back as never off.
         DeviceParameters.ado(DeviceState.er, DeviceState.eq, 0, CByte(value * 6 + part))
         If My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked Then
             DeviceParameters.ado(DeviceState.er, DeviceState.eq, 1, 255)
         Else
-            value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.cie(38988), "")) / 1)
-            part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.cie(39000), "")) / 10)
+            value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(38988), "")) / 1)
+            part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(39000), "")) / 10)
             DeviceParameters.ado(DeviceState.er, DeviceState.eq, 1, CByte(value * 6 + part))
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
-        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 2, CByte(DeviceSession.ya(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.cie(36644)) / 1))
+        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 2, CByte(DeviceSession.ya(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
         ' Values above 65535 are clamped before the split into low and high bytes, matching vj(3)
         ' and vj(4).
         value = CUInt(Val(My.Forms.MainForm.Pir_TextBox_LihtControl.Text) / 1)
@@ -309,8 +309,8 @@ Module PirSettingsPage
         DeviceParameters.ado(DeviceState.er, DeviceState.eq, 4, CByte(value \ 256))
         ' Sensitivity is sent only when feature 39128 made the combo visible.
         If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible Then
-            If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Contains(StringTable.cie(36638)) Then
-                value = CByte(Val(My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.cie(36638), "")) / 1)
+            If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Contains(StringTable.GetString(36638)) Then
+                value = CByte(Val(My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(36638), "")) / 1)
             Else
                 value = 255
             End If
@@ -325,23 +325,23 @@ Module PirSettingsPage
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 35
         ' Text containing cie(39170) stores mode 0, and anything else stores 6. The level itself
         ' is written separately by adu.
-        If My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text.Contains(StringTable.cie(39170)) Then
+        If My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text.Contains(StringTable.GetString(39170)) Then
             DeviceParameters.ads(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 0), &H0)
         Else
             DeviceParameters.ads(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 0), &H6)
         End If
-        If My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text.Contains(StringTable.cie(39170)) Then
+        If My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text.Contains(StringTable.GetString(39170)) Then
             DeviceParameters.ads(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 1), &H0)
         Else
             DeviceParameters.ads(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 1), &H6)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
-        DeviceParameters.adu(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 0), DeviceSession.yf(StringTable.cie(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DeviceParameters.adu(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 1), DeviceSession.yf(StringTable.cie(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        DeviceParameters.adu(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 0), DeviceSession.yf(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DeviceParameters.adu(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 1), DeviceSession.yf(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         DeviceState.mt(DeviceState.er)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 45
         TimingHelper.zr(100)
-        value = DeviceSession.ya(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.cie(36644))
+        value = DeviceSession.ya(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644))
         part = DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text)
         ' Only fade codes below 16 are sent, and only to target addresses whose yd result is
         ' non-zero. Each call to hw is followed by ge for that address.

@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 Imports AppModel
 Imports App.Panels
 Imports DaliCommissioning
@@ -59,13 +59,13 @@ Module RotSwitchPanel
             'Extracts the number of sources from the DALI-2 passive node
 
             'Split on the space so we can extract the sc value from the passive node
-            sourceCount = Asc(Split(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).vb, StringTable.cax(38010))(1))
+            sourceCount = Asc(Split(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).vb, StringTable.GetString(38010))(1))
 
             ' The count is the character code of the second token of vb. If vb holds no separator,
             ' the index 1 lookup throws. A code above 255 overflows the Byte. Either way the catch
             ' at the end logs it and no tab or field is updated. The log shows the count before
             ' the clamp below, so it can exceed 9.
-            DeviceIO.AppendDebugLog(StringTable.cax(38016) & sourceCount)
+            DeviceIO.AppendDebugLog(StringTable.GetString(38016) & sourceCount)
 
             'The maximum source is limited due to GUI space
             If (sourceCount > 9) Then
@@ -99,7 +99,7 @@ Module RotSwitchPanel
                     ' Check the TabPages is exist or not
                     For Each page As System.Windows.Forms.TabPage In ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages
 
-                        If page.Text = StringTable.cax(38040) & (bc + 1) Then
+                        If page.Text = StringTable.GetString(38040) & (bc + 1) Then
                             matchCount += 1
                         End If
                     Next
@@ -107,7 +107,7 @@ Module RotSwitchPanel
                     ' Matching by label lets repeated calls reuse an existing tab instead of
                     ' adding a duplicate. Only a count of zero matters.
                     If matchCount = 0 Then
-                        ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Add(StringTable.cax(38040) & (bc + 1))
+                        ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Add(StringTable.GetString(38040) & (bc + 1))
                     End If
 
                     ' Using bc + 2 keeps the bar past the 10 set for source 0. With sourceCount
@@ -134,16 +134,16 @@ Module RotSwitchPanel
                         ' created above. For example, sourceCount 4 keeps labels 1 to 3 and
                         ' removes 4 to 8. A count of 9 skips this block because all eight labels
                         ' are in use.
-                        DeviceIO.AppendDebugLog(StringTable.cax(38060) & bc)
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38060) & bc)
 
                         For Each page As System.Windows.Forms.TabPage In ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages
 
-                            If page.Text = StringTable.cax(38040) & (bc + 1) Then
+                            If page.Text = StringTable.GetString(38040) & (bc + 1) Then
                                 ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Remove(page)
                             End If
                         Next
 
-                        DeviceIO.AppendDebugLog(StringTable.cax(38086) & bc)
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38086) & bc)
                     Next
 
                 End If
@@ -174,7 +174,7 @@ Module RotSwitchPanel
         Catch ex As Exception
             ' Any failure, a bad source count included, skips the remaining tab updates and the
             ' final redraw. The error is only logged.
-            DeviceIO.AppendDebugLog(StringTable.cax(38112) & ex.ToString)
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub 'DisplayRotSwitch
 
@@ -256,7 +256,7 @@ Module RotSwitchPanel
 
         Catch ex As Exception
             ' Errors are logged and swallowed, so a caller's loop goes on with the next source.
-            DeviceIO.AppendDebugLog(StringTable.cax(38112) & ex.ToString)
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
 
 
@@ -335,7 +335,7 @@ Module RotSwitchPanel
                     ' The value is shown as value * 100, so 65 shows as 6500. SaveToDevice writes
                     ' back Val of this text divided by 100. A negative value leaves the combo
                     ' empty. An entry whose text lacks the unit text is not written.
-                    combo.Items.Add(StringTable.cax(36658) & (value * 100) & StringTable.cax(36632))
+                    combo.Items.Add(StringTable.GetString(36658) & (value * 100) & StringTable.GetString(36632))
                     combo.SelectedIndex = 0
                 End If
 
@@ -346,7 +346,7 @@ Module RotSwitchPanel
                 combo.Items.Clear()
 
                 If value >= 0 Then
-                    combo.Items.Add(StringTable.cax(36658) & (value * 100) & StringTable.cax(36632))
+                    combo.Items.Add(StringTable.GetString(36658) & (value * 100) & StringTable.GetString(36632))
                     combo.SelectedIndex = 0
                 End If
 
@@ -356,7 +356,7 @@ Module RotSwitchPanel
                 combo.Items.Clear()
 
                 If value >= 0 Then
-                    combo.Items.Add(StringTable.cax(36658) & (value * 100) & StringTable.cax(36632))
+                    combo.Items.Add(StringTable.GetString(36658) & (value * 100) & StringTable.GetString(36632))
                     combo.SelectedIndex = 0
                 End If
 
@@ -368,7 +368,7 @@ Module RotSwitchPanel
                 If value >= 0 Then
                     ' The fade time uses its own unit text, and SaveToDevice checks for that same
                     ' text before writing index 3.
-                    combo.Items.Add(StringTable.cax(36658) & (value * 100) & StringTable.cax(38002))
+                    combo.Items.Add(StringTable.GetString(36658) & (value * 100) & StringTable.GetString(38002))
                     combo.SelectedIndex = 0
                 End If
 
@@ -380,7 +380,7 @@ Module RotSwitchPanel
                 ' The level step is shown only for 1 to 100 and is written back unscaled. A value
                 ' of 0 or above 100 leaves the combo empty.
                 If value <= 100 And value >= 1 Then
-                    combo.Items.Add(StringTable.cax(36658) & (value * 1) & StringTable.cax(36638))
+                    combo.Items.Add(StringTable.GetString(36658) & (value * 1) & StringTable.GetString(36638))
                     combo.SelectedIndex = 0
                 End If
 
@@ -391,7 +391,7 @@ Module RotSwitchPanel
 
                 ' Unlike the level step, 0 is accepted here.
                 If value <= 100 And value >= 0 Then
-                    combo.Items.Add(StringTable.cax(36658) & (value * 1) & StringTable.cax(36638))
+                    combo.Items.Add(StringTable.GetString(36658) & (value * 1) & StringTable.GetString(36638))
                     combo.SelectedIndex = 0
                 End If
 
@@ -401,7 +401,7 @@ Module RotSwitchPanel
                 combo.Items.Clear()
 
                 If value >= 0 Then
-                    combo.Items.Add(StringTable.cax(36658) & (value * 100) & StringTable.cax(36632))
+                    combo.Items.Add(StringTable.GetString(36658) & (value * 100) & StringTable.GetString(36632))
                     combo.SelectedIndex = 0
                 End If
 
@@ -412,7 +412,7 @@ Module RotSwitchPanel
 
                 ' The sync level has only a lower bound of 0.
                 If value >= 0 Then
-                    combo.Items.Add(StringTable.cax(36658) & (value * 1) & StringTable.cax(36638))
+                    combo.Items.Add(StringTable.GetString(36658) & (value * 1) & StringTable.GetString(36638))
                     combo.SelectedIndex = 0
 
                 End If
@@ -452,26 +452,26 @@ Module RotSwitchPanel
                 ' Bit 8 is tested before bit 4, so a status with both bits set shows as the bit 8
                 ' case.
                 If (value And &H8) > 0 Then
-                    combo.Items.Add(StringTable.cax(36282))
+                    combo.Items.Add(StringTable.GetString(36282))
                     combo.SelectedIndex = 0
                     ' Here the linked value must be above 0. In the bit 4 cases 0 is accepted too.
                     If linkValue > 0 Then
-                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.cax(36650), linkValue))
+                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), linkValue))
                         secondCombo.SelectedIndex = 0
                     End If
                     secondCombo.Visible = True
                 ElseIf (value And &H4) > 0 Then
-                    combo.Items.Add(StringTable.cax(36292))
+                    combo.Items.Add(StringTable.GetString(36292))
                     combo.SelectedIndex = 0
                     If linkValue >= 0 Then
-                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.cax(36664), linkValue))
+                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), linkValue))
                         secondCombo.SelectedIndex = 0
                     End If
                     secondCombo.Visible = True
                 Else
                     ' With neither bit set, the linked value goes into the first combo and the
                     ' second combo is hidden.
-                    combo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.cax(38128), linkValue))
+                    combo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), linkValue))
                     combo.SelectedIndex = 0
                     secondCombo.Visible = False
 
@@ -490,16 +490,16 @@ Module RotSwitchPanel
                 If (value And &H8) > 0 Then
                     secondCombo.Visible = False
                 ElseIf (value And &H4) > 0 Then
-                    combo.Items.Add(StringTable.cax(36292))
+                    combo.Items.Add(StringTable.GetString(36292))
                     combo.SelectedIndex = 0
                     If linkValue >= 0 Then
-                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.cax(36664), linkValue))
+                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), linkValue))
                         secondCombo.SelectedIndex = 0
 
                     End If
                     secondCombo.Visible = True
                 Else
-                    combo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.cax(38128), linkValue))
+                    combo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), linkValue))
                     combo.SelectedIndex = 0
                     secondCombo.Visible = False
                 End If
@@ -508,7 +508,7 @@ Module RotSwitchPanel
 
 
         Catch ex As Exception
-            DeviceIO.AppendDebugLog(StringTable.cax(38112) & ex.ToString)
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
 
 
@@ -558,7 +558,7 @@ Module RotSwitchPanel
 
             'Write the tc step
 
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text.Contains(StringTable.cax(36632))) Then
+            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text.Contains(StringTable.GetString(36632))) Then
 
                 ' Each value is written only when its combo text holds the unit text RefreshFields
                 ' appends. For example, 6500 is written as 65.
@@ -566,43 +566,43 @@ Module RotSwitchPanel
             End If
 
             'Write the coolest
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text.Contains(StringTable.cax(36632))) Then
+            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632))) Then
 
                 CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text) / 100)
             End If
 
             'Write the warmest
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text.Contains(StringTable.cax(36632))) Then
+            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632))) Then
 
                 CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text) / 100)
             End If
 
             'Write the Sync Fading time
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text.Contains(StringTable.cax(38002))) Then
+            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002))) Then
 
                 CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text) / 100)
             End If
 
             'Write the Level step
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text.Contains(StringTable.cax(36638))) Then
+            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638))) Then
 
                 CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text) / 1)
             End If
 
             'Write the Minimun Level
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text.Contains(StringTable.cax(36638))) Then
+            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638))) Then
 
                 CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text) / 1)
             End If
 
             'Write the Sync tc
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text.Contains(StringTable.cax(36632))) Then
+            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632))) Then
 
                 CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text) / 100)
             End If
 
             'Write the Sync Level
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text.Contains(StringTable.cax(36638))) Then
+            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638))) Then
 
                 CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text) / 1)
             End If
@@ -677,7 +677,7 @@ Module RotSwitchPanel
         Catch ex As Exception
             ' Any exception stops the save at that step. Earlier writes are not undone, and the
             ' progress bar keeps its last value.
-            DeviceIO.AppendDebugLog(StringTable.cax(38112) & ex.ToString)
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
 
 

@@ -3,7 +3,7 @@ Imports App.Panels
 Imports Device
 Imports Device.Protocol
 Imports DaliCommissioning
-Imports af
+Imports TextResources
 
 Namespace RotaryPanel
 Module RotaryPanelView
@@ -143,7 +143,7 @@ Module RotaryPanelView
         ' Colour-temperature values are stored in hundreds. Example: a stored 27 shows as 2700. A
         ' negative value leaves the combo empty.
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(36632))
+            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
             cmbb.SelectedIndex = 0
         End If
 
@@ -151,7 +151,7 @@ Module RotaryPanelView
         value = CommandSet.ChannelLimitTable(slot).vj(1)
         cmbb.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(36632))
+            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
             cmbb.SelectedIndex = 0
         End If
 
@@ -159,7 +159,7 @@ Module RotaryPanelView
         value = CommandSet.ChannelLimitTable(slot).vj(2)
         cmbb.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(36632))
+            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
             cmbb.SelectedIndex = 0
         End If
 
@@ -167,7 +167,7 @@ Module RotaryPanelView
         value = CommandSet.ChannelLimitTable(slot).vj(3)
         cmbb.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(38002))
+            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(38002))
             cmbb.SelectedIndex = 0
         End If
 
@@ -177,7 +177,7 @@ Module RotaryPanelView
         ' Level step is shown only in 1 to 100 and minimum level only in 0 to 100. Out-of-range
         ' values leave the combo empty.
         If value <= 100 And value >= 1 Then
-            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 1) & StringTable.cax(36638))
+            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
             cmbb.SelectedIndex = 0
         End If
 
@@ -185,7 +185,7 @@ Module RotaryPanelView
         value = CommandSet.ChannelLimitTable(slot).vj(5)
         cmbb.Items.Clear()
         If value <= 100 And value >= 0 Then
-            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 1) & StringTable.cax(36638))
+            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
             cmbb.SelectedIndex = 0
         End If
 
@@ -193,7 +193,7 @@ Module RotaryPanelView
         value = CommandSet.ChannelLimitTable(slot).vj(6)
         cmbb.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 100) & StringTable.cax(36632))
+            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
             cmbb.SelectedIndex = 0
         End If
 
@@ -201,7 +201,7 @@ Module RotaryPanelView
         value = CommandSet.ChannelLimitTable(slot).vj(7)
         cmbb.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.cax(36658) & CStr(value * 1) & StringTable.cax(36638))
+            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
             cmbb.SelectedIndex = 0
         End If
 
@@ -240,35 +240,35 @@ Module RotaryPanelView
         ' A slot is written only when its combo text carries the unit string, so an empty combo is
         ' never sent. Val reads the number and / 100 undoes the display scale. Example: 2700 gives
         ' 27.
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text.Contains(StringTable.cax(36632)) Then
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text.Contains(StringTable.GetString(36632)) Then
             CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text.Contains(StringTable.cax(36632)) Then
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632)) Then
             CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text.Contains(StringTable.cax(36632)) Then
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632)) Then
             CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text.Contains(StringTable.cax(38002)) Then
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002)) Then
             CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text.Contains(StringTable.cax(36638)) Then
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638)) Then
             CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text) / 1)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text.Contains(StringTable.cax(36638)) Then
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638)) Then
             CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text) / 1)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text.Contains(StringTable.cax(36632)) Then
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632)) Then
             CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text.Contains(StringTable.cax(36638)) Then
+        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638)) Then
             CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text) / 1)
         End If
 

@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 Imports App.Localization
 Imports App.Panels
 Imports DaliCommissioning
@@ -29,7 +29,7 @@ Module SwitchBPageLoader
 
             ' This ordinal, case-sensitive match decides whether the A/C labels and both toggle
             ' panels appear.
-            If tType.Equals(StringTable.gcsText(38148)) Then
+            If tType.Equals(StringTable.GetString(38148)) Then
                 My.Forms.MainForm.Switch_B_Label_CommShort_A.Visible = True
                 My.Forms.MainForm.Switch_B_Label_CommLong_C.Visible = True
                 My.Forms.MainForm.Switch_B_Panel_ToggleAB.Visible = True
@@ -67,8 +67,8 @@ Module SwitchBPageLoader
             ' The count is the character code of the first character after the first separator in
             ' MemStr. If that part begins with Chr(3), three channels are shown. A MemStr without
             ' the separator, or with nothing after it, throws, and the outer Catch ends the load.
-            SaveChanFound = Asc(Split(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).MemStr, StringTable.gcsText(38010), , CompareMethod.Binary)(1))
-            DeviceIO.AppendDebugLog(StringTable.gcsText(38016) & SaveChanFound)
+            SaveChanFound = Asc(Split(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).MemStr, StringTable.GetString(38010), , CompareMethod.Binary)(1))
+            DeviceIO.AppendDebugLog(StringTable.GetString(38016) & SaveChanFound)
             ' Eight is the most sub-tabs and progress steps this page handles.
             If SaveChanFound > 8 Then SaveChanFound = 8
 
@@ -83,8 +83,8 @@ Module SwitchBPageLoader
                         ' A page for this channel is kept only when its text equals the localized
                         ' title exactly. Near matches are removed, and tNum counts the exact
                         ' matches.
-                        If JApp.Text.Contains(StringTable.gcsText(38176) & (t + 1)) Then
-                            If JApp.Text.Equals(UiTextLocalizer.TranslateText(StringTable.gcsText(38182)) & StringTable.gcsText(38198) & (t + 1)) Then
+                        If JApp.Text.Contains(StringTable.GetString(38176) & (t + 1)) Then
+                            If JApp.Text.Equals(UiTextLocalizer.TranslateText(StringTable.GetString(38182)) & StringTable.GetString(38198) & (t + 1)) Then
                                 tNum += 1
                             Else
                                 My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Remove(JApp)
@@ -95,7 +95,7 @@ Module SwitchBPageLoader
                     ' A page is added only when no exact title was found, so every channel up to
                     ' the count has at least one page.
                     If tNum = 0 Then
-                        My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Add(UiTextLocalizer.TranslateText(StringTable.gcsText(38182)) & StringTable.gcsText(38198) & (t + 1))
+                        My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Add(UiTextLocalizer.TranslateText(StringTable.GetString(38182)) & StringTable.GetString(38198) & (t + 1))
                     End If
 
                     ' The bar is scaled to eight channels whatever the count. Three channels leave
@@ -109,7 +109,7 @@ Module SwitchBPageLoader
                     ' Pages for channels beyond the count, up to the eighth, are removed.
                     For t As Byte = SaveChanFound To 7
                         For Each JApp In My.Forms.MainForm.TabControlT103SwitchBApp.TabPages
-                            If JApp.Text.Contains(StringTable.gcsText(38176) & (t + 1)) Then
+                            If JApp.Text.Contains(StringTable.GetString(38176) & (t + 1)) Then
                                 My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Remove(JApp)
                             End If
                         Next
@@ -220,18 +220,18 @@ Module SwitchBPageLoader
                 ' Bit &H8 takes precedence over &H4 when both are set. Under &H8, a zero value
                 ' leaves the value box empty but visible.
                 If (tTempData And &H8) > 0 Then
-                    CmbBox.Items.Add(StringTable.gcsText(36282))
+                    CmbBox.Items.Add(StringTable.GetString(36282))
                     CmbBox.SelectedIndex = 0
                     If tTempData2 > 0 Then
-                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36650), tTempData2))
+                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), tTempData2))
                         CmbBox2.SelectedIndex = 0
                     End If
                     CmbBox2.Visible = True
                 ElseIf (tTempData And &H4) > 0 Then
-                    CmbBox.Items.Add(StringTable.gcsText(36292))
+                    CmbBox.Items.Add(StringTable.GetString(36292))
                     CmbBox.SelectedIndex = 0
                     If tTempData2 >= 0 Then
-                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36664), tTempData2))
+                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), tTempData2))
                         CmbBox2.SelectedIndex = 0
                     End If
                     CmbBox2.Visible = True
@@ -240,7 +240,7 @@ Module SwitchBPageLoader
                     ' with &HFF.
                     If tTempData <> &H2 Then tTempData2 = &HFF
 
-                    CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(38128), tTempData2))
+                    CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), tTempData2))
                     CmbBox.SelectedIndex = 0
                     CmbBox2.Visible = False
                 End If
@@ -264,17 +264,17 @@ Module SwitchBPageLoader
                 If (tTempData And &H8) > 0 Then
                     CmbBox2.Visible = False
                 ElseIf (tTempData And &H4) > 0 Then
-                    CmbBox.Items.Add(StringTable.gcsText(36292))
+                    CmbBox.Items.Add(StringTable.GetString(36292))
                     CmbBox.SelectedIndex = 0
                     If tTempData2 >= 0 Then
-                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36664), tTempData2))
+                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), tTempData2))
                         CmbBox2.SelectedIndex = 0
                     End If
                     CmbBox2.Visible = True
                 Else
                     If tTempData <> &H2 Then tTempData2 = &HFF
 
-                    CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(38128), tTempData2))
+                    CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), tTempData2))
                     CmbBox.SelectedIndex = 0
                     CmbBox2.Visible = False
                 End If

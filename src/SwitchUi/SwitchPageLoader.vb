@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 Imports App.Panels
 Imports DaliCommissioning
 Imports Device
@@ -127,20 +127,20 @@ Module SwitchPageLoader
         CmbBox2.Items.Clear()
         ' Bit &H8 is tested before &H4, so a command with both bits set takes this branch.
         If (tTempData And &H8) > 0 Then
-            CmbBox.Items.Add(StringTable.gcsText(36282))
+            CmbBox.Items.Add(StringTable.GetString(36282))
             CmbBox.SelectedIndex = 0
             ' A zero value adds no item, so the value box stays visible but empty. The &H4 branch
             ' below also accepts zero.
             If tTempData2 > 0 Then
-                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36650), tTempData2))
+                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), tTempData2))
                 CmbBox2.SelectedIndex = 0
             End If
             CmbBox2.Visible = True
         ElseIf (tTempData And &H4) > 0 Then
-            CmbBox.Items.Add(StringTable.gcsText(36292))
+            CmbBox.Items.Add(StringTable.GetString(36292))
             CmbBox.SelectedIndex = 0
             If tTempData2 >= 0 Then
-                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36664), tTempData2))
+                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), tTempData2))
                 CmbBox2.SelectedIndex = 0
             End If
             CmbBox2.Visible = True
@@ -149,7 +149,7 @@ Module SwitchPageLoader
             ' &HFF.
             If tTempData <> &H2 Then tTempData2 = &HFF
 
-            CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(38128), tTempData2))
+            CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), tTempData2))
             CmbBox.SelectedIndex = 0
             CmbBox2.Visible = False
         End If
@@ -165,17 +165,17 @@ Module SwitchPageLoader
         If (tTempData And &H8) > 0 Then
             CmbBox2.Visible = False
         ElseIf (tTempData And &H4) > 0 Then
-            CmbBox.Items.Add(StringTable.gcsText(36292))
+            CmbBox.Items.Add(StringTable.GetString(36292))
             CmbBox.SelectedIndex = 0
             If tTempData2 >= 0 Then
-                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(36664), tTempData2))
+                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), tTempData2))
                 CmbBox2.SelectedIndex = 0
             End If
             CmbBox2.Visible = True
         Else
             If tTempData <> &H2 Then tTempData2 = &HFF
 
-            CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.gcsText(38128), tTempData2))
+            CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), tTempData2))
             CmbBox.SelectedIndex = 0
             CmbBox2.Visible = False
         End If

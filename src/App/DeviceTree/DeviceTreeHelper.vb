@@ -10,45 +10,45 @@ Module DeviceTreeHelper
         Try
             Dim prefix As String = Microsoft.VisualBasic.Left(address, 2)
             Dim number As String = Microsoft.VisualBasic.Mid(address, 3, 3)
-            If prefix = StringTable.cax(38360) Then
-                Return StringTable.cax(40246) & Format(Val(number), StringTable.cax(36234)) & StringTable.cax(36266) & label
-            ElseIf prefix = StringTable.cax(38450) Then
-                Return StringTable.cax(40254) & Format(Val(number), StringTable.cax(36234)) & StringTable.cax(40262) & label
-            ElseIf prefix = StringTable.cax(38352) Then
-                Dim text As String = StringTable.cax(40272) & Format(Val(number), StringTable.cax(36234)) & StringTable.cax(36218) & label
+            If prefix = StringTable.GetString(38360) Then
+                Return StringTable.GetString(40246) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(36266) & label
+            ElseIf prefix = StringTable.GetString(38450) Then
+                Return StringTable.GetString(40254) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(40262) & label
+            ElseIf prefix = StringTable.GetString(38352) Then
+                Dim text As String = StringTable.GetString(40272) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(36218) & label
                 Return text
-            ElseIf prefix = StringTable.cax(38442) Then
-                Dim text As String = StringTable.cax(40280) & Format(Val(number), StringTable.cax(36234)) & StringTable.cax(36980) & label
+            ElseIf prefix = StringTable.GetString(38442) Then
+                Dim text As String = StringTable.GetString(40280) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(36980) & label
                 Return text
             Else
                 ' An unknown prefix, or any failure, returns the same fixed text instead of
                 ' throwing.
-                Return StringTable.cax(40288)
+                Return StringTable.GetString(40288)
             End If
         Catch ex As Exception
-            Return StringTable.cax(40288)
+            Return StringTable.GetString(40288)
         End Try
     End Function
     Public Function BuildNodeKey(address As String) As String
         Try
             Dim key As String, prefix As String = Microsoft.VisualBasic.Left(address, 2)
             Dim number As String = Microsoft.VisualBasic.Mid(address, 3, 3)
-            key = prefix & Format(Val(number), StringTable.cax(40294))
+            key = prefix & Format(Val(number), StringTable.GetString(40294))
             Return key
         Catch ex As Exception
             ' On failure the key falls back to the same text used for a new, unnamed node.
-            Return StringTable.cax(36658)
+            Return StringTable.GetString(36658)
         End Try
     End Function
     Public Sub EnsureNodeAdded(address As String, parentAddress As String, label As String)
         Try
             Dim prefix As String = Microsoft.VisualBasic.Left(address, 2)
             Dim number As String = Microsoft.VisualBasic.Mid(address, 3, 3)
-            Dim key As String = prefix & Format(Val(number), StringTable.cax(40294))
+            Dim key As String = prefix & Format(Val(number), StringTable.GetString(40294))
 
             Dim parentPrefix As String = Microsoft.VisualBasic.Left(parentAddress, 2)
             Dim parentNumber As String = Microsoft.VisualBasic.Mid(parentAddress, 3, 3)
-            Dim parentKey As String = parentPrefix & Format(Val(parentNumber), StringTable.cax(40294))
+            Dim parentKey As String = parentPrefix & Format(Val(parentNumber), StringTable.GetString(40294))
 
             Dim found As Boolean = False
             For Each node As System.Windows.Forms.TreeNode In GetAllNodes()
@@ -66,17 +66,17 @@ Module DeviceTreeHelper
             ' A missing parent is first created under the fixed root, so the child below has a
             ' node to attach to. Parent prefixes other than these two add nothing.
             If Not found Then
-                If parentPrefix = StringTable.cax(38360) Then
-                    CreateNode(StringTable.cax(37602), StringTable.cax(38360) & parentNumber, StringTable.cax(40304), StringTable.cax(40318))
-                ElseIf parentPrefix = StringTable.cax(38450) Then
-                    CreateNode(StringTable.cax(37602), StringTable.cax(38450) & parentNumber, StringTable.cax(40340), StringTable.cax(40358))
+                If parentPrefix = StringTable.GetString(38360) Then
+                    CreateNode(StringTable.GetString(37602), StringTable.GetString(38360) & parentNumber, StringTable.GetString(40304), StringTable.GetString(40318))
+                ElseIf parentPrefix = StringTable.GetString(38450) Then
+                    CreateNode(StringTable.GetString(37602), StringTable.GetString(38450) & parentNumber, StringTable.GetString(40340), StringTable.GetString(40358))
                 End If
             End If
 
-            If parentPrefix = StringTable.cax(38360) Then
+            If parentPrefix = StringTable.GetString(38360) Then
                 ' The image key comes from the state table entry indexed by the channel number.
                 CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelStates(CInt(Val(number))).qx)
-            ElseIf parentPrefix = StringTable.cax(38450) Then
+            ElseIf parentPrefix = StringTable.GetString(38450) Then
                 CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelLimitTable(CInt(Val(number))).vc)
             End If
         Catch ex As Exception
@@ -86,11 +86,11 @@ Module DeviceTreeHelper
         Try
             Dim prefix As String = Microsoft.VisualBasic.Left(address, 2)
             Dim number As String = Microsoft.VisualBasic.Mid(address, 3, 3)
-            Dim key As String = prefix & Format(Val(number), StringTable.cax(40294))
+            Dim key As String = prefix & Format(Val(number), StringTable.GetString(40294))
 
             Dim parentPrefix As String = Microsoft.VisualBasic.Left(parentAddress, 2)
             Dim parentNumber As String = Microsoft.VisualBasic.Mid(parentAddress, 3, 3)
-            Dim parentKey As String = parentPrefix & Format(Val(parentNumber), StringTable.cax(40294))
+            Dim parentKey As String = parentPrefix & Format(Val(parentNumber), StringTable.GetString(40294))
             Dim node As System.Windows.Forms.TreeNode
 
             For Each node In GetAllNodes()
@@ -99,9 +99,9 @@ Module DeviceTreeHelper
                 If (Microsoft.VisualBasic.Left(node.Name, 5) = key) Then
                     If (Microsoft.VisualBasic.Left(node.Parent.Name, 5) = parentKey) Then
                         node.Remove()
-                    ElseIf (Microsoft.VisualBasic.Left(node.Parent.Name, 2) = parentPrefix And parentAddress = StringTable.cax(40380)) Then
+                    ElseIf (Microsoft.VisualBasic.Left(node.Parent.Name, 2) = parentPrefix And parentAddress = StringTable.GetString(40380)) Then
                         node.Remove()
-                    ElseIf (Microsoft.VisualBasic.Left(node.Parent.Name, 2) = parentPrefix And parentAddress = StringTable.cax(40394)) Then
+                    ElseIf (Microsoft.VisualBasic.Left(node.Parent.Name, 2) = parentPrefix And parentAddress = StringTable.GetString(40394)) Then
                         node.Remove()
                     End If
                 End If
@@ -111,7 +111,7 @@ Module DeviceTreeHelper
             Dim groupNode As System.Windows.Forms.TreeNode
             For Each groupNode In GetAllNodes()
                 If (groupNode.Nodes.Count <= 0) Then
-                    If (Microsoft.VisualBasic.Left(groupNode.Name, 2) = StringTable.cax(38360) Or Microsoft.VisualBasic.Left(groupNode.Name, 2) = StringTable.cax(38450)) Then
+                    If (Microsoft.VisualBasic.Left(groupNode.Name, 2) = StringTable.GetString(38360) Or Microsoft.VisualBasic.Left(groupNode.Name, 2) = StringTable.GetString(38450)) Then
                         groupNode.Remove()
                     End If
                 End If
@@ -124,10 +124,10 @@ Module DeviceTreeHelper
         Try
             Dim oldPrefix As String = Microsoft.VisualBasic.Left(oldAddress, 2)
             Dim oldNumber As String = Microsoft.VisualBasic.Mid(oldAddress, 3, 3)
-            Dim oldKey As String = oldPrefix & Format(Val(oldNumber), StringTable.cax(40294))
+            Dim oldKey As String = oldPrefix & Format(Val(oldNumber), StringTable.GetString(40294))
             Dim newPrefix As String = Microsoft.VisualBasic.Left(newAddress, 2)
             Dim newNumber As String = Microsoft.VisualBasic.Mid(newAddress, 3, 3)
-            Dim newKey As String = newPrefix & Format(Val(newNumber), StringTable.cax(40294))
+            Dim newKey As String = newPrefix & Format(Val(newNumber), StringTable.GetString(40294))
             Dim node As System.Windows.Forms.TreeNode
 
             For Each node In GetAllNodes()
@@ -137,12 +137,12 @@ Module DeviceTreeHelper
                     node.Name = newKey & Microsoft.VisualBasic.Mid(node.Name, 6, 30)
 
                     Dim oldText As String = node.Text
-                    If (oldPrefix = StringTable.cax(38352)) Then
+                    If (oldPrefix = StringTable.GetString(38352)) Then
                         ' Keeps the old label from the sixth character; the other prefix below
                         ' keeps it from the seventh, because its built text has a different width.
-                        node.Text = StringTable.cax(40272) & Format(Val(newNumber), StringTable.cax(36234)) & StringTable.cax(40408) & Microsoft.VisualBasic.Mid(oldText, 6, 30)
-                    ElseIf (oldPrefix = StringTable.cax(38442)) Then
-                        node.Text = StringTable.cax(40280) & Format(Val(newNumber), StringTable.cax(36234)) & StringTable.cax(40414) & Microsoft.VisualBasic.Mid(oldText, 7, 30)
+                        node.Text = StringTable.GetString(40272) & Format(Val(newNumber), StringTable.GetString(36234)) & StringTable.GetString(40408) & Microsoft.VisualBasic.Mid(oldText, 6, 30)
+                    ElseIf (oldPrefix = StringTable.GetString(38442)) Then
+                        node.Text = StringTable.GetString(40280) & Format(Val(newNumber), StringTable.GetString(36234)) & StringTable.GetString(40414) & Microsoft.VisualBasic.Mid(oldText, 7, 30)
                     End If
                 End If
                 System.Windows.Forms.Application.DoEvents()
@@ -154,7 +154,7 @@ Module DeviceTreeHelper
     Public Sub CreateNode(parentAddress As String, address As String, label As String, imageKey As String)
         Try
             Dim node As System.Windows.Forms.TreeNode
-            Dim newNode As New System.Windows.Forms.TreeNode(StringTable.cax(36658))
+            Dim newNode As New System.Windows.Forms.TreeNode(StringTable.GetString(36658))
 
             Dim parentKey As String = BuildNodeKey(parentAddress)
 
@@ -163,12 +163,12 @@ Module DeviceTreeHelper
 
             ' The parent prefix picks the case: a root-level node, a group node named by its own
             ' key, or a channel node named by its own and its parent's keys.
-            If (Microsoft.VisualBasic.Left(parentAddress, 2) = StringTable.cax(40422)) Then
+            If (Microsoft.VisualBasic.Left(parentAddress, 2) = StringTable.GetString(40422)) Then
                 newNode.Name = BuildNodeKey(address)
                 newNode.Text = label
                 AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Nodes.Add(newNode)
             Else
-                If (Microsoft.VisualBasic.Left(parentAddress, 2) = StringTable.cax(38504)) Then
+                If (Microsoft.VisualBasic.Left(parentAddress, 2) = StringTable.GetString(38504)) Then
                     newNode.Name = BuildNodeKey(address)
                     newNode.Text = BuildNodeText(address, label)
 
@@ -181,7 +181,7 @@ Module DeviceTreeHelper
                     ' Below group level the name is the child key followed by the parent key. The
                     ' same channel can then sit under several parents with distinct names, and the
                     ' first five characters still identify it.
-                    newNode.Name = Microsoft.VisualBasic.Left(address, 2) & Format(Val(Microsoft.VisualBasic.Mid(address, 3, 3)), StringTable.cax(40294)) & parentKey
+                    newNode.Name = Microsoft.VisualBasic.Left(address, 2) & Format(Val(Microsoft.VisualBasic.Mid(address, 3, 3)), StringTable.GetString(40294)) & parentKey
                     newNode.Text = BuildNodeText(address, label)
                     For Each node In GetAllNodes()
                         If (Microsoft.VisualBasic.Left(node.Name.ToString, 5) = parentKey) Then
@@ -191,13 +191,13 @@ Module DeviceTreeHelper
                 End If
             End If
 
-            Device.DeviceIO.AppendDebugLog(StringTable.cax(40430) & parentKey & StringTable.cax(40488) & newNode.Name & StringTable.cax(40504) & newNode.Text & StringTable.cax(40520) & newNode.StateImageKey)
+            Device.DeviceIO.AppendDebugLog(StringTable.GetString(40430) & parentKey & StringTable.GetString(40488) & newNode.Name & StringTable.GetString(40504) & newNode.Text & StringTable.GetString(40520) & newNode.StateImageKey)
 
             ' Sorting can reorder siblings, so expansion is done afterwards over a fresh list.
             AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Sort()
 
             For Each node In GetAllNodes()
-                If (Microsoft.VisualBasic.Left(node.Name, 2) = StringTable.cax(38504)) Then
+                If (Microsoft.VisualBasic.Left(node.Name, 2) = StringTable.GetString(38504)) Then
                     node.Expand()
                 End If
                 System.Windows.Forms.Application.DoEvents()
@@ -210,7 +210,7 @@ Module DeviceTreeHelper
         Try
             Dim prefix As String = Microsoft.VisualBasic.Left(address, 2)
             Dim number As String = Microsoft.VisualBasic.Mid(address, 3, 3)
-            Dim key As String = prefix & Format(Val(number), StringTable.cax(40294))
+            Dim key As String = prefix & Format(Val(number), StringTable.GetString(40294))
             Dim node As System.Windows.Forms.TreeNode
             For Each node In GetAllNodes()
                 If (Microsoft.VisualBasic.Left(node.Name, 5) = key) Then
@@ -222,7 +222,7 @@ Module DeviceTreeHelper
             Dim groupNode As System.Windows.Forms.TreeNode
             For Each groupNode In GetAllNodes()
                 If (groupNode.Nodes.Count <= 0) Then
-                    If (Microsoft.VisualBasic.Left(groupNode.Name, 2) = StringTable.cax(38360) Or Microsoft.VisualBasic.Left(groupNode.Name, 2) = StringTable.cax(38450)) Then
+                    If (Microsoft.VisualBasic.Left(groupNode.Name, 2) = StringTable.GetString(38360) Or Microsoft.VisualBasic.Left(groupNode.Name, 2) = StringTable.GetString(38450)) Then
                         groupNode.Remove()
                     End If
                 End If
@@ -239,7 +239,7 @@ Module DeviceTreeHelper
             For Each node In GetAllNodes()
                 ' Only top-level entries are removed from the root collection, and the node named
                 ' by the fixed root key is kept.
-                If Microsoft.VisualBasic.Left(node.Name, 5) <> StringTable.cax(37602) Then
+                If Microsoft.VisualBasic.Left(node.Name, 5) <> StringTable.GetString(37602) Then
                     AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Nodes.Remove(node)
                 End If
                 System.Windows.Forms.Application.DoEvents()

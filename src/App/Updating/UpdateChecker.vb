@@ -72,7 +72,7 @@ Module UpdateChecker
                 Dim newValD As String = CStr(Val(Newvert.Substring(0, 3))) + "." + CStr(Val(Newvert.Substring(3, 3))) + "." + CStr(Val(Newvert.Substring(6, 3)))
                 NewVal = CUInt(Val(ff))
                 NewUpdaterVal = CUInt(Val(Newvert))
-                DeviceIO.AppendDebugLog("Current Fize version: " + MainForm.Label_App_Version.Text)
+                DeviceIO.AppendDebugLog("Current Fize version: " + My.Forms.MainForm.Label_App_Version.Text)
                 DeviceIO.AppendDebugLog("New Updater Fize Version: " + newValD)
                 DeviceIO.AppendDebugLog("The Updater is Now in Version: " + Result)
 
@@ -92,14 +92,14 @@ Module UpdateChecker
                                 MainFormHelper.ShowWaitCircle(False, "update")
 
                                 'prepare progress bar for excat loading values
-                                MainForm.WaitCircle_ProgressBar.Value = 0
+                                My.Forms.MainForm.WaitCircle_ProgressBar.Value = 0
 
                                 frontloadProgress = 0
                                 backLoadProgress = 0
 
                                 Do While frontloadProgress < 100
                                     frontloadProgress = FileDownloader.GetDownloadProgress()
-                                    MainForm.WaitCircle_ProgressBar.Value = frontloadProgress
+                                    My.Forms.MainForm.WaitCircle_ProgressBar.Value = frontloadProgress
 
                                     '===================================================================
 

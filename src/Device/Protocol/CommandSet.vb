@@ -1,4 +1,4 @@
-Imports af
+Imports TextResources
 
 Namespace Device.Protocol
     Module CommandSet

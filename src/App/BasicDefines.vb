@@ -1,0 +1,16 @@
+Module BasicDefines
+    Public Const VERTION As String = "001000000"
+    Public Const T_NAME As String = "daliConfig"
+    Public Const DATE_FORMAT As String = "yyyy-MM-dd HH:mm:ss"
+End Module
+
+Module BasicHeaders
+    Public Const BASIC_HEADER_ITEMCREATIONDATE As String = "ITEM_CREATION_DATE"
+    Public Const BASIC_HEADER_ITEMLASTUPDATE As String = "ITEM_LAST_UPDATE"
+    Public Const BASIC_HEADER_SECUREKEY As String = "SECURE_KEY"
+End Module
+
+Module BasicResource
+    Public Const RESOURCE_SURVEY_NONFOUND As String = "noImage"
+    Public Const RESOURCE_SYSTEM_DEFAULT As String = "noIco"
+End Module
