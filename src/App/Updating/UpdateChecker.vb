@@ -24,7 +24,7 @@ Module UpdateChecker
 
         Dim startTime As Long = Now.Ticks
 
-        FileDownloader.DownloadFileInBackground("https://update.example/update.json", patchpath)
+        FileDownloader.DownloadFileInBackground(My.Settings.UpdateUrl, patchpath)
 
         ' poll the download progress, give up when it stalls
 
