@@ -56,34 +56,34 @@ Namespace Dali
 		''' </summary>
 		Public Sub ReadSwitchStatus(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-			If CommandSet.ChannelStates(addr).sj = 7 Then
+			If CommandSet.ChannelStates(addr).GroupIndex = 7 Then
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand240(buses)
-				CommandSet.ChannelRouteTable(addr).ua = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).RouteH = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand241(buses)
-				CommandSet.ChannelRouteTable(addr).tt = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).RouteA = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand242(buses)
-				CommandSet.ChannelRouteTable(addr).tu = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).RouteB = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand243(buses)
-				CommandSet.ChannelRouteTable(addr).tv = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).RouteC = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand244(buses)
-				CommandSet.ChannelRouteTable(addr).tw = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).RouteD = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand245(buses)
-				CommandSet.ChannelRouteTable(addr).tx = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).RouteE = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand247(buses)
-				CommandSet.ChannelRouteTable(addr).tz = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).RouteG = CommandSet.LastResult
 			End If
 			MainFormHelper.HideWaitCircle()
 		End Sub
 
 		Public Sub ShowSwitchStatus(ByVal addr As Byte)
-			Dim UnitMin_Tresh As Integer = CommandSet.ChannelRouteTable(addr).tu
+			Dim UnitMin_Tresh As Integer = CommandSet.ChannelRouteTable(addr).RouteB
 			' Levels 1 and 3 treat 0 like 255 and untick the box, while levels 2 and 4 accept 0.
 			' Any value of 255 or negative unticks, matching the 255 that WriteSwitchSettings
 			' sends for an unticked box. TrackBar.Value throws outside its range, and this method
@@ -99,7 +99,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).tx
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).RouteE
 			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
@@ -111,7 +111,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).tv
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).RouteC
 			If UnitMin_Tresh > 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
@@ -123,7 +123,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).tw
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).RouteD
 			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))

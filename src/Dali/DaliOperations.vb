@@ -41,7 +41,7 @@ Namespace Dali
 				CommandSet.SendWideCommand165(0)
 				CommandSet.SendWideCommand167Reset()
 				For index = 0 To 63
-					CommandSet.ChannelStates(index).qu = -1
+					CommandSet.ChannelStates(index).ShortAddress = -1
 				Next
 			ElseIf subfunction = 255 Then
 				CommandSet.SendWideCommand165(255)
@@ -204,8 +204,8 @@ Namespace Dali
 							' test, so a free slot 63 is still taken. The search stops only when
 							' all 64 slots are in use.
 							For index_func255 As Byte = 0 To 63
-								If CommandSet.ChannelStates(index_func255).qu < 0 Then
-									CommandSet.ChannelStates(index_func255).qu = index_func255
+								If CommandSet.ChannelStates(index_func255).ShortAddress < 0 Then
+									CommandSet.ChannelStates(index_func255).ShortAddress = index_func255
 									Temp_byte = CByte(index_func255 * 2 + 1)
 									Exit For
 								End If
@@ -310,16 +310,16 @@ Namespace Dali
 				' The image source follows the same order as the qx and qy texts in
 				' ReadDeviceDetails. It uses qw when qw holds the cax(38330) text, then qv cut
 				' before cax(36644), then qv whole.
-				If CommandSet.ChannelStates(CommandSet.CurrentSlot).qw.Contains(StringTable.GetString(38330)) Then
-					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).qw)
-				ElseIf CommandSet.ChannelStates(CommandSet.CurrentSlot).qv.Contains(StringTable.GetString(36644)) Then
-					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(CommandSet.CurrentSlot).qv, StringTable.GetString(36644)))
+				If CommandSet.ChannelStates(CommandSet.CurrentSlot).TypeName.Contains(StringTable.GetString(38330)) Then
+					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).TypeName)
+				ElseIf CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption.Contains(StringTable.GetString(36644)) Then
+					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption, StringTable.GetString(36644)))
 				Else
-					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).qv)
+					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption)
 				End If
 				' f is the device type that ReadDeviceDetails leaves at -1 or 0 to 8. It picks the
 				' tabs below and which settings loader runs.
-				f = CommandSet.ChannelStates(CommandSet.CurrentSlot).sj
+				f = CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupIndex
 				' Types 0 to 8 use the common page; any other value, -1 included, goes to the NC
 				' page.
 				If (f >= 0 And f < 9) Then
@@ -390,11 +390,11 @@ Namespace Dali
 		''' </summary>
 		Public Function ReadDeviceDetails(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte) As Integer
 			CommandSet.QueryCommand144(buses)
-			CommandSet.ChannelStates(addr).ri = CommandSet.LastResult
-			If CommandSet.ChannelStates(addr).ri < 0 Then
-				CommandSet.ChannelStates(addr).qu = -1
+			CommandSet.ChannelStates(addr).LevelC = CommandSet.LastResult
+			If CommandSet.ChannelStates(addr).LevelC < 0 Then
+				CommandSet.ChannelStates(addr).ShortAddress = -1
 			Else
-				CommandSet.ChannelStates(addr).qu = addr
+				CommandSet.ChannelStates(addr).ShortAddress = addr
 			End If
 			Dim lowLevel, highLevel As Long
 			Dim index As Byte
@@ -417,7 +417,7 @@ Namespace Dali
 			' A missing identity byte counts as 0. Example: 0x12, 0x34 and 0x56 give 0x123456 =
 			' 1193046. Three answers of 255 give &HFFFFFF, which NeedsRefresh always treats as
 			' changed.
-			CommandSet.ChannelStates(addr).rt = (idHigh << 16) + (idMid << 8) + idLow
+			CommandSet.ChannelStates(addr).StampLongC = (idHigh << 16) + (idMid << 8) + idLow
 			If NeedsRefresh(addr, subfunction) <> 0 Then
 				CommandSet.QueryCommand192(buses)
 				lowLevel = CommandSet.LastResult
@@ -426,9 +426,9 @@ Namespace Dali
 				' rv holds 16 flags, one per button in ShowDeviceType, and is -1 if either byte is
 				' missing. Example: high 1 and low 128 give 384, which sets flags 7 and 8.
 				If lowLevel >= 0 And highLevel >= 0 Then
-					CommandSet.ChannelStates(addr).rv = CInt((highLevel << 8) + lowLevel)
+					CommandSet.ChannelStates(addr).GroupMask = CInt((highLevel << 8) + lowLevel)
 				Else
-					CommandSet.ChannelStates(addr).rv = -1
+					CommandSet.ChannelStates(addr).GroupMask = -1
 				End If
 			End If
 			If NeedsRefresh(addr, 0) <> 0 Then
@@ -438,7 +438,7 @@ Namespace Dali
 				If (CommandSet.LastResult >= 0 And CommandSet.LastResult < 9) Or (CommandSet.LastResult = 255) Then
 					' sk is cleared first, so entries past the end of the list read below stay -1.
 					For index = 0 To 8
-						CommandSet.ChannelStates(addr).sk(index) = -1
+						CommandSet.ChannelStates(addr).GroupValues(index) = -1
 					Next
 					If (CommandSet.LastResult = 255) Then
 						max_index_found = -1
@@ -452,24 +452,24 @@ Namespace Dali
 							' Example: a list of 1 and 6 gives sj 6. Entries of 9 or more are kept
 							' in sk but never chosen.
 							If (max_index_found < CommandSet.LastResult And CommandSet.LastResult < 9) Then max_index_found = CommandSet.LastResult
-							CommandSet.ChannelStates(addr).sk(index) = CommandSet.LastResult
+							CommandSet.ChannelStates(addr).GroupValues(index) = CommandSet.LastResult
 						Next
 						If max_index_found >= 0 And max_index_found < 9 Then
-							CommandSet.ChannelStates(addr).sj = max_index_found
-							CommandSet.ChannelStates(addr).sk(0) = max_index_found
-							CommandSet.ChannelStates(addr).qx = StringTable.GetString(38330) & CStr(max_index_found + 1) & StringTable.GetString(38340)
+							CommandSet.ChannelStates(addr).GroupIndex = max_index_found
+							CommandSet.ChannelStates(addr).GroupValues(0) = max_index_found
+							CommandSet.ChannelStates(addr).StatusText = StringTable.GetString(38330) & CStr(max_index_found + 1) & StringTable.GetString(38340)
 						Else
-							CommandSet.ChannelStates(addr).sj = -1
+							CommandSet.ChannelStates(addr).GroupIndex = -1
 						End If
 					Else
-						CommandSet.ChannelStates(addr).sj = CommandSet.LastResult
+						CommandSet.ChannelStates(addr).GroupIndex = CommandSet.LastResult
 					End If
 				Else
-					CommandSet.ChannelStates(addr).sj = -1
+					CommandSet.ChannelStates(addr).GroupIndex = -1
 				End If
 				' RefreshCurrentTab uses CounterB to choose the dimming writer (8) or the level
 				' writer, so CounterB must take the sj set above.
-				CommandSet.CounterB = CommandSet.ChannelStates(addr).sj
+				CommandSet.CounterB = CommandSet.ChannelStates(addr).GroupIndex
 				Dim Temp_String_To_Write As String = ""
 				CommandSet.SendCommand195(2)
 				CommandSet.SendCommand163Value(12)
@@ -491,7 +491,7 @@ Namespace Dali
 					End If
 					Application.DoEvents()
 				Next
-				CommandSet.ChannelStates(addr).qv = Temp_String_To_Write
+				CommandSet.ChannelStates(addr).Caption = Temp_String_To_Write
 				Temp_String_To_Write = ""
 				CommandSet.SendCommand195(2)
 				CommandSet.SendCommand163Value(24)
@@ -511,40 +511,40 @@ Namespace Dali
 					End If
 					Application.DoEvents()
 				Next
-				CommandSet.ChannelStates(addr).qw = Temp_String_To_Write
+				CommandSet.ChannelStates(addr).TypeName = Temp_String_To_Write
 				' For a valid type, the device texts are replaced by the group label and a type
 				' text ending in sj + 1 (type 6 gives 7), unless qw contains cax(38892). Without a
 				' valid type, both get fixed texts.
-				If CommandSet.ChannelStates(addr).sj >= 0 And CommandSet.ChannelStates(addr).sj < 9 Then
-					If Not CommandSet.ChannelStates(addr).qw.Contains(StringTable.GetString(38892)) Then
-						CommandSet.ChannelStates(addr).qv = GetGroupName(CByte(CommandSet.ChannelStates(addr).sj))
-						CommandSet.ChannelStates(addr).qw = StringTable.GetString(38330) & CStr(CommandSet.ChannelStates(addr).sj + 1)
+				If CommandSet.ChannelStates(addr).GroupIndex >= 0 And CommandSet.ChannelStates(addr).GroupIndex < 9 Then
+					If Not CommandSet.ChannelStates(addr).TypeName.Contains(StringTable.GetString(38892)) Then
+						CommandSet.ChannelStates(addr).Caption = GetGroupName(CByte(CommandSet.ChannelStates(addr).GroupIndex))
+						CommandSet.ChannelStates(addr).TypeName = StringTable.GetString(38330) & CStr(CommandSet.ChannelStates(addr).GroupIndex + 1)
 					End If
 				Else
-					CommandSet.ChannelStates(addr).qv = StringTable.GetString(38906)
-					CommandSet.ChannelStates(addr).qw = StringTable.GetString(38924)
+					CommandSet.ChannelStates(addr).Caption = StringTable.GetString(38906)
+					CommandSet.ChannelStates(addr).TypeName = StringTable.GetString(38924)
 				End If
 				' qx and qy take their base text in the same order RefreshDeviceView uses for the
 				' image: qw first, then qv before cax(36644), then qv.
-				If CommandSet.ChannelStates(addr).qw.Contains(StringTable.GetString(38330)) Then
-					CommandSet.ChannelStates(addr).qx = CommandSet.ChannelStates(addr).qw & StringTable.GetString(38340)
-					CommandSet.ChannelStates(addr).qy = CommandSet.ChannelStates(addr).qw & StringTable.GetString(38936)
-				ElseIf CommandSet.ChannelStates(addr).qv.Contains(StringTable.GetString(36644)) Then
-					CommandSet.ChannelStates(addr).qx = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).qv, StringTable.GetString(36644)) & StringTable.GetString(38340)
-					CommandSet.ChannelStates(addr).qy = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).qv, StringTable.GetString(36644)) & StringTable.GetString(38936)
+				If CommandSet.ChannelStates(addr).TypeName.Contains(StringTable.GetString(38330)) Then
+					CommandSet.ChannelStates(addr).StatusText = CommandSet.ChannelStates(addr).TypeName & StringTable.GetString(38340)
+					CommandSet.ChannelStates(addr).NameFour = CommandSet.ChannelStates(addr).TypeName & StringTable.GetString(38936)
+				ElseIf CommandSet.ChannelStates(addr).Caption.Contains(StringTable.GetString(36644)) Then
+					CommandSet.ChannelStates(addr).StatusText = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).Caption, StringTable.GetString(36644)) & StringTable.GetString(38340)
+					CommandSet.ChannelStates(addr).NameFour = MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(addr).Caption, StringTable.GetString(36644)) & StringTable.GetString(38936)
 				Else
-					CommandSet.ChannelStates(addr).qx = CommandSet.ChannelStates(addr).qv & StringTable.GetString(38340)
-					CommandSet.ChannelStates(addr).qy = CommandSet.ChannelStates(addr).qv & StringTable.GetString(38936)
+					CommandSet.ChannelStates(addr).StatusText = CommandSet.ChannelStates(addr).Caption & StringTable.GetString(38340)
+					CommandSet.ChannelStates(addr).NameFour = CommandSet.ChannelStates(addr).Caption & StringTable.GetString(38936)
 				End If
 			End If
-			Return CommandSet.ChannelStates(addr).qu
+			Return CommandSet.ChannelStates(addr).ShortAddress
 		End Function
 
 		Public Sub ShowDeviceType(ByVal addr As Byte)
-			If CommandSet.ChannelStates(addr).sj < 0 Then
+			If CommandSet.ChannelStates(addr).GroupIndex < 0 Then
 				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = CStr(CommandSet.ChannelStates(addr).sj)
+				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = CStr(CommandSet.ChannelStates(addr).GroupIndex)
 			End If
 			ShowStatusFlags(addr)
 			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Clear()
@@ -554,14 +554,14 @@ Namespace Dali
 			Dim index As Byte
 			' Button n lights when bit n of rv is set. Example: rv 5 lights buttons 0 and 2. A
 			' negative rv (failed read) turns all 16 grey.
-			If CommandSet.ChannelStates(addr).rv < 0 Then
+			If CommandSet.ChannelStates(addr).GroupMask < 0 Then
 				For index = 0 To 15
 					MainFormHelper.Tab102Buttons(index).BackColor = Color.Gainsboro
 					Application.DoEvents()
 				Next
 			Else
 				For index = 0 To 15
-					If (CommandSet.ChannelStates(addr).rv And (2 ^ index)) / (2 ^ index) = 1 Then
+					If (CommandSet.ChannelStates(addr).GroupMask And (2 ^ index)) / (2 ^ index) = 1 Then
 						MainFormHelper.Tab102Buttons(index).BackColor = Color.SkyBlue
 					Else
 						MainFormHelper.Tab102Buttons(index).BackColor = Color.Gainsboro
@@ -577,12 +577,12 @@ Namespace Dali
 		Public Sub ReadDeviceInfo(ByVal buses As Byte, ByVal addr As Byte)
 			If NeedsRefresh(addr, 0) <> 0 Then
 				CommandSet.QueryCommand151(buses)
-				CommandSet.ChannelStates(addr).si = CommandSet.LastResult
-				CommandSet.ChannelStates(addr).qz = MainFormHelper.ReadValueString(102)
+				CommandSet.ChannelStates(addr).IndexB = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).NameFive = MainFormHelper.ReadValueString(102)
 				CommandSet.SendCommand195(0)
 				CommandSet.SendCommand163Value(0)
 				For index As UShort = 0 To 2
-					CommandSet.ChannelStates(addr).sl(index) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableM(index) = CommandSet.QueryCommand197(buses)
 				Next
 				' Each optional block is probed with 193 and 255 first. Only a positive answer
 				' leads to reading its length byte. Otherwise the length is set to -1, so
@@ -592,18 +592,18 @@ Namespace Dali
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(201)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).sa(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableE(0) = CommandSet.QueryCommand197(buses)
 				Else
-					CommandSet.ChannelStates(addr).sa(0) = -1
+					CommandSet.ChannelStates(addr).TableE(0) = -1
 				End If
 				CommandSet.SendCommand193(50)
 				CommandSet.QueryCommand255(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(1)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).rx(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableB(0) = CommandSet.QueryCommand197(buses)
 				Else
-					CommandSet.ChannelStates(addr).rx(0) = -1
+					CommandSet.ChannelStates(addr).TableB(0) = -1
 				End If
 				' The probe with 51 covers three lengths, read with 202, 203 and 204. All three
 				' become -1 together when the probe fails.
@@ -612,47 +612,47 @@ Namespace Dali
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(202)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).sb(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableF(0) = CommandSet.QueryCommand197(buses)
 					CommandSet.SendCommand195(203)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).sc(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableG(0) = CommandSet.QueryCommand197(buses)
 					CommandSet.SendCommand195(204)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).sd(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableH(0) = CommandSet.QueryCommand197(buses)
 				Else
-					CommandSet.ChannelStates(addr).sb(0) = -1
-					CommandSet.ChannelStates(addr).sc(0) = -1
-					CommandSet.ChannelStates(addr).sd(0) = -1
+					CommandSet.ChannelStates(addr).TableF(0) = -1
+					CommandSet.ChannelStates(addr).TableG(0) = -1
+					CommandSet.ChannelStates(addr).TableH(0) = -1
 				End If
 				CommandSet.SendCommand193(52)
 				CommandSet.QueryCommand255(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(205)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).se(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableI(0) = CommandSet.QueryCommand197(buses)
 					CommandSet.SendCommand195(206)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).sf(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableJ(0) = CommandSet.QueryCommand197(buses)
 					CommandSet.SendCommand195(207)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).sg(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableK(0) = CommandSet.QueryCommand197(buses)
 				Else
-					CommandSet.ChannelStates(addr).se(0) = -1
-					CommandSet.ChannelStates(addr).sf(0) = -1
-					CommandSet.ChannelStates(addr).sg(0) = -1
+					CommandSet.ChannelStates(addr).TableI(0) = -1
+					CommandSet.ChannelStates(addr).TableJ(0) = -1
+					CommandSet.ChannelStates(addr).TableK(0) = -1
 				End If
 			End If
 		End Sub
 
 		Public Sub ShowDeviceVersion(ByVal addr As Byte)
-			If CommandSet.ChannelStates(addr).si < 0 Then
+			If CommandSet.ChannelStates(addr).IndexB < 0 Then
 				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = StringTable.GetString(36178)
 			Else
 				' si splits into si \ 4 and si Mod 4 around the cax(38948) text. Example: si 9
 				' gives 2 and 1.
-				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).si \ 4) & StringTable.GetString(38948) & CStr(CommandSet.ChannelStates(addr).si Mod 4)
+				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).IndexB \ 4) & StringTable.GetString(38948) & CStr(CommandSet.ChannelStates(addr).IndexB Mod 4)
 			End If
-			ApplicationHost.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).qz
+			ApplicationHost.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).NameFive
 			' All four block tabs are removed first, so the adds below never create a duplicate
 			' page.
 			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
@@ -662,16 +662,16 @@ Namespace Dali
 			' These thresholds match the minimum lengths in ReadPowerSupplyBlock (6),
 			' ReadLuminaireBlock (119), ReadMeasurementBlock (15) and ReadOperatingBlock (28, 32,
 			' 7). Keep them equal, or a tab can open on a block its reader refused to read.
-			If CommandSet.ChannelStates(addr).sa(0) >= 6 Then
+			If CommandSet.ChannelStates(addr).TableE(0) >= 6 Then
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
 			End If
-			If CommandSet.ChannelStates(addr).rx(0) >= 119 Then
+			If CommandSet.ChannelStates(addr).TableB(0) >= 119 Then
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
 			End If
-			If CommandSet.ChannelStates(addr).sb(0) >= 15 And CommandSet.ChannelStates(addr).sc(0) >= 15 And CommandSet.ChannelStates(addr).sd(0) >= 15 Then
+			If CommandSet.ChannelStates(addr).TableF(0) >= 15 And CommandSet.ChannelStates(addr).TableG(0) >= 15 And CommandSet.ChannelStates(addr).TableH(0) >= 15 Then
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
 			End If
-			If CommandSet.ChannelStates(addr).se(0) >= 28 And CommandSet.ChannelStates(addr).sf(0) >= 32 And CommandSet.ChannelStates(addr).sg(0) >= 7 Then
+			If CommandSet.ChannelStates(addr).TableI(0) >= 28 And CommandSet.ChannelStates(addr).TableJ(0) >= 32 And CommandSet.ChannelStates(addr).TableK(0) >= 7 Then
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
 			End If
 		End Sub
@@ -690,37 +690,37 @@ Namespace Dali
 			If deviceType = 6 Then
 				CommandSet.SendCommand193(6)
 				CommandSet.QueryChannelCommand238Alt(buses)
-				CommandSet.ChannelLevelTable(addr).tn = CommandSet.LastResult
+				CommandSet.ChannelLevelTable(addr).CurveType = CommandSet.LastResult
 			End If
 			CommandSet.QueryCommand160(buses)
-			CommandSet.ChannelStates(addr).rb = CommandSet.LastResult
+			CommandSet.ChannelStates(addr).Timeout = CommandSet.LastResult
 			If NeedsRefresh(addr, subfunction) <> 0 Then
 				CommandSet.QueryCommand154(buses)
 				' A positive answer is stored. Otherwise sh keeps its old value, raised to at
 				' least 1.
 				If CommandSet.LastResult > 0 Then
-					CommandSet.ChannelStates(addr).sh = CommandSet.LastResult
-				ElseIf CommandSet.ChannelStates(addr).sh < 1 Then
-					CommandSet.ChannelStates(addr).sh = 1
+					CommandSet.ChannelStates(addr).IndexA = CommandSet.LastResult
+				ElseIf CommandSet.ChannelStates(addr).IndexA < 1 Then
+					CommandSet.ChannelStates(addr).IndexA = 1
 				End If
 				CommandSet.QueryCommand161(buses)
-				CommandSet.ChannelStates(addr).rn = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).MaxLevel = CommandSet.LastResult
 				CommandSet.QueryCommand162(buses)
-				CommandSet.ChannelStates(addr).rm = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
 				CommandSet.QueryCommand163(buses)
-				CommandSet.ChannelStates(addr).rk = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).GainA = CommandSet.LastResult
 				CommandSet.QueryCommand164(buses)
-				CommandSet.ChannelStates(addr).rl = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).GainB = CommandSet.LastResult
 				CommandSet.QueryCommand165(buses)
 				' One answer carries two 4-bit fields: the high nibble goes to rp and the low
 				' nibble to ro. Example: 122 (0x7A) gives rp 7 and ro 10.
-				CommandSet.ChannelStates(addr).rp = CommandSet.LastResult \ 16
-				CommandSet.ChannelStates(addr).ro = CommandSet.LastResult Mod 16
+				CommandSet.ChannelStates(addr).CountB = CommandSet.LastResult \ 16
+				CommandSet.ChannelStates(addr).CountA = CommandSet.LastResult Mod 16
 				For index = 0 To 15
 					' Progress runs from 0 to 100 over the 16 reads, as index * 100 / 15.
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					CommandSet.QueryOffsetCommand176(buses, index)
-					CommandSet.ChannelStates(addr).rw(index) = CommandSet.LastResult
+					CommandSet.ChannelStates(addr).TableA(index) = CommandSet.LastResult
 				Next
 			End If
 		End Sub
@@ -733,7 +733,7 @@ Namespace Dali
 					' CByte fails on a negative tn, and the empty Catch then skips every control
 					' below. tn 0 selects log and 1 selects linear. Any other value clears both
 					' buttons and formats levels as log (levelMode 0).
-					levelMode = CByte(CommandSet.ChannelLevelTable(addr).tn)
+					levelMode = CByte(CommandSet.ChannelLevelTable(addr).CurveType)
 					If levelMode = 0 Then
 						ApplicationHost.Forms.MainForm.T207_RadioButton_Log.Checked = True
 					ElseIf levelMode = 1 Then
@@ -749,53 +749,53 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Clear()
 				' Each combo is cleared and given only the current value. An out-of-range value,
 				' -1 included, leaves it empty.
-				If CommandSet.ChannelStates(addr).rn >= 0 And CommandSet.ChannelStates(addr).rn <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rn)))
+				If CommandSet.ChannelStates(addr).MaxLevel >= 0 And CommandSet.ChannelStates(addr).MaxLevel <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).MaxLevel)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).rm >= 0 And CommandSet.ChannelStates(addr).rm <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rm)))
+				If CommandSet.ChannelStates(addr).MinLevel >= 0 And CommandSet.ChannelStates(addr).MinLevel <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).MinLevel)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).rk >= 0 And CommandSet.ChannelStates(addr).rk <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rk)))
+				If CommandSet.ChannelStates(addr).GainA >= 0 And CommandSet.ChannelStates(addr).GainA <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).GainA)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).rl >= 0 And CommandSet.ChannelStates(addr).rl <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rl)))
+				If CommandSet.ChannelStates(addr).GainB >= 0 And CommandSet.ChannelStates(addr).GainB <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).GainB)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Clear()
-				If CommandSet.ChannelStates(addr).rp >= 0 And CommandSet.ChannelStates(addr).rp <= 15 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).rp)))
+				If CommandSet.ChannelStates(addr).CountB >= 0 And CommandSet.ChannelStates(addr).CountB <= 15 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).CountB)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Clear()
-				If CommandSet.ChannelStates(addr).ro >= 0 And CommandSet.ChannelStates(addr).ro <= 15 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).ro)))
+				If CommandSet.ChannelStates(addr).CountA >= 0 And CommandSet.ChannelStates(addr).CountA <= 15 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).CountA)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.SelectedIndex = 0
 				End If
 				For index = 0 To 15
 					MainFormHelper.Tab207Combos(index).Items.Clear()
-					If CommandSet.ChannelStates(addr).rw(index) >= 0 And CommandSet.ChannelStates(addr).rw(index) <= 255 Then
-						MainFormHelper.Tab207Combos(index).Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).rw(index))))
+					If CommandSet.ChannelStates(addr).TableA(index) >= 0 And CommandSet.ChannelStates(addr).TableA(index) <= 255 Then
+						MainFormHelper.Tab207Combos(index).Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).TableA(index))))
 						MainFormHelper.Tab207Combos(index).SelectedIndex = 0
 					End If
 					Application.DoEvents()
 				Next
 				' A level of 255 is not put on the track bar. A level of 0 shows the fixed
 				' cax(36730) text instead of a formatted value.
-				If CommandSet.ChannelStates(addr).rb >= 0 And CommandSet.ChannelStates(addr).rb < 255 Then
-					ApplicationHost.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).rb
-					If CommandSet.ChannelStates(addr).rb = 0 Then
+				If CommandSet.ChannelStates(addr).Timeout >= 0 And CommandSet.ChannelStates(addr).Timeout < 255 Then
+					ApplicationHost.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).Timeout
+					If CommandSet.ChannelStates(addr).Timeout = 0 Then
 						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = StringTable.GetString(36730)
 					ElseIf ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked Then
-						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(1, CByte(CommandSet.ChannelStates(addr).rb))
+						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(1, CByte(CommandSet.ChannelStates(addr).Timeout))
 					Else
-						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).rb))
+						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).Timeout))
 					End If
 				End If
 			Catch ex As Exception
@@ -815,7 +815,7 @@ Namespace Dali
 			Dim index As Byte
 			Dim highByte, lowByte As Long
 			CommandSet.QueryCommand160(buses)
-			CommandSet.ChannelStates(addr).rb = CommandSet.LastResult
+			CommandSet.ChannelStates(addr).Timeout = CommandSet.LastResult
 			' ug is read on every call, selected with 2; the other values are read only when
 			' NeedsRefresh allows.
 			CommandSet.SendCommand163Value(2)
@@ -827,23 +827,23 @@ Namespace Dali
 			' Example: high 1 and low 244 give 500. A 0 and 0 pair counts as no value, so 0 is
 			' never stored.
 			If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-				CommandSet.ChannelMapTable(addr).ug = -1
+				CommandSet.ChannelMapTable(addr).StampC = -1
 			Else
-				CommandSet.ChannelMapTable(addr).ug = highByte * 256 + lowByte
+				CommandSet.ChannelMapTable(addr).StampC = highByte * 256 + lowByte
 			End If
 			If NeedsRefresh(addr, subfunction) <> 0 Then
 				CommandSet.QueryCommand154(buses)
 				If CommandSet.LastResult > 0 Then
-					CommandSet.ChannelStates(addr).sh = CommandSet.LastResult
-				ElseIf CommandSet.ChannelStates(addr).sh < 1 Then
-					CommandSet.ChannelStates(addr).sh = 1
+					CommandSet.ChannelStates(addr).IndexA = CommandSet.LastResult
+				ElseIf CommandSet.ChannelStates(addr).IndexA < 1 Then
+					CommandSet.ChannelStates(addr).IndexA = 1
 				End If
 				CommandSet.QueryCommand161(buses)
-				CommandSet.ChannelStates(addr).rn = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).MaxLevel = CommandSet.LastResult
 				CommandSet.QueryCommand162(buses)
-				CommandSet.ChannelStates(addr).rm = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
 				CommandSet.QueryCommand163(buses)
-				CommandSet.ChannelStates(addr).rk = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).GainA = CommandSet.LastResult
 				' This 226 read follows the rk query and is stored in uw. The same read after rl
 				' goes to uy, and after each offset it goes to uu(index). ShowDimmingSettings
 				' pairs them the same way, so keep each read right after its level query.
@@ -854,12 +854,12 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).uw = -1
+					CommandSet.ChannelMapTable(addr).MapM = -1
 				Else
-					CommandSet.ChannelMapTable(addr).uw = CInt(highByte * 256 + lowByte)
+					CommandSet.ChannelMapTable(addr).MapM = CInt(highByte * 256 + lowByte)
 				End If
 				CommandSet.QueryCommand164(buses)
-				CommandSet.ChannelStates(addr).rl = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).GainB = CommandSet.LastResult
 				CommandSet.SendCommand163Value(226)
 				CommandSet.SendCommand193(8)
 				CommandSet.QueryChannelReadCommand250(buses)
@@ -867,13 +867,13 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).uy = -1
+					CommandSet.ChannelMapTable(addr).MapO = -1
 				Else
-					CommandSet.ChannelMapTable(addr).uy = CInt(highByte * 256 + lowByte)
+					CommandSet.ChannelMapTable(addr).MapO = CInt(highByte * 256 + lowByte)
 				End If
 				CommandSet.QueryCommand165(buses)
-				CommandSet.ChannelStates(addr).rp = CommandSet.LastResult \ 16
-				CommandSet.ChannelStates(addr).ro = CommandSet.LastResult Mod 16
+				CommandSet.ChannelStates(addr).CountB = CommandSet.LastResult \ 16
+				CommandSet.ChannelStates(addr).CountA = CommandSet.LastResult Mod 16
 				' Selectors 129, 131, 128 and 130 fill ur, us, up and uq. ShowDimmingSettings
 				' turns ur and us into the bounds of the Tc track bar.
 				CommandSet.SendCommand163Value(129)
@@ -883,9 +883,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).ur = -1
+					CommandSet.ChannelMapTable(addr).StampF = -1
 				Else
-					CommandSet.ChannelMapTable(addr).ur = highByte * 256 + lowByte
+					CommandSet.ChannelMapTable(addr).StampF = highByte * 256 + lowByte
 				End If
 				CommandSet.SendCommand163Value(131)
 				CommandSet.SendCommand193(8)
@@ -894,9 +894,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).us = -1
+					CommandSet.ChannelMapTable(addr).StampG = -1
 				Else
-					CommandSet.ChannelMapTable(addr).us = highByte * 256 + lowByte
+					CommandSet.ChannelMapTable(addr).StampG = highByte * 256 + lowByte
 				End If
 				CommandSet.SendCommand163Value(128)
 				CommandSet.SendCommand193(8)
@@ -905,9 +905,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).up = -1
+					CommandSet.ChannelMapTable(addr).StampD = -1
 				Else
-					CommandSet.ChannelMapTable(addr).up = highByte * 256 + lowByte
+					CommandSet.ChannelMapTable(addr).StampD = highByte * 256 + lowByte
 				End If
 				CommandSet.SendCommand163Value(130)
 				CommandSet.SendCommand193(8)
@@ -916,14 +916,14 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).uq = -1
+					CommandSet.ChannelMapTable(addr).StampE = -1
 				Else
-					CommandSet.ChannelMapTable(addr).uq = highByte * 256 + lowByte
+					CommandSet.ChannelMapTable(addr).StampE = highByte * 256 + lowByte
 				End If
 				For index = 0 To 15
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					CommandSet.QueryOffsetCommand176(buses, index)
-					CommandSet.ChannelStates(addr).rw(index) = CommandSet.LastResult
+					CommandSet.ChannelStates(addr).TableA(index) = CommandSet.LastResult
 					CommandSet.SendCommand163Value(226)
 					CommandSet.SendCommand193(8)
 					CommandSet.QueryChannelReadCommand250(buses)
@@ -931,9 +931,9 @@ Namespace Dali
 					CommandSet.QueryCommand152(buses)
 					lowByte = CommandSet.LastResult
 					If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-						CommandSet.ChannelMapTable(addr).uu(index) = -1
+						CommandSet.ChannelMapTable(addr).TableB(index) = -1
 					Else
-						CommandSet.ChannelMapTable(addr).uu(index) = CInt(highByte * 256 + lowByte)
+						CommandSet.ChannelMapTable(addr).TableB(index) = CInt(highByte * 256 + lowByte)
 					End If
 				Next
 			End If
@@ -943,69 +943,69 @@ Namespace Dali
 			Dim index As Byte
 			Try
 				ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).rn >= 0 And CommandSet.ChannelStates(addr).rn <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rn)))
+				If CommandSet.ChannelStates(addr).MaxLevel >= 0 And CommandSet.ChannelStates(addr).MaxLevel <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).MaxLevel)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).rm >= 0 And CommandSet.ChannelStates(addr).rm <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rm)))
+				If CommandSet.ChannelStates(addr).MinLevel >= 0 And CommandSet.ChannelStates(addr).MinLevel <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).MinLevel)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).rk >= 0 And CommandSet.ChannelStates(addr).rk <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rk)))
+				If CommandSet.ChannelStates(addr).GainA >= 0 And CommandSet.ChannelStates(addr).GainA <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).GainA)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).uw > 0 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).uw))
+				If CommandSet.ChannelMapTable(addr).MapM > 0 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).MapM))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).rl >= 0 And CommandSet.ChannelStates(addr).rl <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rl)))
+				If CommandSet.ChannelStates(addr).GainB >= 0 And CommandSet.ChannelStates(addr).GainB <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).GainB)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).uy > 0 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).uy))
+				If CommandSet.ChannelMapTable(addr).MapO > 0 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).MapO))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Clear()
-				If CommandSet.ChannelStates(addr).rp >= 0 And CommandSet.ChannelStates(addr).rp <= 15 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).rp)))
+				If CommandSet.ChannelStates(addr).CountB >= 0 And CommandSet.ChannelStates(addr).CountB <= 15 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).CountB)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Clear()
-				If CommandSet.ChannelStates(addr).ro >= 0 And CommandSet.ChannelStates(addr).ro <= 15 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).ro)))
+				If CommandSet.ChannelStates(addr).CountA >= 0 And CommandSet.ChannelStates(addr).CountA <= 15 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).CountA)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).ur > 0 Then
+				If CommandSet.ChannelMapTable(addr).StampF > 0 Then
 					' un and uo are updated only when ur and us are positive. Otherwise the track
 					' bar bounds below keep their earlier values.
-					CommandSet.ChannelMapTable(addr).un = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).ur)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).ur))
+					CommandSet.ChannelMapTable(addr).MapJ = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampF)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).StampF))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).us > 0 Then
-					CommandSet.ChannelMapTable(addr).uo = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).us)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).us))
+				If CommandSet.ChannelMapTable(addr).StampG > 0 Then
+					CommandSet.ChannelMapTable(addr).MapK = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampG)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).StampG))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).up > 0 Then
-					CommandSet.ChannelMapTable(addr).ul = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).up)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).up))
+				If CommandSet.ChannelMapTable(addr).StampD > 0 Then
+					CommandSet.ChannelMapTable(addr).MapH = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampD)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).StampD))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).uq > 0 Then
-					CommandSet.ChannelMapTable(addr).um = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).uq)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).uq))
+				If CommandSet.ChannelMapTable(addr).StampE > 0 Then
+					CommandSet.ChannelMapTable(addr).MapI = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampE)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).StampE))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.SelectedIndex = 0
 				End If
 				For index = 0 To 15
@@ -1014,39 +1014,39 @@ Namespace Dali
 					' Tab209Combos 0 to 15 hold the offset levels, and 16 to 31 hold the matching
 					' periods from uu.
 					MainFormHelper.Tab209Combos(index + 16).Items.Clear()
-					If CommandSet.ChannelStates(addr).rw(index) >= 0 And CommandSet.ChannelStates(addr).rw(index) <= 255 Then
-						MainFormHelper.Tab209Combos(index).Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).rw(index))))
+					If CommandSet.ChannelStates(addr).TableA(index) >= 0 And CommandSet.ChannelStates(addr).TableA(index) <= 255 Then
+						MainFormHelper.Tab209Combos(index).Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).TableA(index))))
 						MainFormHelper.Tab209Combos(index).SelectedIndex = 0
 					End If
-					If CommandSet.ChannelMapTable(addr).uu(index) > 0 Then
-						MainFormHelper.Tab209Combos(index + 16).Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).uu(index)))
+					If CommandSet.ChannelMapTable(addr).TableB(index) > 0 Then
+						MainFormHelper.Tab209Combos(index + 16).Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).TableB(index)))
 						MainFormHelper.Tab209Combos(index + 16).SelectedIndex = 0
 					End If
 					Application.DoEvents()
 				Next
-				If CommandSet.ChannelStates(addr).rb >= 0 And CommandSet.ChannelStates(addr).rb < 255 Then
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Level.Value = CommandSet.ChannelStates(addr).rb
-					If CommandSet.ChannelStates(addr).rb = 0 Then
+				If CommandSet.ChannelStates(addr).Timeout >= 0 And CommandSet.ChannelStates(addr).Timeout < 255 Then
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Level.Value = CommandSet.ChannelStates(addr).Timeout
+					If CommandSet.ChannelStates(addr).Timeout = 0 Then
 						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = StringTable.GetString(36730)
 					Else
-						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).rb))
+						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).Timeout))
 					End If
 				End If
 				' Only a positive ug moves the track bar; -1 leaves it where it was.
-				If CommandSet.ChannelMapTable(addr).ug > 0 Then
-					CommandSet.ChannelMapTable(addr).ud = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).ug)
+				If CommandSet.ChannelMapTable(addr).StampC > 0 Then
+					CommandSet.ChannelMapTable(addr).MapC = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampC)
 					' TrackBar.Value throws outside Minimum..Maximum, so ud is clamped into uo..un
 					' first. Example: ud 120 with uo 150 and un 370 becomes 150.
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelMapTable(addr).uo
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelMapTable(addr).un
-					If CommandSet.ChannelMapTable(addr).ud < CommandSet.ChannelMapTable(addr).uo Then
-						CommandSet.ChannelMapTable(addr).ud = CommandSet.ChannelMapTable(addr).uo
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelMapTable(addr).MapK
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelMapTable(addr).MapJ
+					If CommandSet.ChannelMapTable(addr).MapC < CommandSet.ChannelMapTable(addr).MapK Then
+						CommandSet.ChannelMapTable(addr).MapC = CommandSet.ChannelMapTable(addr).MapK
 					End If
-					If CommandSet.ChannelMapTable(addr).ud > CommandSet.ChannelMapTable(addr).un Then
-						CommandSet.ChannelMapTable(addr).ud = CommandSet.ChannelMapTable(addr).un
+					If CommandSet.ChannelMapTable(addr).MapC > CommandSet.ChannelMapTable(addr).MapJ Then
+						CommandSet.ChannelMapTable(addr).MapC = CommandSet.ChannelMapTable(addr).MapJ
 					End If
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelMapTable(addr).ud
-					ApplicationHost.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelMapTable(addr).ud)
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelMapTable(addr).MapC
+					ApplicationHost.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelMapTable(addr).MapC)
 				End If
 			Catch ex As Exception
 			End Try
@@ -1167,14 +1167,14 @@ Namespace Dali
 		''' </summary>
 		Public Function NeedsRefresh(ByVal addr As Byte, ByVal subfunction As Byte) As Byte
 			'if the stored identity differs, read all data again
-			If Not (CommandSet.ChannelStates(addr).ra = CommandSet.ChannelStates(addr).rt) Or (CommandSet.ChannelStates(addr).ra < 0) Or (CommandSet.ChannelStates(addr).rt = &HFFFFFF) Or subfunction > 0 Then
+			If Not (CommandSet.ChannelStates(addr).StampLongA = CommandSet.ChannelStates(addr).StampLongC) Or (CommandSet.ChannelStates(addr).StampLongA < 0) Or (CommandSet.ChannelStates(addr).StampLongC = &HFFFFFF) Or subfunction > 0 Then
 				Return 1
 			End If
 			Return 0
 		End Function
 
 		Public Sub CommitSnapshot(ByVal addr As Byte)
-			CommandSet.ChannelStates(addr).ra = CommandSet.ChannelStates(addr).rt
+			CommandSet.ChannelStates(addr).StampLongA = CommandSet.ChannelStates(addr).StampLongC
 		End Sub
 
 		''' <summary>
@@ -1183,10 +1183,10 @@ Namespace Dali
 		''' </summary>
 		Public Sub ResetSnapshots(ByVal addr As Byte)
 			If addr < 64 Then
-				CommandSet.ChannelStates(addr).ra = -1
+				CommandSet.ChannelStates(addr).StampLongA = -1
 			Else
 				For index As Byte = 0 To 63
-					CommandSet.ChannelStates(index).ra = -1
+					CommandSet.ChannelStates(index).StampLongA = -1
 				Next
 			End If
 		End Sub
@@ -1197,10 +1197,10 @@ Namespace Dali
 		''' </summary>
 		Public Sub ResetDeviceMap(ByVal addr As Byte)
 			If addr < 64 Then
-				CommandSet.ChannelStates(addr).qu = -1
+				CommandSet.ChannelStates(addr).ShortAddress = -1
 			Else
 				For index As Byte = 0 To 63
-					CommandSet.ChannelStates(index).qu = -1
+					CommandSet.ChannelStates(index).ShortAddress = -1
 				Next
 			End If
 		End Sub
@@ -1282,46 +1282,46 @@ Namespace Dali
 		''' </summary>
 		Public Sub ReadDeviceStatus(ByVal buses As Byte, ByVal addr As Byte)
 			CommandSet.QueryCommand144(buses)
-			CommandSet.ChannelStates(addr).ri = CommandSet.LastResult
-			If CommandSet.ChannelStates(addr).sj = 1 Then
+			CommandSet.ChannelStates(addr).LevelC = CommandSet.LastResult
+			If CommandSet.ChannelStates(addr).GroupIndex = 1 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand250(buses)
-				CommandSet.ChannelTimings(addr).so = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).StartC = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand253(buses)
-				CommandSet.ChannelTimings(addr).tc = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).WidthA = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand252(buses)
-				CommandSet.ChannelTimings(addr).td = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).WidthB = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand241(buses)
-				CommandSet.ChannelTimings(addr).sn = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).StartB = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand243(buses)
-				CommandSet.ChannelTimings(addr).sx = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).LimitD = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand244(buses)
-				CommandSet.ChannelTimings(addr).sy = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).SpanA = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand245(buses)
-				CommandSet.ChannelTimings(addr).sz = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).SpanB = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand249(buses)
-				CommandSet.ChannelTimings(addr).ta = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).SpanC = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
-			ElseIf CommandSet.ChannelStates(addr).sj = 7 Then
+			ElseIf CommandSet.ChannelStates(addr).GroupIndex = 7 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand241(buses)
-				CommandSet.ChannelRouteTable(addr).tt = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).RouteA = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			End If
 		End Sub
 
 		Public Sub ShowStatusFlags(ByVal addr As Byte)
 			Dim labels As Label()
-			Dim value As Short = CShort(CommandSet.ChannelStates(addr).ri)
+			Dim value As Short = CShort(CommandSet.ChannelStates(addr).LevelC)
 			labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status102_Gear_b0, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b1, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b2, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b3, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b4, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b5, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b6, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b7}
 			' A negative value (failed read) sets all eight labels to cax(36178); otherwise label
 			' n shows bit n. Example: 5 sets bits 0 and 2.
@@ -1338,8 +1338,8 @@ Namespace Dali
 					End If
 				Next
 			End If
-			If CommandSet.ChannelStates(addr).sj = 1 Then
-				value = CShort(CommandSet.ChannelTimings(addr).so)
+			If CommandSet.ChannelStates(addr).GroupIndex = 1 Then
+				value = CShort(CommandSet.ChannelTimings(addr).StartC)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b0, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b1, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b2, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b3, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b4, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b5, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b6, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1354,7 +1354,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).tc)
+				value = CShort(CommandSet.ChannelTimings(addr).WidthA)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b0, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b1, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b2, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b3, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b4, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b5, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b6, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1369,7 +1369,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).td)
+				value = CShort(CommandSet.ChannelTimings(addr).WidthB)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_Faults_b0, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b1, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b2, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b3, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b4, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b5, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b6, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1384,7 +1384,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).sn)
+				value = CShort(CommandSet.ChannelTimings(addr).StartB)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1394,7 +1394,7 @@ Namespace Dali
 					' 255 shows a fixed text.
 					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = CStr(Math.Round(value * 100 / 254, 1)) & StringTable.GetString(39014)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).sx)
+				value = CShort(CommandSet.ChannelTimings(addr).LimitD)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1403,7 +1403,7 @@ Namespace Dali
 					' The raw value times 2. Example: 30 gives 60.
 					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).sy)
+				value = CShort(CommandSet.ChannelTimings(addr).SpanA)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1411,7 +1411,7 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = CStr(value) & StringTable.GetString(39058)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).sz)
+				value = CShort(CommandSet.ChannelTimings(addr).SpanB)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1420,7 +1420,7 @@ Namespace Dali
 					' The raw value times 4. Example: 30 gives 120.
 					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = CStr(value * 4) & StringTable.GetString(39058)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).ta)
+				value = CShort(CommandSet.ChannelTimings(addr).SpanC)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1428,8 +1428,8 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
-			ElseIf CommandSet.ChannelStates(addr).sj = 7 Then
-				value = CShort(CommandSet.ChannelRouteTable(addr).tt)
+			ElseIf CommandSet.ChannelStates(addr).GroupIndex = 7 Then
+				value = CShort(CommandSet.ChannelRouteTable(addr).RouteA)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(36178)
 				Else
@@ -1453,15 +1453,15 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(201)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).sa(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).TableE(0) = CommandSet.QueryCommand197(buses)
 			Dim cnt As UShort
-			Dim length As Integer = CommandSet.ChannelStates(addr).sa(0)
+			Dim length As Integer = CommandSet.ChannelStates(addr).TableE(0)
 			' sa(0) is the block length. The rest is read only when at least 6 entries follow,
 			' because ShowPowerSupplyBlock reads up to sa(6). A shorter block leaves sa(1) onward
 			' holding earlier values.
 			If length >= 6 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).sa(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableE(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
@@ -1469,19 +1469,19 @@ Namespace Dali
 		End Sub
 
 		Public Sub ShowPowerSupplyBlock(ByVal addr As Byte)
-			If CommandSet.ChannelStates(addr).sa(6) = 1 Then
+			If CommandSet.ChannelStates(addr).TableE(6) = 1 Then
 				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
 			Else
 				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
 			End If
 			' Values below 50 show cax(36178).
-			If CommandSet.ChannelStates(addr).sa(4) >= 50 Then
-				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).sa(4))
+			If CommandSet.ChannelStates(addr).TableE(4) >= 50 Then
+				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).TableE(4))
 			Else
 				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = StringTable.GetString(36178)
 			End If
-			If CommandSet.ChannelStates(addr).sa(5) >= 50 Then
-				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = CStr(CommandSet.ChannelStates(addr).sa(5))
+			If CommandSet.ChannelStates(addr).TableE(5) >= 50 Then
+				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = CStr(CommandSet.ChannelStates(addr).TableE(5))
 			Else
 				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = StringTable.GetString(36178)
 			End If
@@ -1491,14 +1491,14 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(1)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).rx(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).TableB(0) = CommandSet.QueryCommand197(buses)
 			Dim cnt As UShort
-			Dim length As Integer = CommandSet.ChannelStates(addr).rx(0)
+			Dim length As Integer = CommandSet.ChannelStates(addr).TableB(0)
 			' 119 is the last position ShowLuminaireBlock reads without checking rx(0). Later
 			' fields are checked against rx(0) one at a time.
 			If length >= 119 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).rx(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableB(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
@@ -1506,14 +1506,14 @@ Namespace Dali
 		End Sub
 
 		Public Sub ShowLuminaireBlock(ByVal addr As Byte)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_gtin.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 3, 8)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_iden_num.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 9, 16)
-			ApplicationHost.Forms.MainForm.Label_B251_Format_id.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 17, 18)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_gtin.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 3, 8)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_iden_num.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 9, 16)
+			ApplicationHost.Forms.MainForm.Label_B251_Format_id.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 17, 18)
 			' rx(19) up to 99 and rx(20) up to 53 are shown. Negative or larger values show
 			' cax(36178).
-			If CommandSet.ChannelStates(addr).rx(19) >= 0 And CommandSet.ChannelStates(addr).rx(20) >= 0 Then
-				If CommandSet.ChannelStates(addr).rx(19) <= 99 And CommandSet.ChannelStates(addr).rx(20) <= 53 Then
-					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).rx(19)) & StringTable.GetString(36644) & CStr(CommandSet.ChannelStates(addr).rx(20)) & StringTable.GetString(39240)
+			If CommandSet.ChannelStates(addr).TableB(19) >= 0 And CommandSet.ChannelStates(addr).TableB(20) >= 0 Then
+				If CommandSet.ChannelStates(addr).TableB(19) <= 99 And CommandSet.ChannelStates(addr).TableB(20) <= 53 Then
+					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).TableB(19)) & StringTable.GetString(36644) & CStr(CommandSet.ChannelStates(addr).TableB(20)) & StringTable.GetString(39240)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
 				End If
@@ -1522,65 +1522,65 @@ Namespace Dali
 			End If
 			' ToBase256String returns text that CULng parses for the range checks. 65535 or more
 			' shows cax(36178).
-			Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 21, 22))
+			Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 21, 22))
 			If value > 65534UL Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 23, 24))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 23, 24))
 			If value > 65534UL Then
 				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 25, 26))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 25, 26))
 			' Only 90 to 480 is accepted.
 			If value < 90 Or value > 480 Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 27, 28))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 27, 28))
 			If value < 90 Or value > 480 Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 29, 31))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 29, 31))
 			If value > 16777214UL Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 32, 32))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 32, 32))
 			If value > 100 Then
 				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 33, 34))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 33, 34))
 			If value > 17000 Then
 				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = CStr(value)
 			End If
-			ApplicationHost.Forms.MainForm.Label_B251_Light_distribution_type.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 35, 35)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_body_colour.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 36, 59)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_identification.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 60, 119)
+			ApplicationHost.Forms.MainForm.Label_B251_Light_distribution_type.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 35, 35)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_body_colour.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 36, 59)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_identification.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 60, 119)
 			' Each optional text is shown only when rx(0) reaches its last position (143, 175, 191
 			' or 193). A shorter block leaves the label's earlier text in place.
-			If CommandSet.ChannelStates(addr).rx(0) >= 143 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Light_distribution.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 120, 143)
+			If CommandSet.ChannelStates(addr).TableB(0) >= 143 Then
+				ApplicationHost.Forms.MainForm.Label_B251_Light_distribution.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 120, 143)
 			End If
-			If CommandSet.ChannelStates(addr).rx(0) >= 175 Then
-				ApplicationHost.Forms.MainForm.Label_B251_OEM_name.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 144, 175)
+			If CommandSet.ChannelStates(addr).TableB(0) >= 175 Then
+				ApplicationHost.Forms.MainForm.Label_B251_OEM_name.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 144, 175)
 			End If
-			If CommandSet.ChannelStates(addr).rx(0) >= 191 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Customer_stocking_number.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).rx, 176, 191)
+			If CommandSet.ChannelStates(addr).TableB(0) >= 191 Then
+				ApplicationHost.Forms.MainForm.Label_B251_Customer_stocking_number.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 176, 191)
 			End If
-			If CommandSet.ChannelStates(addr).rx(0) >= 193 Then
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).rx, 192, 193))
+			If CommandSet.ChannelStates(addr).TableB(0) >= 193 Then
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 192, 193))
 				If value > 65534UL Then
 					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = StringTable.GetString(36178)
 				Else
@@ -1593,35 +1593,35 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(202)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).sb(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).TableF(0) = CommandSet.QueryCommand197(buses)
 			Dim cnt As UShort
-			Dim length As Integer = CommandSet.ChannelStates(addr).sb(0)
+			Dim length As Integer = CommandSet.ChannelStates(addr).TableF(0)
 			' Three parts, read with 202, 203 and 204, each need at least 15 entries, because
 			' ShowMeasurementBlock reads positions 4 to 15. Progress is split into 0-30, 30-60 and
 			' 60-100.
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).sb(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableF(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length)
 				Next
 			End If
 			CommandSet.SendCommand195(203)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).sc(0) = CommandSet.QueryCommand197(buses)
-			length = CommandSet.ChannelStates(addr).sc(0)
+			CommandSet.ChannelStates(addr).TableG(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).TableG(0)
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).sc(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableG(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SendCommand195(204)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).sd(0) = CommandSet.QueryCommand197(buses)
-			length = CommandSet.ChannelStates(addr).sd(0)
+			CommandSet.ChannelStates(addr).TableH(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).TableH(0)
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).sd(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableH(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
@@ -1633,7 +1633,7 @@ Namespace Dali
 			' leaves the remaining labels unchanged.
 			Try
 				Dim scale As Byte
-				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sb, 12, 15))
+				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableF, 12, 15))
 				' 4294967294 and 4294967295 count as no value.
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
@@ -1641,7 +1641,7 @@ Namespace Dali
 					' The scale byte, at position 11 for power and 4 for energy, is a power of
 					' ten. Scales 0 to 6 multiply, and 250 to 255 divide by 10 ^ (256 - scale).
 					' Example: 1234 with scale 254 gives 12.34. Any other scale shows cax(36178).
-					scale = CByte(CommandSet.ChannelStates(addr).sb(11))
+					scale = CByte(CommandSet.ChannelStates(addr).TableF(11))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1650,11 +1650,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sb, 5, 10))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableF, 5, 10))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).sb(4))
+					scale = CByte(CommandSet.ChannelStates(addr).TableF(4))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1665,11 +1665,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sc, 12, 15))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableG, 12, 15))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).sc(11))
+					scale = CByte(CommandSet.ChannelStates(addr).TableG(11))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1678,11 +1678,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sc, 5, 10))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableG, 5, 10))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).sc(4))
+					scale = CByte(CommandSet.ChannelStates(addr).TableG(4))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1691,11 +1691,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sd, 12, 15))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableH, 12, 15))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).sd(11))
+					scale = CByte(CommandSet.ChannelStates(addr).TableH(11))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1704,11 +1704,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sd, 5, 10))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableH, 5, 10))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).sd(4))
+					scale = CByte(CommandSet.ChannelStates(addr).TableH(4))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1725,34 +1725,34 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(205)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).se(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).TableI(0) = CommandSet.QueryCommand197(buses)
 			Dim cnt As UShort
-			Dim length As Integer = CommandSet.ChannelStates(addr).se(0)
+			Dim length As Integer = CommandSet.ChannelStates(addr).TableI(0)
 			' Minimum lengths 28, 32 and 7 are the last positions ShowOperatingBlock reads from
 			' se, sf and sg.
 			If length >= 28 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).se(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableI(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 0)
 				Next
 			End If
 			CommandSet.SendCommand195(206)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).sf(0) = CommandSet.QueryCommand197(buses)
-			length = CommandSet.ChannelStates(addr).sf(0)
+			CommandSet.ChannelStates(addr).TableJ(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).TableJ(0)
 			If length >= 32 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).sf(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableJ(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SendCommand195(207)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).sg(0) = CommandSet.QueryCommand197(buses)
-			length = CommandSet.ChannelStates(addr).sg(0)
+			CommandSet.ChannelStates(addr).TableK(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).TableK(0)
 			If length >= 7 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).sg(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).TableK(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
@@ -1761,7 +1761,7 @@ Namespace Dali
 
 		Public Sub ShowOperatingBlock(ByVal addr As Byte)
 			Try
-				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 4, 7))
+				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 4, 7))
 				If value > 4294967294UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = StringTable.GetString(36178)
 				Else
@@ -1769,105 +1769,105 @@ Namespace Dali
 					' two on-time fields below use the same rule.
 					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 8, 10))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 8, 10))
 				If value > 4294967294UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 11, 12))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 11, 12))
 				If value > 65533UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = StringTable.GetString(36178)
 				Else
 					' Shown in tenths: 2305 gives 230.5.
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = CStr(Math.Round(value / 10, 1))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 13, 13))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 13, 13))
 				If value > 253UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 14, 14))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 14, 14))
 				If value > 100 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 15, 15))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 15, 15))
 				' Flag fields accept only 0 or 1; counter fields accept values up to 254.
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 16, 16))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 16, 16))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 17, 17))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 17, 17))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 18, 18))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 18, 18))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 19, 19))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 19, 19))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 20, 20))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 20, 20))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 21, 21))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 21, 21))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 22, 22))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 22, 22))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 23, 23))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 23, 23))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 24, 24))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 24, 24))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 25, 25))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 25, 25))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 26, 26))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 26, 26))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = CStr(value)
 				End If
-				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 27, 27))
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 27, 27))
 				If value > 253UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
@@ -1878,109 +1878,109 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).se, 28, 28))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 28, 28))
 				If value > 100 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 4, 6))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 4, 6))
 				If value > 16777214UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 7, 9))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 7, 9))
 				If value > 16777214UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 10, 13))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 10, 13))
 				If value > 4294967294UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = CStr(Math.Round(value / 3600, 2))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 14, 17))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 14, 17))
 				If value > 4294967294UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 18, 19))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 18, 19))
 				If value > 65533UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = CStr(Math.Round(value / 10, 1))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 20, 21))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 20, 21))
 				If value > 65533UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 22, 22))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 22, 22))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 23, 23))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 23, 23))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 24, 24))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 24, 24))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 25, 25))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 25, 25))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 26, 26))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 26, 26))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 27, 27))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 27, 27))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 28, 28))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 28, 28))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 29, 29))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 29, 29))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 30, 30))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 30, 30))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 31, 31))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 31, 31))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = CStr(value)
 				End If
-				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sf, 32, 32))
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 32, 32))
 				If value > 253UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
@@ -1988,14 +1988,14 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sg, 4, 4))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableK, 4, 4))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = StringTable.GetString(36178)
 				Else
 					' Scaled by 1000; the start count at the end of this method is scaled by 100.
 					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = CStr(value * 1000)
 				End If
-				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sg, 5, 5))
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableK, 5, 5))
 				' This reference temperature rejects only 255, while the two temperatures above
 				' reject both 254 and 255.
 				If value > 254UL Then
@@ -2005,7 +2005,7 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).sg, 6, 7))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableK, 6, 7))
 				If value > 65534UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = StringTable.GetString(36178)
 				Else

@@ -413,7 +413,7 @@ Module CommissioningModule
             Call CommandSet.SendPairedCommand199(3, 3)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             ' Stores the result as read, including a negative value from a failed query.
-            CommandSet.ChannelLimitTable(dg).StatusRegister = CommandSet.LastResult
+            CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
         End If
     End Sub
 
@@ -424,7 +424,7 @@ Module CommissioningModule
             ' Only a non-negative reply replaces the cached value, so a failed write keeps the
             ' last known one.
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).StatusRegister = CommandSet.LastResult
+                CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -448,14 +448,15 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+    Public Function LoadBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H24–&H37 for fa < 20; block three starts at &H38.
         If (adx < 128 Or adx = 255) And fa < 20 Then
             Call CommandSet.SendPairedCommand199(3, &H24 + fa)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+            Return CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa)
         End If
-    End Sub
+    End Function
 
     Public Sub SaveBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 20 Then
@@ -467,14 +468,15 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+    Public Function LoadBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H38–&H4F; block four starts at &H50.
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.SendPairedCommand199(3, &H38 + fa)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+            Return CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa)
         End If
-    End Sub
+    End Function
 
     Public Sub SaveBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 24 Then
@@ -486,14 +488,15 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+    Public Function LoadBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H50–&H67; block five starts at &H68.
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.SendPairedCommand199(3, &H50 + fa)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+            Return CommandSet.ChannelLimitTable(dg).BlockFourValues(fa)
         End If
-    End Sub
+    End Function
 
     Public Sub SaveBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 24 Then
@@ -505,14 +508,15 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+    Public Function LoadBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H68–&H7F, the last of the five blocks in this layout.
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.SendPairedCommand199(3, &H68 + fa)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+            Return CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa)
         End If
-    End Sub
+    End Function
 
     Public Sub SaveBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 24 Then
@@ -531,7 +535,7 @@ Module CommissioningModule
         If adx < 128 Or adx = 255 Then
             Call CommandSet.SendPairedCommand199(3, 3)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
-            CommandSet.ChannelLimitTable(dg).StatusRegister = CommandSet.LastResult
+            CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
         End If
     End Sub
 
@@ -540,20 +544,21 @@ Module CommissioningModule
             Call CommandSet.SendPairedCommand199(3, 3)
             Call CommandSet.QueryDeviceCommand193Value32(fa)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).StatusRegister = CommandSet.LastResult
+                CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
             End If
         End If
     End Sub
 
     'DT8
-    Public Sub LoadBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+    Public Function LoadBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Uses the same offsets as LoadBlockOneSlot, &H04–&H23.
         If (adx < 128 Or adx = 255) And fa < 32 Then
             Call CommandSet.SendPairedCommand199(3, &H4 + fa)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+            Return CommandSet.ChannelLimitTable(dg).BlockOneValues(fa)
         End If
-    End Sub
+    End Function
 
     Public Sub SaveBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 32 Then
@@ -565,14 +570,15 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+    Public Function LoadBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' This layout has 48 entries per block: &H24–&H53, with block three starting at &H54.
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.SendPairedCommand199(3, &H24 + fa)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+            Return CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa)
         End If
-    End Sub
+    End Function
 
     Public Sub SaveBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 48 Then
@@ -584,14 +590,15 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+    Public Function LoadBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H54–&H83; block four starts at &H84.
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.SendPairedCommand199(3, &H54 + fa)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+            Return CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa)
         End If
-    End Sub
+    End Function
 
     Public Sub SaveBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 48 Then
@@ -603,14 +610,15 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
+    Public Function LoadBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H84–&HB3; block five starts at &HB4.
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.SendPairedCommand199(3, &H84 + fa)
             Call CommandSet.QueryExtendedCommand254Mode60(adx)
             CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+            Return CommandSet.ChannelLimitTable(dg).BlockFourValues(fa)
         End If
-    End Sub
+    End Function
 
     Public Sub SaveBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 48 Then
@@ -735,10 +743,10 @@ Module CommissioningModule
     'Device descriptor
     Public Function ReadDeviceDescriptor(ByVal er1 As Byte, ByVal eq1 As Byte, ByVal dg As Byte) As Integer
         Call CommandSet.QueryExtendedCommand254Mode48(er1)
-        CommandSet.ChannelLimitTable(eq1).DeviceTypeCode = CommandSet.LastResult
+        CommandSet.ChannelLimitTable(eq1).StatusBits = CommandSet.LastResult
         ' A failed device type query marks the slot as having no gear. Otherwise the slot index
         ' itself is recorded as the short address.
-        If CommandSet.ChannelLimitTable(eq1).DeviceTypeCode < 0 Then
+        If CommandSet.ChannelLimitTable(eq1).StatusBits < 0 Then
             CommandSet.ChannelLimitTable(eq1).ShortAddress = -1                      'Reset Short Address
         Else
             CommandSet.ChannelLimitTable(eq1).ShortAddress = eq1                     'Save ShortAddr
@@ -777,9 +785,9 @@ Module CommissioningModule
             If ra1 >= 0 And d >= 0 And h >= 0 And m >= 0 Then
                 ' ra1 is the lowest byte and m the highest; bit n drives button n in
                 ' ShowDeviceType. If any byte fails, -1 is stored, which shows as all unavailable.
-                CommandSet.ChannelLimitTable(eq1).AvailabilityMask = (m << 24) + (h << 16) + (d << 8) + ra1
+                CommandSet.ChannelLimitTable(eq1).GroupMask = (m << 24) + (h << 16) + (d << 8) + ra1
             Else
-                CommandSet.ChannelLimitTable(eq1).AvailabilityMask = -1
+                CommandSet.ChannelLimitTable(eq1).GroupMask = -1
             End If
         End If
 
@@ -790,17 +798,17 @@ Module CommissioningModule
             Call CommandSet.QueryExtendedCommand254Mode53(er1)                       'QueryStringLength
             ' Zero or a failed query gives length 0, and the character loop is skipped.
             If CommandSet.LastResult > 0 Then
-                CommandSet.ChannelLimitTable(eq1).GtinLength = CommandSet.LastResult          'GTIN-Length
+                CommandSet.ChannelLimitTable(eq1).InstanceCount = CommandSet.LastResult          'GTIN-Length
             Else
-                CommandSet.ChannelLimitTable(eq1).GtinLength = 0
+                CommandSet.ChannelLimitTable(eq1).InstanceCount = 0
             End If
 
-            If CommandSet.ChannelLimitTable(eq1).GtinLength > 0 Then
-                For imin = 0 To CommandSet.ChannelLimitTable(eq1).GtinLength - 1
+            If CommandSet.ChannelLimitTable(eq1).InstanceCount > 0 Then
+                For imin = 0 To CommandSet.ChannelLimitTable(eq1).InstanceCount - 1
                     Call CommandSet.QueryPairedExtendedCommand128(er1, imin)                  'QueryStringCharacter
-                    CommandSet.ChannelLimitTable(eq1).DeviceTypes(imin) = CommandSet.LastResult
+                    CommandSet.ChannelLimitTable(eq1).InstanceTypes(imin) = CommandSet.LastResult
                     ' Always ends equal to the first entry read.
-                    CommandSet.CounterB = CommandSet.ChannelLimitTable(eq1).DeviceTypes(0)
+                    CommandSet.CounterB = CommandSet.ChannelLimitTable(eq1).InstanceTypes(0)
                 Next
 
             End If
@@ -921,7 +929,7 @@ Module CommissioningModule
 
             'Query DT
             Call CommandSet.QueryExtendedCommand254Mode48(dtrindex)
-            CommandSet.ChannelLimitTable(addr).DeviceTypeCode = CommandSet.LastResult
+            CommandSet.ChannelLimitTable(addr).StatusBits = CommandSet.LastResult
 
         End If
     End Sub
@@ -939,7 +947,7 @@ Module CommissioningModule
         If IsRefreshNeeded(addr, el) Then
             ' Read only when the DeviceTypes entry at index name is 1. Otherwise the buffer values
             ' are left as they were.
-            If CommandSet.ChannelLimitTable(addr).DeviceTypes(name) = 1 Then
+            If CommandSet.ChannelLimitTable(addr).InstanceTypes(name) = 1 Then
                 Call CommandSet.QueryPairedExtendedCommand11(dtrindex, name)
                 CommandSet.ChannelBufferTable(addr).Setting11(name) = CommandSet.LastResult
                 Call CommandSet.QueryPairedExtendedCommand13(dtrindex, name)
@@ -960,18 +968,18 @@ Module CommissioningModule
         'Query flags
         If IsRefreshNeeded(addr, el) Then
             ' Read only when the DeviceTypes entry at index name is 3.
-            If CommandSet.ChannelLimitTable(addr).DeviceTypes(name) = 3 Then
+            If CommandSet.ChannelLimitTable(addr).InstanceTypes(name) = 3 Then
                 Call CommandSet.QueryPairedExtendedCommand43(dtrindex, name)
-                CommandSet.ChannelFilterTable(addr).FlagValues(name) = CommandSet.LastResult
+                CommandSet.ChannelFilterTable(addr).SensitivityValues(name) = CommandSet.LastResult
             End If
         End If
     End Sub
 
     Public Sub ShowDeviceType(ByVal dg As Byte)
-        If CommandSet.ChannelLimitTable(dg).DeviceTypes(0) < 0 Then
+        If CommandSet.ChannelLimitTable(dg).InstanceTypes(0) < 0 Then
             ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.ChannelLimitTable(dg).DeviceTypes(0)
+            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.ChannelLimitTable(dg).InstanceTypes(0)
         End If
 
         If CommandSet.ChannelLimitTable(dg).ProductName = "" Then
@@ -986,7 +994,7 @@ Module CommissioningModule
         ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.SelectedIndex = 0
 
         'Display Control Gear available status
-        If CommandSet.ChannelLimitTable(dg).AvailabilityMask < 0 Then
+        If CommandSet.ChannelLimitTable(dg).GroupMask < 0 Then
             ' A negative mask means it could not be read, so every button shows as unavailable.
             For dadx = 0 To 31
                 MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
@@ -996,7 +1004,7 @@ Module CommissioningModule
             For dadx = 0 To 31
                 ' Tests bit dadx. With a mask of 5, buttons 0 and 2 turn SkyBlue and the rest
                 ' Gainsboro.
-                If ((CommandSet.ChannelLimitTable(dg).AvailabilityMask And (2 ^ dadx)) / (2 ^ dadx)) = 1 Then
+                If ((CommandSet.ChannelLimitTable(dg).GroupMask And (2 ^ dadx)) / (2 ^ dadx)) = 1 Then
                     MainFormHelper.Tab103Buttons(dadx).BackColor = Color.SkyBlue
                 Else
                     MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro

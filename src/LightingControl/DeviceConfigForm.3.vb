@@ -211,13 +211,13 @@ Partial Public Class DeviceConfigForm
                         ' is marked free with ShortAddress -1 and empty texts. Tree node keys,
                         ' CurrentSlot and StatusFlagA then move to the new address.
                         CommandSet.ChannelStates(shortaddr).ShortAddress = shortaddr
-                        CommandSet.ChannelStates(shortaddr).TypeText = CommandSet.ChannelStates(i0).TypeText
+                        CommandSet.ChannelStates(shortaddr).TypeName = CommandSet.ChannelStates(i0).TypeName
                         CommandSet.ChannelStates(shortaddr).Caption = CommandSet.ChannelStates(i0).Caption
-                        CommandSet.ChannelStates(shortaddr).InfoText = CommandSet.ChannelStates(i0).InfoText
+                        CommandSet.ChannelStates(shortaddr).StatusText = CommandSet.ChannelStates(i0).StatusText
                         CommandSet.ChannelStates(i0).ShortAddress = -1
-                        CommandSet.ChannelStates(i0).TypeText = ""
+                        CommandSet.ChannelStates(i0).TypeName = ""
                         CommandSet.ChannelStates(i0).Caption = ""
-                        CommandSet.ChannelStates(i0).InfoText = ""
+                        CommandSet.ChannelStates(i0).StatusText = ""
                         T102_ComboBox_ShortAddr.Items.Clear()
                         T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, shortaddr))
                         T102_ComboBox_ShortAddr.SelectedIndex = 0
@@ -253,13 +253,13 @@ Partial Public Class DeviceConfigForm
                     CommandSet.QueryExtendedCommand254Mode48(addr)
                     If CommandSet.LastResult >= 0 Then
                         CommandSet.ChannelLimitTable(shortaddr).ShortAddress = shortaddr
-                        CommandSet.ChannelLimitTable(shortaddr).TypeText = CommandSet.ChannelLimitTable(i0).TypeText
-                        CommandSet.ChannelLimitTable(shortaddr).Caption = CommandSet.ChannelLimitTable(i0).Caption
-                        CommandSet.ChannelLimitTable(shortaddr).InfoText = CommandSet.ChannelLimitTable(i0).InfoText
+                        CommandSet.ChannelLimitTable(shortaddr).ProductType = CommandSet.ChannelLimitTable(i0).ProductType
+                        CommandSet.ChannelLimitTable(shortaddr).ProductName = CommandSet.ChannelLimitTable(i0).ProductName
+                        CommandSet.ChannelLimitTable(shortaddr).ProductFileName = CommandSet.ChannelLimitTable(i0).ProductFileName
                         CommandSet.ChannelLimitTable(i0).ShortAddress = -1
-                        CommandSet.ChannelLimitTable(i0).TypeText = ""
-                        CommandSet.ChannelLimitTable(i0).Caption = ""
-                        CommandSet.ChannelLimitTable(i0).InfoText = ""
+                        CommandSet.ChannelLimitTable(i0).ProductType = ""
+                        CommandSet.ChannelLimitTable(i0).ProductName = ""
+                        CommandSet.ChannelLimitTable(i0).ProductFileName = ""
                         T103_ComboBox_ShortAddr.Items.Clear()
                         T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, shortaddr))
                         T103_ComboBox_ShortAddr.SelectedIndex = 0
@@ -301,9 +301,9 @@ Partial Public Class DeviceConfigForm
                 ' record and its tree node cleared and the Home tab shown.
                 If CommandSet.LastResult < 0 Then
                     CommandSet.ChannelStates(i1).ShortAddress = -1
-                    CommandSet.ChannelStates(i1).TypeText = ""
+                    CommandSet.ChannelStates(i1).TypeName = ""
                     CommandSet.ChannelStates(i1).Caption = ""
-                    CommandSet.ChannelStates(i1).InfoText = ""
+                    CommandSet.ChannelStates(i1).StatusText = ""
                     DeviceTreeHelper.RemoveNodeByKey(StringTable.GetString(38352) & i1)
                     MainFormHelper.SelectTab(App_TabPage_Home)
                 End If
@@ -318,9 +318,9 @@ Partial Public Class DeviceConfigForm
                 ' Same rule for 103 devices, using ChannelLimitTable and the 103 node prefix.
                 If CommandSet.LastResult < 0 Then
                     CommandSet.ChannelLimitTable(i1).ShortAddress = -1
-                    CommandSet.ChannelLimitTable(i1).TypeText = ""
-                    CommandSet.ChannelLimitTable(i1).Caption = ""
-                    CommandSet.ChannelLimitTable(i1).InfoText = ""
+                    CommandSet.ChannelLimitTable(i1).ProductType = ""
+                    CommandSet.ChannelLimitTable(i1).ProductName = ""
+                    CommandSet.ChannelLimitTable(i1).ProductFileName = ""
                     DeviceTreeHelper.RemoveNodeByKey(StringTable.GetString(38442) & i1)
                     MainFormHelper.SelectTab(App_TabPage_Home)
                 End If

@@ -276,7 +276,7 @@ Partial Public Class DeviceConfigForm
                     End If
                     ' Likewise, an add is shown only once the read-back bit is set.
                     If j <> 0 Then
-                        DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i, CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).NodeName)
+                        DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i, CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName)
                         MainFormHelper.Tab103Buttons(i).BackColor = Color.SkyBlue
                         CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask Or 2 ^ i
                     End If
@@ -299,12 +299,12 @@ Partial Public Class DeviceConfigForm
         End If
 
         CommandSet.QueryExtendedCommand254Mode48(CommandSet.StatusFlagA) '1表示禁止;0表示不禁止
-        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).AppControlFlags = CommandSet.LastResult
+        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits = CommandSet.LastResult
         ' A negative read result counts as no answer and leaves the box cleared.
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).AppControlFlags >= 0 Then '0b-00001000, 
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then '0b-00001000, 
             ' The checkbox is rewritten from bit 3 (mask 8) of the read-back, so it shows what the
             ' fitting reports after the command, not what was clicked.
-            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).AppControlFlags And 2 ^ 3 Then
+            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And 2 ^ 3 Then
                 ThisCheckbox.Checked = True
             Else
                 ThisCheckbox.Checked = False
@@ -699,7 +699,7 @@ Partial Public Class DeviceConfigForm
                 ' Only the first instance of type 4 is read, because Exit For ends the search
                 ' there.
                 If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceTypes(i) = 4 Then
-                    iPirDim = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ConfigValues(8)
+                    iPirDim = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).BlockOneValues(8)
                     ' The shift is limited to 0..12.
                     If iPirDim < 0 Then iPirDim = 0 Else If iPirDim > 12 Then iPirDim = 12
                     CommandSet.QueryPairedExtendedCommand140(CommandSet.StatusFlagA, i)

@@ -75,9 +75,9 @@ Module DeviceTreeHelper
 
             If parentPrefix = StringTable.GetString(38360) Then
                 ' The image key comes from the state table entry indexed by the channel number.
-                CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelStates(CInt(Val(number))).qx)
+                CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelStates(CInt(Val(number))).StatusText)
             ElseIf parentPrefix = StringTable.GetString(38450) Then
-                CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelLimitTable(CInt(Val(number))).vc)
+                CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelLimitTable(CInt(Val(number))).ProductFileName)
             End If
         Catch ex As Exception
         End Try

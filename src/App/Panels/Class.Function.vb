@@ -404,11 +404,11 @@ Module MainFormHelper
         If address = 102 Then
             ' Indexes 64 and above give an empty string. Format "00" pads, so 5 is shown as "05".
             If index < 64 Then
-                DescribeChannel = "Groupe " & Format(index, "00") & "=" & CommandSet.ChannelStates(index).NameOne
+                DescribeChannel = "Groupe " & Format(index, "00") & "=" & CommandSet.ChannelStates(index).Caption
             End If
         ElseIf address = 103 Then
             If index < 64 Then
-                DescribeChannel = "Delais " & Format(index, "00") & "=" & CommandSet.ChannelLimitTable(index).NameA
+                DescribeChannel = "Delais " & Format(index, "00") & "=" & CommandSet.ChannelLimitTable(index).ProductName
             End If
         End If
     End Function

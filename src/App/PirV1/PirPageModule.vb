@@ -27,8 +27,8 @@ Module PirPageModule
         ' The reply arrives in LastResult rather than as a return value. It is copied at once
         ' because the light-level query later in this module also reports through LastResult.
         Device.Protocol.CommandSet.QueryExtendedCommand254Mode69(Device.Protocol.CommandSet.StatusFlagA)
-        Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleLevel = Device.Protocol.CommandSet.LastResult
-        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleLevel = 255) Then
+        Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.LastResult
+        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
@@ -105,7 +105,7 @@ Module PirPageModule
 
             ' Each of the four boxes holds a single item, which is the stored address for this
             ' group.
-            value = Device.Protocol.CommandSet.ChannelLimitTable(slot).TargetAddresses(groupIndex * 4 + index)
+            value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockTwoValues(groupIndex * 4 + index)
             targetBox.Items.Clear()
             targetBox.Items.Add(App.Panels.MainFormHelper.DescribeValue(102, value))
             targetBox.SelectedIndex = 0
@@ -124,7 +124,7 @@ Module PirPageModule
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
         secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(0)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(0)
         targetBox.Items.Clear()
         secondBox.Items.Clear()
         If (value >= 0) Then
@@ -141,7 +141,7 @@ Module PirPageModule
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
         secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(1)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(1)
         If (value >= 0) Then
             ' 255 marks never off. In that case the minute and second boxes are left as they were.
             If (value = 255) Then
@@ -164,7 +164,7 @@ Module PirPageModule
 
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(2)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(2)
         targetBox.Items.Clear()
         ' Codes 0-15 are shown through BuildCodeText, and 16 is shown as a separate fixed text.
         ' Any other value leaves the box empty.
@@ -177,7 +177,7 @@ Module PirPageModule
         End If
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(7)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(7)
         targetBox.Items.Clear()
         If (value >= 0) Then
             ' Zero gets suffix 37876, which SavePirConfig strips before Val. Other values carry
@@ -194,7 +194,7 @@ Module PirPageModule
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel
         ' Presence and absence are entries +0 and +1 of the group. Entry +2, which
         ' WriteSensorConfig loads, is not shown.
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).LevelValues(groupIndex * 4 + 0)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 0)
         targetBox.Items.Clear()
         If (value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildLevelText(value))
@@ -202,7 +202,7 @@ Module PirPageModule
         End If
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).LevelValues(groupIndex * 4 + 1)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 1)
         targetBox.Items.Clear()
         If (value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildLevelText(value))

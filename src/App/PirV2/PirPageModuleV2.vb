@@ -37,8 +37,8 @@ Module PirPageModuleV2
         End If
 
         ' Here the query's return value is stored directly, and 255 ticks the power-cycle box.
-        Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleLevel = Device.Protocol.CommandSet.QueryExtendedCommand254Mode69(Device.Protocol.CommandSet.StatusFlagA)
-        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleLevel = 255) Then
+        Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.QueryExtendedCommand254Mode69(Device.Protocol.CommandSet.StatusFlagA)
+        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
@@ -122,7 +122,7 @@ Module PirPageModuleV2
                 targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4
             End If
 
-            value = Device.Protocol.CommandSet.ChannelLimitTable(slot).TargetAddresses(groupIndex * 4 + index)
+            value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockTwoValues(groupIndex * 4 + index)
             targetBox.Items.Clear()
             targetBox.Items.Add(App.Panels.MainFormHelper.DescribeValue(102, value))
             targetBox.SelectedIndex = 0
@@ -148,7 +148,7 @@ Module PirPageModuleV2
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
         secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(0)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(0)
         targetBox.Items.Clear()
         secondBox.Items.Clear()
         If (value >= 0) Then
@@ -163,7 +163,7 @@ Module PirPageModuleV2
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
         secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(1)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(1)
         If (value >= 0) Then
             ' 255 marks never off, and both time boxes are cleared. If never off is then unticked
             ' and the page saved, Val of the empty text gives 0 and a zero delay is written.
@@ -189,7 +189,7 @@ Module PirPageModuleV2
 
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(2)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(2)
         targetBox.Items.Clear()
         If (value <= &HF And value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildCodeText(value))
@@ -199,10 +199,10 @@ Module PirPageModuleV2
             targetBox.SelectedIndex = 0
         End If
 
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(4)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(4)
         ' Entry 4 is the high byte and entry 3 the low byte. For example, 1 and 44 give 1*256+44 =
         ' 300. The save splits the text box back into the same two entries.
-        value = value * 256 + Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(3)
+        value = value * 256 + Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(3)
         AppModel.ApplicationHost.Forms.MainForm.Pir_TextBox_LihtControl.Text = CStr(value)
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity
@@ -219,7 +219,7 @@ Module PirPageModuleV2
 
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).LevelValues(groupIndex * 4 + 0)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 0)
         targetBox.Items.Clear()
         If (value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildLevelText(value))
@@ -227,7 +227,7 @@ Module PirPageModuleV2
         End If
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).LevelValues(groupIndex * 4 + 1)
+        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 1)
         targetBox.Items.Clear()
         If (value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildLevelText(value))
@@ -238,7 +238,7 @@ Module PirPageModuleV2
                 If (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceTypes(index) = 4) Then
                     ' Parameters(8) is clamped to 0-12 and then used as the right shift applied to
                     ' the combined reading.
-                    auxValue = Device.Protocol.CommandSet.ChannelLimitTable(slot).Parameters(8)
+                    auxValue = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(8)
                     If (auxValue < 0) Then
                         auxValue = 0
                     ElseIf (auxValue > 12) Then

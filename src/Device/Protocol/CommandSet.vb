@@ -1882,10 +1882,10 @@ Namespace Device.Protocol
             ''' Starts at -1, not the Integer default of 0, so a freshly created record cannot be
             ''' mistaken for one holding slot 0, the first valid index of ChannelStates.
             ''' </summary>
-            Public SlotIndex As Integer = -1
-            Public NameOne As String
-            Public NameTwo As String
-            Public NameThree As String
+            Public ShortAddress As Integer = -1
+            Public Caption As String
+            Public TypeName As String
+            Public StatusText As String
             Public NameFour As String
             Public NameFive As String
             ''' <summary>
@@ -1907,8 +1907,8 @@ Namespace Device.Protocol
             Public Mode As Integer = 222
             Public GainA As Integer
             Public GainB As Integer
-            Public OffsetA As Integer
-            Public OffsetB As Integer
+            Public MinLevel As Integer
+            Public MaxLevel As Integer
             Public CountA As Integer
             Public CountB As Integer
             Public CountC As Integer
@@ -1916,7 +1916,7 @@ Namespace Device.Protocol
             Public CountE As Integer
             Public StampLongC As Long
             Public FlagA As Integer
-            Public FlagB As Integer
+            Public GroupMask As Integer
             ''' <summary>
             ''' Upper bound 16 gives 17 entries, indices 0 to 16.
             ''' </summary>
@@ -1939,8 +1939,8 @@ Namespace Device.Protocol
             Public TableK(256) As Integer
             Public IndexA As Integer
             Public IndexB As Integer
-            Public IndexC As Integer
-            Public TableL(256) As Integer
+            Public GroupIndex As Integer
+            Public GroupValues(256) As Integer
             Public TableM(256) As Integer
         End Class
 
@@ -1978,7 +1978,7 @@ Namespace Device.Protocol
             Public LevelA As Integer
             Public LevelB As Integer
             Public LevelC As Integer
-            Public LevelD As Integer
+            Public CurveType As Integer
             Public LevelE As Integer
             Public LevelF As Integer
             Public LevelG As Integer
@@ -2034,47 +2034,47 @@ Namespace Device.Protocol
         ''' bound 48 hold 49.
         ''' </summary>
         Public Class ChannelLimits
-            Public BoundA As Integer = -1
-            Public NameA As String
-            Public NameB As String
-            Public NameC As String
-            Public NameD As String
-            Public NameE As String
-            Public NameF As String
-            Public NameG As String
-            Public StampA As Long = -1
-            Public BoundB As Integer
-            Public ArrayA(32) As Integer
-            Public ArrayB(48) As Integer
-            Public ArrayC(48) As Integer
-            Public ArrayD(48) As Integer
-            Public ArrayE(48) As Integer
+            Public ShortAddress As Integer = -1
+            Public ProductName As String
+            Public ProductType As String
+            Public ProductFileName As String
+            Public ProductImageFile As String
+            Public GtinText As String
+            Public ManufacturerName As String
+            Public ArticleNumber As String
+            Public CachedReserveCount As Long = -1
+            Public OptionFlags As Integer
+            Public BlockOneValues(32) As Integer
+            Public BlockTwoValues(48) As Integer
+            Public BlockThreeValues(48) As Integer
+            Public BlockFourValues(48) As Integer
+            Public BlockFiveValues(48) As Integer
             Public StampB As Long
             Public ModeA As Integer = 222
-            Public ModeB As Integer
+            Public StatusBits As Integer
             Public ModeC As Integer
             Public ArrayF(32) As Integer
             Public ArrayG(32) As Integer
             Public CountA As Integer
-            Public StampC As Long
-            Public StampD As Long
+            Public ReserveCount As Long
+            Public GroupMask As Long
             Public CountB As Integer
             Public CountC As Integer
-            Public CountD As Integer
+            Public PowerCycleFlag As Integer
             Public ArrayH(32) As Integer
             Public ArrayI(32) As Integer
             Public ArrayJ(32) As Integer
             Public ArrayK(32) As Integer
             Public ArrayL(32) As Integer
-            Public ArrayM(32) As Integer
+            Public InstanceTypes(32) As Integer
             ''' <summary>
             ''' The only Long array in the record, with 33 entries like the Integer arrays beside
             ''' it.
             ''' </summary>
             Public LongArray(32) As Long
-            Public ArrayN(32) As Integer
-            Public CountE As Integer
-            Public CountF As Integer
+            Public ExtendedSettings(32) As Integer
+            Public InstanceCount As Integer
+            Public VersionNumber As Integer
             Public ArrayO(32) As Integer
             Public ArrayP(32) As Integer
             Public CountG As Integer
@@ -2085,12 +2085,12 @@ Namespace Device.Protocol
         ''' ChannelFilters and ChannelWindow below follow the same layout with eight arrays.
         ''' </summary>
         Public Class ChannelBuffers
-            Public BufferA(32) As Integer
-            Public BufferB(32) As Integer
-            Public BufferC(32) As Integer
-            Public BufferD(32) As Integer
-            Public BufferE(32) As Integer
-            Public BufferF(32) As Integer
+            Public Setting10(32) As Integer
+            Public Setting11(32) As Integer
+            Public Setting12(32) As Integer
+            Public Setting13(32) As Integer
+            Public Setting14(32) As Integer
+            Public Setting15(32) As Integer
             Public BufferG(32) As Integer
         End Class
 
@@ -2101,7 +2101,7 @@ Namespace Device.Protocol
             Public FilterD(32) As Integer
             Public FilterE(32) As Integer
             Public FilterF(32) As Integer
-            Public FilterG(32) As Integer
+            Public SensitivityValues(32) As Integer
             Public FilterH(32) As Integer
         End Class
 

@@ -39,7 +39,7 @@ Namespace Sync.Workflows
                         ' the slot loop, so the next pass starts and exits at once.
                         If My.Forms.MainForm.WaitCircle_Button_Cancel.ForeColor = Color.Red Then Exit For
                         If oPanels > 0 Then
-                            If CommandSet.ChannelStates(i).Address < 0 Then oReadFlag = 1 Else oReadFlag = 0
+                            If CommandSet.ChannelStates(i).ShortAddress < 0 Then oReadFlag = 1 Else oReadFlag = 0
                         Else
                             oReadFlag = 1
                         End If
@@ -55,7 +55,7 @@ Namespace Sync.Workflows
 
                             ' These reset values are set before the query, so a slot that gives no
                             ' reply keeps a negative Address and is retried on the second pass.
-                            CommandSet.ChannelStates(i).Address = -1 : CommandSet.ChannelStates(i).DisplayName = "" : CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38310)
+                            CommandSet.ChannelStates(i).ShortAddress = -1 : CommandSet.ChannelStates(i).Caption = "" : CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38310)
 
                             ' The bus address is twice the slot plus one, so slot 5 is queried at
                             ' 11 and slot 63 at 127.
@@ -106,7 +106,7 @@ Namespace Sync.Workflows
                                     If CommandSet.ChannelStates(i).TypeName.Contains(StringTable.GetString(38330)) Then
                                         DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), DaliOperations.GetGroupName(CommandSet.ChannelStates(i).GroupIndex), CommandSet.ChannelStates(i).StatusText)
                                     Else
-                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), CommandSet.ChannelStates(i).DisplayName, CommandSet.ChannelStates(i).StatusText)
+                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), CommandSet.ChannelStates(i).Caption, CommandSet.ChannelStates(i).StatusText)
                                     End If
 
                                     oDataOutNumber += 1
@@ -123,7 +123,7 @@ Namespace Sync.Workflows
                                             ' only when that bit is set. For example, ErrorMode 5
                                             ' adds nodes for bits 0 and 2.
                                             If ((ErrorMode And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
-                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(i), StringTable.GetString(38360) & CStr(ErrorIndex), CommandSet.ChannelStates(i).DisplayName)
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(i), StringTable.GetString(38360) & CStr(ErrorIndex), CommandSet.ChannelStates(i).Caption)
                                             End If
                                             Application.DoEvents()
                                         Next
@@ -139,7 +139,7 @@ Namespace Sync.Workflows
                                                 ' Error bits are numbered from 8, so indicator nodes
                                                 ' use suffixes 0 to 7 and error nodes use 8 to 15
                                                 ' under the same device.
-                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(i), StringTable.GetString(38360) & CStr(ErrorIndex + 8), CommandSet.ChannelStates(i).DisplayName)
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(i), StringTable.GetString(38360) & CStr(ErrorIndex + 8), CommandSet.ChannelStates(i).Caption)
                                             End If
                                             Application.DoEvents()
                                         Next
@@ -164,7 +164,7 @@ Namespace Sync.Workflows
                     For i = 0 To 63
                         If My.Forms.MainForm.WaitCircle_Button_Cancel.ForeColor = Color.Red Then Exit For
                         If oPanels > 0 Then
-                            If CommandSet.ChannelLimitTable(i).Address < 0 Then oReadFlag = 1 Else oReadFlag = 0
+                            If CommandSet.ChannelLimitTable(i).ShortAddress < 0 Then oReadFlag = 1 Else oReadFlag = 0
                         Else
                             oReadFlag = 1
                         End If
@@ -176,22 +176,22 @@ Namespace Sync.Workflows
                             ' range.
                             My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((i) * 15 / 63) + (oPanels * 15) + 55
 
-                            CommandSet.ChannelLimitTable(i).Address = -1 : CommandSet.ChannelLimitTable(i).DisplayName = "" : CommandSet.ChannelLimitTable(i).StatusText = StringTable.GetString(38422)
+                            CommandSet.ChannelLimitTable(i).ShortAddress = -1 : CommandSet.ChannelLimitTable(i).ProductName = "" : CommandSet.ChannelLimitTable(i).ProductFileName = StringTable.GetString(38422)
                             oTargetMID = ((2 * i) + 1)
                             CommandSet.QueryExtendedCommand254Mode48(oTargetMID)
-                            CommandSet.ChannelLimitTable(i).DeviceType = CommandSet.LastResult
+                            CommandSet.ChannelLimitTable(i).StatusBits = CommandSet.LastResult
                             ' A negative type means no reply, so the slot is skipped and counted
                             ' as empty.
-                            If CommandSet.ChannelLimitTable(i).DeviceType >= 0 Then
+                            If CommandSet.ChannelLimitTable(i).StatusBits >= 0 Then
                                 If CommissioningModule.ReadDeviceDescriptor(oTargetMID, i, 0) >= 0 Then
-                                    DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38442) & CStr(i), CommandSet.ChannelLimitTable(i).DisplayName, CommandSet.ChannelLimitTable(i).StatusText)
+                                    DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38442) & CStr(i), CommandSet.ChannelLimitTable(i).ProductName, CommandSet.ChannelLimitTable(i).ProductFileName)
                                     oInputNumber += 1
-                                    If CommandSet.ChannelLimitTable(i).EventMask > 0 Then
+                                    If CommandSet.ChannelLimitTable(i).GroupMask > 0 Then
                                         For ErrorIndex = 0 To 31
                                             ' EventMask is tested over 32 bits, unlike the 8-bit
                                             ' indicator and error masks.
-                                            If ((CommandSet.ChannelLimitTable(i).EventMask And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
-                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CStr(i), StringTable.GetString(38450) & CStr(ErrorIndex), CommandSet.ChannelLimitTable(i).DisplayName)
+                                            If ((CommandSet.ChannelLimitTable(i).GroupMask And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CStr(i), StringTable.GetString(38450) & CStr(ErrorIndex), CommandSet.ChannelLimitTable(i).ProductName)
                                             End If
                                             Application.DoEvents()
                                         Next
