@@ -24,5 +24,29 @@ Namespace LightingControl
             End Try
         End Sub
 
+        Private Sub DeviceConfigForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+            App.Panels.MainFormHelper.InitializeControlArrays()
+            Label_App_Version.Text = CStr(Val(VERTION.Substring(0, 3))) + "." + CStr(Val(VERTION.Substring(3, 3))) + "." + CStr(Val(VERTION.Substring(6, 3)))
+            App.Localization.UiTextLocalizer.ApplyLanguageToUi("")
+            App.Panels.MainFormHelper.SelectTab(App_TabPage_Home)
+        End Sub
+
+        Private Sub DeviceConfigForm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
+            Device.DeviceIO.FindDevicePort()
+            App.Updating.UpdateChecker.CheckForUpdate()
+        End Sub
+
+        Private Sub SelectTreeNode(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles App_TreeView_Device.NodeMouseClick
+            Sync.Workflows.SyncModule.HandleCommand(e.Node.Name, 1)
+        End Sub
+
+        Private Sub SaveDevice(ByVal sender As Object, ByVal e As EventArgs) Handles App_Button_TitleSave.Click
+            Sync.Workflows.SyncModule.RouteByte(Device.Protocol.CommandSet.StatusFlagA)
+        End Sub
+
+        Private Sub ShowDebugWindow(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonDebug2.Click
+            My.Forms.infoForm.Show()
+        End Sub
+
     End Class
 End Namespace

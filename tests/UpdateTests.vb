@@ -1,0 +1,37 @@
+Public Class UpdateTests
+    Private Shared Function DebugLog() As String
+        Return AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text
+    End Function
+
+    <Fact>
+    Public Sub CheckForUpdateLogsTheServedVersionsAndYesDownloadsTheUpdater()
+        Dim serverLog As New Text.StringBuilder()
+        Dim server As Diagnostics.Process = Stubs.Launch("UpdateServer", "18765", serverLog)
+        Try
+            Stubs.WaitFor(Function() serverLog.ToString().Contains("Update server on"))
+            Ui.Start()
+            Ui.Run(Sub()
+                       My.MySettings.Default("UpdateUrl") = "http://127.0.0.1:18765/update.json"
+                       Ui.Answer(DialogResult.Yes)
+                       App.Updating.UpdateChecker.CheckForUpdate()
+                       Assert.Contains("Current Fize version: 1.0.0", DebugLog())
+                       Assert.Contains("New Updater Fize Version: 1.2.3", DebugLog())
+                       Assert.Contains("Request User", DebugLog())
+                   End Sub)
+            Stubs.WaitFor(Function() serverLog.ToString().Contains("/updater.bat 200"))
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WithTheServerStoppedTheStartGoesOn()
+        Ui.Start()
+        Ui.Run(Sub()
+                   My.MySettings.Default("UpdateUrl") = "http://127.0.0.1:18766/update.json"
+                   App.Updating.UpdateChecker.CheckForUpdate()
+                   Assert.Contains("loadProgress: timeout", DebugLog())
+                   Assert.True(MainForm.TabControlForm.Enabled)
+               End Sub)
+    End Sub
+End Class
