@@ -66,6 +66,7 @@ Friend Module Stubs
         Dim info As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(Root, "stubs", project, "bin", "Debug", "net48", project & ".exe") & """ " & arguments)
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
+        info.EnvironmentVariables.Remove("MONO_CONFIG")
         Dim stub As Diagnostics.Process = Diagnostics.Process.Start(info)
         AddHandler stub.OutputDataReceived, Sub(s, e)
                                                 SyncLock log
@@ -83,4 +84,30 @@ Friend Module Stubs
         End While
         Assert.True(condition())
     End Sub
+End Module
+
+Friend Module Bus
+    Private ReadOnly Log As New Text.StringBuilder()
+    Private _adapter As Diagnostics.Process
+
+    ''' <summary>Starts the adapter stand-in with its bus as new and lets the program find it, as its start does.</summary>
+    Friend Sub Fresh()
+        If _adapter IsNot Nothing AndAlso Not _adapter.HasExited Then
+            _adapter.Kill()
+            _adapter.WaitForExit()
+        End If
+        SyncLock Log
+            Log.Clear()
+        End SyncLock
+        _adapter = Stubs.Launch("AdapterStub", "--link /dev/ttyUSB0 --log - --seed 1", Log)
+        Stubs.WaitFor(Function() Frames().Contains("control devices"))
+        Ui.Start()
+        Ui.Run(Sub() Device.DeviceIO.FindDevicePort())
+    End Sub
+
+    Friend Function Frames() As String
+        SyncLock Log
+            Return Log.ToString()
+        End SyncLock
+    End Function
 End Module
