@@ -1,0 +1,42 @@
+Imports Device
+Imports Device.Protocol
+
+Public Class DeviceIOTests
+    <Fact>
+    Public Sub ExtendedFramesCarryAllThreeHighBits()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   CommandSet.SendPairedCommand199(&H9A, &HB3)
+                   Assert.Equal(&HB3, CommandSet.QueryExtendedCommand254Mode54(1))
+                   Assert.Equal(&H9A, CommandSet.QueryExtendedCommand254Mode55(1))
+               End Sub)
+        Assert.Contains("c1 24b C7 9A B3 -> none", Bus.Frames())
+    End Sub
+
+    <Fact>
+    Public Sub ACollisionEndsCommand3WithMinusTwoButCommand4PollsPastIt()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   ' Broadcast QUERY PHYSICAL MINIMUM: the gear answer 85 and 254.
+                   Assert.Equal(-2, CommandSet.QueryCommand154(&HFF))
+                   Assert.Equal(-1, DeviceIO.ReadWord())
+                   GetType(DeviceIO).GetMethod("WriteCommandFrame", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, New Object() {CByte(3), CByte(&HFF), CByte(154)})
+                   Assert.Equal(84, DeviceIO.SendCommand(4, 10, 23))
+               End Sub)
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(Bus.Frames(), "c3 16b FF 9A -> collision").Count)
+    End Sub
+
+    <Fact>
+    Public Sub AClosedPortIsReopenedBeforeASendAndAfterAFailedRead()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   MainForm.SerialPort8742.Close()
+                   Assert.Equal(254, CommandSet.QueryCommand161(1))
+                   Assert.True(MainForm.SerialPort8742.IsOpen)
+                   MainForm.SerialPort8742.Close()
+                   Assert.Equal(-1, DeviceIO.ReadWord())
+                   Assert.True(MainForm.SerialPort8742.IsOpen)
+               End Sub)
+        Assert.Contains("c3 16b 01 A1 -> 254", Bus.Frames())
+    End Sub
+End Class
