@@ -1,0 +1,122 @@
+Imports System.Drawing
+Imports Device.Protocol
+Imports Dali
+Imports DaliCommissioning
+
+Public Class DeviceTitleTests
+    ' Opens a page with the state the tree's gear node (102) or input-device node (103) sets,
+    ' on caches cleared as a scan clears them (the bus is new, its random addresses are not).
+    Private Shared Sub Open(ByVal counter As Integer, ByVal slot As Integer)
+        DaliOperations.ResetSnapshots(&HFF)
+        CommissioningModule.InvalidateCache(&HFF)
+        CommandSet.CurrentSlot = slot
+        CommandSet.StatusFlagA = slot * 2 + 1
+        CommandSet.CounterA = counter
+        If counter = 102 Then
+            DaliOperations.RefreshDeviceView(CommandSet.StatusFlagA, 0)
+        Else
+            CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, 0)
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub ReadShowsWhatTheGearAndInputDeviceHoldNow()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(102, 0)
+                   Assert.StartsWith("H:85 ", MainForm.T207_ComboBox_MinLevel.Text)
+                   Assert.StartsWith("H:170 ", MainForm.T207_ComboBox_Scene1.Text)
+                   CommandSet.SendCommand163Value(200)
+                   CommandSet.SendWideCommand42(1)
+                   MainForm.App_Button_TitleRead.PerformClick()
+                   Assert.StartsWith("H:200 ", MainForm.T207_ComboBox_Maxlevel.Text)
+
+                   Open(103, 0)
+                   Assert.Equal("PIR 360 DL", MainForm.T103_Label_Product.Text)
+                   Assert.Equal("4012345200102", MainForm.T103_Label_Gtin.Text)
+                   Assert.Equal(Color.Gainsboro, MainForm.T103_Button_Group3.BackColor)
+                   CommandSet.SendDeviceCommand193Value50(0)
+                   CommandSet.SendDeviceCommand193Value49(8)
+                   CommandSet.SendExtendedCommand254Mode25(1)
+                   MainForm.App_Button_TitleRead.PerformClick()
+                   Assert.Equal(Color.SkyBlue, MainForm.T103_Button_Group3.BackColor)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheGearPageToTheGear()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(102, 0)
+                   MainForm.A102A_GroupBox_Status.SelectedTab = MainForm.TabControlT102A_B250
+                   MainForm.CheckBox_B250_EnablePS.Checked = True
+                   MainForm.App_Button_TitleSave.PerformClick()
+                   Assert.True(MainForm.CheckBox_B250_EnablePS.Checked)
+                   CommandSet.SendCommand195(201)
+                   CommandSet.SendCommand163Value(6)
+                   Assert.Equal(1, CommandSet.QueryCommand197(1))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ResetAfterOkPutsTheGearBackToItsDefaultsAndShowsThem()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(102, 0)
+                   CommandSet.SendCommand163Value(200)
+                   CommandSet.SendWideCommand42(1)
+                   Ui.Answer(DialogResult.OK)
+                   MainForm.App_Button_TitleReset.PerformClick()
+                   Assert.Equal(254, CommandSet.QueryCommand161(1))
+                   Assert.StartsWith("H:254 ", MainForm.T207_ComboBox_Maxlevel.Text)
+                   Assert.Equal(Color.Gainsboro, MainForm.T102_Button_Group0.BackColor)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteShortAddressFreesTheGearAndInputDeviceAddress()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(102, 1)
+                   MainForm.T102_Button_DelShortAddr.PerformClick()
+                   Assert.Equal(-1, CommandSet.QueryCommand153(3))
+                   Assert.Equal(-1, CommandSet.ChannelStates(1).ShortAddress)
+                   Assert.Same(MainForm.App_TabPage_Home, MainForm.TabControlForm.SelectedTab)
+
+                   Open(103, 2)
+                   MainForm.T103_Button_DelShortAddr.PerformClick()
+                   Assert.Equal(-1, CommandSet.QueryExtendedCommand254Mode48(5))
+                   Assert.Equal(-1, CommandSet.ChannelLimitTable(2).ShortAddress)
+                   Assert.Same(MainForm.App_TabPage_Home, MainForm.TabControlForm.SelectedTab)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GearGroupButtonsAddAndRemoveTheGear()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(102, 0)
+                   MainForm.T102_Button_Group5.PerformClick()
+                   MainForm.T102_Button_Group9.PerformClick()
+                   MainForm.T102_Button_Group0.PerformClick()
+                   Assert.Equal({34, 2}, {CommandSet.QueryCommand192(1), CommandSet.QueryCommand193(1)})
+                   Assert.Equal({Color.Gainsboro, Color.SkyBlue, Color.SkyBlue}, {MainForm.T102_Button_Group0.BackColor, MainForm.T102_Button_Group5.BackColor, MainForm.T102_Button_Group9.BackColor})
+                   Assert.Equal(&H222, CommandSet.ChannelStates(0).GroupMask)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InputDeviceGroupButtonsAddAndRemoveTheDevice()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(103, 0)
+                   MainForm.T103_Button_Group3.PerformClick()
+                   MainForm.T103_Button_Group20.PerformClick()
+                   MainForm.T103_Button_Group30.PerformClick()
+                   MainForm.T103_Button_Group3.PerformClick()
+                   Assert.Equal({0, 16, 64}, {CommandSet.QueryExtendedCommand254Mode65(1), CommandSet.QueryExtendedCommand254Mode67(1), CommandSet.QueryExtendedCommand254Mode68(1)})
+                   Assert.Equal({Color.Gainsboro, Color.SkyBlue, Color.SkyBlue}, {MainForm.T103_Button_Group3.BackColor, MainForm.T103_Button_Group20.BackColor, MainForm.T103_Button_Group30.BackColor})
+                   Assert.Equal(&H40100000, CommandSet.ChannelLimitTable(0).GroupMask)
+               End Sub)
+    End Sub
+End Class
