@@ -50,6 +50,11 @@ Friend Module Ui
         timer.Start()
     End Sub
 
+    ''' <summary>Raises a control's event (for example "Enter") as the user's action does, through its On... method.</summary>
+    Friend Sub Raise(ByVal target As Control, ByVal eventName As String)
+        target.GetType().GetMethod("On" & eventName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Shows the main window once, as the program's start does.</summary>
     Friend Sub Start()
         Run(Sub()
@@ -109,5 +114,10 @@ Friend Module Bus
         SyncLock Log
             Return Log.ToString()
         End SyncLock
+    End Function
+
+    ''' <summary>The next byte of every logged frame that begins with prefix (for example "c1 16b 81 "), in order, space-separated.</summary>
+    Friend Function Sent(ByVal prefix As String) As String
+        Return String.Join(" ", From m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Frames(), prefix & "(\w\w) ") Select m.Groups(1).Value)
     End Function
 End Module
