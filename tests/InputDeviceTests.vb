@@ -1,0 +1,195 @@
+Imports App.PirV1
+Imports App.PirV2
+Imports DaliCommissioning
+Imports Device.Protocol
+Imports RotaryPanel
+Imports RotSwitchUi
+Imports SwitchBUi
+Imports SwitchUi
+Imports TextResources
+
+' Input-device pages (J42-J50). The product type, a hidden text, picks the page, so each test selects
+' the device as a tree click does, reads it as the device view does and calls the page's own routines.
+Public Class InputDeviceTests
+    Private Shared Sub Open(ByVal slot As Byte)
+        CommandSet.CurrentSlot = slot : CommandSet.StatusFlagA = slot * 2 + 1 : CommandSet.CounterA = 103
+        CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, 1)
+    End Sub
+
+    ' A bank-3 byte of the selected device, read as the pages read it (after dropping any reply
+    ' that came too late for the program, which would shift every later answer by one).
+    Private Shared Function Bank3(ByVal offset As Byte) As Integer
+        MainForm.SerialPort8742.DiscardInBuffer()
+        CommandSet.SendPairedCommand199(3, offset)
+        Return CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+    End Function
+
+    ' Raises a control event as the user does (a click toggles a check box first).
+    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' Gives the unaddressed push-button device (random address E8207A in the roster) short address 3.
+    Private Shared Sub AddressButtons()
+        CommandSet.SendDeviceCommand193Value1(&H7F)
+        CommandSet.SendDeviceCommand193Value5(&HE8) : CommandSet.SendDeviceCommand193Value6(&H20) : CommandSet.SendDeviceCommand193Value7(&H7A)
+        CommandSet.SendDeviceCommand193Value8(3)
+        CommandSet.SendDeviceCommand193Reset()
+    End Sub
+
+    <Fact>
+    Public Sub AppCtrlBoxDisablesAndEnablesTheApplicationController()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(0)
+                   Dim box = MainForm.T3x_CheckBox_AppCtrlEnable
+                   box.Checked = True
+                   Raise(box, "OnClick")
+                   Assert.False(box.Checked)
+                   Assert.Equal(0, CommandSet.QueryExtendedCommand254Mode48(1) And 8)
+                   Raise(box, "OnClick")
+                   Assert.True(box.Checked)
+                   Assert.Equal(8, CommandSet.QueryExtendedCommand254Mode48(1) And 8)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PowerCycBoxEnablesAndDisablesTheNotification()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(0)
+                   Dim box = MainForm.T3x_CheckBox_PowerCycEnable
+                   box.Checked = False
+                   Raise(box, "OnClick")
+                   Assert.True(box.Checked)
+                   Assert.Equal(255, CommandSet.QueryExtendedCommand254Mode69(1))
+                   Raise(box, "OnClick")
+                   Assert.False(box.Checked)
+                   Assert.Equal(-1, CommandSet.QueryExtendedCommand254Mode69(1))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PirV1PageShowsAndSavesTheSensorOptions()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(0)
+                   MainForm.Pir_CheckBox_EnableSensor.Checked = False : MainForm.Pir_CheckBox_NeverOff.Checked = False
+                   PirPageModule.LoadPirPage(1)
+                   Assert.Same(MainForm.TabControlT103_Pir, MainForm.TabControlT103.SelectedTab)
+                   Assert.True(MainForm.Pir_CheckBox_EnableSensor.Checked)
+                   Assert.False(MainForm.Pir_CheckBox_PowerUpSync.Checked)
+                   Assert.True(MainForm.Pir_CheckBox_NeverOff.Checked)
+                   Assert.Equal("Groupe 00=Veilleur: OFF", MainForm.Pir_ComboBox_DesAddr1.Text)
+                   MainForm.Pir_CheckBox_EnableSensor.Checked = False
+                   MainForm.Pir_CheckBox_PowerUpSync.Checked = True
+               End Sub)
+        ' The save stops at the fade time, whose text lacks the hidden marker (36644).
+        Record.Exception(Sub() Ui.Run(AddressOf PirPageModule.SavePirConfig))
+        Ui.Run(Sub() Assert.Equal(2, Bank3(3)))
+    End Sub
+
+    <Fact>
+    Public Sub PirV2PageShowsAndSavesTheSensorOptions()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(0)
+                   MainForm.Pir_CheckBox_StatusLed.Checked = False : MainForm.Pir_TextBox_LihtControl.Text = ""
+                   PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40096), 1)
+                   Assert.True(MainForm.Pir_CheckBox_StatusLed.Checked)
+                   Assert.True(MainForm.Pir_CheckBox_NeverOff.Checked)
+                   Assert.Equal("500", MainForm.Pir_TextBox_LihtControl.Text)
+                   MainForm.Pir_CheckBox_StatusLed.Checked = False
+               End Sub)
+        Record.Exception(Sub() Ui.Run(AddressOf PirPageModuleV2.SavePirConfigV2)) ' stops as in V1
+        Ui.Run(Sub() Assert.Equal(1, Bank3(3)))
+    End Sub
+
+    <Fact>
+    Public Sub RefreshLightLevelShowsTheSensorReading()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(0)
+                   PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(37936), 1)
+                   MainForm.tabControlT103Pir.SelectedTab = MainForm.TabControlT103Pir_Application
+                   MainForm.Pir_Label_LightLevel.Text = ""
+                   MainForm.Pir_Button_RefreshLightLevel.PerformClick()
+                   Assert.EndsWith("420", MainForm.Pir_Label_LightLevel.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SwitchPageShowsAndSavesTheDestinations()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   AddressButtons()
+                   Open(3)
+                   SwitchPageLoader.LoadSwitchTab(1)
+                   Assert.Same(MainForm.TabControlT103_Switch, MainForm.TabControlT103.SelectedTab)
+                   Assert.Equal("Groupe 01=Veilleur: OFF", MainForm.Switch_ComboBox_DesAddr2.Text)
+                   Raise(MainForm.Switch_ComboBox_DesAddr1, "OnEnter")
+                   MainForm.Switch_ComboBox_DesAddr1.SelectedIndex = 5 ' group 3
+                   SwitchPageLoader.SaveSwitchSettings()
+                   Assert.Equal(&H87, Bank3(&H24))
+                   Assert.Equal(&H1, Bank3(&H26))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SwitchBPageShowsThePowerCycleStateAndSavesTheToggles()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   AddressButtons()
+                   CommandSet.SendExtendedCommand254Mode31(7) ' power-cycle notification on
+                   Open(3)
+                   ' The load stops at the channel count, read after a hidden separator (38010).
+                   SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), 1)
+                   Assert.Same(MainForm.TabControlT103_SwitchB, MainForm.TabControlT103.SelectedTab)
+                   Assert.True(MainForm.Switch_B_CheckBox_PowerCycEnable.Checked)
+                   MainForm.TabControlT103SwitchB.SelectedTab = MainForm.TabControlT103SwitchB_Application
+                   Assert.True(MainForm.Switch_B_Panel_ToggleAB.Visible)
+                   MainForm.Switch_B_CheckBox_ToggleAB.Checked = True
+                   MainForm.Switch_B_CheckBox_ToggleCD.Checked = True
+                   CommandSet.StatusFlagB = 0
+                   SwitchBPageLoader.SaveSwitchBSettings()
+                   Assert.Equal(3, Bank3(4))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RotSwitchPageShowsTheAppCtrlStateAndSavesTheModes()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(2)
+                   ' The load stops at the source count, read after a hidden separator (38010).
+                   RotSwitchPanel.LoadRotSwitch(1)
+                   Assert.Same(MainForm.TabControlT103_RotSwitch, MainForm.TabControlT103.SelectedTab)
+                   Assert.True(MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked)
+                   MainForm.RotSwitch_Radio_PressLuxTc.Checked = False
+                   MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = True
+                   MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = True
+                   RotSwitchPanel.SaveToDevice()
+                   Assert.Equal(6, Bank3(3))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RotaryPageShowsAndSavesTheSettings()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(2)
+                   RotaryPanelView.LoadRotaryPage(1)
+                   Assert.Same(MainForm.TabControlT103_Rot, MainForm.TabControlT103.SelectedTab)
+                   Assert.True(MainForm.Rot_Radio_PressLuxTc.Checked)
+                   Assert.Equal("Groupe 00=Veilleur: OFF", MainForm.Rot_ComboBox_DesAddr1.Text)
+                   Assert.Contains("6500", MainForm.Rot_ComboBox_Coolest.Text)
+                   MainForm.Rot_CheckBox_SyncLevelTc.Checked = True
+                   Raise(MainForm.Rot_ComboBox_DesAddr2, "OnEnter")
+                   MainForm.Rot_ComboBox_DesAddr2.SelectedIndex = 4 ' group 2
+                   RotaryPanelView.SaveRotarySettings()
+                   Assert.Equal(5, Bank3(3))
+                   Assert.Equal(&H81, Bank3(&H24))
+                   Assert.Equal(&H85, Bank3(&H25))
+               End Sub)
+    End Sub
+End Class
