@@ -10,7 +10,7 @@ Public Class ControllerTests
     End Sub
 
     ' Shows the controller page as the root node does (without its adapter reads) and picks entry 1 of an address
-    ' list, the broadcast: ParseCodeByte cannot read the gear entries and reads the group entries as broadcast.
+    ' list, the broadcast.
     Private Shared Sub OpenController(ByVal addressList As ComboBox)
         CommandSet.CurrentSlot = 255 : CommandSet.StatusFlagA = 255 : CommandSet.CounterA = 101
         MainFormHelper.SelectTab(MainForm.App_TabPage_Controller)

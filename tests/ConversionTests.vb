@@ -75,6 +75,8 @@ Public Class ConversionTests
                    Assert.StartsWith("Groupe 03=", MainFormHelper.DescribeValue(102, 7))
                    Assert.StartsWith("Delais 03=", MainFormHelper.DescribeValue(103, 7))
                    Assert.Equal(255, MainFormHelper.ParseCodeByte(102, MainFormHelper.DescribeValue(102, 255)))
+                   Assert.Equal(135, MainFormHelper.ParseCodeByte(102, MainFormHelper.DescribeValue(102, 135)))
+                   Assert.Equal(7, MainFormHelper.ParseCodeByte(103, MainFormHelper.DescribeValue(103, 7)))
                    Assert.Equal(0, MainFormHelper.ParseCodeByte(103, "Out of Range"))
                    Assert.Equal("00", MainFormHelper.ExtractCode(102, "Out of Range"))
                End Sub)

@@ -163,16 +163,16 @@ Module MainFormHelper
     Public Function ParseCodeByte(ByVal address As Integer, ByVal text As String) As Byte
         ' The first kind is stored as n * 2 + &H81 and the second as n * 2 + 1, so n = 3 gives 135
         ' or 7. DescribeValue undoes this. &HFF means off, and 0 means no label matched.
-        If address = 102 Then
-            ' DescribeGroup and DescribeChannel put the number at characters 8 and 9.
-            If text.StartsWith("Groupe ") Then
-                If text.EndsWith("=Veilleur: OFF") Then
-                    ParseCodeByte = CByte(Mid(text, 8, 2)) * 2 + &H81
-                Else
-                    ParseCodeByte = CByte(Mid(text, 8, 2)) * 2 + &H1
-                End If
-                Exit Function
+        ' DescribeGroup and DescribeChannel put the number at characters 8 and 9.
+        If text.StartsWith("Groupe ") Or text.StartsWith("Delais ") Then
+            If text.EndsWith("=Veilleur: OFF") Then
+                ParseCodeByte = CByte(Mid(text, 8, 2)) * 2 + &H81
+            Else
+                ParseCodeByte = CByte(Mid(text, 8, 2)) * 2 + &H1
             End If
+            Exit Function
+        End If
+        If address = 102 Then
             If text.Contains("Veilleur: OFF") Then
                 ParseCodeByte = &HFF
                 Exit Function
