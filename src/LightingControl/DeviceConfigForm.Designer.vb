@@ -962,6 +962,7 @@ Partial Class DeviceConfigForm
         Me.RichTextBoxDebug = New RichTextBox()
         Me.Button1 = New Button()
         Me.ButtonDebug1 = New Button()
+        Me.ButtonDebug2 = New Button()
         Me.ContextMenuStrip1 = New ContextMenuStrip(Me._components)
         Me.ToolStripMenuItem_Collapse = New ToolStripMenuItem()
         Me.ToolStripMenuItem_Expand = New ToolStripMenuItem()
@@ -1167,6 +1168,7 @@ Partial Class DeviceConfigForm
         Me.App_TabPage_Demo.Controls.Add(Me.RichTextBoxDebug)
         Me.App_TabPage_Demo.Controls.Add(Me.Button1)
         Me.App_TabPage_Demo.Controls.Add(Me.ButtonDebug1)
+        Me.App_TabPage_Demo.Controls.Add(Me.ButtonDebug2)
         Me.App_TabPage_Demo.Name = "App_TabPage_Demo"
         Me.App_TabPage_Demo.Text = "Demo"
         Me.InitializeTitlePanel()
@@ -4989,6 +4991,10 @@ Partial Class DeviceConfigForm
         Me.ButtonDebug1.Name = "ButtonDebug1"
         Me.ButtonDebug1.Size = New Size(140, 23)
         Me.ButtonDebug1.Text = "All Off"
+        Me.ButtonDebug2.Location = New Point(620, 70)
+        Me.ButtonDebug2.Name = "ButtonDebug2"
+        Me.ButtonDebug2.Size = New Size(140, 23)
+        Me.ButtonDebug2.Text = "Debug"
     End Sub
 End Class
 End Namespace
