@@ -74,6 +74,17 @@ Public Class DeviceTitleTests
     End Sub
 
     <Fact>
+    Public Sub SetShortAddressStopsAtTheHiddenSeparator()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(102, 1)
+                   ' AssignShortAddress cuts the chosen text at GetString(40408), which it does not hold.
+                   Assert.Throws(Of ArgumentOutOfRangeException)(Sub() MainForm.T102_Button_SetShortAddr.PerformClick())
+                   Assert.Equal(7, CommandSet.QueryCommand153(3))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeleteShortAddressFreesTheGearAndInputDeviceAddress()
         Bus.Fresh()
         Ui.Run(Sub()
