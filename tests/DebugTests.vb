@@ -17,7 +17,7 @@ Public Class DebugTests
     ' Raises Click on a debug-window button of a window never shown: once its log has a window
     ' handle, every log line re-lays out the whole log on Mono, and the long dumps take minutes.
     Private Shared Sub Press(ByVal button As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+        Ui.Raise(button, "Click")
     End Sub
 
     ' Returns the frames the action sends on a fresh bus.

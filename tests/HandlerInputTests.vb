@@ -1,10 +1,6 @@
 Imports Device.Protocol
 
 Public Class HandlerInputTests
-    Private Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {e})
-    End Sub
-
     Private Shared Function FrameCount() As Integer
         Return Text.RegularExpressions.Regex.Matches(Bus.Frames(), " -> ").Count
     End Function
@@ -15,8 +11,8 @@ Public Class HandlerInputTests
         Dim before As Integer = FrameCount()
         Ui.Run(Sub()
                    MainForm.Ctrl_ComboBox_T102Addr.Text = ""
-                   Raise(MainForm.Ctrl_Button_T102Recall, "OnClick", EventArgs.Empty)
-                   Raise(MainForm.Ctrl_Button_T102Save, "OnClick", EventArgs.Empty)
+                   Ui.Raise(MainForm.Ctrl_Button_T102Recall, "Click")
+                   Ui.Raise(MainForm.Ctrl_Button_T102Save, "Click")
                    CommandSet.QueryCommand161(1)
                End Sub)
         Assert.Equal(before + 1, FrameCount())
@@ -32,11 +28,11 @@ Public Class HandlerInputTests
                    For Each flag As Byte In {0, 128, 129}
                        CommandSet.StatusFlagA = flag
                        CommandSet.CounterA = 102
-                       Raise(MainForm.T102_Button_SetShortAddr, "OnClick", EventArgs.Empty)
-                       Raise(MainForm.T102_Button_DelShortAddr, "OnClick", EventArgs.Empty)
+                       Ui.Raise(MainForm.T102_Button_SetShortAddr, "Click")
+                       Ui.Raise(MainForm.T102_Button_DelShortAddr, "Click")
                        CommandSet.CounterA = 103
-                       Raise(MainForm.T103_Button_SetShortAddr, "OnClick", EventArgs.Empty)
-                       Raise(MainForm.T103_Button_DelShortAddr, "OnClick", EventArgs.Empty)
+                       Ui.Raise(MainForm.T103_Button_SetShortAddr, "Click")
+                       Ui.Raise(MainForm.T103_Button_DelShortAddr, "Click")
                        Assert.Equal(flag, CommandSet.StatusFlagA)
                    Next
                    CommandSet.QueryCommand161(1)
@@ -50,7 +46,7 @@ Public Class HandlerInputTests
         Ui.Run(Sub()
                    For Each key As Char In {"a"c, "-"c, "7"c, ChrW(8)}
                        Dim e As New KeyPressEventArgs(key)
-                       Raise(MainForm.T202_TextBox_EmergencyLevel, "OnKeyPress", e)
+                       Ui.Raise(MainForm.T202_TextBox_EmergencyLevel, "KeyPress", e)
                        Assert.Equal(key = "a"c OrElse key = "-"c, e.Handled)
                    Next
                    MainForm.T202_TextBox_FunctionInterval.Text = "0"

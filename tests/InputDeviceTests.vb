@@ -24,11 +24,6 @@ Public Class InputDeviceTests
         Return CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
     End Function
 
-    ' Raises a control event as the user does (a click toggles a check box first).
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String)
-        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ' Gives the unaddressed push-button device (random address E8207A in the roster) short address 3.
     Private Shared Sub AddressButtons()
         CommandSet.SendDeviceCommand193Value1(&H7F)
@@ -44,10 +39,10 @@ Public Class InputDeviceTests
                    Open(0)
                    Dim box = MainForm.T3x_CheckBox_AppCtrlEnable
                    box.Checked = True
-                   Raise(box, "OnClick")
+                   Ui.Raise(box, "Click")
                    Assert.False(box.Checked)
                    Assert.Equal(0, CommandSet.QueryExtendedCommand254Mode48(1) And 8)
-                   Raise(box, "OnClick")
+                   Ui.Raise(box, "Click")
                    Assert.True(box.Checked)
                    Assert.Equal(8, CommandSet.QueryExtendedCommand254Mode48(1) And 8)
                End Sub)
@@ -60,10 +55,10 @@ Public Class InputDeviceTests
                    Open(0)
                    Dim box = MainForm.T3x_CheckBox_PowerCycEnable
                    box.Checked = False
-                   Raise(box, "OnClick")
+                   Ui.Raise(box, "Click")
                    Assert.True(box.Checked)
                    Assert.Equal(255, CommandSet.QueryExtendedCommand254Mode69(1))
-                   Raise(box, "OnClick")
+                   Ui.Raise(box, "Click")
                    Assert.False(box.Checked)
                    Assert.Equal(-1, CommandSet.QueryExtendedCommand254Mode69(1))
                End Sub)
@@ -127,7 +122,7 @@ Public Class InputDeviceTests
                    SwitchPageLoader.LoadSwitchTab(1)
                    Assert.Same(MainForm.TabControlT103_Switch, MainForm.TabControlT103.SelectedTab)
                    Assert.Equal("Groupe 01=Veilleur: OFF", MainForm.Switch_ComboBox_DesAddr2.Text)
-                   Raise(MainForm.Switch_ComboBox_DesAddr1, "OnEnter")
+                   Ui.Raise(MainForm.Switch_ComboBox_DesAddr1, "Enter")
                    MainForm.Switch_ComboBox_DesAddr1.SelectedIndex = 5 ' group 3
                    SwitchPageLoader.SaveSwitchSettings()
                    Assert.Equal(&H87, Bank3(&H24))
@@ -184,7 +179,7 @@ Public Class InputDeviceTests
                    Assert.Equal("Groupe 00=Veilleur: OFF", MainForm.Rot_ComboBox_DesAddr1.Text)
                    Assert.Contains("6500", MainForm.Rot_ComboBox_Coolest.Text)
                    MainForm.Rot_CheckBox_SyncLevelTc.Checked = True
-                   Raise(MainForm.Rot_ComboBox_DesAddr2, "OnEnter")
+                   Ui.Raise(MainForm.Rot_ComboBox_DesAddr2, "Enter")
                    MainForm.Rot_ComboBox_DesAddr2.SelectedIndex = 4 ' group 2
                    RotaryPanelView.SaveRotarySettings()
                    Assert.Equal(5, Bank3(3))

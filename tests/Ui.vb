@@ -51,8 +51,8 @@ Friend Module Ui
     End Sub
 
     ''' <summary>Raises a control's event (for example "Enter") as the user's action does, through its On... method.</summary>
-    Friend Sub Raise(ByVal target As Control, ByVal eventName As String)
-        target.GetType().GetMethod("On" & eventName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
+    Friend Sub Raise(ByVal target As Control, ByVal eventName As String, Optional ByVal e As EventArgs = Nothing)
+        target.GetType().GetMethod("On" & eventName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {If(e, EventArgs.Empty)})
     End Sub
 
     ''' <summary>Shows the main window once, as the program's start does.</summary>
