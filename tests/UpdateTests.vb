@@ -25,6 +25,36 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub AnInfoFileThatTakesHalfASecondToArriveIsStillRead()
+        Dim serverLog As New Text.StringBuilder()
+        Dim server As Diagnostics.Process = Stubs.Launch("UpdateServer", "18765", serverLog)
+        Dim slow As New Net.HttpListener()
+        Try
+            Stubs.WaitFor(Function() serverLog.ToString().Contains("Update server on"))
+            slow.Prefixes.Add("http://127.0.0.1:18767/")
+            slow.Start()
+            slow.BeginGetContext(Sub(ar)
+                                     Dim ctx As Net.HttpListenerContext = slow.EndGetContext(ar)
+                                     Dim body As Byte() = New Net.WebClient().DownloadData("http://127.0.0.1:18765/update.json")
+                                     Threading.Thread.Sleep(500)
+                                     ctx.Response.OutputStream.Write(body, 0, body.Length)
+                                     ctx.Response.Close()
+                                 End Sub, Nothing)
+            Ui.Start()
+            Ui.Run(Sub()
+                       AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = ""
+                       My.MySettings.Default("UpdateUrl") = "http://127.0.0.1:18767/update.json"
+                       Ui.Answer(DialogResult.No)
+                       App.Updating.UpdateChecker.CheckForUpdate()
+                       Assert.Contains("Request User", DebugLog())
+                   End Sub)
+        Finally
+            slow.Close()
+            server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WithTheServerStoppedTheStartGoesOn()
         Ui.Start()
         Ui.Run(Sub()

@@ -77,6 +77,7 @@ Module ImageLoader
         If aImage.Width > aPictureBox.Width OrElse aImage.Height > aPictureBox.Height Then
             Dim ratio As Double = Math.Min(CDbl(aPictureBox.Width) / aImage.Width, CDbl(aPictureBox.Height) / aImage.Height)
             aPictureBox.Image = New Bitmap(aImage, New Size(CInt(aImage.Width * ratio), CInt(aImage.Height * ratio)))
+            aImage.Dispose()
 
         Else
             aPictureBox.Image = aImage
@@ -85,12 +86,15 @@ Module ImageLoader
 
     End Sub
     Public Sub ShowScaledIcon(ByVal aPictureBox As PictureBox, ByVal aPicName As String)
-        Dim aImage As Image = LoadIcon(aPicName).ToBitmap
+        Dim aIcon As Icon = LoadIcon(aPicName)
+        Dim aImage As Image = aIcon.ToBitmap
+        aIcon.Dispose()
         If aPictureBox.Image Is aImage Then Return
 
         If aImage.Width > aPictureBox.Width OrElse aImage.Height > aPictureBox.Height Then
             Dim ratio As Double = Math.Min(CDbl(aPictureBox.Width) / aImage.Width, CDbl(aPictureBox.Height) / aImage.Height)
             aPictureBox.Image = New Bitmap(aImage, New Size(CInt(aImage.Width * ratio), CInt(aImage.Height * ratio)))
+            aImage.Dispose()
 
         Else
             aPictureBox.Image = aImage

@@ -80,6 +80,7 @@ Module DeviceTreeHelper
                 CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelLimitTable(CInt(Val(number))).ProductFileName)
             End If
         Catch ex As Exception
+            Device.DeviceIO.AppendDebugLog(ex.Message)
         End Try
     End Sub
     Public Sub RemoveMatchingNodes(address As String, parentAddress As String)

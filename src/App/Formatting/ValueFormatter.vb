@@ -8,11 +8,11 @@ Module ValueFormatter
 
         ' Check for values out of range for datatype
         If byteIndexend < byteIndex Then Return ("")
-        If byteIndexend - byteIndex > 8 Then Return ""
+        If byteIndexend - byteIndex > 7 Then Return ""
 
         Dim p As UInt64 = 0
 
-        For i As Byte = byteIndex To byteIndexend
+        For i As Integer = byteIndex To byteIndexend
             ' If byte smaller then 0 set error
             If (bytes(i) < 0) Then ToBase256String = "" : Exit Function
             'eval next Int-Value and push existing new digit to left
@@ -25,7 +25,7 @@ Module ValueFormatter
 
     ' read a zero terminated ASCII text from the bytes
     Public Function DecodeAsciiField(ByVal bytes() As Integer, ByVal byteIndex As Integer, ByVal byteIndexend As Integer) As String
-        Dim bc As Byte
+        Dim bc As Integer
 
         ' If the starting point is smaller then the end point set error
         If byteIndexend < byteIndex Then DecodeAsciiField = "" : Exit Function

@@ -587,6 +587,10 @@ Module UiTextLocalizer
             AppModel.ApplicationHost.Forms.MainForm.Localize_Button_Goto.Text = "Goto"
 
         End If
+        boldUnicodeFont.Dispose()
+        regularUnicodeFont.Dispose()
+        boldSansFont.Dispose()
+        regularSansFont.Dispose()
     End Sub
 
     ''' <summary>

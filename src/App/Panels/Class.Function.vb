@@ -27,6 +27,9 @@ Module MainFormHelper
         Dim shape1 As New Rectangle(x - radius, y - radius, 2 * radius, 2 * radius)
 
         canvas.FillEllipse(fillBrush, shape1)
+        canvas.Dispose()
+        outlinePen.Dispose()
+        fillBrush.Dispose()
     End Sub
 
     Public Sub DrawMarker(ByVal target As Object, ByVal x As Integer, ByVal y As Integer, ByVal radius As Integer, ByVal fillColor As Color)
@@ -52,6 +55,9 @@ Module MainFormHelper
         points = {point1, point2, point3, point4, point5}
 
         canvas.FillPolygon(fillBrush, points)
+        canvas.Dispose()
+        outlinePen.Dispose()
+        fillBrush.Dispose()
 
     End Sub
 
@@ -138,20 +144,20 @@ Module MainFormHelper
         Exit Function
     End Function
     ''' <summary>
-    ''' Mid is 1-based, so this takes the fourth and fifth characters. Text that matches neither
+    ''' Mid is 1-based, so this takes the eighth and ninth characters. Text that matches neither
     ''' address gives "00".
     ''' </summary>
     Public Function ExtractCode(ByVal address As Integer, ByVal text As String) As String
         If address = 102 Then
             If text.Contains("Groupe") Then
                 'Groupe in / out
-                ExtractCode = Mid(text, 4, 2)
+                ExtractCode = Mid(text, 8, 2)
                 Exit Function
             End If
         ElseIf address = 103 Then
             If text.Contains("Delais") Then
                 'Delais In / Out
-                ExtractCode = Mid(text, 4, 2)
+                ExtractCode = Mid(text, 8, 2)
                 Exit Function
             End If
         End If

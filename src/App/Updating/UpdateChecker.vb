@@ -47,7 +47,7 @@ Module UpdateChecker
             End If
 
             fack = CStr(frontloadProgress) + "%"
-            DeviceIO.WaitMilliseconds(10)
+            DeviceIO.WaitMilliseconds(100)
             Application.DoEvents()
         Loop
 
@@ -136,11 +136,12 @@ Module UpdateChecker
                                     startInfo.FileName = Updaterpath
                                     startInfo.Arguments = ""
                                     startInfo.UseShellExecute = False
-                                    startInfo.RedirectStandardOutput = True
+                                    startInfo.RedirectStandardOutput = False
                                     startInfo.CreateNoWindow = True
                                     Dim nProcess As Process = Process.Start(startInfo)
 
                                     Application.Exit()
+                                    Return
                                 End If
 
                             Case DialogResult.No
@@ -152,7 +153,9 @@ Module UpdateChecker
 
 
             Catch ex As IO.IOException
+                DeviceIO.AppendDebugLog(ex.Message)
             Catch ex As Exception
+                DeviceIO.AppendDebugLog(ex.Message)
 
             End Try
         End If
