@@ -117,6 +117,26 @@ Public Class DeviceTitleTests
     End Sub
 
     <Fact>
+    Public Sub GroupButtonsStayOffWhenTheDeviceGivesNoReply()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(102, 0)
+                   Dim mask = CommandSet.ChannelStates(0).GroupMask
+                   CommandSet.StatusFlagA = 121 ' short address 60, which no gear holds
+                   MainForm.T102_Button_Group5.PerformClick()
+                   Assert.Equal(Color.Gainsboro, MainForm.T102_Button_Group5.BackColor)
+                   Assert.Equal(mask, CommandSet.ChannelStates(0).GroupMask)
+
+                   Open(103, 0)
+                   Dim groups = CommandSet.ChannelLimitTable(0).GroupMask
+                   CommandSet.StatusFlagA = 121
+                   MainForm.T103_Button_Group20.PerformClick()
+                   Assert.Equal(Color.Gainsboro, MainForm.T103_Button_Group20.BackColor)
+                   Assert.Equal(groups, CommandSet.ChannelLimitTable(0).GroupMask)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub InputDeviceGroupButtonsAddAndRemoveTheDevice()
         Bus.Fresh()
         Ui.Run(Sub()

@@ -151,7 +151,7 @@ Partial Public Class DeviceConfigForm
                         no0 = CommandSet.LastResult And Math.Pow(2, i - 8)
                     End If
                     ' A nonzero no0 means bit i is set in the reply.
-                    If no0 Then
+                    If no0 <> 0 And CommandSet.LastResult >= 0 Then
                         DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CommandSet.CurrentSlot, StringTable.GetString(38360) & i, CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption)
                         MainFormHelper.Tab102Buttons(i).BackColor = Color.SkyBlue
                         CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask Or Math.Pow(2, i)

@@ -275,7 +275,7 @@ Partial Public Class DeviceConfigForm
                         j = CommandSet.LastResult And 2 ^ (i - 24)
                     End If
                     ' Likewise, an add is shown only once the read-back bit is set.
-                    If j <> 0 Then
+                    If j <> 0 And CommandSet.LastResult >= 0 Then
                         DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i, CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName)
                         MainFormHelper.Tab103Buttons(i).BackColor = Color.SkyBlue
                         CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask Or 2 ^ i
