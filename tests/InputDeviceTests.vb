@@ -169,6 +169,24 @@ Public Class InputDeviceTests
     End Sub
 
     <Fact>
+    Public Sub RotSwitchPageSavesTheExtraSourceDestinations()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(2)
+                   RotSwitchPanel.LoadRotSwitch(1)
+                   CommandSet.StatusFlagB = 2 ' the first extra source's tab
+                   Dim boxes = {MainForm.RotSwitch_ComboBox_DesAddr5, MainForm.RotSwitch_ComboBox_DesAddr6,
+                                MainForm.RotSwitch_ComboBox_DesAddr7, MainForm.RotSwitch_ComboBox_DesAddr8}
+                   For n = 0 To 3
+                       Ui.Raise(boxes(n), "Enter")
+                       boxes(n).SelectedIndex = n + 4 ' groups 2 to 5
+                   Next
+                   RotSwitchPanel.SaveToDevice()
+                   Assert.Equal({&H85, &H87, &H89, &H8B}, {Bank3(&H2C), Bank3(&H2D), Bank3(&H2E), Bank3(&H2F)})
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RotaryPageShowsAndSavesTheSettings()
         Bus.Fresh()
         Ui.Run(Sub()

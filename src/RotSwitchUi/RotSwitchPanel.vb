@@ -630,7 +630,7 @@ Module RotSwitchPanel
             ProgramSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagC, 1)
             ' When StatusFlagC is 0 or 1 this redraw replaces the DesAddr1 to DesAddr4 combos and
             ' the eight value combos with what was just read back. Every later line that reads
-            ' those controls, DesAddr4 included, therefore sees the read-back text and not the
+            ' those controls therefore sees the read-back text and not the
             ' text present when the save began.
             RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagC)
 
@@ -638,13 +638,13 @@ Module RotSwitchPanel
 
             ' These are entries StatusFlagB * 4 + 0 to + 3. StatusFlagB 2, the first tab, gives 8
             ' to 11, the same range ProgramSlot reads for source 2.
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr4.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
             '' Short Address and Long Address Mask
