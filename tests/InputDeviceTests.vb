@@ -187,6 +187,18 @@ Public Class InputDeviceTests
     End Sub
 
     <Fact>
+    Public Sub RotSwitchSecondShortBoxListsTheKindChosenOnItsPage()
+        Ui.Start()
+        Ui.Run(Sub()
+                   MainForm.Switch_ComboBox_CommShort1.Text = ""
+                   Ui.Raise(MainForm.RotSwitch_ComboBox_CommShort1, "Enter")
+                   MainForm.RotSwitch_ComboBox_CommShort1.SelectedIndex = 27
+                   Ui.Raise(MainForm.RotSwitch_ComboBox_CommShort2, "Enter")
+                   Assert.Equal(255, MainForm.RotSwitch_ComboBox_CommShort2.Items.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RotaryPageShowsAndSavesTheSettings()
         Bus.Fresh()
         Ui.Run(Sub()

@@ -362,10 +362,11 @@ Partial Public Class DeviceConfigForm
         Dim ThisComboBox As ComboBox = CType(e, ComboBox)
         Dim sValue As String
         Dim iIndexOfOrgValue As Integer
+        Dim KindComboBox As ComboBox = If(ThisComboBox Is RotSwitch_ComboBox_CommShort2, RotSwitch_ComboBox_CommShort1, Switch_ComboBox_CommShort1)
 
-        ' The list kind is taken from Switch_ComboBox_CommShort1 for both senders. If its text
+        ' The list kind is taken from the first combo of the sender's page. If its text
         ' matches neither entry, the list is left unchanged.
-        If Switch_ComboBox_CommShort1.Text = StringTable.GetString(36292) Then
+        If KindComboBox.Text = StringTable.GetString(36292) Then
             sOrgValue = ThisComboBox.Text
             ThisComboBox.Items.Clear()
 
@@ -379,7 +380,7 @@ Partial Public Class DeviceConfigForm
             Next
 
             ThisComboBox.SelectedIndex = iIndexOfOrgValue
-        ElseIf Switch_ComboBox_CommShort1.Text = StringTable.GetString(36282) Then
+        ElseIf KindComboBox.Text = StringTable.GetString(36282) Then
             sOrgValue = ThisComboBox.Text
             ThisComboBox.Items.Clear()
 
