@@ -152,6 +152,33 @@ Public Class InputDeviceTests
     End Sub
 
     <Fact>
+    Public Sub SwitchPageShowsAStoredLongColourCommand()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   AddressButtons()
+                   Open(3)
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
+                   CommissioningModule.SaveBlockThreeEntry(CommandSet.StatusFlagA, 3, 1, &HA) ' long press: colour mode
+                   SwitchPageLoader.LoadSwitchTab(1)
+                   Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_ComboBox_CommLong1.Items.Cast(Of String)())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SwitchBPageShowsAStoredLongColourCommand()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   AddressButtons()
+                   Open(3)
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
+                   CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, 3, 1, &HA)
+                   SwitchBPageLoader.WriteSwitchBSlot(CommandSet.StatusFlagA, 3, 0, 1)
+                   SwitchBPageLoader.RefreshSwitchBComboBoxes(3, 0)
+                   Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_B_ComboBox_CommLong1.Items.Cast(Of String)())
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RotSwitchPageShowsTheAppCtrlStateAndSavesTheModes()
         Bus.Fresh()
         Ui.Run(Sub()
@@ -183,6 +210,19 @@ Public Class InputDeviceTests
                    Next
                    RotSwitchPanel.SaveToDevice()
                    Assert.Equal({&H85, &H87, &H89, &H8B}, {Bank3(&H2C), Bank3(&H2D), Bank3(&H2E), Bank3(&H2F)})
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RotSwitchPageShowsAStoredLongColourCommand()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(2)
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
+                   CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, 2, 9, &HA) ' source 2, long press
+                   RotSwitchPanel.ProgramSlot(CommandSet.StatusFlagA, 2, 2, 1)
+                   RotSwitchPanel.RefreshFields(2, 2)
+                   Assert.Equal({StringTable.GetString(36282)}, MainForm.RotSwitch_ComboBox_CommLong1.Items.Cast(Of String)())
                End Sub)
     End Sub
 

@@ -485,9 +485,15 @@ Module RotSwitchPanel
                 combo.Items.Clear()
                 secondCombo.Items.Clear()
 
-                ' When bit 8 is set nothing is added, so CommLong1 is left with no item after the
-                ' Clear above.
+                ' When bit 8 is set CommLong1 gets the same items as CommShort1, and the second
+                ' combo stays hidden.
                 If (value And &H8) > 0 Then
+                    combo.Items.Add(StringTable.GetString(36282))
+                    combo.SelectedIndex = 0
+                    If linkValue > 0 Then
+                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), linkValue))
+                        secondCombo.SelectedIndex = 0
+                    End If
                     secondCombo.Visible = False
                 ElseIf (value And &H4) > 0 Then
                     combo.Items.Add(StringTable.GetString(36292))

@@ -260,8 +260,15 @@ Module SwitchBPageLoader
                 tTempData2 = CommandSet.ChannelLimitTable(tType).BlockFourValues(tTg * 4 + (i << 1) + 1)
                 CmbBox.Items.Clear()
                 CmbBox2.Items.Clear()
-                ' With bit &H8 the long command boxes get no item and the value box is hidden.
+                ' With bit &H8 the long command boxes get the same items as the short ones, and the
+                ' value box stays hidden.
                 If (tTempData And &H8) > 0 Then
+                    CmbBox.Items.Add(StringTable.GetString(36282))
+                    CmbBox.SelectedIndex = 0
+                    If tTempData2 > 0 Then
+                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), tTempData2))
+                        CmbBox2.SelectedIndex = 0
+                    End If
                     CmbBox2.Visible = False
                 ElseIf (tTempData And &H4) > 0 Then
                     CmbBox.Items.Add(StringTable.GetString(36292))
