@@ -179,6 +179,20 @@ Public Class InputDeviceTests
     End Sub
 
     <Fact>
+    Public Sub SwitchBSaveThatFailsIsLogged()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   AddressButtons()
+                   Open(3)
+                   SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), 1)
+                   AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = ""
+                   MainForm.Switch_B_ComboBox_DesAddr1.Text = "Groupe x"
+                   SwitchBPageLoader.SaveSwitchBSettings()
+                   Assert.Contains(StringTable.GetString(38112), AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RotSwitchPageShowsTheAppCtrlStateAndSavesTheModes()
         Bus.Fresh()
         Ui.Run(Sub()

@@ -23,7 +23,7 @@ Module SwitchBPageLoader
     Sub LoadSwitchBPage(ByVal tType As String, ByVal tTg As Byte)
         Dim tNum As Byte
         Dim JApp As TabPage
-        ' Any exception ends the load silently, leaving tabs and boxes as far as they got.
+        ' Any exception ends the load, leaving tabs and boxes as far as they got, and is logged.
         Try
             My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_SwitchB
 
@@ -127,7 +127,7 @@ Module SwitchBPageLoader
             RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
 
         Catch ex As Exception
-
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
     '---------------------------------------------------------------------------------
@@ -135,7 +135,7 @@ Module SwitchBPageLoader
     '---------------------------------------------------------------------------------
     Sub WriteSwitchBSlot(ByVal tType As Byte, ByVal tTg As Byte, ByVal tOrderNum As Byte, ByVal tTtg As Byte)
         Dim tCode As Byte
-        ' Exceptions are swallowed, so a failed read stops the remaining reads without notice.
+        ' An exception is logged, and a failed read stops the remaining reads.
         Try
             If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
                 ' Block one is indexed by the channel itself rather than by a group of four. It
@@ -159,6 +159,7 @@ Module SwitchBPageLoader
                 tCode = CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 3)
             End If
         Catch ex As Exception
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
     '---------------------------------------------------------------------------------
@@ -294,7 +295,7 @@ Module SwitchBPageLoader
 
     '---------------------------------------------------------------------------------
     Sub SaveSwitchBSettings()
-        ' An exception ends the save silently, possibly after some blocks were already written.
+        ' An exception ends the save, possibly after some blocks were written, and is logged.
         Try
             ' Only the group of the selected sub-tab is written. The other channels keep their
             ' device contents.
@@ -357,6 +358,7 @@ Module SwitchBPageLoader
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 
         Catch ex As Exception
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
     '---------------------------------------------------------------------------------

@@ -20,7 +20,7 @@ Module SwitchPageLoader
 
     '---------------------------------------------------------------------------------
     Sub LoadSwitchTab(ByVal tTg As Byte)
-        ' Any exception ends the load silently, leaving the controls as far as they were filled.
+        ' Any exception ends the load, leaving the controls as far as they got, and is logged.
         Try
             My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_Switch
 
@@ -59,7 +59,7 @@ Module SwitchPageLoader
             RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
 
         Catch ex As Exception
-
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
     '---------------------------------------------------------------------------------
