@@ -516,7 +516,7 @@ Partial Public Class DeviceConfigForm
 
     ''' <summary>
     ''' After confirmation, sends the reset command to the selected device and waits 1000 ms. It
-    ''' then removes the matching tree nodes and re-reads the device. Any exception is swallowed, so
+    ''' then removes the matching tree nodes and re-reads the device. Any exception is logged, and
     ''' a failure partway leaves the tree as far as it got.
     ''' </summary>
     Private Sub RemoveDeviceFromNetwork(ByVal sender As Object, ByVal e As EventArgs) Handles _
@@ -543,6 +543,7 @@ Partial Public Class DeviceConfigForm
                 End If
             End If
         Catch ex As Exception
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
 
@@ -580,7 +581,7 @@ Partial Public Class DeviceConfigForm
                     SyncModule.RunFullSync()
                 End If
             Catch ex As Exception
-
+                DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
             End Try
             ' Outside the Try, so the wait circle is hidden even when commissioning throws.
             MainFormHelper.HideWaitCircle()

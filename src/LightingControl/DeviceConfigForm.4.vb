@@ -36,12 +36,13 @@ Partial Public Class DeviceConfigForm
             If sT102Value <> "" And Not sT102Value.Contains(StringTable.GetString(36306)) Then
                 iT102Addr = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
                 ' The scene number comes from characters 8 and 9 of the scene text, and text that
-                ' does not parse gives scene 0. Any exception in this handler is dropped without a
-                ' message.
+                ' does not parse gives scene 0. Any exception in this handler is logged, with no
+                ' message box.
                 iT102Scene = Val(Mid(Ctrl_ComboBox_T102Scene.Text, 8, 2))
                 CommandSet.SendPairedCommandB(iT102Addr, iT102Scene)
             End If
         Catch ex As Exception
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
 
