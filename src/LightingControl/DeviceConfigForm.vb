@@ -122,7 +122,7 @@ Partial Public Class DeviceConfigForm
     ''' success. A handle may be freed only once, and not at all after SetWindowRgn has taken it
     ''' over.
     ''' </summary>
-    Private Declare Function DeleteObject Lib "gdi32" (ByVal hObject As Long) As Long
+    Private Declare Function DeleteObject Lib "gdi32" (ByVal hObject As Integer) As Integer
 
     ''' <summary>
     ''' Returns a region handle, or zero when creation fails. The four values are the bounding
