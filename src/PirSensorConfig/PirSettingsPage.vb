@@ -299,11 +299,13 @@ Module PirSettingsPage
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
         DeviceParameters.ado(DeviceState.er, DeviceState.eq, 2, CByte(DeviceSession.ya(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
-        ' Values above 65535 are clamped before the split into low and high bytes, matching vj(3)
-        ' and vj(4).
-        value = CUInt(Val(My.Forms.MainForm.Pir_TextBox_LihtControl.Text) / 1)
+        ' Values outside 0 to 65535 are clamped before the split into low and high bytes, matching
+        ' vj(3) and vj(4).
+        value = CInt(Val(My.Forms.MainForm.Pir_TextBox_LihtControl.Text) / 1)
         If value > 65535 Then
             value = 65535
+        ElseIf value < 0 Then
+            value = 0
         End If
         DeviceParameters.ado(DeviceState.er, DeviceState.eq, 3, CByte(value Mod 256))
         DeviceParameters.ado(DeviceState.er, DeviceState.eq, 4, CByte(value \ 256))
@@ -455,15 +457,19 @@ Module PirSettingsPage
         End If
         DeviceParameters.ado(DeviceState.er, DeviceState.eq, 9, CByte(value))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 65
-        value = CUInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime1.Text))
-        ' Each activation time is stored in one byte, so entries above 255 are clamped.
+        value = CInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime1.Text))
+        ' Each activation time is stored in one byte, so entries outside 0 to 255 are clamped.
         If value > 255 Then
             value = 255
+        ElseIf value < 0 Then
+            value = 0
         End If
         DeviceParameters.ado(DeviceState.er, DeviceState.eq, 10, CByte(value))
-        value = CUInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime0.Text))
+        value = CInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime0.Text))
         If value > 255 Then
             value = 255
+        ElseIf value < 0 Then
+            value = 0
         End If
         DeviceParameters.ado(DeviceState.er, DeviceState.eq, 11, CByte(value))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
