@@ -152,6 +152,47 @@ Public Class InputDeviceTests
     End Sub
 
     <Fact>
+    Public Sub SwitchPageShowsAStoredLongColourCommand()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   AddressButtons()
+                   Open(3)
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
+                   CommissioningModule.SaveBlockThreeEntry(CommandSet.StatusFlagA, 3, 1, &HA) ' long press: colour mode
+                   SwitchPageLoader.LoadSwitchTab(1)
+                   Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_ComboBox_CommLong1.Items.Cast(Of String)())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SwitchBPageShowsAStoredLongColourCommand()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   AddressButtons()
+                   Open(3)
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
+                   CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, 3, 1, &HA)
+                   SwitchBPageLoader.WriteSwitchBSlot(CommandSet.StatusFlagA, 3, 0, 1)
+                   SwitchBPageLoader.RefreshSwitchBComboBoxes(3, 0)
+                   Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_B_ComboBox_CommLong1.Items.Cast(Of String)())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SwitchBSaveThatFailsIsLogged()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   AddressButtons()
+                   Open(3)
+                   SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), 1)
+                   AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = ""
+                   MainForm.Switch_B_ComboBox_DesAddr1.Text = "Groupe x"
+                   SwitchBPageLoader.SaveSwitchBSettings()
+                   Assert.Contains(StringTable.GetString(38112), AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RotSwitchPageShowsTheAppCtrlStateAndSavesTheModes()
         Bus.Fresh()
         Ui.Run(Sub()
@@ -165,6 +206,49 @@ Public Class InputDeviceTests
                    MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = True
                    RotSwitchPanel.SaveToDevice()
                    Assert.Equal(6, Bank3(3))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RotSwitchPageSavesTheExtraSourceDestinations()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(2)
+                   RotSwitchPanel.LoadRotSwitch(1)
+                   CommandSet.StatusFlagB = 2 ' the first extra source's tab
+                   Dim boxes = {MainForm.RotSwitch_ComboBox_DesAddr5, MainForm.RotSwitch_ComboBox_DesAddr6,
+                                MainForm.RotSwitch_ComboBox_DesAddr7, MainForm.RotSwitch_ComboBox_DesAddr8}
+                   For n = 0 To 3
+                       Ui.Raise(boxes(n), "Enter")
+                       boxes(n).SelectedIndex = n + 4 ' groups 2 to 5
+                   Next
+                   RotSwitchPanel.SaveToDevice()
+                   Assert.Equal({&H85, &H87, &H89, &H8B}, {Bank3(&H2C), Bank3(&H2D), Bank3(&H2E), Bank3(&H2F)})
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RotSwitchPageShowsAStoredLongColourCommand()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(2)
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
+                   CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, 2, 9, &HA) ' source 2, long press
+                   RotSwitchPanel.ProgramSlot(CommandSet.StatusFlagA, 2, 2, 1)
+                   RotSwitchPanel.RefreshFields(2, 2)
+                   Assert.Equal({StringTable.GetString(36282)}, MainForm.RotSwitch_ComboBox_CommLong1.Items.Cast(Of String)())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RotSwitchSecondShortBoxListsTheKindChosenOnItsPage()
+        Ui.Start()
+        Ui.Run(Sub()
+                   MainForm.Switch_ComboBox_CommShort1.Text = ""
+                   Ui.Raise(MainForm.RotSwitch_ComboBox_CommShort1, "Enter")
+                   MainForm.RotSwitch_ComboBox_CommShort1.SelectedIndex = 27
+                   Ui.Raise(MainForm.RotSwitch_ComboBox_CommShort2, "Enter")
+                   Assert.Equal(255, MainForm.RotSwitch_ComboBox_CommShort2.Items.Count)
                End Sub)
     End Sub
 

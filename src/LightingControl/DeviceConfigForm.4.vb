@@ -36,12 +36,13 @@ Partial Public Class DeviceConfigForm
             If sT102Value <> "" And Not sT102Value.Contains(StringTable.GetString(36306)) Then
                 iT102Addr = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
                 ' The scene number comes from characters 8 and 9 of the scene text, and text that
-                ' does not parse gives scene 0. Any exception in this handler is dropped without a
-                ' message.
+                ' does not parse gives scene 0. Any exception in this handler is logged, with no
+                ' message box.
                 iT102Scene = Val(Mid(Ctrl_ComboBox_T102Scene.Text, 8, 2))
                 CommandSet.SendPairedCommandB(iT102Addr, iT102Scene)
             End If
         Catch ex As Exception
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
 
@@ -275,7 +276,7 @@ Partial Public Class DeviceConfigForm
                         j = CommandSet.LastResult And 2 ^ (i - 24)
                     End If
                     ' Likewise, an add is shown only once the read-back bit is set.
-                    If j <> 0 Then
+                    If j <> 0 And CommandSet.LastResult >= 0 Then
                         DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i, CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName)
                         MainFormHelper.Tab103Buttons(i).BackColor = Color.SkyBlue
                         CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask Or 2 ^ i
@@ -362,10 +363,11 @@ Partial Public Class DeviceConfigForm
         Dim ThisComboBox As ComboBox = CType(e, ComboBox)
         Dim sValue As String
         Dim iIndexOfOrgValue As Integer
+        Dim KindComboBox As ComboBox = If(ThisComboBox Is RotSwitch_ComboBox_CommShort2, RotSwitch_ComboBox_CommShort1, Switch_ComboBox_CommShort1)
 
-        ' The list kind is taken from Switch_ComboBox_CommShort1 for both senders. If its text
+        ' The list kind is taken from the first combo of the sender's page. If its text
         ' matches neither entry, the list is left unchanged.
-        If Switch_ComboBox_CommShort1.Text = StringTable.GetString(36292) Then
+        If KindComboBox.Text = StringTable.GetString(36292) Then
             sOrgValue = ThisComboBox.Text
             ThisComboBox.Items.Clear()
 
@@ -379,7 +381,7 @@ Partial Public Class DeviceConfigForm
             Next
 
             ThisComboBox.SelectedIndex = iIndexOfOrgValue
-        ElseIf Switch_ComboBox_CommShort1.Text = StringTable.GetString(36282) Then
+        ElseIf KindComboBox.Text = StringTable.GetString(36282) Then
             sOrgValue = ThisComboBox.Text
             ThisComboBox.Items.Clear()
 

@@ -23,7 +23,7 @@ Module SwitchBPageLoader
     Sub LoadSwitchBPage(ByVal tType As String, ByVal tTg As Byte)
         Dim tNum As Byte
         Dim JApp As TabPage
-        ' Any exception ends the load silently, leaving tabs and boxes as far as they got.
+        ' Any exception ends the load, leaving tabs and boxes as far as they got, and is logged.
         Try
             My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_SwitchB
 
@@ -127,7 +127,7 @@ Module SwitchBPageLoader
             RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
 
         Catch ex As Exception
-
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
     '---------------------------------------------------------------------------------
@@ -135,7 +135,7 @@ Module SwitchBPageLoader
     '---------------------------------------------------------------------------------
     Sub WriteSwitchBSlot(ByVal tType As Byte, ByVal tTg As Byte, ByVal tOrderNum As Byte, ByVal tTtg As Byte)
         Dim tCode As Byte
-        ' Exceptions are swallowed, so a failed read stops the remaining reads without notice.
+        ' An exception is logged, and a failed read stops the remaining reads.
         Try
             If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
                 ' Block one is indexed by the channel itself rather than by a group of four. It
@@ -159,6 +159,7 @@ Module SwitchBPageLoader
                 tCode = CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 3)
             End If
         Catch ex As Exception
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
     '---------------------------------------------------------------------------------
@@ -260,8 +261,15 @@ Module SwitchBPageLoader
                 tTempData2 = CommandSet.ChannelLimitTable(tType).BlockFourValues(tTg * 4 + (i << 1) + 1)
                 CmbBox.Items.Clear()
                 CmbBox2.Items.Clear()
-                ' With bit &H8 the long command boxes get no item and the value box is hidden.
+                ' With bit &H8 the long command boxes get the same items as the short ones, and the
+                ' value box stays hidden.
                 If (tTempData And &H8) > 0 Then
+                    CmbBox.Items.Add(StringTable.GetString(36282))
+                    CmbBox.SelectedIndex = 0
+                    If tTempData2 > 0 Then
+                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), tTempData2))
+                        CmbBox2.SelectedIndex = 0
+                    End If
                     CmbBox2.Visible = False
                 ElseIf (tTempData And &H4) > 0 Then
                     CmbBox.Items.Add(StringTable.GetString(36292))
@@ -287,7 +295,7 @@ Module SwitchBPageLoader
 
     '---------------------------------------------------------------------------------
     Sub SaveSwitchBSettings()
-        ' An exception ends the save silently, possibly after some blocks were already written.
+        ' An exception ends the save, possibly after some blocks were written, and is logged.
         Try
             ' Only the group of the selected sub-tab is written. The other channels keep their
             ' device contents.
@@ -350,6 +358,7 @@ Module SwitchBPageLoader
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 
         Catch ex As Exception
+            DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
         End Try
     End Sub
     '---------------------------------------------------------------------------------
