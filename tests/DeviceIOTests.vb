@@ -36,6 +36,9 @@ Public Class DeviceIOTests
                    MainForm.SerialPort8742.Close()
                    Assert.Equal(-1, DeviceIO.ReadWord())
                    Assert.True(MainForm.SerialPort8742.IsOpen)
+                   ' The resent frame is the query's, not the reopening probe's.
+                   DeviceIO.WaitMilliseconds(100)
+                   Assert.Equal(254, DeviceIO.ReadWord())
                End Sub)
         Assert.Contains("c3 16b 01 A1 -> 254", Bus.Frames())
     End Sub

@@ -105,6 +105,7 @@ Module DeviceIO
     Public Sub ReopenPort()
         Dim attempt As Byte
         Dim portName As String
+        Dim lastCommand() As Byte = {DeviceIO.LastCommandCode, DeviceIO.LastOperand1, DeviceIO.LastOperand2}
 
         attempt = 0
         ' Up to three attempts on LastPortName, with a 100 ms settle after each open.
@@ -140,7 +141,7 @@ Module DeviceIO
                 DeviceIO.AppendDebugLog(portName & StringTable.GetString(37518))
                 Try
                     ' This probe goes through SendCommand, so it replaces the saved last command
-                    ' with 4, 10, 23.
+                    ' with 4, 10, 23 until the loop ends.
                     response = SendCommand(4, 10, 23)
                     DeviceIO.AppendDebugLog(portName & StringTable.GetString(37538) & CStr(response))
                     If response = 84 Then
@@ -151,6 +152,7 @@ Module DeviceIO
                 End Try
             End If
         Next attempt
+        DeviceIO.LastCommandCode = lastCommand(0) : DeviceIO.LastOperand1 = lastCommand(1) : DeviceIO.LastOperand2 = lastCommand(2)
         ' Leftover probe bytes are dropped so the next ReadWord does not take them as a reply.
         AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.DiscardInBuffer()
     End Sub
