@@ -42,4 +42,18 @@ Public Class DeviceIOTests
                End Sub)
         Assert.Contains("c3 16b 01 A1 -> 254", Bus.Frames())
     End Sub
+
+    <Fact>
+    Public Sub APortThatGivesNoAnswerIsClosedAgain()
+        Bus.Fresh()
+        Bus.Pause(True)
+        Try
+            Ui.Run(Sub()
+                       DeviceIO.FindDevicePort()
+                       Assert.False(MainForm.SerialPort8742.IsOpen)
+                   End Sub)
+        Finally
+            Bus.Pause(False)
+        End Try
+    End Sub
 End Class

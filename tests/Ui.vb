@@ -110,6 +110,11 @@ Friend Module Bus
         Ui.Run(Sub() Device.DeviceIO.FindDevicePort())
     End Sub
 
+    ''' <summary>Stops or resumes the adapter stand-in: stopped, its port opens but gives no answer.</summary>
+    Friend Sub Pause(ByVal paused As Boolean)
+        Diagnostics.Process.Start("kill", If(paused, "-STOP ", "-CONT ") & _adapter.Id).WaitForExit()
+    End Sub
+
     Friend Function Frames() As String
         SyncLock Log
             Return Log.ToString()

@@ -95,6 +95,8 @@ Module DeviceIO
                             nodeText = StringTable.GetString(37560) & portName & StringTable.GetString(37582)
                             App.DeviceTree.DeviceTreeHelper.CreateNode(StringTable.GetString(37588), StringTable.GetString(37602), nodeText, StringTable.GetString(37616))
                             Exit For
+                        Else
+                            AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Close()
                         End If
                     Catch e2 As Exception
                     End Try
