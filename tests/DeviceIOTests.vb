@@ -44,6 +44,25 @@ Public Class DeviceIOTests
     End Sub
 
     <Fact>
+    Public Sub AUserCommandWaitsUntilTheCommandBeforeHasItsReply()
+        Bus.Fresh()
+        Dim second As Integer = 0
+        Ui.Run(Sub()
+                   ' The timer stands in for a click that comes while the query waits for its reply.
+                   Dim click As New Timer With {.Interval = 1}
+                   AddHandler click.Tick, Sub()
+                                              click.Stop()
+                                              second = CommandSet.QueryCommand162(1)
+                                          End Sub
+                   click.Start()
+                   Threading.Thread.Sleep(20)
+                   Assert.Equal(254, DeviceIO.SendCommand(3, 1, 161))
+                   Assert.Equal(0, second)
+               End Sub)
+        Stubs.WaitFor(Function() second = 85)
+    End Sub
+
+    <Fact>
     Public Sub APortThatGivesNoAnswerIsClosedAgain()
         Bus.Fresh()
         Bus.Pause(True)

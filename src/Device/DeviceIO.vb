@@ -4,20 +4,21 @@ Namespace Device
 Module DeviceIO
     Public LastPortName As String
     Public LastCommandCode, LastOperand1, LastOperand2 As Byte
+    Private PendingCommands As Integer
     Public Function timeGetTime() As Long
         Return DateTime.Now.Ticks \ TimeSpan.TicksPerMillisecond
     End Function
     Public Declare Function timeBeginPeriod Lib "winmm.dll" (ByVal period As Integer) As Long
     Public Declare Function timeEndPeriod Lib "winmm.dll" (ByVal period As Integer) As Long
     ''' <summary>
-    ''' DoEvents lets UI events, including other port calls, run while this waits.
+    ''' DoEvents lets UI events run while this waits, but not while a command waits for its reply.
     ''' </summary>
     Public Sub WaitMilliseconds(ByVal milliseconds As Long)
         Dim deadline As Long
         deadline = timeGetTime() + milliseconds
 
         While timeGetTime() < deadline
-            Application.DoEvents()
+            If PendingCommands = 0 Then Application.DoEvents()
         End While
 
     End Sub
@@ -28,7 +29,7 @@ Module DeviceIO
         AppendDebugLog(StringTable.GetString(37284) & CStr(milliseconds))
 
         While DeviceIO.timeGetTime() < deadline
-            Application.DoEvents()
+            If PendingCommands = 0 Then Application.DoEvents()
         End While
 
     End Sub
@@ -40,7 +41,7 @@ Module DeviceIO
         AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text & StringTable.GetString(37306) & DateTime.Now.ToString(StringTable.GetString(37316)) & StringTable.GetString(37344) & CStr(lineCount) & StringTable.GetString(37352) & message
         AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.SelectionStart = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.TextLength
         AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.ScrollToCaret()
-        Application.DoEvents()
+        If PendingCommands = 0 Then Application.DoEvents()
         ' Past 800 lines the whole log is cleared, including the message just written.
         If lineCount > 800 Then
             AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = ""
@@ -198,6 +199,7 @@ Module DeviceIO
     Public Function SendCommand(ByVal command As Byte, ByVal operand1 As Byte, ByVal operand2 As Byte) As Integer
         Dim attempts, result As Integer
 
+        PendingCommands += 1
         Try
             result = -1
             If Not AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.IsOpen Then ReopenPort()
@@ -224,7 +226,7 @@ Module DeviceIO
                     While result = -1 And attempts < 60
                         result = DeviceIO.ReadWord()
                         attempts += 1
-                        Application.DoEvents()
+                        If PendingCommands = 0 Then Application.DoEvents()
                     End While
                     ' The 20 ms pause follows only a received reply. After 60 empty polls the
                     ' result stays -1.
@@ -239,7 +241,7 @@ Module DeviceIO
                     While result < 0 And attempts < 60
                         result = DeviceIO.ReadWord()
                         attempts += 1
-                        Application.DoEvents()
+                        If PendingCommands = 0 Then Application.DoEvents()
                     End While
                     If attempts < 60 Then
                         DeviceIO.WaitMilliseconds(20)
@@ -253,6 +255,7 @@ Module DeviceIO
             Err.Clear()
             result = -1
         End Try
+        PendingCommands -= 1
 
         Return result
     End Function
@@ -275,12 +278,14 @@ Module DeviceIO
                 Exit Function
             Case 3
                 attempts = 0
+                PendingCommands += 1
                 DeviceIO.WriteExtendedCommandFrame(command, operand1, operand2, operand3)
                 While SendExtendedCommand = -1 And attempts < 70
                     SendExtendedCommand = DeviceIO.ReadWord()
                     attempts += 1
-                    Application.DoEvents()
+                    If PendingCommands = 0 Then Application.DoEvents()
                 End While
+                PendingCommands -= 1
 
                 If attempts < 70 Then
                     DeviceIO.WaitMilliseconds(20)
