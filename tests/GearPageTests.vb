@@ -75,6 +75,19 @@ Public Class GearPageTests
     End Sub
 
     <Fact>
+    Public Sub LevelSettingsAreShownWhenTheCurveQueryGetsNoAnswer()
+        Bus.Fresh()
+        Ui.Run(Sub()
+                   Open(0)
+                   ' The relay gives no answer to the type 6 curve query.
+                   CommandSet.CurrentSlot = 1 : CommandSet.StatusFlagA = 3
+                   DaliOperations.LoadLevelSettings(1, 6)
+                   Assert.Equal("H:254 = 100.00%", MainForm.T207_ComboBox_MinLevel.Text)
+                   Assert.False(MainForm.T207_RadioButton_Log.Checked Or MainForm.T207_RadioButton_Linear.Checked)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LevelSettingsAreShownAndSaveStopsAtTheHiddenMarker()
         Bus.Fresh()
         Ui.Run(Sub()

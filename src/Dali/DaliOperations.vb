@@ -730,10 +730,9 @@ Namespace Dali
 			Dim index As Byte
 			Try
 				If deviceType = 6 Then
-					' CByte fails on a negative tn, and the empty Catch then skips every control
-					' below. tn 0 selects log and 1 selects linear. Any other value clears both
-					' buttons and formats levels as log (levelMode 0).
-					levelMode = CByte(CommandSet.ChannelLevelTable(addr).CurveType)
+					' tn 0 selects log and 1 selects linear. Any other value, -1 for no answer
+					' included, clears both buttons and formats levels as log (levelMode 0).
+					If CommandSet.ChannelLevelTable(addr).CurveType >= 0 And CommandSet.ChannelLevelTable(addr).CurveType <= 255 Then levelMode = CByte(CommandSet.ChannelLevelTable(addr).CurveType) Else levelMode = 255
 					If levelMode = 0 Then
 						ApplicationHost.Forms.MainForm.T207_RadioButton_Log.Checked = True
 					ElseIf levelMode = 1 Then
