@@ -721,7 +721,7 @@ Module CommissioningModule
                     SwitchBPageLoader.SaveSwitchBSettings()
                 ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39948) Then
                     RotaryPanelView.SaveRotarySettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39958) Then
+                ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 6) = StringTable.GetString(39958) Then
                     RotSwitchPanel.SaveToDevice()
                 ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40072) Then
                     PirPageModule.SavePirConfig()
