@@ -1769,7 +1769,7 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 8, 10))
-				If value > 4294967294UL Then
+				If value > 16777214UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = CStr(value)
