@@ -296,6 +296,8 @@ Module DeviceIO
 ErrorHandler:
         DeviceIO.AppendDebugLog(StringTable.GetString(37704) & CStr(Err.Number))
         Err.Clear()
+        ' An error in the reply poll skips the count's decrement.
+        If PendingCommands > 0 Then PendingCommands -= 1
     End Function
 
     ''' <summary>
