@@ -36,7 +36,43 @@ Public Class DeviceIOTests
                    MainForm.SerialPort8742.Close()
                    Assert.Equal(-1, DeviceIO.ReadWord())
                    Assert.True(MainForm.SerialPort8742.IsOpen)
+                   ' The resent frame is the query's, not the reopening probe's.
+                   DeviceIO.WaitMilliseconds(100)
+                   Assert.Equal(254, DeviceIO.ReadWord())
                End Sub)
         Assert.Contains("c3 16b 01 A1 -> 254", Bus.Frames())
+    End Sub
+
+    <Fact>
+    Public Sub AUserCommandWaitsUntilTheCommandBeforeHasItsReply()
+        Bus.Fresh()
+        Dim second As Integer = 0
+        Ui.Run(Sub()
+                   ' The timer stands in for a click that comes while the query waits for its reply.
+                   Dim click As New Timer With {.Interval = 1}
+                   AddHandler click.Tick, Sub()
+                                              click.Stop()
+                                              second = CommandSet.QueryCommand162(1)
+                                          End Sub
+                   click.Start()
+                   Threading.Thread.Sleep(20)
+                   Assert.Equal(254, DeviceIO.SendCommand(3, 1, 161))
+                   Assert.Equal(0, second)
+               End Sub)
+        Stubs.WaitFor(Function() second = 85)
+    End Sub
+
+    <Fact>
+    Public Sub APortThatGivesNoAnswerIsClosedAgain()
+        Bus.Fresh()
+        Bus.Pause(True)
+        Try
+            Ui.Run(Sub()
+                       DeviceIO.FindDevicePort()
+                       Assert.False(MainForm.SerialPort8742.IsOpen)
+                   End Sub)
+        Finally
+            Bus.Pause(False)
+        End Try
     End Sub
 End Class

@@ -730,10 +730,9 @@ Namespace Dali
 			Dim index As Byte
 			Try
 				If deviceType = 6 Then
-					' CByte fails on a negative tn, and the empty Catch then skips every control
-					' below. tn 0 selects log and 1 selects linear. Any other value clears both
-					' buttons and formats levels as log (levelMode 0).
-					levelMode = CByte(CommandSet.ChannelLevelTable(addr).CurveType)
+					' tn 0 selects log and 1 selects linear. Any other value, -1 for no answer
+					' included, clears both buttons and formats levels as log (levelMode 0).
+					If CommandSet.ChannelLevelTable(addr).CurveType >= 0 And CommandSet.ChannelLevelTable(addr).CurveType <= 255 Then levelMode = CByte(CommandSet.ChannelLevelTable(addr).CurveType) Else levelMode = 255
 					If levelMode = 0 Then
 						ApplicationHost.Forms.MainForm.T207_RadioButton_Log.Checked = True
 					ElseIf levelMode = 1 Then
@@ -1770,7 +1769,7 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 8, 10))
-				If value > 4294967294UL Then
+				If value > 16777214UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = CStr(value)

@@ -4,20 +4,21 @@ Namespace Device
 Module DeviceIO
     Public LastPortName As String
     Public LastCommandCode, LastOperand1, LastOperand2 As Byte
+    Private PendingCommands As Integer
     Public Function timeGetTime() As Long
         Return DateTime.Now.Ticks \ TimeSpan.TicksPerMillisecond
     End Function
     Public Declare Function timeBeginPeriod Lib "winmm.dll" (ByVal period As Integer) As Long
     Public Declare Function timeEndPeriod Lib "winmm.dll" (ByVal period As Integer) As Long
     ''' <summary>
-    ''' DoEvents lets UI events, including other port calls, run while this waits.
+    ''' DoEvents lets UI events run while this waits, but not while a command waits for its reply.
     ''' </summary>
     Public Sub WaitMilliseconds(ByVal milliseconds As Long)
         Dim deadline As Long
         deadline = timeGetTime() + milliseconds
 
         While timeGetTime() < deadline
-            Application.DoEvents()
+            If PendingCommands = 0 Then Application.DoEvents()
         End While
 
     End Sub
@@ -28,7 +29,7 @@ Module DeviceIO
         AppendDebugLog(StringTable.GetString(37284) & CStr(milliseconds))
 
         While DeviceIO.timeGetTime() < deadline
-            Application.DoEvents()
+            If PendingCommands = 0 Then Application.DoEvents()
         End While
 
     End Sub
@@ -40,7 +41,7 @@ Module DeviceIO
         AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text & StringTable.GetString(37306) & DateTime.Now.ToString(StringTable.GetString(37316)) & StringTable.GetString(37344) & CStr(lineCount) & StringTable.GetString(37352) & message
         AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.SelectionStart = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.TextLength
         AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.ScrollToCaret()
-        Application.DoEvents()
+        If PendingCommands = 0 Then Application.DoEvents()
         ' Past 800 lines the whole log is cleared, including the message just written.
         If lineCount > 800 Then
             AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = ""
@@ -95,6 +96,8 @@ Module DeviceIO
                             nodeText = StringTable.GetString(37560) & portName & StringTable.GetString(37582)
                             App.DeviceTree.DeviceTreeHelper.CreateNode(StringTable.GetString(37588), StringTable.GetString(37602), nodeText, StringTable.GetString(37616))
                             Exit For
+                        Else
+                            AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.Close()
                         End If
                     Catch e2 As Exception
                     End Try
@@ -105,6 +108,7 @@ Module DeviceIO
     Public Sub ReopenPort()
         Dim attempt As Byte
         Dim portName As String
+        Dim lastCommand() As Byte = {DeviceIO.LastCommandCode, DeviceIO.LastOperand1, DeviceIO.LastOperand2}
 
         attempt = 0
         ' Up to three attempts on LastPortName, with a 100 ms settle after each open.
@@ -140,7 +144,7 @@ Module DeviceIO
                 DeviceIO.AppendDebugLog(portName & StringTable.GetString(37518))
                 Try
                     ' This probe goes through SendCommand, so it replaces the saved last command
-                    ' with 4, 10, 23.
+                    ' with 4, 10, 23 until the loop ends.
                     response = SendCommand(4, 10, 23)
                     DeviceIO.AppendDebugLog(portName & StringTable.GetString(37538) & CStr(response))
                     If response = 84 Then
@@ -151,6 +155,7 @@ Module DeviceIO
                 End Try
             End If
         Next attempt
+        DeviceIO.LastCommandCode = lastCommand(0) : DeviceIO.LastOperand1 = lastCommand(1) : DeviceIO.LastOperand2 = lastCommand(2)
         ' Leftover probe bytes are dropped so the next ReadWord does not take them as a reply.
         AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.DiscardInBuffer()
     End Sub
@@ -194,6 +199,7 @@ Module DeviceIO
     Public Function SendCommand(ByVal command As Byte, ByVal operand1 As Byte, ByVal operand2 As Byte) As Integer
         Dim attempts, result As Integer
 
+        PendingCommands += 1
         Try
             result = -1
             If Not AppModel.ApplicationHost.Forms.MainForm.SerialPort8742.IsOpen Then ReopenPort()
@@ -220,7 +226,7 @@ Module DeviceIO
                     While result = -1 And attempts < 60
                         result = DeviceIO.ReadWord()
                         attempts += 1
-                        Application.DoEvents()
+                        If PendingCommands = 0 Then Application.DoEvents()
                     End While
                     ' The 20 ms pause follows only a received reply. After 60 empty polls the
                     ' result stays -1.
@@ -235,7 +241,7 @@ Module DeviceIO
                     While result < 0 And attempts < 60
                         result = DeviceIO.ReadWord()
                         attempts += 1
-                        Application.DoEvents()
+                        If PendingCommands = 0 Then Application.DoEvents()
                     End While
                     If attempts < 60 Then
                         DeviceIO.WaitMilliseconds(20)
@@ -249,6 +255,7 @@ Module DeviceIO
             Err.Clear()
             result = -1
         End Try
+        PendingCommands -= 1
 
         Return result
     End Function
@@ -271,12 +278,14 @@ Module DeviceIO
                 Exit Function
             Case 3
                 attempts = 0
+                PendingCommands += 1
                 DeviceIO.WriteExtendedCommandFrame(command, operand1, operand2, operand3)
                 While SendExtendedCommand = -1 And attempts < 70
                     SendExtendedCommand = DeviceIO.ReadWord()
                     attempts += 1
-                    Application.DoEvents()
+                    If PendingCommands = 0 Then Application.DoEvents()
                 End While
+                PendingCommands -= 1
 
                 If attempts < 70 Then
                     DeviceIO.WaitMilliseconds(20)
@@ -287,6 +296,8 @@ Module DeviceIO
 ErrorHandler:
         DeviceIO.AppendDebugLog(StringTable.GetString(37704) & CStr(Err.Number))
         Err.Clear()
+        ' An error in the reply poll skips the count's decrement.
+        If PendingCommands > 0 Then PendingCommands -= 1
     End Function
 
     ''' <summary>
