@@ -97,8 +97,7 @@ Module ConfigStore
                 Using aMemStream As New MemoryStream(aCryptoText)
                     Using aCryptStream As New CryptoStream(aMemStream, aDecryptor, CryptoStreamMode.Read)
                         Using aStrReader As New StreamReader(aCryptStream)
-                            Dim aClearText As String = aStrReader.ReadToEnd
-                            Return aClearText
+                            Return aStrReader.ReadToEnd
                         End Using
                     End Using
                 End Using
@@ -172,8 +171,7 @@ Module ConfigStore
                 '-------------------------------------
                 If count > 0 Then
                     ' Write modified JSON
-                    Dim json As String = jsonObj.ToString()
-                    WriteEncryptedFile(filePath, json, path)
+                    WriteEncryptedFile(filePath, jsonObj.ToString(), path)
                 End If
             End If
         Catch ex As Exception
@@ -218,8 +216,7 @@ Module ConfigStore
                     End If
 
                     ' Write modified JSON
-                    Dim json As String = jsonObj.ToString()
-                    WriteEncryptedFile(filePath, json, path)
+                    WriteEncryptedFile(filePath, jsonObj.ToString(), path)
                 End If
                 Return count
             Else

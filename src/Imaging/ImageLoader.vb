@@ -14,8 +14,7 @@ Module ImageLoader
     Private Function ExistResourcePictureName(ByVal aName As String) As Boolean
 
         Try
-            Dim aObj As Object = Resources2.ResourceManager.GetObject(aName)
-            If aObj IsNot Nothing Then
+            If Resources2.ResourceManager.GetObject(aName) IsNot Nothing Then
                 Return True
             Else
                 Return False

@@ -15,11 +15,9 @@ Module DeviceTreeHelper
             ElseIf prefix = StringTable.GetString(38450) Then
                 Return StringTable.GetString(40254) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(40262) & label
             ElseIf prefix = StringTable.GetString(38352) Then
-                Dim text As String = StringTable.GetString(40272) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(36218) & label
-                Return text
+                Return StringTable.GetString(40272) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(36218) & label
             ElseIf prefix = StringTable.GetString(38442) Then
-                Dim text As String = StringTable.GetString(40280) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(36980) & label
-                Return text
+                Return StringTable.GetString(40280) & Format(Val(number), StringTable.GetString(36234)) & StringTable.GetString(36980) & label
             Else
                 ' An unknown prefix, or any failure, returns the same fixed text instead of
                 ' throwing.
@@ -31,10 +29,9 @@ Module DeviceTreeHelper
     End Function
     Public Function BuildNodeKey(address As String) As String
         Try
-            Dim key As String, prefix As String = Microsoft.VisualBasic.Left(address, 2)
+            Dim prefix As String = Microsoft.VisualBasic.Left(address, 2)
             Dim number As String = Microsoft.VisualBasic.Mid(address, 3, 3)
-            key = prefix & Format(Val(number), StringTable.GetString(40294))
-            Return key
+            Return prefix & Format(Val(number), StringTable.GetString(40294))
         Catch ex As Exception
             ' On failure the key falls back to the same text used for a new, unnamed node.
             Return StringTable.GetString(36658)

@@ -73,7 +73,6 @@ Module MainFormHelper
     Public Function ReadValueString(ByVal address As Integer) As String
         Dim highPart As ULong
         Dim lowPart As ULong
-        Dim result As String
         Dim bytes(6) As Byte
 
         ' Register indexes 3 to 8 are read one at a time into bytes(0) to bytes(5). Address 103
@@ -110,9 +109,7 @@ Module MainFormHelper
             ' bits and the last three the low 24 bits. For bytes 00 00 01 00 00 02 the high part
             ' is 1 and the low part is 2, so the result is 16777216 + 2 = 16777218, returned as
             ' decimal text.
-            result = CDbl(Format(highPart * 16777216UL, "00000000000")) + lowPart
-
-            ReadValueString = result
+            ReadValueString = CDbl(Format(highPart * 16777216UL, "00000000000")) + lowPart
             Exit Function
         End If
     End Function
@@ -121,8 +118,7 @@ Module MainFormHelper
     Public Function TextBeforeMarker(ByVal text As String, ByVal marker As String) As String
         ' If the marker is absent, IndexOf returns -1 and Substring throws
         ' ArgumentOutOfRangeException. The cut is made at the first occurrence of the marker.
-        Dim prefix As String = text.Substring(0, text.IndexOf(marker))
-        TextBeforeMarker = prefix
+        TextBeforeMarker = text.Substring(0, text.IndexOf(marker))
         Exit Function
     End Function
 

@@ -82,8 +82,7 @@ Module UpdateChecker
                         DeviceIO.AppendDebugLog("Request User")
 
 
-                        Dim Reply As DialogResult = MessageBox.Show(DataIs, "Update verfügbar", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-                        Select Case Reply
+                        Select Case MessageBox.Show(DataIs, "Update verfügbar", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                             Case DialogResult.Yes
 
 
@@ -138,7 +137,7 @@ Module UpdateChecker
                                     startInfo.UseShellExecute = False
                                     startInfo.RedirectStandardOutput = False
                                     startInfo.CreateNoWindow = True
-                                    Dim nProcess As Process = Process.Start(startInfo)
+                                    Process.Start(startInfo)
 
                                     Application.Exit()
                                     Return
