@@ -43,7 +43,7 @@ Module PirPageModule
     End Sub
 
     ''' <summary>
-    ''' Despite the name, this reads the sensor settings into ChannelLimitTable. It loads the option
+    ''' This reads the sensor settings into ChannelLimitTable. It loads the option
     ''' register, block one entries 0-3 and 7, four block two entries, and three entries each from
     ''' blocks three and four for the given group. groupIndex must stay below 64 so that
     ''' groupIndex*4+3 fits CByte.
