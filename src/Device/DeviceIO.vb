@@ -310,10 +310,10 @@ ErrorHandler:
         On Error GoTo ErrorHandler
         Dim startByte As Byte = 5
         Dim value As Byte
-        value = Val(operand1)
+        value = operand1
         low1 = CByte(value And &H7F)
         If value And &H80 Then highBit1 = &H1 Else highBit1 = &H0
-        value = Val(operand2)
+        value = operand2
         low2 = CByte(value And &H7F)
         If value And &H80 Then highBit2 = &H1 Else highBit2 = &H0
         ' The operands' high bits travel in the header: bit 0 for operand1, bit 1 for operand2,
@@ -338,13 +338,13 @@ ErrorHandler:
         Dim startByte As Byte = 6
         Dim highBit3, low3 As Byte
         Dim value As Byte
-        value = Val(operand1)
+        value = operand1
         low1 = CByte(value And &H7F)
         If value And &H80 Then highBit1 = &H1 Else highBit1 = &H0
-        value = Val(operand2)
+        value = operand2
         low2 = CByte(value And &H7F)
         If value And &H80 Then highBit2 = &H1 Else highBit2 = &H0
-        value = Val(operand3)
+        value = operand3
         low3 = CByte(value And &H7F)
         If value And &H80 Then highBit3 = &H1 Else highBit3 = &H0
         ' Three operand high bits take header bits 0 to 2, so only commands 0 to 15 stay distinct
