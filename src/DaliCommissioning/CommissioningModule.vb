@@ -985,7 +985,7 @@ Module CommissioningModule
         If CommandSet.ChannelLimitTable(dg).ProductName = "" Then
             ApplicationHost.Forms.MainForm.T103_Label_Product.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.ChannelLimitTable(dg).ProductName.ToString
+            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.ChannelLimitTable(dg).ProductName
         End If
 
         ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Clear()
