@@ -112,14 +112,13 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SendColorTemperature(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Send.Click
-        Dim iT209Level, iT209Tc As Integer
+        Dim iT209Level As Integer
 
         CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, T209_TrackBar_Level.Value)
-        iT209Tc = T209_TrackBar_Tc.Value
         ' For example, Tc 4000 gives 250, sent as high byte 0 then low byte 250. Tc 2700 gives
         ' 370, so high 1 and low 114. The track bar must never reach 0, or the integer division
         ' throws.
-        iT209Level = 1000000 \ iT209Tc
+        iT209Level = 1000000 \ T209_TrackBar_Tc.Value
         ' The high byte, the low byte, then command 193 with 8 go out in this fixed order, and the
         ' two reads follow the write.
         CommandSet.SendCommand195(iT209Level \ 256)

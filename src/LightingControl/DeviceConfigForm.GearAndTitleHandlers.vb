@@ -455,12 +455,10 @@ Partial Public Class DeviceConfigForm
 
     Private Sub ShowContextMenuAtControl(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_Collapse.Click
-        Dim obj As Object
         Dim pt As Point
-        obj = sender
         ' Both member names come from StringTable and are resolved at run time by CallByName. A
         ' wrong entry therefore fails only when the button is clicked.
-        pt = CallByName(obj, StringTable.GetString(98236), CallType.Method, New Point(0, CInt(CallByName(sender, StringTable.GetString(98266), CallType.Get))))
+        pt = CallByName(sender, StringTable.GetString(98236), CallType.Method, New Point(0, CInt(CallByName(sender, StringTable.GetString(98266), CallType.Get))))
         ContextMenuStrip1.Show(pt)
     End Sub
 

@@ -522,12 +522,10 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub ShowLanguageMenuAtControl(sender As Object, e As EventArgs) Handles APP_Button_Language.Click
-        Dim TempPoint As System.Drawing.Point
         ' Both members are called late-bound through CallByName and are named from the table. If
         ' sender lacks either one, this fails at run time. The first call gets Point(0, value of
         ' the second member), and its result goes to Show, which expects screen coordinates.
-        TempPoint = CType(CallByName(sender, StringTable.GetString(98236), CallType.Get, New System.Drawing.Point(0, CInt(CallByName(sender, StringTable.GetString(98266), CallType.Get)))), System.Drawing.Point)
-        ContextMenuStrip_Language.Show(TempPoint)
+        ContextMenuStrip_Language.Show(CType(CallByName(sender, StringTable.GetString(98236), CallType.Get, New System.Drawing.Point(0, CInt(CallByName(sender, StringTable.GetString(98266), CallType.Get)))), System.Drawing.Point))
     End Sub
 
     Private Sub OpenManualPage1(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
