@@ -28,10 +28,10 @@ Module PirSettingsPage
             My.Forms.MainForm.TabControlT103Pir.TabPages.Remove(My.Forms.MainForm.TabControlT103Pir_Inputs)
         End If
 
-        ' A negative vq is treated as unknown and leaves the box unchecked. Bit 3 (value 8)
+        ' A negative StatusBits is treated as unknown and leaves the box unchecked. Bit 3 (value 8)
         ' controls it.
-        If DeviceState.fb(DeviceState.eq).vq >= 0 Then
-            If (DeviceState.fb(DeviceState.eq).vq And &H8) <> 0 Then
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
+            If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And &H8) <> 0 Then
                 My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = True
             Else
                 My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
@@ -40,65 +40,65 @@ Module PirSettingsPage
             My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
         End If
 
-        ' np(er) is copied into vz for this device, and 255 means power-cycle behaviour is
+        ' QueryExtendedCommand254Mode69(StatusFlagA) is copied into PowerCycleFlag for this device, and 255 means power-cycle behaviour is
         ' enabled.
-        DeviceState.fb(DeviceState.eq).vz = DeviceState.np(DeviceState.er)
-        If DeviceState.fb(DeviceState.eq).vz = 255 Then
+        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
             My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
         End If
 
-        If DeviceState.fb(DeviceState.eq).wi > 0 Then
-            For index = 0 To DeviceState.fb(DeviceState.eq).wi - 1
-                DeviceParameters.aed(DeviceState.er, DeviceState.eq, CByte(index), readMode)
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
+            For index = 0 To CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount - 1
+                CommissioningModule.ReadDeviceFlags(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(index), readMode)
             Next
         End If
-        ' Group 0 is passed here, while SavePirSettings passes eu. Both stay equal only while eu
+        ' Group 0 is passed here, while SavePirSettings passes StatusFlagB. Both stay equal only while StatusFlagB
         ' is 0.
-        WritePirConfigBlocks(DeviceState.er, DeviceState.eq, 0, readMode)
+        WritePirConfigBlocks(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, readMode)
         If features.Contains(StringTable.GetString(39154)) Then
-            WritePirInputBlock(DeviceState.er, DeviceState.eq, 0, readMode)
+            WritePirInputBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, readMode)
         End If
 
-        ' The page always loads group 0. eu holds the group that SavePirSettings writes back.
-        DeviceState.eu = 0
-        PopulatePirControls(DeviceState.eq, DeviceState.eu)
+        ' The page always loads group 0. StatusFlagB holds the group that SavePirSettings writes back.
+        CommandSet.StatusFlagB = 0
+        PopulatePirControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
         If features.Contains(StringTable.GetString(39154)) Then
-            PopulatePirInputControls(DeviceState.eq, DeviceState.eu)
+            PopulatePirInputControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
         End If
     End Sub
 
     Public Sub WritePirConfigBlocks(ByVal channel As Byte, ByVal device As Byte, ByVal group As Byte, ByVal readMode As Byte)
-        ' Nothing is done when aeg returns 0, and the progress bar then stays unchanged.
-        If DeviceParameters.aeg(device, readMode) <> 0 Then
-            DeviceParameters.adl(channel, device)
+        ' Nothing is done when IsRefreshNeeded returns 0, and the progress bar then stays unchanged.
+        If CommissioningModule.IsRefreshNeeded(device, readMode) <> 0 Then
+            CommissioningModule.LoadStatusRegister(channel, device)
             ' This bar covers 10..50. WritePirInputBlock continues from 60 to 100.
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
-            ' These indices match the vj entries shown on the form: 0 to 4 and 8. Index 7 is not
+            ' These indices match the BlockOneValues entries shown on the form: 0 to 4 and 8. Index 7 is not
             ' displayed.
-            DeviceParameters.adn(channel, device, 0)
-            DeviceParameters.adn(channel, device, 1)
-            DeviceParameters.adn(channel, device, 2)
-            DeviceParameters.adn(channel, device, 3)
-            DeviceParameters.adn(channel, device, 4)
-            DeviceParameters.adn(channel, device, 7)
-            DeviceParameters.adn(channel, device, 8)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 0)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 1)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 2)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 3)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 4)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 7)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 8)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
             ' Slots are group * 4 + n. CByte limits group to 63, and group 0 uses slots 0..3.
-            DeviceParameters.adp(channel, device, CByte(group * 4 + 0))
-            DeviceParameters.adp(channel, device, CByte(group * 4 + 1))
-            DeviceParameters.adp(channel, device, CByte(group * 4 + 2))
-            DeviceParameters.adp(channel, device, CByte(group * 4 + 3))
+            CommissioningModule.LoadBlockTwoSlot(channel, device, CByte(group * 4 + 0))
+            CommissioningModule.LoadBlockTwoSlot(channel, device, CByte(group * 4 + 1))
+            CommissioningModule.LoadBlockTwoSlot(channel, device, CByte(group * 4 + 2))
+            CommissioningModule.LoadBlockTwoSlot(channel, device, CByte(group * 4 + 3))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
-            ' Only three slots are handled here and by adt, while adp handles all four.
-            DeviceParameters.adr(channel, device, CByte(group * 4 + 0))
-            DeviceParameters.adr(channel, device, CByte(group * 4 + 1))
-            DeviceParameters.adr(channel, device, CByte(group * 4 + 2))
+            ' Only three slots are handled here and by LoadBlockFourSlot, while LoadBlockTwoSlot handles all four.
+            CommissioningModule.LoadBlockThreeSlot(channel, device, CByte(group * 4 + 0))
+            CommissioningModule.LoadBlockThreeSlot(channel, device, CByte(group * 4 + 1))
+            CommissioningModule.LoadBlockThreeSlot(channel, device, CByte(group * 4 + 2))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
-            DeviceParameters.adt(channel, device, CByte(group * 4 + 0))
-            DeviceParameters.adt(channel, device, CByte(group * 4 + 1))
-            DeviceParameters.adt(channel, device, CByte(group * 4 + 2))
+            CommissioningModule.LoadBlockFourSlot(channel, device, CByte(group * 4 + 0))
+            CommissioningModule.LoadBlockFourSlot(channel, device, CByte(group * 4 + 1))
+            CommissioningModule.LoadBlockFourSlot(channel, device, CByte(group * 4 + 2))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
         End If
     End Sub
@@ -115,28 +115,28 @@ Module PirSettingsPage
             Else
                 combo = My.Forms.MainForm.Pir_ComboBox_DesAddr4
             End If
-            value = DeviceState.fb(device).vk(group * 4 + slot)
+            value = CommandSet.ChannelLimitTable(device).BlockTwoValues(group * 4 + slot)
             combo.Items.Clear()
-            ' Code 102 must match the one passed to yd when saving, or the address will not
+            ' Code 102 must match the one passed to ParseCodeByte when saving, or the address will not
             ' round-trip. Each combo holds only the stored value.
-            combo.Items.Add(DeviceSession.yr(102, value))
+            combo.Items.Add(MainFormHelper.DescribeValue(102, value))
             combo.SelectedIndex = 0
         Next
 
-        ' Bits 0, 1 and 3 of vi map to the three checkboxes and are rebuilt as 1, 2 and 8 on save.
-        If (DeviceState.fb(device).vi And 1) <> 0 Then
+        ' Bits 0, 1 and 3 of OptionFlags map to the three checkboxes and are rebuilt as 1, 2 and 8 on save.
+        If (CommandSet.ChannelLimitTable(device).OptionFlags And 1) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = False
         End If
 
-        If (DeviceState.fb(device).vi And 2) <> 0 Then
+        If (CommandSet.ChannelLimitTable(device).OptionFlags And 2) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = False
         End If
 
-        If (DeviceState.fb(device).vi And 8) <> 0 Then
+        If (CommandSet.ChannelLimitTable(device).OptionFlags And 8) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = False
@@ -144,7 +144,7 @@ Module PirSettingsPage
 
         combo = My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
         secondsCombo = My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
-        value = DeviceState.fb(device).vj(0)
+        value = CommandSet.ChannelLimitTable(device).BlockOneValues(0)
         combo.Items.Clear()
         secondsCombo.Items.Clear()
         If value >= 0 Then
@@ -161,7 +161,7 @@ Module PirSettingsPage
 
         combo = My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
         secondsCombo = My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
-        value = DeviceState.fb(device).vj(1)
+        value = CommandSet.ChannelLimitTable(device).BlockOneValues(1)
         If value >= 0 Then
             ' 255 is reserved for never off. The time combos are left empty, and the save path
             ' writes 255 straight from the checkbox instead of reading them.
@@ -186,26 +186,26 @@ Module PirSettingsPage
         End If
 
         combo = My.Forms.MainForm.Pir_ComboBox_Fadetime
-        value = DeviceState.fb(device).vj(2)
+        value = CommandSet.ChannelLimitTable(device).BlockOneValues(2)
         combo.Items.Clear()
-        ' Fade codes 0..15 are shown through yl and 16 as a fixed entry. Any other value leaves
+        ' Fade codes 0..15 are shown through BuildCodeText and 16 as a fixed entry. Any other value leaves
         ' the combo empty.
         If value <= 15 And value >= 0 Then
-            combo.Items.Add(DeviceSession.yl(CByte(value)))
+            combo.Items.Add(MainFormHelper.BuildCodeText(CByte(value)))
             combo.SelectedIndex = 0
         ElseIf value = 16 Then
             combo.Items.Add(StringTable.GetString(39012))
             combo.SelectedIndex = 0
         End If
 
-        value = DeviceState.fb(device).vj(4)
-        ' The light threshold is 16 bits, with vj(3) as the low byte and vj(4) as the high byte.
+        value = CommandSet.ChannelLimitTable(device).BlockOneValues(4)
+        ' The light threshold is 16 bits, with BlockOneValues(3) as the low byte and BlockOneValues(4) as the high byte.
         ' For example, 2 and 16 give 528.
-        value = value * 256 + DeviceState.fb(device).vj(3)
+        value = value * 256 + CommandSet.ChannelLimitTable(device).BlockOneValues(3)
         My.Forms.MainForm.Pir_TextBox_LihtControl.Text = CStr(value)
 
         combo = My.Forms.MainForm.Pir_ComboBox_Sensitivity
-        value = DeviceState.fd(device).xa(0)
+        value = CommandSet.ChannelFilterTable(device).SensitivityValues(0)
         combo.Items.Clear()
         ' Values up to 100 are shown with a suffix. SavePirSettings treats text without that
         ' suffix as 255.
@@ -219,40 +219,40 @@ Module PirSettingsPage
         combo = My.Forms.MainForm.Pir_ComboBox_PresenceLevel
         ' Presence uses slot group * 4 + 0 and absence uses + 1. A negative value leaves the combo
         ' empty.
-        value = DeviceState.fb(device).vm(group * 4 + 0)
+        value = CommandSet.ChannelLimitTable(device).BlockFourValues(group * 4 + 0)
         combo.Items.Clear()
         If value >= 0 Then
-            combo.Items.Add(DeviceSession.yk(value))
+            combo.Items.Add(MainFormHelper.BuildLevelText(value))
             combo.SelectedIndex = 0
         End If
         combo = My.Forms.MainForm.Pir_ComboBox_AbsenceLevel
-        value = DeviceState.fb(device).vm(group * 4 + 1)
+        value = CommandSet.ChannelLimitTable(device).BlockFourValues(group * 4 + 1)
         combo.Items.Clear()
         If value >= 0 Then
-            combo.Items.Add(DeviceSession.yk(value))
+            combo.Items.Add(MainFormHelper.BuildLevelText(value))
             combo.SelectedIndex = 0
         End If
 
-        If DeviceState.fb(device).wi > 0 Then
-            For slot = 0 To DeviceState.fb(device).wi - 1
-                ' Only the first slot whose wf is 4 sets the label. The second byte read is
+        If CommandSet.ChannelLimitTable(device).InstanceCount > 0 Then
+            For slot = 0 To CommandSet.ChannelLimitTable(device).InstanceCount - 1
+                ' Only the first slot whose InstanceTypes is 4 sets the label. The second byte read is
                 ' appended as the low byte only when it is not negative.
-                If DeviceState.fb(device).wf(slot) = 4 Then
-                    remainder = DeviceState.fb(device).vj(8)
+                If CommandSet.ChannelLimitTable(device).InstanceTypes(slot) = 4 Then
+                    remainder = CommandSet.ChannelLimitTable(device).BlockOneValues(8)
                     If remainder < 0 Then
                         remainder = 0
                     ElseIf remainder > 12 Then
                         remainder = 12
                     End If
-                    DeviceState.ol(DeviceState.er, slot)
-                    If DeviceState.ep >= 0 Then
-                        value = DeviceState.ep
-                        DeviceState.om(DeviceState.er, slot)
-                        If DeviceState.ep >= 0 Then
-                            value = value * 256 + DeviceState.ep
+                    CommandSet.QueryPairedExtendedCommand140(CommandSet.StatusFlagA, slot)
+                    If CommandSet.LastResult >= 0 Then
+                        value = CommandSet.LastResult
+                        CommandSet.QueryPairedExtendedCommand141(CommandSet.StatusFlagA, slot)
+                        If CommandSet.LastResult >= 0 Then
+                            value = value * 256 + CommandSet.LastResult
                         End If
                         ' For example, bytes 3 and 32 with a shift of 2 give (3 * 256 + 32) >> 2 =
-                        ' 200. The shift from vj(8) is clamped to 0..12.
+                        ' 200. The shift from BlockOneValues(8) is clamped to 0..12.
                         My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36686) & CStr(value >> remainder)
                         Exit For
                     Else
@@ -269,9 +269,9 @@ Module PirSettingsPage
 
     Public Sub SavePirSettings()
         Dim value As Integer, part As Integer, index As Integer
-        ' Every command in this method comes after zd and before ze. Keep new device commands
+        ' Every command in this method comes after SendChannelLevel and before ResetOutputs. Keep new device commands
         ' between them.
-        DeviceSession.zd(DeviceState.er)
+        MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
         value = 0
         If My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked Then
@@ -283,32 +283,32 @@ Module PirSettingsPage
         If My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked Then
             value = value + 8
         End If
-        DeviceParameters.adm(DeviceState.er, DeviceState.eq, CByte(value))
+        CommissioningModule.SaveStatusRegister(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(value))
         ' The save path strips only the suffix before Val, so the text built in
         ' PopulatePirControls must keep the number directly after the prefix.
         value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(38988), "")) / 1)
         part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(39000), "")) / 10)
         ' The sum must fit in a byte or CByte throws. Any sum of 255 reads back as never off.
-        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 0, CByte(value * 6 + part))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, CByte(value * 6 + part))
         If My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked Then
-            DeviceParameters.ado(DeviceState.er, DeviceState.eq, 1, 255)
+            CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, 255)
         Else
             value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(38988), "")) / 1)
             part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(39000), "")) / 10)
-            DeviceParameters.ado(DeviceState.er, DeviceState.eq, 1, CByte(value * 6 + part))
+            CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, CByte(value * 6 + part))
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
-        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 2, CByte(DeviceSession.ya(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2, CByte(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
         ' Values outside 0 to 65535 are clamped before the split into low and high bytes, matching
-        ' vj(3) and vj(4).
+        ' BlockOneValues(3) and BlockOneValues(4).
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_LihtControl.Text) / 1)
         If value > 65535 Then
             value = 65535
         ElseIf value < 0 Then
             value = 0
         End If
-        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 3, CByte(value Mod 256))
-        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 4, CByte(value \ 256))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3, CByte(value Mod 256))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 4, CByte(value \ 256))
         ' Sensitivity is sent only when feature 39128 made the combo visible.
         If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible Then
             If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Contains(StringTable.GetString(36638)) Then
@@ -316,125 +316,125 @@ Module PirSettingsPage
             Else
                 value = 255
             End If
-            DeviceState.ph(CByte(value))
-            DeviceState.qe(DeviceState.er, 0)
+            CommandSet.SendDeviceCommand193Value48(CByte(value))
+            CommandSet.SendPairedExtendedCommand38(CommandSet.StatusFlagA, 0)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
-        DeviceParameters.adq(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 0), DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DeviceParameters.adq(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 1), DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DeviceParameters.adq(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 2), DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DeviceParameters.adq(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 3), DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 2), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 3), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 35
         ' Text containing cie(39170) stores mode 0, and anything else stores 6. The level itself
-        ' is written separately by adu.
+        ' is written separately by SaveBlockFourSlot.
         If My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text.Contains(StringTable.GetString(39170)) Then
-            DeviceParameters.ads(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 0), &H0)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), &H0)
         Else
-            DeviceParameters.ads(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 0), &H6)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), &H6)
         End If
         If My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text.Contains(StringTable.GetString(39170)) Then
-            DeviceParameters.ads(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 1), &H0)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), &H0)
         Else
-            DeviceParameters.ads(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 1), &H6)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), &H6)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
-        DeviceParameters.adu(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 0), DeviceSession.yf(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DeviceParameters.adu(DeviceState.er, DeviceState.eq, CByte(DeviceState.eu * 4 + 1), DeviceSession.yf(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
-        DeviceState.mt(DeviceState.er)
+        CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        CommandSet.SendExtendedCommand254Mode33(CommandSet.StatusFlagA)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 45
         TimingHelper.zr(100)
-        value = DeviceSession.ya(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644))
-        part = DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text)
-        ' Only fade codes below 16 are sent, and only to target addresses whose yd result is
-        ' non-zero. Each call to hw is followed by ge for that address.
+        value = MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644))
+        part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text)
+        ' Only fade codes below 16 are sent, and only to target addresses whose ParseCodeByte result is
+        ' non-zero. Each call to SendCommand163Value is followed by SendWideCommand46 for that address.
         If value < 16 And part <> 0 Then
-            DeviceState.hw(CByte(value))
-            DeviceState.ge(CByte(part))
+            CommandSet.SendCommand163Value(CByte(value))
+            CommandSet.SendWideCommand46(CByte(part))
         End If
-        part = DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text)
+        part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text)
         If value < 16 And part <> 0 Then
-            DeviceState.hw(CByte(value))
-            DeviceState.ge(CByte(part))
+            CommandSet.SendCommand163Value(CByte(value))
+            CommandSet.SendWideCommand46(CByte(part))
         End If
-        part = DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text)
+        part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text)
         If value < 16 And part <> 0 Then
-            DeviceState.hw(CByte(value))
-            DeviceState.ge(CByte(part))
+            CommandSet.SendCommand163Value(CByte(value))
+            CommandSet.SendWideCommand46(CByte(part))
         End If
-        part = DeviceSession.yd(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text)
+        part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text)
         If value < 16 And part <> 0 Then
-            DeviceState.hw(CByte(value))
-            DeviceState.ge(CByte(part))
+            CommandSet.SendCommand163Value(CByte(value))
+            CommandSet.SendWideCommand46(CByte(part))
         End If
         TimingHelper.zr(100)
-        DeviceSession.ze()
+        MainFormHelper.ResetOutputs()
 
-        ' After ze, readMode 1 is used and the form is refilled from DeviceState. The page then
+        ' After ResetOutputs, readMode 1 is used and the form is refilled from CommandSet. The page then
         ' reflects what these calls leave there, not the typed text.
-        If DeviceState.fb(DeviceState.eq).wi > 0 Then
-            For index = 0 To DeviceState.fb(DeviceState.eq).wi - 1
-                DeviceParameters.aed(DeviceState.er, DeviceState.eq, CByte(index), 1)
+        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
+            For index = 0 To CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount - 1
+                CommissioningModule.ReadDeviceFlags(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(index), 1)
             Next
         End If
-        WritePirConfigBlocks(DeviceState.er, DeviceState.eq, DeviceState.eu, 1)
+        WritePirConfigBlocks(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
 
-        PopulatePirControls(DeviceState.eq, DeviceState.eu)
+        PopulatePirControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
     End Sub
 
     Public Sub WritePirInputBlock(ByVal channel As Byte, ByVal device As Byte, ByVal group As Byte, ByVal readMode As Byte)
-        If DeviceParameters.aeg(device, readMode) <> 0 Then
+        If CommissioningModule.IsRefreshNeeded(device, readMode) <> 0 Then
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
-            DeviceParameters.adn(channel, device, 9)
-            DeviceParameters.adn(channel, device, 10)
-            DeviceParameters.adn(channel, device, 11)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 9)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 10)
+            CommissioningModule.LoadBlockOneEntry(channel, device, 11)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
         End If
     End Sub
 
     Public Sub PopulatePirInputControls(ByVal device As Byte, ByVal group As Byte)
         Dim value As Integer
-        ' Bits 0 to 3 of vj(9) map to the four checkboxes. Bit 4 (movement) wins over bit 5 (no
+        ' Bits 0 to 3 of BlockOneValues(9) map to the four checkboxes. Bit 4 (movement) wins over bit 5 (no
         ' movement), and if neither is set the state is kept.
-        If (DeviceState.fb(device).vj(9) And 1) <> 0 Then
+        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 1) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_EnableOverrideInput.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_EnableOverrideInput.Checked = False
         End If
-        If (DeviceState.fb(device).vj(9) And 2) <> 0 Then
+        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 2) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_InvertedInput.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_InvertedInput.Checked = False
         End If
-        If (DeviceState.fb(device).vj(9) And 4) <> 0 Then
+        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 4) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_IgnoreSensorInput.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_IgnoreSensorInput.Checked = False
         End If
-        If (DeviceState.fb(device).vj(9) And 8) <> 0 Then
+        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 8) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_SendCommand.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_SendCommand.Checked = False
         End If
-        If (DeviceState.fb(device).vj(9) And 16) <> 0 Then
+        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 16) <> 0 Then
             My.Forms.MainForm.Pir_RadioButton_Movement.Checked = True
-        ElseIf (DeviceState.fb(device).vj(9) And 32) <> 0 Then
+        ElseIf (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 32) <> 0 Then
             My.Forms.MainForm.Pir_RadioButton_NoMovement.Checked = True
         Else
             My.Forms.MainForm.Pir_RadioButton_KeepCurrentState.Checked = True
         End If
 
-        ' vj(10) goes to ActivationTime1 and vj(11) to ActivationTime0. SavePirInputSettings
+        ' BlockOneValues(10) goes to ActivationTime1 and BlockOneValues(11) to ActivationTime0. SavePirInputSettings
         ' writes them back in the same crossed order.
-        value = DeviceState.fb(device).vj(10)
+        value = CommandSet.ChannelLimitTable(device).BlockOneValues(10)
         My.Forms.MainForm.Pir_TextBox_ActivationTime1.Text = CStr(value)
-        value = DeviceState.fb(device).vj(11)
+        value = CommandSet.ChannelLimitTable(device).BlockOneValues(11)
         My.Forms.MainForm.Pir_TextBox_ActivationTime0.Text = CStr(value)
     End Sub
 
     Public Sub SavePirInputSettings()
         Dim value As Integer
-        DeviceSession.zd(DeviceState.er)
+        MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
         value = 0
         If My.Forms.MainForm.Pir_CheckBox_EnableOverrideInput.Checked Then
@@ -455,7 +455,7 @@ Module PirSettingsPage
         ElseIf My.Forms.MainForm.Pir_RadioButton_NoMovement.Checked Then
             value = value + 32
         End If
-        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 9, CByte(value))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 9, CByte(value))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 65
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime1.Text))
         ' Each activation time is stored in one byte, so entries outside 0 to 255 are clamped.
@@ -464,19 +464,19 @@ Module PirSettingsPage
         ElseIf value < 0 Then
             value = 0
         End If
-        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 10, CByte(value))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 10, CByte(value))
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime0.Text))
         If value > 255 Then
             value = 255
         ElseIf value < 0 Then
             value = 0
         End If
-        DeviceParameters.ado(DeviceState.er, DeviceState.eq, 11, CByte(value))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 11, CByte(value))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
         TimingHelper.zr(100)
-        DeviceSession.ze()
-        WritePirInputBlock(DeviceState.er, DeviceState.eq, DeviceState.eu, 1)
-        PopulatePirInputControls(DeviceState.eq, DeviceState.eu)
+        MainFormHelper.ResetOutputs()
+        WritePirInputBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+        PopulatePirInputControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub
 End Module
