@@ -31,7 +31,7 @@ Module RotSwitchPanel
 
                 'Get the app control param
                 If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And 8) Then
-                    ' Only bit 8 of vq drives this box. A negative vq is taken as not read and
+                    ' Only bit 8 of StatusBits drives this box. A negative StatusBits is taken as not read and
                     ' clears it.
                     ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked = True
                 Else
@@ -61,7 +61,7 @@ Module RotSwitchPanel
             'Split on the space so we can extract the sc value from the passive node
             sourceCount = Asc(Split(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, StringTable.GetString(38010))(1))
 
-            ' The count is the character code of the second token of vb. If vb holds no separator,
+            ' The count is the character code of the second token of ProductType. If ProductType holds no separator,
             ' the index 1 lookup throws. A code above 255 overflows the Byte. Either way the catch
             ' at the end logs it and no tab or field is updated. The log shows the count before
             ' the clamp below, so it can exceed 9.
@@ -288,8 +288,8 @@ Module RotSwitchPanel
                         combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr4
                     End If
 
-                    ' Each source owns four consecutive vk entries; for example, source 1 with idx
-                    ' 2 reads vk(6).
+                    ' Each source owns four consecutive BlockTwoValues entries; for example, source 1 with idx
+                    ' 2 reads BlockTwoValues(6).
                     value = CommandSet.ChannelLimitTable(slot).BlockTwoValues((source * 4) + idx)
 
                     combo.Items.Clear()
@@ -297,14 +297,14 @@ Module RotSwitchPanel
                     combo.SelectedIndex = 0
                 Next
 
-                ' A negative vi leaves the radio buttons and check boxes as they were.
+                ' A negative OptionFlags leaves the radio buttons and check boxes as they were.
                 If (CommandSet.ChannelLimitTable(slot).OptionFlags >= 0) Then
 
                     'Check the lux Vs temp control mode
                     If (CommandSet.ChannelLimitTable(slot).OptionFlags And 1) Then
                         ' luxT/temp
                         ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressOnOff.Checked = False
-                        ' Bits 1, 2 and 4 of vi match the modeFlags built in SaveToDevice, so the
+                        ' Bits 1, 2 and 4 of OptionFlags match the modeFlags built in SaveToDevice, so the
                         ' two must change together.
                         ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressLuxTc.Checked = True
                     Else
@@ -443,7 +443,7 @@ Module RotSwitchPanel
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1
                 secondCombo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2
                 value = CommandSet.ChannelLimitTable(slot).BlockThreeValues((source * 4) + 0)
-                ' vl holds the status bits and vm the linked value for the same index: source * 4
+                ' BlockThreeValues holds the status bits and BlockFourValues the linked value for the same index: source * 4
                 ' for the short address, source * 4 + 1 for the long address.
                 Dim linkValue As Int32 = CommandSet.ChannelLimitTable(slot).BlockFourValues((source * 4) + 0)
                 combo.Items.Clear()

@@ -17,7 +17,7 @@ Module RotaryPanelView
 
         ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_Rot
 
-        ' A negative vq is treated as not read, so the box is cleared rather than tested.
+        ' A negative StatusBits is treated as not read, so the box is cleared rather than tested.
         ' Otherwise bit &H8 drives the box.
         If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
             If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And &H8) Then
@@ -31,7 +31,7 @@ Module RotaryPanelView
 
         CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
 
-        ' The query returns its answer through LastResult. It is kept in vz so the table matches
+        ' The query returns its answer through LastResult. It is kept in PowerCycleFlag so the table matches
         ' the checkbox.
         CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
         ' Only 255 ticks the box. Any other result clears it.
@@ -110,7 +110,7 @@ Module RotaryPanelView
 
         Next i
 
-        ' A negative vi leaves the radios and sync boxes as they were. Bits &H1, &H2 and &H4 match
+        ' A negative OptionFlags leaves the radios and sync boxes as they were. Bits &H1, &H2 and &H4 match
         ' the bits SaveRotarySettings adds up.
         If CommandSet.ChannelLimitTable(slot).OptionFlags >= 0 Then
 

@@ -43,7 +43,7 @@ Module SwitchBPageLoader
 
             'AppCtrl Status
             If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
-                ' Bit &H8 of AddrAppCtrl ticks the checkbox. A negative AddrAppCtrl always leaves
+                ' Bit &H8 of StatusBits ticks the checkbox. A negative StatusBits always leaves
                 ' it cleared.
                 If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And &H8) = &H8 Then
                     My.Forms.MainForm.Switch_B_CheckBox_AppCtrlEnable.Checked = True
@@ -65,7 +65,7 @@ Module SwitchBPageLoader
             End If
 
             ' The count is the character code of the first character after the first separator in
-            ' MemStr. If that part begins with Chr(3), three channels are shown. A MemStr without
+            ' ProductType. If that part begins with Chr(3), three channels are shown. A ProductType without
             ' the separator, or with nothing after it, throws, and the outer Catch ends the load.
             SaveChanFound = Asc(Split(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, StringTable.GetString(38010), , CompareMethod.Binary)(1))
             DeviceIO.AppendDebugLog(StringTable.GetString(38016) & SaveChanFound)

@@ -26,7 +26,7 @@ Module SwitchPageLoader
 
             'AppCtrl Status
             If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
-                ' Bit &H8 of AddrAppCtrl ticks the checkbox. A negative AddrAppCtrl always leaves
+                ' Bit &H8 of StatusBits ticks the checkbox. A negative StatusBits always leaves
                 ' it cleared.
                 If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And &H8) = &H8 Then
                     My.Forms.MainForm.Switch_CheckBox_AppCtrlEnable.Checked = True
