@@ -134,29 +134,28 @@ Module SwitchBPageLoader
 
     '---------------------------------------------------------------------------------
     Sub WriteSwitchBSlot(ByVal tType As Byte, ByVal tTg As Byte, ByVal tOrderNum As Byte, ByVal tTtg As Byte)
-        Dim tCode As Byte
         ' An exception is logged, and a failed read stops the remaining reads.
         Try
             If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
                 ' Block one is indexed by the channel itself rather than by a group of four. It
                 ' holds the toggle word that SaveSwitchBSettings writes.
-                tCode = CommissioningModule.LoadBlockOneEntry(tType, tTg, tOrderNum)
+                CommissioningModule.LoadBlockOneEntry(tType, tTg, tOrderNum)
 
                 ' Blocks two to four read all four offsets of group tOrderNum * 4.
-                tCode = CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 0)
-                tCode = CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 1)
-                tCode = CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 2)
-                tCode = CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 3)
+                CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 0)
+                CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 1)
+                CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 2)
+                CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 3)
 
-                tCode = CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 0)
-                tCode = CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 1)
-                tCode = CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 2)
-                tCode = CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 3)
+                CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 0)
+                CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 1)
+                CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 2)
+                CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 3)
 
-                tCode = CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 0)
-                tCode = CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 1)
-                tCode = CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 2)
-                tCode = CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 3)
+                CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 0)
+                CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 1)
+                CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 2)
+                CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 3)
             End If
         Catch ex As Exception
             DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)

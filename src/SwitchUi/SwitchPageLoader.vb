@@ -66,25 +66,23 @@ Module SwitchPageLoader
 
     '---------------------------------------------------------------------------------
     Sub WriteSwitchSlot(ByVal tType As Byte, ByVal tTg As Byte, ByVal tOrderNum As Byte, ByVal tTtg As Byte)
-        Dim tCode As Byte
-
         ' Nothing is read unless IsRefreshNeeded returns nonzero for this slot and tTtg.
         If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
             ' Group tOrderNum starts at entry tOrderNum * 4, so group 2 reads entries 8 to 11.
-            tCode = CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 0)
-            tCode = CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 1)
-            tCode = CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 2)
-            tCode = CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 3)
+            CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 0)
+            CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 2)
+            CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 3)
 
             ' Blocks three to five read only offsets 0 and 1, the short and the long command.
-            tCode = CommissioningModule.LoadBlockThreeEntry(tType, tTg, (tOrderNum * 4) + 0)
-            tCode = CommissioningModule.LoadBlockThreeEntry(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadBlockThreeEntry(tType, tTg, (tOrderNum * 4) + 0)
+            CommissioningModule.LoadBlockThreeEntry(tType, tTg, (tOrderNum * 4) + 1)
 
-            tCode = CommissioningModule.LoadBlockFourEntry(tType, tTg, (tOrderNum * 4) + 0)
-            tCode = CommissioningModule.LoadBlockFourEntry(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadBlockFourEntry(tType, tTg, (tOrderNum * 4) + 0)
+            CommissioningModule.LoadBlockFourEntry(tType, tTg, (tOrderNum * 4) + 1)
 
-            tCode = CommissioningModule.LoadBlockFiveEntry(tType, tTg, (tOrderNum * 4) + 0)
-            tCode = CommissioningModule.LoadBlockFiveEntry(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadBlockFiveEntry(tType, tTg, (tOrderNum * 4) + 0)
+            CommissioningModule.LoadBlockFiveEntry(tType, tTg, (tOrderNum * 4) + 1)
         End If
     End Sub
     '---------------------------------------------------------------------------------
