@@ -1,6 +1,6 @@
 Module BasicDefines
-    Public Const VERTION As String = "001000000"
-    Public Const T_NAME As String = "daliConfig"
+    Public Const APP_VERSION As String = "001000000"
+    Public Const APP_NAME As String = "daliConfig"
     Public Const DATE_FORMAT As String = "yyyy-MM-dd HH:mm:ss"
 End Module
 

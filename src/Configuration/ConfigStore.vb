@@ -326,7 +326,7 @@ Module ConfigStore
                 json.Add(BasicHeaders.BASIC_HEADER_ITEMCREATIONDATE, DateTime.Now.ToString(BasicDefines.DATE_FORMAT))
                 json.Add(BasicHeaders.BASIC_HEADER_ITEMLASTUPDATE, DateTime.Now.ToString(BasicDefines.DATE_FORMAT))
                 json.Add(BasicHeaders.BASIC_HEADER_SECUREKEY, secureKey)
-                json.Add("SYSTEM_NAME", BasicDefines.T_NAME)
+                json.Add("SYSTEM_NAME", BasicDefines.APP_NAME)
 
                 Dim osInfo As String = AppModel.ApplicationHost.Computer.Info.OSFullName
                 Dim osVersion As String = Environment.OSVersion.VersionString()

@@ -26,7 +26,7 @@ Namespace LightingControl
 
         Private Sub DeviceConfigForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
             App.Panels.MainFormHelper.InitializeControlArrays()
-            Label_App_Version.Text = CStr(Val(VERTION.Substring(0, 3))) + "." + CStr(Val(VERTION.Substring(3, 3))) + "." + CStr(Val(VERTION.Substring(6, 3)))
+            Label_App_Version.Text = CStr(Val(APP_VERSION.Substring(0, 3))) + "." + CStr(Val(APP_VERSION.Substring(3, 3))) + "." + CStr(Val(APP_VERSION.Substring(6, 3)))
             App.Localization.UiTextLocalizer.ApplyLanguageToUi("")
             App.Panels.MainFormHelper.SelectTab(App_TabPage_Home)
         End Sub

@@ -77,7 +77,7 @@ Module UpdateChecker
                 DeviceIO.AppendDebugLog("The Updater is Now in Version: " + Result)
 
                 If action = "1" Then
-                    If NewUpdaterVal > Val(VERTION) And NewVal <= Val(VERTION) And per = "true" Then
+                    If NewUpdaterVal > Val(APP_VERSION) And NewVal <= Val(APP_VERSION) And per = "true" Then
 
                         DeviceIO.AppendDebugLog("Request User")
 
