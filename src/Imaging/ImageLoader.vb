@@ -14,7 +14,7 @@ Module ImageLoader
     Private Function ExistResourcePictureName(ByVal aName As String) As Boolean
 
         Try
-            If Resources2.ResourceManager.GetObject(aName) IsNot Nothing Then
+            If Resources.ResourceManager.GetObject(aName) IsNot Nothing Then
                 Return True
             Else
                 Return False
@@ -34,15 +34,15 @@ Module ImageLoader
         Try
             If ExistResourcePictureName(aName) Then
 
-                Return CType(Resources2.ResourceManager.GetObject(aName), Image)
+                Return CType(Resources.ResourceManager.GetObject(aName), Image)
             Else
                 'No Info logo
-                Return CType(Resources2.ResourceManager.GetObject(BasicResource.RESOURCE_SURVEY_NONFOUND), Image)
+                Return CType(Resources.ResourceManager.GetObject(BasicResource.RESOURCE_SURVEY_NONFOUND), Image)
             End If
 
         Catch ex As Exception
             'No Info logo
-            Return CType(Resources2.ResourceManager.GetObject(BasicResource.RESOURCE_SURVEY_NONFOUND), Image)
+            Return CType(Resources.ResourceManager.GetObject(BasicResource.RESOURCE_SURVEY_NONFOUND), Image)
         End Try
 
     End Function
@@ -53,15 +53,15 @@ Module ImageLoader
         Try
             If ExistResourcePictureName(aName) Then
 
-                Return CType(Resources2.ResourceManager.GetObject(aName), Icon)
+                Return CType(Resources.ResourceManager.GetObject(aName), Icon)
             Else
                 'No Info logo
-                Return CType(Resources2.ResourceManager.GetObject(BasicResource.RESOURCE_SYSTEM_DEFAULT), Icon)
+                Return CType(Resources.ResourceManager.GetObject(BasicResource.RESOURCE_SYSTEM_DEFAULT), Icon)
             End If
 
         Catch ex As Exception
             'No Info logo
-            Return CType(Resources2.ResourceManager.GetObject(BasicResource.RESOURCE_SYSTEM_DEFAULT), Icon)
+            Return CType(Resources.ResourceManager.GetObject(BasicResource.RESOURCE_SYSTEM_DEFAULT), Icon)
         End Try
     End Function
 

@@ -10,7 +10,7 @@ Namespace App.Resources
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"), _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
      Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
-    Friend Module Resources2
+    Friend Module Resources
 
         Private resourceMan As Global.System.Resources.ResourceManager
 
@@ -23,7 +23,7 @@ Namespace App.Resources
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("daliConfig.Resources", GetType(Resources2).Assembly)
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("daliConfig.Resources", GetType(Resources).Assembly)
                     resourceMan = temp
                 End If
                 Return resourceMan
@@ -77,7 +77,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageF() As System.Drawing.Bitmap
+        Friend ReadOnly Property PHASENANSCHNITT() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PHASENANSCHNITT", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -87,7 +87,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageG() As System.Drawing.Bitmap
+        Friend ReadOnly Property PhaseSteuerung() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PhaseSteuerung", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -97,7 +97,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageH() As System.Drawing.Bitmap
+        Friend ReadOnly Property PROGTEXTUR() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PROGTEXTUR", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -107,7 +107,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageI() As System.Drawing.Bitmap
+        Friend ReadOnly Property PROGTEXTURINVERT() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PROGTEXTURINVERT", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -117,7 +117,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageJ() As System.Drawing.Bitmap
+        Friend ReadOnly Property ProgTexturinvertWarning() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ProgTexturinvertWarning", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -127,7 +127,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageK() As System.Drawing.Bitmap
+        Friend ReadOnly Property Q1B() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Q1B", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -137,7 +137,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageL() As System.Drawing.Bitmap
+        Friend ReadOnly Property REV() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("REV", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -147,7 +147,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageM() As System.Drawing.Bitmap
+        Friend ReadOnly Property SCHALTEN() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SCHALTEN", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -157,7 +157,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageN() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT2() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT2", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -177,7 +177,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageP() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT2PRESS() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT2PRESS", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -187,7 +187,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageQ() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT3() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT3", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -207,7 +207,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageS() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT4() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT4", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -217,7 +217,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageT() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT42() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT42", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -227,7 +227,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageU() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT422() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT422", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -237,7 +237,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageV() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT5() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT5", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -247,7 +247,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageW() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT522() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT522", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -257,7 +257,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageX() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT6() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT6", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -267,7 +267,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageY() As System.Drawing.Bitmap
+        Friend ReadOnly Property SELECT7() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SELECT7", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -277,7 +277,7 @@ Namespace App.Resources
         '''<summary>
         '''  Sucht eine lokalisierte Ressource vom Typ System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property ImageZ() As System.Drawing.Bitmap
+        Friend ReadOnly Property SelectSymbol() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SelectSymbol", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
