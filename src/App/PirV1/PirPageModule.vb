@@ -34,7 +34,7 @@ Module PirPageModule
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
         End If
 
-        WriteSensorConfig(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
+        LoadSensorConfig(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
 
         ' Saving writes to entries StatusFlagB*4+n, so StatusFlagB must equal the group index that
         ' was just loaded and displayed, which is 0.
@@ -48,7 +48,7 @@ Module PirPageModule
     ''' blocks three and four for the given group. groupIndex must stay below 64 so that
     ''' groupIndex*4+3 fits CByte.
     ''' </summary>
-    Public Sub WriteSensorConfig(ByVal deviceAddress As Byte, ByVal slot As Byte, ByVal groupIndex As Byte, ByVal refreshMode As Byte)
+    Public Sub LoadSensorConfig(ByVal deviceAddress As Byte, ByVal slot As Byte, ByVal groupIndex As Byte, ByVal refreshMode As Byte)
         ' When IsRefreshNeeded returns 0, nothing is read and the progress bar is untouched. The
         ' page then shows whatever ChannelLimitTable already holds.
         If (DaliCommissioning.CommissioningModule.IsRefreshNeeded(slot, refreshMode) <> 0) Then
@@ -82,7 +82,7 @@ Module PirPageModule
     End Sub
 
     ''' <summary>
-    ''' This shows what WriteSensorConfig loaded for the same slot and group. Apart from the
+    ''' This shows what LoadSensorConfig loaded for the same slot and group. Apart from the
     ''' light-level query at the end, it sends nothing to the device.
     ''' </summary>
     Public Sub DisplayPirConfig(ByVal slot As Byte, ByVal groupIndex As Byte)
@@ -193,7 +193,7 @@ Module PirPageModule
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel
         ' Presence and absence are entries +0 and +1 of the group. Entry +2, which
-        ' WriteSensorConfig loads, is not shown.
+        ' LoadSensorConfig loads, is not shown.
         value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 0)
         targetBox.Items.Clear()
         If (value >= 0) Then
@@ -305,7 +305,7 @@ Module PirPageModule
         ' This reloads with refreshMode 1 instead of the caller's mode and then redisplays, so the
         ' page reflects the device after the write. The progress bar drops back from 90 to 10
         ' during this reload and ends at 100.
-        WriteSensorConfig(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
+        LoadSensorConfig(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
         DisplayPirConfig(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100

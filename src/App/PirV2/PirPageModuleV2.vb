@@ -53,7 +53,7 @@ Module PirPageModuleV2
             Next
         End If
 
-        WriteSensorConfigV2(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
+        LoadSensorConfigV2(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
 
         Device.Protocol.CommandSet.StatusFlagB = 0
         DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
@@ -65,7 +65,7 @@ Module PirPageModuleV2
     ''' loads the status register, block one entries 0-4, 7 and 8, and the group's entries in blocks
     ''' two to four. groupIndex must stay below 64 so that groupIndex*4+3 fits CByte.
     ''' </summary>
-    Public Sub WriteSensorConfigV2(ByVal deviceAddress As Byte, ByVal slot As Byte, ByVal groupIndex As Byte, ByVal refreshMode As Byte)
+    Public Sub LoadSensorConfigV2(ByVal deviceAddress As Byte, ByVal slot As Byte, ByVal groupIndex As Byte, ByVal refreshMode As Byte)
         If (DaliCommissioning.CommissioningModule.IsRefreshNeeded(slot, refreshMode) <> 0) Then
             DaliCommissioning.CommissioningModule.LoadStatusRegister(deviceAddress, slot)
 
@@ -376,7 +376,7 @@ Module PirPageModuleV2
             Next
         End If
 
-        WriteSensorConfigV2(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
+        LoadSensorConfigV2(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
 
         DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
