@@ -6,52 +6,52 @@ Imports App.Panels
 Namespace App.Updating
 Module UpdateChecker
     Public Sub CheckForUpdate()
-        Dim patchpath As String = "update.json" ' new version info
-        Dim Updaterpath As String = "updater.bat"
+        Dim updateInfoFilePath As String = "update.json" ' new version info
+        Dim updaterFilePath As String = "updater.bat"
 
         Dim action As String
-        Dim Result As String
-        Dim per As String
+        Dim updaterUrl As String
+        Dim updatePermitted As String
 
-        Dim ff As String
-        Dim Newvert As String
-        Dim DataIs As String
-        Dim NewVal As UInteger
-        Dim NewUpdaterVal As UInteger
+        Dim minimumVersionText As String
+        Dim newVersionText As String
+        Dim updateMessage As String
+        Dim minimumVersion As UInteger
+        Dim newVersion As UInteger
 
 
         DeviceIO.AppendDebugLog("delete updater")
 
         Dim startTime As Long = Now.Ticks
 
-        FileDownloader.DownloadFileInBackground(My.Settings.UpdateUrl, patchpath)
+        FileDownloader.DownloadFileInBackground(My.Settings.UpdateUrl, updateInfoFilePath)
 
         ' poll the download progress, give up when it stalls
 
-        Dim frontloadProgress As Byte = 0
-        Dim backLoadProgress As Byte = 0
-        Dim fack As String = CStr(0)
-        Do While frontloadProgress < 100
+        Dim downloadProgress As Byte = 0
+        Dim stallCount As Byte = 0
+        Dim lastProgressText As String = CStr(0)
+        Do While downloadProgress < 100
 
-            frontloadProgress = FileDownloader.GetDownloadProgress()
+            downloadProgress = FileDownloader.GetDownloadProgress()
 
 
-            If fack = CStr(frontloadProgress) + "%" Then
-                backLoadProgress += 1
-                If backLoadProgress > 10 Then
+            If lastProgressText = CStr(downloadProgress) + "%" Then
+                stallCount += 1
+                If stallCount > 10 Then
                     DeviceIO.AppendDebugLog("loadProgress: timeout")
                     Exit Do
                 End If
             Else
-                backLoadProgress = 0
+                stallCount = 0
             End If
 
-            fack = CStr(frontloadProgress) + "%"
+            lastProgressText = CStr(downloadProgress) + "%"
             DeviceIO.WaitMilliseconds(100)
             Application.DoEvents()
         Loop
 
-        fack = CStr(FileDownloader.GetDownloadProgress()) + "%"
+        lastProgressText = CStr(FileDownloader.GetDownloadProgress()) + "%"
         Dim endTime As Long = Now.Ticks
         DeviceIO.AppendDebugLog("loadtime: " + Format((endTime - startTime) / 1E4, "0000") + vbTab + "ms")
 
@@ -59,65 +59,65 @@ Module UpdateChecker
         DeviceIO.AppendDebugLog("delete updater")
 
 
-        If IO.File.Exists(patchpath) Then
+        If IO.File.Exists(updateInfoFilePath) Then
             Try
 
-                action = ConfigStore.ReadJsonValue(patchpath, "Action", 0)
-                Result = ConfigStore.ReadJsonValue(patchpath, "Result", 0)
-                per = ConfigStore.ReadJsonValue(patchpath, "per", 0)
-                ff = ConfigStore.ReadJsonValue(patchpath, "fullfilename", 0)
-                Newvert = ConfigStore.ReadJsonValue(patchpath, "uvv", 0)
-                DataIs = ConfigStore.ReadJsonValue(patchpath, "f_ver", 0)
+                action = ConfigStore.ReadJsonValue(updateInfoFilePath, "Action", 0)
+                updaterUrl = ConfigStore.ReadJsonValue(updateInfoFilePath, "Result", 0)
+                updatePermitted = ConfigStore.ReadJsonValue(updateInfoFilePath, "per", 0)
+                minimumVersionText = ConfigStore.ReadJsonValue(updateInfoFilePath, "fullfilename", 0)
+                newVersionText = ConfigStore.ReadJsonValue(updateInfoFilePath, "uvv", 0)
+                updateMessage = ConfigStore.ReadJsonValue(updateInfoFilePath, "f_ver", 0)
 
-                Dim newValD As String = CStr(Val(Newvert.Substring(0, 3))) + "." + CStr(Val(Newvert.Substring(3, 3))) + "." + CStr(Val(Newvert.Substring(6, 3)))
-                NewVal = CUInt(Val(ff))
-                NewUpdaterVal = CUInt(Val(Newvert))
+                Dim newVersionDisplay As String = CStr(Val(newVersionText.Substring(0, 3))) + "." + CStr(Val(newVersionText.Substring(3, 3))) + "." + CStr(Val(newVersionText.Substring(6, 3)))
+                minimumVersion = CUInt(Val(minimumVersionText))
+                newVersion = CUInt(Val(newVersionText))
                 DeviceIO.AppendDebugLog("Current Fize version: " + My.Forms.MainForm.Label_App_Version.Text)
-                DeviceIO.AppendDebugLog("New Updater Fize Version: " + newValD)
-                DeviceIO.AppendDebugLog("The Updater is Now in Version: " + Result)
+                DeviceIO.AppendDebugLog("New Updater Fize Version: " + newVersionDisplay)
+                DeviceIO.AppendDebugLog("The Updater is Now in Version: " + updaterUrl)
 
                 If action = "1" Then
-                    If NewUpdaterVal > Val(APP_VERSION) And NewVal <= Val(APP_VERSION) And per = "true" Then
+                    If newVersion > Val(APP_VERSION) And minimumVersion <= Val(APP_VERSION) And updatePermitted = "true" Then
 
                         DeviceIO.AppendDebugLog("Request User")
 
 
-                        Select Case MessageBox.Show(DataIs, "Update verfügbar", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                        Select Case MessageBox.Show(updateMessage, "Update verfügbar", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                             Case DialogResult.Yes
 
 
-                                FileDownloader.DownloadFileInBackground(Result, Updaterpath)
+                                FileDownloader.DownloadFileInBackground(updaterUrl, updaterFilePath)
 
                                 MainFormHelper.ShowWaitCircle(False, "update")
 
                                 'prepare progress bar for excat loading values
                                 My.Forms.MainForm.WaitCircle_ProgressBar.Value = 0
 
-                                frontloadProgress = 0
-                                backLoadProgress = 0
+                                downloadProgress = 0
+                                stallCount = 0
 
-                                Do While frontloadProgress < 100
-                                    frontloadProgress = FileDownloader.GetDownloadProgress()
-                                    My.Forms.MainForm.WaitCircle_ProgressBar.Value = frontloadProgress
+                                Do While downloadProgress < 100
+                                    downloadProgress = FileDownloader.GetDownloadProgress()
+                                    My.Forms.MainForm.WaitCircle_ProgressBar.Value = downloadProgress
 
                                     '===================================================================
 
-                                    If fack = CStr(frontloadProgress) + "%" Then
-                                        backLoadProgress += 1
-                                        If backLoadProgress > 10 Then
+                                    If lastProgressText = CStr(downloadProgress) + "%" Then
+                                        stallCount += 1
+                                        If stallCount > 10 Then
                                             MainFormHelper.HideWaitCircle()
                                             MessageBox.Show("Download fehlgeschlagen.", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                             Exit Do
                                         End If
                                     Else
-                                        backLoadProgress = 0
+                                        stallCount = 0
                                     End If
 
-                                    fack = CStr(frontloadProgress) + "%"
+                                    lastProgressText = CStr(downloadProgress) + "%"
                                     DeviceIO.WaitMilliseconds(100)
                                     Application.DoEvents()
                                 Loop
-                                fack = CStr(FileDownloader.GetDownloadProgress()) + "%"
+                                lastProgressText = CStr(FileDownloader.GetDownloadProgress()) + "%"
 
                                 '============================================================
                                 MainFormHelper.HideWaitCircle()
@@ -125,14 +125,14 @@ Module UpdateChecker
                                 If FileDownloader.GetDownloadProgress() = 100 Then
 
                                     ''DELETE FILE IF IT EXISTS
-                                    If IO.File.Exists(patchpath) Then IO.File.Delete(patchpath)
+                                    If IO.File.Exists(updateInfoFilePath) Then IO.File.Delete(updateInfoFilePath)
 
                                     'check if new updater is donwloaded
-                                    IO.File.Exists(Updaterpath)
+                                    IO.File.Exists(updaterFilePath)
 
                                     Dim startInfo As New ProcessStartInfo()
 
-                                    startInfo.FileName = Updaterpath
+                                    startInfo.FileName = updaterFilePath
                                     startInfo.Arguments = ""
                                     startInfo.UseShellExecute = False
                                     startInfo.RedirectStandardOutput = False
@@ -160,8 +160,8 @@ Module UpdateChecker
         End If
 
         ' delete files in storage
-        If IO.File.Exists(patchpath) Then IO.File.Delete(patchpath)
-        If IO.File.Exists(Updaterpath) Then IO.File.Delete(Updaterpath)
+        If IO.File.Exists(updateInfoFilePath) Then IO.File.Delete(updateInfoFilePath)
+        If IO.File.Exists(updaterFilePath) Then IO.File.Delete(updaterFilePath)
 
         Dim finishTime As Long = Now.Ticks
 
