@@ -7,7 +7,7 @@ Imports Newtonsoft.Json.Linq
 
 Namespace Configuration
 ''' <summary>
-''' Holds two encrypted JSON files. A path byte of 0 selects key pair 1, and any other value selects
+''' Holds two encrypted JSON files. A keyPair byte of 0 selects key pair 1, and any other value selects
 ''' key pair 2.
 ''' </summary>
 Module ConfigStore
@@ -110,12 +110,12 @@ Module ConfigStore
     ''' The plain JSON is written first and then encrypted in place, so the encryption step depends
     ''' on this write succeeding.
     ''' </summary>
-    Public Sub WriteEncryptedFile(ByVal filePath As String, Json As String, path As Byte)
+    Public Sub WriteEncryptedFile(ByVal filePath As String, Json As String, keyPair As Byte)
 
         Try
             'Write Json content
             File.WriteAllText(filePath, Json)
-            If path = 0 Then
+            If keyPair = 0 Then
                 EncryptFile(filePath, SecretKey1, SecretIV1)
             Else
                 EncryptFile(filePath, SecretKey2, SecretIV2)
@@ -123,9 +123,9 @@ Module ConfigStore
         Catch ex As Exception
         End Try
     End Sub
-    Public Function ReadEncryptedText(ByVal filePath As String, path As Byte) As String
+    Public Function ReadEncryptedText(ByVal filePath As String, keyPair As Byte) As String
         Try
-            If path = 0 Then
+            If keyPair = 0 Then
                 Return DecryptText(filePath, SecretKey1, SecretIV1)
             Else
                 Return DecryptText(filePath, SecretKey2, SecretIV2)
@@ -138,7 +138,7 @@ Module ConfigStore
     ''' Does nothing when the file is missing. An existing value is never overwritten, and the file
     ''' is rewritten only when a key was added.
     ''' </summary>
-    Public Sub AddJsonValueIfMissing(ByVal filePath As String, ByVal header As String, ByVal value As String, path As Byte)
+    Public Sub AddJsonValueIfMissing(ByVal filePath As String, ByVal header As String, ByVal value As String, keyPair As Byte)
         Try
             If File.Exists(filePath) Then
                 '***************************
@@ -150,7 +150,7 @@ Module ConfigStore
                 '-------------------------------------
                 ' Decrypt file
                 '-------------------------------------
-                Dim jsonSecureFileRead As String = ReadEncryptedText(filePath, path)
+                Dim jsonSecureFileRead As String = ReadEncryptedText(filePath, keyPair)
 
                 ' An unreadable file gives "" here, and Parse throws, so nothing is written.
                 Dim jsonObj As JObject = JObject.Parse(jsonSecureFileRead)
@@ -171,7 +171,7 @@ Module ConfigStore
                 '-------------------------------------
                 If count > 0 Then
                     ' Write modified JSON
-                    WriteEncryptedFile(filePath, jsonObj.ToString(), path)
+                    WriteEncryptedFile(filePath, jsonObj.ToString(), keyPair)
                 End If
             End If
         Catch ex As Exception
@@ -181,7 +181,7 @@ Module ConfigStore
     ''' Returns 1 when an existing key was changed. It returns 0 when the file is missing, the key
     ''' is absent or anything fails, and it never adds a key.
     ''' </summary>
-    Public Function UpdateJsonValue(ByVal filePath As String, ByVal header As String, value As String, path As Byte) As Short
+    Public Function UpdateJsonValue(ByVal filePath As String, ByVal header As String, value As String, keyPair As Byte) As Short
         '***************************
         '1. decrypt file
         '2. Update value 
@@ -192,7 +192,7 @@ Module ConfigStore
                 '-------------------------------------
                 ' Decrypt file
                 '-------------------------------------
-                Dim jsonSecureFileRead As String = ReadEncryptedText(filePath, path)
+                Dim jsonSecureFileRead As String = ReadEncryptedText(filePath, keyPair)
 
                 Dim jsonObj As JObject = JObject.Parse(jsonSecureFileRead)
 
@@ -216,7 +216,7 @@ Module ConfigStore
                     End If
 
                     ' Write modified JSON
-                    WriteEncryptedFile(filePath, jsonObj.ToString(), path)
+                    WriteEncryptedFile(filePath, jsonObj.ToString(), keyPair)
                 End If
                 Return count
             Else
@@ -230,7 +230,7 @@ Module ConfigStore
     ''' Returns "" for a missing file, a missing key or any error, which a caller cannot tell apart
     ''' from a stored empty string.
     ''' </summary>
-    Public Function ReadJsonValue(ByVal filePath As String, header As String, path As Byte) As String
+    Public Function ReadJsonValue(ByVal filePath As String, header As String, keyPair As Byte) As String
         '***************************
         '1. decrypt file
         '2. read value 
@@ -240,7 +240,7 @@ Module ConfigStore
                 '-------------------------------------
                 '1. decrypt file
                 '-------------------------------------
-                Dim jsonSecureFileRead As String = ReadEncryptedText(filePath, path)
+                Dim jsonSecureFileRead As String = ReadEncryptedText(filePath, keyPair)
 
                 Dim jsonObj As JObject = JObject.Parse(jsonSecureFileRead)
 
@@ -262,9 +262,9 @@ Module ConfigStore
     ''' Always uses key pair 1, so every file saved or loaded through these two helpers is tied to
     ''' that pair.
     ''' </summary>
-    Public Sub SaveConfig(filePath As String, firstLine As String)
+    Public Sub SaveConfig(filePath As String, content As String)
         Try
-            WriteEncryptedFile(filePath, firstLine, 0)
+            WriteEncryptedFile(filePath, content, 0)
         Catch ex As Exception
         End Try
     End Sub
@@ -396,7 +396,7 @@ Module ConfigStore
                 SaveConfig(SecondaryFilePath, dataString)
             End If
 
-            ' Re-reading from disk lets the fresh file and an existing file follow the same path.
+            ' Re-reading from disk lets the fresh file and an existing file follow the same keyPair.
             fileContent = LoadConfig(SecondaryFilePath)
             json = JObject.Parse(fileContent)
             If mode > 0 Then
