@@ -10,7 +10,7 @@ Namespace Downloading
 ''' only after the previous one completes.
 ''' </summary>
 Module FileDownloader
-    Dim clientFTP As WebClient = New WebClient
+    Dim client As WebClient = New WebClient
     Private progressPercent As Byte = 0
     ''' <summary>
     ''' Blocks the caller until the download ends. Failures are swallowed, so there is no result to
@@ -18,15 +18,15 @@ Module FileDownloader
     ''' </summary>
     Public Sub SaveFile(ByVal aFileURL As String, ByVal aDestinationPath As String)
         Try
-            clientFTP.DownloadFile(aFileURL, aDestinationPath)
+            client.DownloadFile(aFileURL, aDestinationPath)
         Catch ex As Exception
         End Try
     End Sub
     Public Sub DownloadFileInBackground(ByVal aFileURL As String, ByVal aDestinationPath As String)
         Try
-            AddHandler clientFTP.DownloadProgressChanged, AddressOf DownloadProgressCallback
-            AddHandler clientFTP.DownloadFileCompleted, AddressOf DownloadFileCompletedCallback
-            clientFTP.DownloadFileAsync(New Uri(aFileURL), aDestinationPath)
+            AddHandler client.DownloadProgressChanged, AddressOf DownloadProgressCallback
+            AddHandler client.DownloadFileCompleted, AddressOf DownloadFileCompletedCallback
+            client.DownloadFileAsync(New Uri(aFileURL), aDestinationPath)
             progressPercent = 0
 
         Catch ex As Exception
@@ -41,8 +41,8 @@ Module FileDownloader
         ElseIf e.Error IsNot Nothing Then
         End If
         ' Removing the handlers keeps the next background download from attaching duplicates.
-        RemoveHandler clientFTP.DownloadProgressChanged, AddressOf DownloadProgressCallback
-        RemoveHandler clientFTP.DownloadFileCompleted, AddressOf DownloadFileCompletedCallback
+        RemoveHandler client.DownloadProgressChanged, AddressOf DownloadProgressCallback
+        RemoveHandler client.DownloadFileCompleted, AddressOf DownloadFileCompletedCallback
     End Sub
     ''' <summary>
     ''' Keeps its last value after completion, cancellation or failure, so 100 is not a reliable
