@@ -24,9 +24,9 @@ Module MainFormHelper
         ' this way is not kept; the next repaint erases it.
         canvas = target.CreateGraphics()
         ' Square centred on (x, y): radius 5 at (20, 20) gives 10 by 10 starting at (15, 15).
-        Dim shape1 As New Rectangle(x - radius, y - radius, 2 * radius, 2 * radius)
+        Dim bounds As New Rectangle(x - radius, y - radius, 2 * radius, 2 * radius)
 
-        canvas.FillEllipse(fillBrush, shape1)
+        canvas.FillEllipse(fillBrush, bounds)
         canvas.Dispose()
         outlinePen.Dispose()
         fillBrush.Dispose()
@@ -717,39 +717,39 @@ Module MainFormHelper
     ''' the box untouched.
     ''' </summary>
     Public Sub FillComboBox(ByVal address As Integer, ByVal target As Object)
-        Dim cbox As ComboBox = target
+        Dim box As ComboBox = target
         Dim k As Integer
-        Dim stringaux As String
+        Dim oldText As String
         ' The text is read before Items.Clear, which can reset the selection. If no entry matches
-        ' the old text, iaux stays 0 and the first entry is selected; if several match, the last
+        ' the old text, matchIndex stays 0 and the first entry is selected; if several match, the last
         ' one wins.
-        stringaux = cbox.Text
-        Dim stringaux2 As String
-        Dim iaux As Integer
+        oldText = box.Text
+        Dim itemText As String
+        Dim matchIndex As Integer
 
         If address = 102 Then
-            cbox.Items.Clear()
-            With cbox
+            box.Items.Clear()
+            With box
                 For k = 0 To 63
-                    stringaux2 = DescribeChannel(102, k)
-                    cbox.Items.Add(stringaux2)
-                    If (stringaux2 = stringaux) Then
-                        iaux = k
+                    itemText = DescribeChannel(102, k)
+                    box.Items.Add(itemText)
+                    If (itemText = oldText) Then
+                        matchIndex = k
                     End If
                 Next
-                .SelectedIndex = iaux
+                .SelectedIndex = matchIndex
             End With
         ElseIf address = 103 Then
-            cbox.Items.Clear()
-            With cbox
+            box.Items.Clear()
+            With box
                 For k = 0 To 63
-                    stringaux2 = DescribeChannel(103, k)
-                    cbox.Items.Add(stringaux2)
-                    If (stringaux2 = stringaux) Then
-                        iaux = k
+                    itemText = DescribeChannel(103, k)
+                    box.Items.Add(itemText)
+                    If (itemText = oldText) Then
+                        matchIndex = k
                     End If
                 Next
-                .SelectedIndex = iaux
+                .SelectedIndex = matchIndex
             End With
         End If
     End Sub
@@ -759,53 +759,53 @@ Module MainFormHelper
     ''' </summary>
     Public Sub FillComboBoxExtended(ByVal address As Integer, ByVal target As Object)
         Try
-            Dim cbox As ComboBox = target
+            Dim box As ComboBox = target
             Dim k As Integer
-            Dim stringaux As String
-            stringaux = cbox.Text
-            Dim stringaux2 As String = ""
-            Dim iaux As Integer
+            Dim oldText As String
+            oldText = box.Text
+            Dim itemText As String = ""
+            Dim matchIndex As Integer
 
             If address = 102 Then
-                cbox.Items.Clear()
-                With cbox
+                box.Items.Clear()
+                With box
                     For k = 0 To 81
                         If k = 0 Then
-                            stringaux2 = "Out of Range"
+                            itemText = "Out of Range"
                         ElseIf k = 1 Then
-                            stringaux2 = "Veilleur: OFF"
+                            itemText = "Veilleur: OFF"
                         ElseIf k >= 2 And k <= 17 Then
-                            stringaux2 = DescribeGroup(102, CByte(k - 2))
+                            itemText = DescribeGroup(102, CByte(k - 2))
                         ElseIf k >= 18 And k <= 81 Then
-                            stringaux2 = DescribeChannel(102, CByte(k - 18))
+                            itemText = DescribeChannel(102, CByte(k - 18))
                         End If
-                        cbox.Items.Add(stringaux2)
-                        If (stringaux2 = stringaux) Then
-                            iaux = k
+                        box.Items.Add(itemText)
+                        If (itemText = oldText) Then
+                            matchIndex = k
                         End If
                     Next
-                    .SelectedIndex = iaux
+                    .SelectedIndex = matchIndex
                 End With
             ElseIf address = 103 Then
-                cbox.Items.Clear()
-                With cbox
+                box.Items.Clear()
+                With box
                     For k = 0 To 97
 
                         If k = 0 Then
-                            stringaux2 = "Out of Range"
+                            itemText = "Out of Range"
                         ElseIf k = 1 Then
-                            stringaux2 = "Veilleur: OFF"
+                            itemText = "Veilleur: OFF"
                         ElseIf k >= 2 And k <= 33 Then
-                            stringaux2 = DescribeGroup(103, CByte(k - 2))
+                            itemText = DescribeGroup(103, CByte(k - 2))
                         ElseIf k >= 34 And k <= 97 Then
-                            stringaux2 = DescribeChannel(103, CByte(k - 34))
+                            itemText = DescribeChannel(103, CByte(k - 34))
                         End If
-                        cbox.Items.Add(stringaux2)
-                        If (stringaux2 = stringaux) Then
-                            iaux = k
+                        box.Items.Add(itemText)
+                        If (itemText = oldText) Then
+                            matchIndex = k
                         End If
                     Next
-                    .SelectedIndex = iaux
+                    .SelectedIndex = matchIndex
                 End With
             End If
         Catch ex As Exception
