@@ -11,6 +11,6 @@ Module BasicHeaders
 End Module
 
 Module BasicResource
-    Public Const RESOURCE_SURVEY_NONFOUND As String = "noImage"
+    Public Const RESOURCE_IMAGE_NOT_FOUND As String = "noImage"
     Public Const RESOURCE_SYSTEM_DEFAULT As String = "noIco"
 End Module

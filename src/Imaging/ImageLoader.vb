@@ -37,12 +37,12 @@ Module ImageLoader
                 Return CType(Resources.ResourceManager.GetObject(aName), Image)
             Else
                 'No Info logo
-                Return CType(Resources.ResourceManager.GetObject(BasicResource.RESOURCE_SURVEY_NONFOUND), Image)
+                Return CType(Resources.ResourceManager.GetObject(BasicResource.RESOURCE_IMAGE_NOT_FOUND), Image)
             End If
 
         Catch ex As Exception
             'No Info logo
-            Return CType(Resources.ResourceManager.GetObject(BasicResource.RESOURCE_SURVEY_NONFOUND), Image)
+            Return CType(Resources.ResourceManager.GetObject(BasicResource.RESOURCE_IMAGE_NOT_FOUND), Image)
         End Try
 
     End Function
