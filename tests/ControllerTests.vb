@@ -5,14 +5,14 @@ Imports Device.Protocol
 Public Class ControllerTests
     ' Group 0 holds only the LED gear (address 0); the relay (address 1) is in group 1.
     Private Shared Sub OpenGroup(ByVal group As Byte)
-        CommandSet.CurrentSlot = group : CommandSet.StatusFlagA = group * 2 + 129 : CommandSet.CounterA = 102
+        CommandSet.CurrentSlot = group : CommandSet.SelectedAddress = group * 2 + 129 : CommandSet.SelectedNodeKind = 102
         MainFormHelper.SelectTab(MainForm.App_TabPage_Group102)
     End Sub
 
     ' Shows the controller page as the root node does (without its adapter reads) and picks entry 1 of an address
     ' list, the broadcast.
     Private Shared Sub OpenController(ByVal addressList As ComboBox)
-        CommandSet.CurrentSlot = 255 : CommandSet.StatusFlagA = 255 : CommandSet.CounterA = 101
+        CommandSet.CurrentSlot = 255 : CommandSet.SelectedAddress = 255 : CommandSet.SelectedNodeKind = 101
         MainFormHelper.SelectTab(MainForm.App_TabPage_Controller)
         MainForm.TabControl3.SelectedTab = If(addressList Is MainForm.Ctrl_ComboBox_T102Addr, MainForm.Ctrl_TabPage_Gear, MainForm.Ctrl_TabPage_Device)
         Pick(addressList, 1)

@@ -86,10 +86,10 @@ Public Class ConversionTests
     Public Sub ReadValueStringJoinsSixMemoryBytesOrReportsAFailedRead()
         Bus.Fresh()
         Ui.Run(Sub()
-                   CommandSet.StatusFlagA = 1
+                   CommandSet.SelectedAddress = 1
                    Assert.Equal("4012345100112", MainFormHelper.ReadValueString(102))
                    Assert.Equal("4012345200102", MainFormHelper.ReadValueString(103))
-                   CommandSet.StatusFlagA = 2 * 40 + 1
+                   CommandSet.SelectedAddress = 2 * 40 + 1
                    Assert.Equal("Pas de code sommeil !", MainFormHelper.ReadValueString(102))
                End Sub)
     End Sub

@@ -10,12 +10,12 @@ Public Class DeviceTitleTests
         DaliOperations.ResetSnapshots(&HFF)
         CommissioningModule.InvalidateCache(&HFF)
         CommandSet.CurrentSlot = slot
-        CommandSet.StatusFlagA = slot * 2 + 1
-        CommandSet.CounterA = counter
+        CommandSet.SelectedAddress = slot * 2 + 1
+        CommandSet.SelectedNodeKind = counter
         If counter = 102 Then
-            DaliOperations.RefreshDeviceView(CommandSet.StatusFlagA, 0)
+            DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, 0)
         Else
-            CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, 0)
+            CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, 0)
         End If
     End Sub
 
@@ -122,14 +122,14 @@ Public Class DeviceTitleTests
         Ui.Run(Sub()
                    Open(102, 0)
                    Dim mask = CommandSet.ChannelStates(0).GroupMask
-                   CommandSet.StatusFlagA = 121 ' short address 60, which no gear holds
+                   CommandSet.SelectedAddress = 121 ' short address 60, which no gear holds
                    MainForm.T102_Button_Group5.PerformClick()
                    Assert.Equal(Color.Gainsboro, MainForm.T102_Button_Group5.BackColor)
                    Assert.Equal(mask, CommandSet.ChannelStates(0).GroupMask)
 
                    Open(103, 0)
                    Dim groups = CommandSet.ChannelLimitTable(0).GroupMask
-                   CommandSet.StatusFlagA = 121
+                   CommandSet.SelectedAddress = 121
                    MainForm.T103_Button_Group20.PerformClick()
                    Assert.Equal(Color.Gainsboro, MainForm.T103_Button_Group20.BackColor)
                    Assert.Equal(groups, CommandSet.ChannelLimitTable(0).GroupMask)

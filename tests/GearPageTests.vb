@@ -6,8 +6,8 @@ Imports Device.Protocol
 Public Class GearPageTests
     Private Shared Sub Open(ByVal slot As Byte)
         DaliOperations.ResetSnapshots(slot)
-        CommandSet.CurrentSlot = slot : CommandSet.StatusFlagA = slot * 2 + 1 : CommandSet.CounterA = 102
-        DaliOperations.RefreshDeviceView(CommandSet.StatusFlagA, 0)
+        CommandSet.CurrentSlot = slot : CommandSet.SelectedAddress = slot * 2 + 1 : CommandSet.SelectedNodeKind = 102
+        DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, 0)
     End Sub
 
     ' "Address, new" after a scan of the two addressed gear: the colour gear gets 2, the emergency gear 3.
@@ -80,7 +80,7 @@ Public Class GearPageTests
         Ui.Run(Sub()
                    Open(0)
                    ' The relay gives no answer to the type 6 curve query.
-                   CommandSet.CurrentSlot = 1 : CommandSet.StatusFlagA = 3
+                   CommandSet.CurrentSlot = 1 : CommandSet.SelectedAddress = 3
                    DaliOperations.LoadLevelSettings(1, 6)
                    Assert.Equal("H:254 = 100.00%", MainForm.T207_ComboBox_MinLevel.Text)
                    Assert.False(MainForm.T207_RadioButton_Log.Checked Or MainForm.T207_RadioButton_Linear.Checked)

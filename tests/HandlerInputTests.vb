@@ -26,14 +26,14 @@ Public Class HandlerInputTests
                    MainForm.T102_ComboBox_ShortAddr.Text = "5"
                    MainForm.T103_ComboBox_ShortAddr.Text = "5"
                    For Each flag As Byte In {0, 128, 129}
-                       CommandSet.StatusFlagA = flag
-                       CommandSet.CounterA = 102
+                       CommandSet.SelectedAddress = flag
+                       CommandSet.SelectedNodeKind = 102
                        Ui.Raise(MainForm.T102_Button_SetShortAddr, "Click")
                        Ui.Raise(MainForm.T102_Button_DelShortAddr, "Click")
-                       CommandSet.CounterA = 103
+                       CommandSet.SelectedNodeKind = 103
                        Ui.Raise(MainForm.T103_Button_SetShortAddr, "Click")
                        Ui.Raise(MainForm.T103_Button_DelShortAddr, "Click")
-                       Assert.Equal(flag, CommandSet.StatusFlagA)
+                       Assert.Equal(flag, CommandSet.SelectedAddress)
                    Next
                    CommandSet.QueryCommand161(1)
                End Sub)

@@ -12,8 +12,8 @@ Imports TextResources
 ' the device as a tree click does, reads it as the device view does and calls the page's own routines.
 Public Class InputDeviceTests
     Private Shared Sub Open(ByVal slot As Byte)
-        CommandSet.CurrentSlot = slot : CommandSet.StatusFlagA = slot * 2 + 1 : CommandSet.CounterA = 103
-        CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, 1)
+        CommandSet.CurrentSlot = slot : CommandSet.SelectedAddress = slot * 2 + 1 : CommandSet.SelectedNodeKind = 103
+        CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, 1)
     End Sub
 
     ' A bank-3 byte of the selected device, read as the pages read it (after dropping any reply
@@ -21,7 +21,7 @@ Public Class InputDeviceTests
     Private Shared Function Bank3(ByVal offset As Byte) As Integer
         MainForm.SerialPort8742.DiscardInBuffer()
         CommandSet.SendPairedCommand199(3, offset)
-        Return CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+        Return CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
     End Function
 
     ' Gives the unaddressed push-button device (random address E8207A in the roster) short address 3.
@@ -157,8 +157,8 @@ Public Class InputDeviceTests
         Ui.Run(Sub()
                    AddressButtons()
                    Open(3)
-                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
-                   CommissioningModule.SaveBlockThreeEntry(CommandSet.StatusFlagA, 3, 1, &HA) ' long press: colour mode
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.SelectedAddress)
+                   CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, 3, 1, &HA) ' long press: colour mode
                    SwitchPageLoader.LoadSwitchTab(1)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_ComboBox_CommLong1.Items.Cast(Of String)())
                End Sub)
@@ -170,9 +170,9 @@ Public Class InputDeviceTests
         Ui.Run(Sub()
                    AddressButtons()
                    Open(3)
-                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
-                   CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, 3, 1, &HA)
-                   SwitchBPageLoader.WriteSwitchBSlot(CommandSet.StatusFlagA, 3, 0, 1)
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.SelectedAddress)
+                   CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, 3, 1, &HA)
+                   SwitchBPageLoader.WriteSwitchBSlot(CommandSet.SelectedAddress, 3, 0, 1)
                    SwitchBPageLoader.RefreshSwitchBComboBoxes(3, 0)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_B_ComboBox_CommLong1.Items.Cast(Of String)())
                End Sub)
@@ -232,9 +232,9 @@ Public Class InputDeviceTests
         Bus.Fresh()
         Ui.Run(Sub()
                    Open(2)
-                   CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
-                   CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, 2, 9, &HA) ' source 2, long press
-                   RotSwitchPanel.ProgramSlot(CommandSet.StatusFlagA, 2, 2, 1)
+                   CommandSet.SendExtendedCommand254Mode21(CommandSet.SelectedAddress)
+                   CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, 2, 9, &HA) ' source 2, long press
+                   RotSwitchPanel.ProgramSlot(CommandSet.SelectedAddress, 2, 2, 1)
                    RotSwitchPanel.RefreshFields(2, 2)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.RotSwitch_ComboBox_CommLong1.Items.Cast(Of String)())
                End Sub)

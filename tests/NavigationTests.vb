@@ -11,7 +11,7 @@ Public Class NavigationTests
 
     ' The state the tree route sets (SyncModule.HandleCommand, mode 1) before it opens a page.
     Private Shared Sub Route(ByVal slot As Integer, ByVal flag As Integer, ByVal kind As Integer)
-        CommandSet.CurrentSlot = slot : CommandSet.StatusFlagA = flag : CommandSet.CounterA = kind
+        CommandSet.CurrentSlot = slot : CommandSet.SelectedAddress = flag : CommandSet.SelectedNodeKind = kind
     End Sub
 
     Private Shared Sub ClickNode(ByVal node As TreeNode)
@@ -112,7 +112,7 @@ Public Class NavigationTests
         Ui.Run(Sub()
                    Route(0, 1, 102)
                    CommandSet.SendCommand6(&HFF)
-                   CommandSet.SendCommand5(CommandSet.StatusFlagA)
+                   CommandSet.SendCommand5(CommandSet.SelectedAddress)
                End Sub)
         Dim frames As String = Bus.Frames().Substring(before)
         Assert.InRange(frames.IndexOf("c1 16b FF 06"), 0, frames.IndexOf("c1 16b 01 05"))

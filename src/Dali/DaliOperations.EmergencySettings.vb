@@ -17,7 +17,7 @@ Namespace Dali
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text))
 					CommandSet.SendCommand163Value(UnitEmergency_Value)
 					CommandSet.SendCommand193(1)
-					CommandSet.SendChannelCommand239(CommandSet.StatusFlagA)
+					CommandSet.SendChannelCommand239(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text <> "" Then
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text))
@@ -28,7 +28,7 @@ Namespace Dali
 					End If
 					CommandSet.SendCommand163Value(UnitEmergency_Value)
 					CommandSet.SendCommand193(1)
-					CommandSet.SendChannelCommand236(CommandSet.StatusFlagA)
+					CommandSet.SendChannelCommand236(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text <> "" Then
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text))
@@ -38,15 +38,15 @@ Namespace Dali
 					End If
 					CommandSet.SendCommand163Value(UnitEmergency_Value)
 					CommandSet.SendCommand193(1)
-					CommandSet.SendChannelCommand237(CommandSet.StatusFlagA)
+					CommandSet.SendChannelCommand237(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text <> "" Then
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text))
 					CommandSet.SendCommand163Value(UnitEmergency_Value)
 					CommandSet.SendCommand193(1)
-					CommandSet.SendChannelCommand238(CommandSet.StatusFlagA)
+					CommandSet.SendChannelCommand238(CommandSet.SelectedAddress)
 				End If
-				WriteEmergencySettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+				WriteEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowEmergencySettings(CommandSet.CurrentSlot)
 			Catch ex As Exception
 			End Try

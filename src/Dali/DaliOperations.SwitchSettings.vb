@@ -20,7 +20,7 @@ Namespace Dali
 				End If
 				CommandSet.SendCommand163Value(level)
 				CommandSet.SendCommand193(7)
-				CommandSet.SendChannelEchoCommand225(CommandSet.StatusFlagA)
+				CommandSet.SendChannelEchoCommand225(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value)
 				Else
@@ -28,7 +28,7 @@ Namespace Dali
 				End If
 				CommandSet.SendCommand163Value(level)
 				CommandSet.SendCommand193(7)
-				CommandSet.SendChannelEchoCommand228(CommandSet.StatusFlagA)
+				CommandSet.SendChannelEchoCommand228(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value)
 				Else
@@ -36,7 +36,7 @@ Namespace Dali
 				End If
 				CommandSet.SendCommand163Value(level)
 				CommandSet.SendCommand193(7)
-				CommandSet.SendChannelEchoCommand226(CommandSet.StatusFlagA)
+				CommandSet.SendChannelEchoCommand226(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value)
 				Else
@@ -44,8 +44,8 @@ Namespace Dali
 				End If
 				CommandSet.SendCommand163Value(level)
 				CommandSet.SendCommand193(7)
-				CommandSet.SendChannelEchoCommand227(CommandSet.StatusFlagA)
-				ReadSwitchStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+				CommandSet.SendChannelEchoCommand227(CommandSet.SelectedAddress)
+				ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowSwitchStatus(CommandSet.CurrentSlot)
 			Catch ex As Exception
 			End Try

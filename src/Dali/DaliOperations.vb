@@ -266,33 +266,33 @@ Namespace Dali
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
 					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
 						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
-							ReadDeviceStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ReadDeviceStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowStatusFlags(CommandSet.CurrentSlot)
 							index = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
-							ReadPowerSupplyBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ReadPowerSupplyBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowPowerSupplyBlock(CommandSet.CurrentSlot)
 							index = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
-							ReadLuminaireBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ReadLuminaireBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowLuminaireBlock(CommandSet.CurrentSlot)
 							index = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
-							ReadMeasurementBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ReadMeasurementBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowMeasurementBlock(CommandSet.CurrentSlot)
 							index = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
-							ReadOperatingBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ReadOperatingBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowOperatingBlock(CommandSet.CurrentSlot)
 							index = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
 							' For the emergency tab this call only queries the stored timer
 							' values; WriteEmergencySettings sends no writes.
-							WriteEmergencySettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							WriteEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowEmergencySettings(CommandSet.CurrentSlot)
 							index = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
-							ReadSwitchStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+							ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowSwitchStatus(CommandSet.CurrentSlot)
 							index = 1
 						End If
@@ -303,9 +303,9 @@ Namespace Dali
 			' then everything is read again.
 			If index = 0 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-				ReadDeviceDetails(CommandSet.StatusFlagA, CommandSet.CurrentSlot, subfunction)
+				ReadDeviceDetails(CommandSet.SelectedAddress, CommandSet.CurrentSlot, subfunction)
 				ShowDeviceType(CommandSet.CurrentSlot)
-				ReadDeviceInfo(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+				ReadDeviceInfo(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowDeviceVersion(CommandSet.CurrentSlot)
 				' The image source follows the same order as the qx and qy texts in
 				' ReadDeviceDetails. It uses qw when qw holds the cax(38330) text, then qv cut
@@ -549,7 +549,7 @@ Namespace Dali
 			ShowStatusFlags(addr)
 			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Clear()
 			' The combo gets a single entry for the current slot and lists no other addresses.
-			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, CommandSet.CurrentSlot))
+			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))
 			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.SelectedIndex = 0
 			Dim index As Byte
 			' Button n lights when bit n of rv is set. Example: rv 5 lights buttons 0 and 2. A
@@ -677,7 +677,7 @@ Namespace Dali
 		End Sub
 
 		Public Sub LoadLevelSettings(ByVal subfunction As Byte, ByVal deviceType As Byte)
-			ReadLightSettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot, subfunction, deviceType)
+			ReadLightSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, subfunction, deviceType)
 			ShowLightSettings(CommandSet.CurrentSlot, deviceType)
 		End Sub
 
@@ -802,7 +802,7 @@ Namespace Dali
 		End Sub
 
 		Public Sub LoadDimmingSettings(ByVal subfunction As Byte)
-			ReadDimmingSettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot, subfunction)
+			ReadDimmingSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, subfunction)
 			ShowDimmingSettings(CommandSet.CurrentSlot)
 		End Sub
 
@@ -1057,25 +1057,25 @@ Namespace Dali
 		''' </summary>
 		Public Sub WriteLevelSettings(ByVal deviceType As Byte)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand42(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand42(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand43(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand43(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand45(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand45(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand44(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand44(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand46(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand46(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand47(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand47(CommandSet.SelectedAddress)
 			For a102WAddLevel_index As Byte = 0 To 15
 				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(a102WAddLevel_index * 100 / 15)
 				' An offset value of 255 uses command 80 instead of storing 255 with 64.
 				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)) = 255 Then
-					CommandSet.SendOffsetCommand80(CommandSet.StatusFlagA, a102WAddLevel_index)
+					CommandSet.SendOffsetCommand80(CommandSet.SelectedAddress, a102WAddLevel_index)
 				Else
 					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)))
-					CommandSet.SendOffsetCommand64(CommandSet.StatusFlagA, a102WAddLevel_index)
+					CommandSet.SendOffsetCommand64(CommandSet.SelectedAddress, a102WAddLevel_index)
 				End If
 			Next
 			' subfunction 1 makes NeedsRefresh return 1, so every setting is read back and the
@@ -1085,9 +1085,9 @@ Namespace Dali
 
 		Public Sub WriteDimmingSettings()
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand42(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand42(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand43(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand43(CommandSet.SelectedAddress)
 			Dim index As Byte
 			Dim period As Integer = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Text, StringTable.GetString(36644))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
@@ -1097,21 +1097,21 @@ Namespace Dali
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand193(8)
-			CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
+			CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand45(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand45(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.GetString(36644))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand193(8)
-			CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
+			CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand44(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand44(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand46(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand46(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand47(CommandSet.StatusFlagA)
+			CommandSet.SendWideCommand47(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
@@ -1119,40 +1119,40 @@ Namespace Dali
 			' for CoolLed, 3 for WarmLed, 0 for Coolest, 1 for Warmest.
 			CommandSet.SendCommand197AndStore(2)
 			CommandSet.SendCommand193(8)
-			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
+			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand197AndStore(3)
 			CommandSet.SendCommand193(8)
-			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
+			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand197AndStore(0)
 			CommandSet.SendCommand193(8)
-			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
+			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
 			CommandSet.SendCommand197AndStore(1)
 			CommandSet.SendCommand193(8)
-			CommandSet.SendChannelReadCommand242(CommandSet.StatusFlagA)
+			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
 			For index = 0 To 15
 				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 				' A level of 255 sends command 80 and skips the period. Otherwise the period from
 				' combo index + 16 is written before the level.
 				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)) = 255 Then
-					CommandSet.SendOffsetCommand80(CommandSet.StatusFlagA, index)
+					CommandSet.SendOffsetCommand80(CommandSet.SelectedAddress, index)
 				Else
 					period = MainFormHelper.ParseIntBeforeMarker(MainFormHelper.Tab209Combos(index + 16).Text, StringTable.GetString(36644))
 					DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
 					CommandSet.SendCommand195(CByte(period \ 256))
 					CommandSet.SendCommand163Value(CByte(period Mod 256))
 					CommandSet.SendCommand193(8)
-					CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
+					CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
 					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)))
-					CommandSet.SendOffsetCommand64(CommandSet.StatusFlagA, index)
+					CommandSet.SendOffsetCommand64(CommandSet.SelectedAddress, index)
 				End If
 			Next
 			' Forced re-read, as in WriteLevelSettings.
@@ -1228,7 +1228,7 @@ Namespace Dali
 							' none, unticks it.
 							CommandSet.SendCommand195(201)
 							CommandSet.SendCommand163Value(2)
-							CommandSet.SendWideCommand129(CommandSet.StatusFlagA)
+							CommandSet.SendWideCommand129(CommandSet.SelectedAddress)
 							CommandSet.QueryCommand199(85)
 							CommandSet.SendCommand163Value(6)
 							If ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True Then
@@ -1260,10 +1260,10 @@ Namespace Dali
 					End If
 				End If
 				If active_function_status = 0 Then
-					' Outside the handled tabs, settings are written only when CounterA is 102.
+					' Outside the handled tabs, settings are written only when SelectedNodeKind is 102.
 					' CounterB from ReadDeviceDetails picks the dimming writer (8) or the level
 					' writer.
-					If CommandSet.CounterA = 102 Then
+					If CommandSet.SelectedNodeKind = 102 Then
 						If CommandSet.CounterB = 8 Then
 							WriteDimmingSettings()
 						Else

@@ -653,9 +653,9 @@ Module CommissioningModule
         Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 
         'Query device data
-        Call ReadDeviceDescriptor(CommandSet.StatusFlagA, CommandSet.CurrentSlot, dg)
+        Call ReadDeviceDescriptor(CommandSet.SelectedAddress, CommandSet.CurrentSlot, dg)
         Call ShowDeviceType(CommandSet.CurrentSlot)
-        Call ReadDeviceIdentity(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+        Call ReadDeviceIdentity(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
         Call ShowDeviceVersionLabels(CommandSet.CurrentSlot)
 
         If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName.Contains(StringTable.GetString(36644)) Then
@@ -703,12 +703,12 @@ Module CommissioningModule
 
     'Save Addr103 settings according product
     Public Sub RunSelectedDeviceCommand(ByVal dg_low As Byte)
-        ' Saves only for addresses 1–127, and only while CounterA is 103. Otherwise nothing is
+        ' Saves only for addresses 1–127, and only while SelectedNodeKind is 103. Otherwise nothing is
         ' shown or written.
         If dg_low > 0 And dg_low < &H80 Then
             Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
 
-            If CommandSet.CounterA = 103 Then
+            If CommandSet.SelectedNodeKind = 103 Then
                 If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39974) Then
                     SwitchPageLoader.SaveSwitchSettings()
                 ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39990) Then
@@ -990,7 +990,7 @@ Module CommissioningModule
 
         ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Clear()
         ' Holds a single entry for the current slot and selects it.
-        ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, CommandSet.CurrentSlot))                                                       'Default Addr103
+        ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))                                                       'Default Addr103
         ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.SelectedIndex = 0
 
         'Display Control Gear available status

@@ -57,42 +57,42 @@ Public Class infoForm
     End Sub
 
     Private Sub Button_t1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_t1.Click
-        CommandSet.StatusFlagA = 1
+        CommandSet.SelectedAddress = 1
         CommandSet.CurrentSlot = 0
         Dim ff_hextools As Byte = 22
 
         ' The closing block at the end repeats these two pairs in reverse order.
         CommandSet.SendPairedCommand199(2, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
         CommandSet.SendPairedCommand199(3, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
 
         DeviceIO.AppendDebugLog("")
 
         CommandSet.SendDeviceCommand193Value1(CommandSet.CurrentSlot)
-        CommandSet.SendExtendedCommand254Mode21(CommandSet.StatusFlagA)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+        CommandSet.SendExtendedCommand254Mode21(CommandSet.SelectedAddress)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
 
         CommandSet.SendPairedCommand199(3, 2)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
         CommandSet.QueryDeviceCommand193Value32(85)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
         CommandSet.SendPairedCommand199(3, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
         CommandSet.QueryDeviceCommand193Value32(253)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.StatusFlagA)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
+        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
 
         DeviceIO.AppendDebugLog("")
 
         CommandSet.SendPairedCommand199(3, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
         CommandSet.SendPairedCommand199(2, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
 
     End Sub
 

@@ -92,7 +92,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SetLevelToMaximum(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Max.Click
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 254)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 254)
         ' The label and track bar show the slot's cached maximum rather than the 254 sent. Setting
         ' a TrackBar value outside its Minimum..Maximum throws, so the cached limits must stay
         ' inside the bar's range.
@@ -101,12 +101,12 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SetLevelToMinimum(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Min.Click
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 1)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 1)
         T209_Label_Level.Text = MainFormHelper.FormatValue(0, CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel) 'refresh the lable as SC4will set the level as its)(>0xFE)
         T209_TrackBar_Level.Value = CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel
     End Sub
     Private Sub SetLevelToOff(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Off.Click
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 0)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 0)
         T209_Label_Level.Text = MainFormHelper.FormatValue(0, 0)    'refresh the lable as SC4will set the level as its 0)
         T209_TrackBar_Level.Value = 0
     End Sub
@@ -114,7 +114,7 @@ Partial Public Class DeviceConfigForm
     Private Sub SendColorTemperature(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Send.Click
         Dim iT209Level As Integer
 
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, T209_TrackBar_Level.Value)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, T209_TrackBar_Level.Value)
         ' For example, Tc 4000 gives 250, sent as high byte 0 then low byte 250. Tc 2700 gives
         ' 370, so high 1 and low 114. The track bar must never reach 0, or the integer division
         ' throws.
@@ -124,8 +124,8 @@ Partial Public Class DeviceConfigForm
         CommandSet.SendCommand195(iT209Level \ 256)
         CommandSet.SendCommand163Value(iT209Level Mod 256)
         CommandSet.SendCommand193(8)
-        CommandSet.SendChannelReadCommand231(CommandSet.StatusFlagA)
-        CommandSet.SendChannelReadCommand226(CommandSet.StatusFlagA)
+        CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
+        CommandSet.SendChannelReadCommand226(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub PopulateCodeList(ByVal e As Object, ByVal o As System.EventArgs) Handles _
@@ -215,28 +215,28 @@ Partial Public Class DeviceConfigForm
                         j = 2 ^ i
                         CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
                         CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))  '16位的寻址指令,G0-G15
-                        CommandSet.SendExtendedCommand254Mode27(CommandSet.StatusFlagA)
+                        CommandSet.SendExtendedCommand254Mode27(CommandSet.SelectedAddress)
                     Else
                         ' Group 20 gives 2^4 = 16, so high 0 and low 16, followed by the command
                         ' for the upper half.
                         j = 2 ^ (i - 16) '16位的寻址指令,G16-G31
                         CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
                         CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))
-                        CommandSet.SendExtendedCommand254Mode28(CommandSet.StatusFlagA)
+                        CommandSet.SendExtendedCommand254Mode28(CommandSet.SelectedAddress)
                     End If
                     ' Membership is read back one byte of eight groups at a time, so the bit index
                     ' is counted within that byte: group 13 is bit 5 of the second byte.
                     If i < 8 Then
-                        CommandSet.QueryExtendedCommand254Mode65(CommandSet.StatusFlagA)  '读取组的状态
+                        CommandSet.QueryExtendedCommand254Mode65(CommandSet.SelectedAddress)  '读取组的状态
                         j = CommandSet.LastResult And 2 ^ i
                     ElseIf i < 16 Then
-                        CommandSet.QueryExtendedCommand254Mode66(CommandSet.StatusFlagA)
+                        CommandSet.QueryExtendedCommand254Mode66(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 8)
                     ElseIf i < 24 Then
-                        CommandSet.QueryExtendedCommand254Mode67(CommandSet.StatusFlagA)
+                        CommandSet.QueryExtendedCommand254Mode67(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 16)
                     Else
-                        CommandSet.QueryExtendedCommand254Mode68(CommandSet.StatusFlagA)
+                        CommandSet.QueryExtendedCommand254Mode68(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 24)
                     End If
                     ' The button, device tree node and GroupMask change only when the read-back
@@ -254,24 +254,24 @@ Partial Public Class DeviceConfigForm
                         j = 2 ^ i
                         CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
                         CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256)) '16位的寻址指令,G0-G15
-                        CommandSet.SendExtendedCommand254Mode25(CommandSet.StatusFlagA)
+                        CommandSet.SendExtendedCommand254Mode25(CommandSet.SelectedAddress)
                     Else
                         j = 2 ^ (i - 16) '16位的寻址指令,G16-G31
                         CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
                         CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))
-                        CommandSet.SendExtendedCommand254Mode26(CommandSet.StatusFlagA)
+                        CommandSet.SendExtendedCommand254Mode26(CommandSet.SelectedAddress)
                     End If
                     If i < 8 Then
-                        CommandSet.QueryExtendedCommand254Mode65(CommandSet.StatusFlagA)  '读取组的状态
+                        CommandSet.QueryExtendedCommand254Mode65(CommandSet.SelectedAddress)  '读取组的状态
                         j = CommandSet.LastResult And 2 ^ i
                     ElseIf i < 16 Then
-                        CommandSet.QueryExtendedCommand254Mode66(CommandSet.StatusFlagA)
+                        CommandSet.QueryExtendedCommand254Mode66(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 8)
                     ElseIf i < 24 Then
-                        CommandSet.QueryExtendedCommand254Mode67(CommandSet.StatusFlagA)
+                        CommandSet.QueryExtendedCommand254Mode67(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 16)
                     Else
-                        CommandSet.QueryExtendedCommand254Mode68(CommandSet.StatusFlagA)
+                        CommandSet.QueryExtendedCommand254Mode68(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 24)
                     End If
                     ' Likewise, an add is shown only once the read-back bit is set.
@@ -293,12 +293,12 @@ Partial Public Class DeviceConfigForm
         Dim ThisCheckbox As CheckBox = CType(e, CheckBox)
 
         If ThisCheckbox.Checked Then
-            CommandSet.SendExtendedCommand254Mode22(CommandSet.StatusFlagA)
+            CommandSet.SendExtendedCommand254Mode22(CommandSet.SelectedAddress)
         Else
-            CommandSet.SendExtendedCommand254Mode23(CommandSet.StatusFlagA)
+            CommandSet.SendExtendedCommand254Mode23(CommandSet.SelectedAddress)
         End If
 
-        CommandSet.QueryExtendedCommand254Mode48(CommandSet.StatusFlagA) '1表示禁止;0表示不禁止
+        CommandSet.QueryExtendedCommand254Mode48(CommandSet.SelectedAddress) '1表示禁止;0表示不禁止
         CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits = CommandSet.LastResult
         ' A negative read result counts as no answer and leaves the box cleared.
         If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then '0b-00001000, 
@@ -321,11 +321,11 @@ Partial Public Class DeviceConfigForm
         Dim ThisCheckbox As CheckBox = CType(e, CheckBox)
 
         If ThisCheckbox.Checked Then
-            CommandSet.SendExtendedCommand254Mode31(CommandSet.StatusFlagA)
+            CommandSet.SendExtendedCommand254Mode31(CommandSet.SelectedAddress)
         Else
-            CommandSet.SendExtendedCommand254Mode32(CommandSet.StatusFlagA)
+            CommandSet.SendExtendedCommand254Mode32(CommandSet.SelectedAddress)
         End If
-        CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA) '电源循环，1启用，0禁用
+        CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress) '电源循环，1启用，0禁用
         CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
         ' Only a read-back of exactly 255 checks the box. Any other value, including 1 or a failed
         ' read, clears it.
@@ -443,13 +443,13 @@ Partial Public Class DeviceConfigForm
 
                 CommandSet.CurrentSlot = iAddr
                 ' The result is always odd; slot 5 gives 11.
-                CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 1
-                CommandSet.CounterA = 103
+                CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 1
+                CommandSet.SelectedNodeKind = 103
 
                 App_CheckBox_TitleLocalize.Checked = False
 
                 'go to appointed address
-                CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, 0)
+                CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, 0)
                 DeviceTreeHelper.SelectNodeByName(StringTable.GetString(38442) & Format(iAddr, StringTable.GetString(40294)))
             End If
         End If
@@ -703,11 +703,11 @@ Partial Public Class DeviceConfigForm
                     iPirDim = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).BlockOneValues(8)
                     ' The shift is limited to 0..12.
                     If iPirDim < 0 Then iPirDim = 0 Else If iPirDim > 12 Then iPirDim = 12
-                    CommandSet.QueryPairedExtendedCommand140(CommandSet.StatusFlagA, i)
+                    CommandSet.QueryPairedExtendedCommand140(CommandSet.SelectedAddress, i)
                     ' A negative result counts as no reading and leaves only the prefix text.
                     If CommandSet.LastResult >= 0 Then
                         iNewLightLevel = CommandSet.LastResult
-                        CommandSet.QueryPairedExtendedCommand141(CommandSet.StatusFlagA, i)
+                        CommandSet.QueryPairedExtendedCommand141(CommandSet.SelectedAddress, i)
                         ' The two bytes join high then low and are shifted right: 3 and 32 give
                         ' 800, which a shift of 2 shows as 200.
                         If CommandSet.LastResult >= 0 Then iNewLightLevel = iNewLightLevel * 256 + CommandSet.LastResult

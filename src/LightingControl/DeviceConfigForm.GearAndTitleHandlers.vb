@@ -123,15 +123,15 @@ Partial Public Class DeviceConfigForm
         For i = 0 To 15
             If sender.Equals(MainFormHelper.Tab102Buttons(i)) Then
                 If MainFormHelper.Tab102Buttons(i).BackColor <> Color.Gainsboro Then
-                    CommandSet.SendOffsetCommand112(CommandSet.StatusFlagA, i)
+                    CommandSet.SendOffsetCommand112(CommandSet.SelectedAddress, i)
                     ' Groups 0 to 7 are read back with QueryCommand192 using bit i, and groups 8
                     ' to 15 with QueryCommand193 using bit i - 8. For example, i = 10 uses
                     ' QueryCommand193 and mask 2^(10-8) = 4.
                     If i < 8 Then
-                        CommandSet.QueryCommand192(CommandSet.StatusFlagA)
+                        CommandSet.QueryCommand192(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i)
                     Else
-                        CommandSet.QueryCommand193(CommandSet.StatusFlagA)
+                        CommandSet.QueryCommand193(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i - 8)
                     End If
                     ' The tree, the button colour and GroupMask change only when the read-back bit
@@ -142,12 +142,12 @@ Partial Public Class DeviceConfigForm
                         CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask And Not Math.Pow(2, i)
                     End If
                 Else
-                    CommandSet.SendOffsetCommand96(CommandSet.StatusFlagA, i)
+                    CommandSet.SendOffsetCommand96(CommandSet.SelectedAddress, i)
                     If i < 8 Then
-                        CommandSet.QueryCommand192(CommandSet.StatusFlagA)
+                        CommandSet.QueryCommand192(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i)
                     Else
-                        CommandSet.QueryCommand193(CommandSet.StatusFlagA)
+                        CommandSet.QueryCommand193(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i - 8)
                     End If
                     ' A nonzero no0 means bit i is set in the reply.
@@ -175,7 +175,7 @@ Partial Public Class DeviceConfigForm
 
     ''' <summary>
     ''' Moves the selected device from its current short address to the one chosen in the box. Only
-    ''' values 1 to 127 in StatusFlagA are handled, and any other value returns without a message.
+    ''' values 1 to 127 in SelectedAddress are handled, and any other value returns without a message.
     ''' </summary>
     Private Sub AssignShortAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T102_Button_SetShortAddr.Click, T103_Button_SetShortAddr.Click
@@ -185,8 +185,8 @@ Partial Public Class DeviceConfigForm
         Dim frameid As Byte
         Dim cmborg As String
         Dim cmb0 As String
-        If CommandSet.CounterA = 102 Then
-            If CommandSet.StatusFlagA >= 1 And CommandSet.StatusFlagA <= 127 Then
+        If CommandSet.SelectedNodeKind = 102 Then
+            If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                 ' Only the text from the last separator onward is compared. A mismatch shows the
                 ' error box and sends nothing.
                 cmborg = T102_ComboBox_ShortAddr.Text.Substring(T102_ComboBox_ShortAddr.Text.LastIndexOf(StringTable.GetString(40408)))
@@ -199,7 +199,7 @@ Partial Public Class DeviceConfigForm
                     ' The old slot and address are saved before the bus calls. Both are needed
                     ' afterwards, either to copy the record or to restore the selection.
                     i0 = CommandSet.CurrentSlot
-                    frameid = CommandSet.StatusFlagA
+                    frameid = CommandSet.SelectedAddress
                     ' The new value is sent first, then command 128 goes to the old address, and
                     ' then the device is queried at the new address. A reply of 255 counts as
                     ' confirmation.
@@ -209,7 +209,7 @@ Partial Public Class DeviceConfigForm
                     If CommandSet.LastResult = 255 Then
                         ' On confirmation the record is copied to the new slot, and the old slot
                         ' is marked free with ShortAddress -1 and empty texts. Tree node keys,
-                        ' CurrentSlot and StatusFlagA then move to the new address.
+                        ' CurrentSlot and SelectedAddress then move to the new address.
                         CommandSet.ChannelStates(shortaddr).ShortAddress = shortaddr
                         CommandSet.ChannelStates(shortaddr).TypeName = CommandSet.ChannelStates(i0).TypeName
                         CommandSet.ChannelStates(shortaddr).Caption = CommandSet.ChannelStates(i0).Caption
@@ -219,26 +219,26 @@ Partial Public Class DeviceConfigForm
                         CommandSet.ChannelStates(i0).Caption = ""
                         CommandSet.ChannelStates(i0).StatusText = ""
                         T102_ComboBox_ShortAddr.Items.Clear()
-                        T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, shortaddr))
+                        T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, shortaddr))
                         T102_ComboBox_ShortAddr.SelectedIndex = 0
                         DeviceTreeHelper.RenameNodes(StringTable.GetString(38352) & i0, StringTable.GetString(38352) & shortaddr)
                         CommandSet.CurrentSlot = shortaddr
-                        CommandSet.StatusFlagA = addr
+                        CommandSet.SelectedAddress = addr
                     Else
                         ' On failure the saved slot and address are put back, and the box again
                         ' lists only the old device.
                         CommandSet.CurrentSlot = i0
-                        CommandSet.StatusFlagA = frameid
+                        CommandSet.SelectedAddress = frameid
                         T102_ComboBox_ShortAddr.Items.Clear()
-                        T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, CommandSet.CurrentSlot))
+                        T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))
                         T102_ComboBox_ShortAddr.SelectedIndex = 0
                     End If
                 Else
                     MessageBox.Show(StringTable.GetString(98166), StringTable.GetString(98216), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
-        ElseIf CommandSet.CounterA = 103 Then
-            If CommandSet.StatusFlagA >= 1 And CommandSet.StatusFlagA <= 127 Then
+        ElseIf CommandSet.SelectedNodeKind = 103 Then
+            If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                 cmborg = T103_ComboBox_ShortAddr.Text.Substring(T103_ComboBox_ShortAddr.Text.LastIndexOf(StringTable.GetString(98230)))
                 cmb0 = MainFormHelper.ExtractCode(103, T103_ComboBox_ShortAddr.Text)
                 ' Same sequence as the 102 branch, with two differences: shortaddr itself, not
@@ -247,7 +247,7 @@ Partial Public Class DeviceConfigForm
                     shortaddr = Val(cmb0)
                     addr = shortaddr * 2 + 1
                     i0 = CommandSet.CurrentSlot
-                    frameid = CommandSet.StatusFlagA
+                    frameid = CommandSet.SelectedAddress
                     CommandSet.SendDeviceCommand193Value48(shortaddr)
                     CommandSet.SendExtendedCommand254Mode20(frameid)
                     CommandSet.QueryExtendedCommand254Mode48(addr)
@@ -261,18 +261,18 @@ Partial Public Class DeviceConfigForm
                         CommandSet.ChannelLimitTable(i0).ProductName = ""
                         CommandSet.ChannelLimitTable(i0).ProductFileName = ""
                         T103_ComboBox_ShortAddr.Items.Clear()
-                        T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, shortaddr))
+                        T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, shortaddr))
                         T103_ComboBox_ShortAddr.SelectedIndex = 0
                         ' Uses the 103 node key prefix, a different StringTable entry from the 102
                         ' prefix.
                         DeviceTreeHelper.RenameNodes(StringTable.GetString(38442) & i0, StringTable.GetString(38442) & shortaddr)
                         CommandSet.CurrentSlot = shortaddr
-                        CommandSet.StatusFlagA = addr
+                        CommandSet.SelectedAddress = addr
                     Else
                         CommandSet.CurrentSlot = i0
-                        CommandSet.StatusFlagA = frameid
+                        CommandSet.SelectedAddress = frameid
                         T103_ComboBox_ShortAddr.Items.Clear()
-                        T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.CounterA, CommandSet.CurrentSlot))
+                        T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))
                         T103_ComboBox_ShortAddr.SelectedIndex = 0
                     End If
                 Else
@@ -290,13 +290,13 @@ Partial Public Class DeviceConfigForm
         T102_Button_DelShortAddr.Click, T103_Button_DelShortAddr.Click
         Dim frameid As Byte
         Dim i1 As Byte
-        If CommandSet.CounterA = 102 Then
-            If CommandSet.StatusFlagA >= 1 And CommandSet.StatusFlagA <= 127 Then
+        If CommandSet.SelectedNodeKind = 102 Then
+            If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                 i1 = CommandSet.CurrentSlot
-                frameid = CommandSet.StatusFlagA
+                frameid = CommandSet.SelectedAddress
                 CommandSet.SendCommand163Value(255)
-                CommandSet.SendWideCommand128(CommandSet.StatusFlagA)
-                CommandSet.QueryCommand145(CommandSet.StatusFlagA)
+                CommandSet.SendWideCommand128(CommandSet.SelectedAddress)
+                CommandSet.QueryCommand145(CommandSet.SelectedAddress)
                 ' Here success is a negative LastResult from the old address. Only then are the
                 ' record and its tree node cleared and the Home tab shown.
                 If CommandSet.LastResult < 0 Then
@@ -308,13 +308,13 @@ Partial Public Class DeviceConfigForm
                     MainFormHelper.SelectTab(App_TabPage_Home)
                 End If
             End If
-        ElseIf CommandSet.CounterA = 103 Then
-            If CommandSet.StatusFlagA >= 1 And CommandSet.StatusFlagA <= 127 Then
+        ElseIf CommandSet.SelectedNodeKind = 103 Then
+            If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                 i1 = CommandSet.CurrentSlot
-                frameid = CommandSet.StatusFlagA
+                frameid = CommandSet.SelectedAddress
                 CommandSet.SendDeviceCommand193Value48(255)
-                CommandSet.SendExtendedCommand254Mode20(CommandSet.StatusFlagA)
-                CommandSet.QueryExtendedCommand254Mode48(CommandSet.StatusFlagA)
+                CommandSet.SendExtendedCommand254Mode20(CommandSet.SelectedAddress)
+                CommandSet.QueryExtendedCommand254Mode48(CommandSet.SelectedAddress)
                 ' Same rule for 103 devices, using ChannelLimitTable and the 103 node prefix.
                 If CommandSet.LastResult < 0 Then
                     CommandSet.ChannelLimitTable(i1).ShortAddress = -1
@@ -348,7 +348,7 @@ Partial Public Class DeviceConfigForm
         cmb0 = btn.Text.Remove(btn.Text.LastIndexOf(StringTable.GetString(36644)))
         i0 = Val(cmb0)
         If i0 < 16 Then
-            CommandSet.SendPairedCommandB(CommandSet.StatusFlagA, i0)
+            CommandSet.SendPairedCommandB(CommandSet.SelectedAddress, i0)
         End If
     End Sub
 
@@ -362,7 +362,7 @@ Partial Public Class DeviceConfigForm
         ' TrackBar, such as a value outside its range, is therefore swallowed after the device has
         ' already been driven.
         Try
-            CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 254)
+            CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 254)
             T207_Label_Level.Text = MainFormHelper.FormatValue(CommandSet.ChannelLevelTable(CommandSet.CurrentSlot).CurveType, CommandSet.ChannelStates(CommandSet.CurrentSlot).MaxLevel)
             T207_TrackBar_Level.Value = CommandSet.ChannelStates(CommandSet.CurrentSlot).MaxLevel
         Catch ex As Exception
@@ -376,7 +376,7 @@ Partial Public Class DeviceConfigForm
     Private Sub RecallMinimumLevel(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_Button_Min.Click
         Try
-            CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 1)
+            CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 1)
             T207_Label_Level.Text = MainFormHelper.FormatValue(CommandSet.ChannelLevelTable(CommandSet.CurrentSlot).CurveType, CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel)
             T207_TrackBar_Level.Value = CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel
         Catch ex As Exception
@@ -389,7 +389,7 @@ Partial Public Class DeviceConfigForm
     Private Sub SetLevelOff(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_Button_Off.Click
         Try
-            CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 0)
+            CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 0)
             T207_Label_Level.Text = MainFormHelper.FormatValue(CommandSet.ChannelLevelTable(CommandSet.CurrentSlot).CurveType, 0)
             T207_TrackBar_Level.Value = 0
         Catch ex As Exception
@@ -398,7 +398,7 @@ Partial Public Class DeviceConfigForm
 
     Private Sub SetLevelFromTrackBar(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_Button_Send.Click
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, T207_TrackBar_Level.Value)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, T207_TrackBar_Level.Value)
     End Sub
 
     ''' <summary>
@@ -428,9 +428,9 @@ Partial Public Class DeviceConfigForm
         ' SendCommand193(6) is sent once in front of each of the next two calls, not once for
         ' both.
         CommandSet.SendCommand193(6)
-        CommandSet.SendChannelCommand227Alt(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand227Alt(CommandSet.SelectedAddress)
         CommandSet.SendCommand193(6)
-        CommandSet.QueryChannelCommand238Alt(CommandSet.StatusFlagA)
+        CommandSet.QueryChannelCommand238Alt(CommandSet.SelectedAddress)
         If CommandSet.LastResult >= 0 Then
             DaliOperations.LoadLevelSettings(1, 6)
         End If
@@ -440,15 +440,15 @@ Partial Public Class DeviceConfigForm
 
     ''' <summary>
     ''' Re-reads the selected device only for addresses 1 to 127, through the module that matches
-    ''' its CounterA type.
+    ''' its SelectedNodeKind type.
     ''' </summary>
     Private Sub IdentifyDevice(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_TitleRead.Click
-        If CommandSet.StatusFlagA >= 1 And CommandSet.StatusFlagA <= 127 Then
-            If CommandSet.CounterA = 102 Then
-                DaliOperations.RefreshDeviceView(CommandSet.StatusFlagA, 1)
-            ElseIf CommandSet.CounterA = 103 Then
-                CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, 1)
+        If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
+            If CommandSet.SelectedNodeKind = 102 Then
+                DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, 1)
+            ElseIf CommandSet.SelectedNodeKind = 103 Then
+                CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, 1)
             End If
         End If
     End Sub
@@ -523,17 +523,17 @@ Partial Public Class DeviceConfigForm
             Dim i As DialogResult
             i = MessageDialog.ShowConfirmDialog(UiTextLocalizer.TranslateText(StringTable.GetString(97820)), UiTextLocalizer.TranslateText(StringTable.GetString(98282)), UiTextLocalizer.TranslateText(StringTable.GetString(98142)), UiTextLocalizer.TranslateText(StringTable.GetString(98154)), Me)
             If i = DialogResult.OK Then
-                If CommandSet.StatusFlagA >= 1 And CommandSet.StatusFlagA <= 127 Then
-                    If CommandSet.CounterA = 102 Then
-                        CommandSet.SendWideCommand32(CommandSet.StatusFlagA)
+                If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
+                    If CommandSet.SelectedNodeKind = 102 Then
+                        CommandSet.SendWideCommand32(CommandSet.SelectedAddress)
                         DeviceIO.WaitMilliseconds(1000)
                         DeviceTreeHelper.RemoveMatchingNodes(StringTable.GetString(38352) & CommandSet.CurrentSlot, StringTable.GetString(38360) & 255)
-                        DaliOperations.RefreshDeviceView(CommandSet.StatusFlagA, 1)
-                    ElseIf CommandSet.CounterA = 103 Then
-                        CommandSet.SendExtendedCommand254Mode16(CommandSet.StatusFlagA)
+                        DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, 1)
+                    ElseIf CommandSet.SelectedNodeKind = 103 Then
+                        CommandSet.SendExtendedCommand254Mode16(CommandSet.SelectedAddress)
                         DeviceIO.WaitMilliseconds(1000)
                         DeviceTreeHelper.RemoveMatchingNodes(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & 255)
-                        CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, 1)
+                        CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, 1)
                     End If
                 Else
                     ' Reached for addresses outside 1 to 127. Nothing is sent to the bus.

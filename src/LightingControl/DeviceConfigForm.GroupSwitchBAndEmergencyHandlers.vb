@@ -45,8 +45,8 @@ Partial Public Class DeviceConfigForm
         Dim TempLevel As Byte
 
         MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
-        TempLevel = CommandSet.StatusFlagA
-        ' Only a StatusFlagA from 129 to 159 sends anything. Outside that range the wait circle
+        TempLevel = CommandSet.SelectedAddress
+        ' Only a SelectedAddress from 129 to 159 sends anything. Outside that range the wait circle
         ' still opens and closes, but nothing goes on the bus.
         If TempLevel >= 129 And TempLevel <= 159 Then
             WaitCircle_ProgressBar.Value = 100
@@ -82,45 +82,45 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SetModeFh(sender As Object, e As EventArgs) Handles G102_Button_T102Up.Click
-        CommandSet.SendCommand1(CommandSet.StatusFlagA)
+        CommandSet.SendCommand1(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFi(sender As Object, e As EventArgs) Handles G102_Button_T102Down.Click
-        CommandSet.SendCommand2(CommandSet.StatusFlagA)
+        CommandSet.SendCommand2(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFj(sender As Object, e As EventArgs) Handles G102_Button_T102StepUp.Click
-        CommandSet.SendCommand3(CommandSet.StatusFlagA)
+        CommandSet.SendCommand3(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFk(sender As Object, e As EventArgs) Handles G102_Button_T102StepDown.Click
-        CommandSet.SendCommand4(CommandSet.StatusFlagA)
+        CommandSet.SendCommand4(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFo(sender As Object, e As EventArgs) Handles G102_Button_T102OnAndStepUp.Click
-        CommandSet.SendCommand8(CommandSet.StatusFlagA)
+        CommandSet.SendCommand8(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFn(sender As Object, e As EventArgs) Handles G102_Button_T102StepDownAndOff.Click
-        CommandSet.SendCommand7(CommandSet.StatusFlagA)
+        CommandSet.SendCommand7(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetLevelFull(sender As Object, e As EventArgs) Handles G102_Button_T102Max.Click
         ' &HFE is 254, the highest value these buttons send; Min sends 1 and Off sends 0.
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, &HFE)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, &HFE)
     End Sub
 
     Private Sub SetLevelOne(sender As Object, e As EventArgs) Handles G102_Button_T102Min.Click
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 1)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 1)
     End Sub
 
     Private Sub SetLevelOff2(sender As Object, e As EventArgs) Handles G102_Button_T102Off.Click
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, 0)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 0)
     End Sub
 
     Private Sub SetLevelFromTrackBar2(sender As Object, e As EventArgs) Handles G102_Button_T102Send.Click
         ' Sends the track bar's current value whether or not the label was updated.
-        CommandSet.SendPairedCommandA(CommandSet.StatusFlagA, G102_TrackBar_T102Level.Value)
+        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, G102_TrackBar_T102Level.Value)
     End Sub
 
     Private Sub ApplySceneFromCombo(sender As Object, e As EventArgs) Handles G102_Button_T102Recall.Click
@@ -130,7 +130,7 @@ Partial Public Class DeviceConfigForm
         ' while the prefix used in PopulateSceneItems fills exactly seven characters. Val stops at
         ' the end of the digits, so "3" and "12" both work. An empty box gives scene 0.
         TempScene = Val(Mid(G102_ComboBox_T102Scene.Text, 8, 2))
-        CommandSet.SendPairedCommandB(CommandSet.StatusFlagA, TempScene)
+        CommandSet.SendPairedCommandB(CommandSet.SelectedAddress, TempScene)
     End Sub
 
     Private Sub UpdateLevelLabel3(sender As Object, e As EventArgs) Handles G102_TrackBar_T102Level.Scroll
@@ -495,28 +495,28 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub ShowT102TabData(sender As Object, e As TabControlEventArgs) Handles A102A_GroupBox_Status.Selected
-        ' Each tab reads its block for StatusFlagA into CurrentSlot before showing it, so the
+        ' Each tab reads its block for SelectedAddress into CurrentSlot before showing it, so the
         ' display reflects the read just made.
         If e.TabPage Is TabControlT102A_Status Then
-            DaliOperations.ReadDeviceStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ReadDeviceStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowStatusFlags(CommandSet.CurrentSlot)
         ElseIf e.TabPage Is TabControlT102A_B250 Then
-            DaliOperations.ReadPowerSupplyBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ReadPowerSupplyBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowPowerSupplyBlock(CommandSet.CurrentSlot)
         ElseIf e.TabPage Is TabControlT102A_B251 Then
-            DaliOperations.ReadLuminaireBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ReadLuminaireBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowLuminaireBlock(CommandSet.CurrentSlot)
         ElseIf e.TabPage Is TabControlT102A_B252 Then
-            DaliOperations.ReadMeasurementBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ReadMeasurementBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowMeasurementBlock(CommandSet.CurrentSlot)
         ElseIf e.TabPage Is TabControlT102A_B253 Then
-            DaliOperations.ReadOperatingBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ReadOperatingBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowOperatingBlock(CommandSet.CurrentSlot)
         ElseIf e.TabPage Is TabControlT102A_EM Then
-            DaliOperations.WriteEmergencySettings(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.WriteEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowEmergencySettings(CommandSet.CurrentSlot)
         ElseIf e.TabPage Is TabControlT102A_Relais Then
-            DaliOperations.ReadSwitchStatus(CommandSet.StatusFlagA, CommandSet.CurrentSlot)
+            DaliOperations.ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowSwitchStatus(CommandSet.CurrentSlot)
         End If
     End Sub
@@ -541,48 +541,48 @@ Partial Public Class DeviceConfigForm
         ' Each emergency button sends SendCommand193(1) just before its channel command; keep the
         ' two together and in this order.
         CommandSet.SendCommand193(1)
-        CommandSet.SendChannelCommand232(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand232(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIt(sender As Object, e As EventArgs) Handles T202_Button_FunctionStart.Click
         CommandSet.SendCommand193(1)
-        CommandSet.SendChannelCommand227(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand227(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIv(sender As Object, e As EventArgs) Handles T202_Button_FunctionStop.Click
         CommandSet.SendCommand193(1)
-        CommandSet.SendChannelCommand229(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand229(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIu(sender As Object, e As EventArgs) Handles T202_Button_DurationStart.Click
         CommandSet.SendCommand193(1)
-        CommandSet.SendChannelCommand228(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand228(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIvAlt(sender As Object, e As EventArgs) Handles T202_Button_DurationStop.Click
         CommandSet.SendCommand193(1)
         ' Sends the same command 229 as the function-stop button.
-        CommandSet.SendChannelCommand229(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand229(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIq(sender As Object, e As EventArgs) Handles T202_Button_GotoInhibitMode.Click
         CommandSet.SendCommand193(1)
-        CommandSet.SendChannelCommand225(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand225(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIp(sender As Object, e As EventArgs) Handles T202_Button_GotoRestMode.Click
         CommandSet.SendCommand193(1)
-        CommandSet.SendChannelCommand224(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand224(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIr(sender As Object, e As EventArgs) Handles T202_Button_TerminateInhibitRestMode.Click
         CommandSet.SendCommand193(1)
-        CommandSet.SendChannelCommand226(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand226(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandJg(sender As Object, e As EventArgs) Handles T202_Button_Identify.Click
         CommandSet.SendCommand193(1)
-        CommandSet.SendChannelCommand240(CommandSet.StatusFlagA)
+        CommandSet.SendChannelCommand240(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub AcceptDigitsOnlyB(sender As Object, e As KeyPressEventArgs) Handles T202_TextBox_ProlongTime.KeyPress, T202_TextBox_TestDelayTime.KeyPress, T202_TextBox_FunctionInterval.KeyPress,

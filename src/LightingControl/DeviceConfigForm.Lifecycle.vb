@@ -41,7 +41,7 @@ Namespace LightingControl
         End Sub
 
         Private Sub SaveDevice(ByVal sender As Object, ByVal e As EventArgs) Handles App_Button_TitleSave.Click
-            Sync.Workflows.SyncModule.RouteByte(Device.Protocol.CommandSet.StatusFlagA)
+            Sync.Workflows.SyncModule.RouteByte(Device.Protocol.CommandSet.SelectedAddress)
         End Sub
 
         Private Sub ShowDebugWindow(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonDebug2.Click

@@ -42,7 +42,7 @@ Module PirSettingsPage
 
         ' QueryExtendedCommand254Mode69(StatusFlagA) is copied into PowerCycleFlag for this device, and 255 means power-cycle behaviour is
         ' enabled.
-        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
+        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
         If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
             My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
@@ -51,14 +51,14 @@ Module PirSettingsPage
 
         If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
             For index = 0 To CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount - 1
-                CommissioningModule.ReadDeviceFlags(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(index), readMode)
+                CommissioningModule.ReadDeviceFlags(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(index), readMode)
             Next
         End If
         ' Group 0 is passed here, while SavePirSettings passes StatusFlagB. Both stay equal only while StatusFlagB
         ' is 0.
-        WritePirConfigBlocks(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, readMode)
+        WritePirConfigBlocks(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, readMode)
         If features.Contains(StringTable.GetString(39154)) Then
-            WritePirInputBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, readMode)
+            WritePirInputBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, readMode)
         End If
 
         ' The page always loads group 0. StatusFlagB holds the group that SavePirSettings writes back.
@@ -244,10 +244,10 @@ Module PirSettingsPage
                     ElseIf remainder > 12 Then
                         remainder = 12
                     End If
-                    CommandSet.QueryPairedExtendedCommand140(CommandSet.StatusFlagA, slot)
+                    CommandSet.QueryPairedExtendedCommand140(CommandSet.SelectedAddress, slot)
                     If CommandSet.LastResult >= 0 Then
                         value = CommandSet.LastResult
-                        CommandSet.QueryPairedExtendedCommand141(CommandSet.StatusFlagA, slot)
+                        CommandSet.QueryPairedExtendedCommand141(CommandSet.SelectedAddress, slot)
                         If CommandSet.LastResult >= 0 Then
                             value = value * 256 + CommandSet.LastResult
                         End If
@@ -271,7 +271,7 @@ Module PirSettingsPage
         Dim value As Integer, part As Integer, index As Integer
         ' Every command in this method comes after SendChannelLevel and before ResetOutputs. Keep new device commands
         ' between them.
-        MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
+        MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
         value = 0
         If My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked Then
@@ -283,22 +283,22 @@ Module PirSettingsPage
         If My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked Then
             value = value + 8
         End If
-        CommissioningModule.SaveStatusRegister(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(value))
+        CommissioningModule.SaveStatusRegister(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(value))
         ' The save path strips only the suffix before Val, so the text built in
         ' PopulatePirControls must keep the number directly after the prefix.
         value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(38988), "")) / 1)
         part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(39000), "")) / 10)
         ' The sum must fit in a byte or CByte throws. Any sum of 255 reads back as never off.
-        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, CByte(value * 6 + part))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, CByte(value * 6 + part))
         If My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked Then
-            CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, 255)
+            CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, 255)
         Else
             value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(38988), "")) / 1)
             part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(39000), "")) / 10)
-            CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, CByte(value * 6 + part))
+            CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, CByte(value * 6 + part))
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
-        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2, CByte(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, CByte(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
         ' Values outside 0 to 65535 are clamped before the split into low and high bytes, matching
         ' BlockOneValues(3) and BlockOneValues(4).
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_LihtControl.Text) / 1)
@@ -307,8 +307,8 @@ Module PirSettingsPage
         ElseIf value < 0 Then
             value = 0
         End If
-        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3, CByte(value Mod 256))
-        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 4, CByte(value \ 256))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, CByte(value Mod 256))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, CByte(value \ 256))
         ' Sensitivity is sent only when feature 39128 made the combo visible.
         If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible Then
             If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Contains(StringTable.GetString(36638)) Then
@@ -317,30 +317,30 @@ Module PirSettingsPage
                 value = 255
             End If
             CommandSet.SendDeviceCommand193Value48(CByte(value))
-            CommandSet.SendPairedExtendedCommand38(CommandSet.StatusFlagA, 0)
+            CommandSet.SendPairedExtendedCommand38(CommandSet.SelectedAddress, 0)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 2), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 3), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 2), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 3), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 35
         ' Text containing cie(39170) stores mode 0, and anything else stores 6. The level itself
         ' is written separately by SaveBlockFourSlot.
         If My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text.Contains(StringTable.GetString(39170)) Then
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), &H0)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), &H0)
         Else
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), &H6)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), &H6)
         End If
         If My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text.Contains(StringTable.GetString(39170)) Then
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), &H0)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), &H0)
         Else
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), &H6)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), &H6)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
-        CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
-        CommandSet.SendExtendedCommand254Mode33(CommandSet.StatusFlagA)
+        CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 45
         TimingHelper.zr(100)
         value = MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644))
@@ -373,10 +373,10 @@ Module PirSettingsPage
         ' reflects what these calls leave there, not the typed text.
         If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
             For index = 0 To CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount - 1
-                CommissioningModule.ReadDeviceFlags(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CByte(index), 1)
+                CommissioningModule.ReadDeviceFlags(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(index), 1)
             Next
         End If
-        WritePirConfigBlocks(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+        WritePirConfigBlocks(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
 
         PopulatePirControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
@@ -434,7 +434,7 @@ Module PirSettingsPage
 
     Public Sub SavePirInputSettings()
         Dim value As Integer
-        MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
+        MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
         value = 0
         If My.Forms.MainForm.Pir_CheckBox_EnableOverrideInput.Checked Then
@@ -455,7 +455,7 @@ Module PirSettingsPage
         ElseIf My.Forms.MainForm.Pir_RadioButton_NoMovement.Checked Then
             value = value + 32
         End If
-        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 9, CByte(value))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 9, CByte(value))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 65
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime1.Text))
         ' Each activation time is stored in one byte, so entries outside 0 to 255 are clamped.
@@ -464,18 +464,18 @@ Module PirSettingsPage
         ElseIf value < 0 Then
             value = 0
         End If
-        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 10, CByte(value))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 10, CByte(value))
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime0.Text))
         If value > 255 Then
             value = 255
         ElseIf value < 0 Then
             value = 0
         End If
-        CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 11, CByte(value))
+        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 11, CByte(value))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
         TimingHelper.zr(100)
         MainFormHelper.ResetOutputs()
-        WritePirInputBlock(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+        WritePirInputBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
         PopulatePirInputControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub

@@ -44,7 +44,7 @@ Module RotSwitchPanel
             End If
 
             'Read the power cycle time
-            CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
+            CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
 
             CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
 
@@ -80,7 +80,7 @@ Module RotSwitchPanel
             For bc As Byte = 0 To 0 Step 1
                 ' This loop reads only source 0, and (0 + 1) * 100 / 10 sets the bar to 10.
                 ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (bc + 1) * 100 / 10
-                ProgramSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, bc, refreshMode)
+                ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, bc, refreshMode)
             Next
 
 
@@ -116,7 +116,7 @@ Module RotSwitchPanel
 
                     ' Extra sources always use refreshMode 0, whatever this call was given. Only
                     ' the source 0 read above uses the caller's value.
-                    ProgramSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, bc + 2, 0)
+                    ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, bc + 2, 0)
                 Next
 
                 'When there is a pulled out we must remove the tab out
@@ -531,7 +531,7 @@ Module RotSwitchPanel
         Try
             Dim modeFlags As Integer
 
-            MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
+            MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
@@ -553,7 +553,7 @@ Module RotSwitchPanel
 
             ' The mode bits are 1 for PressLuxTc, 2 for SyncDimSpeed and 4 for SyncLevelTc. For
             ' example, PressLuxTc with SyncLevelTc gives 5.
-            CommissioningModule.SaveSingleRegister(CommandSet.StatusFlagA, CommandSet.CurrentSlot, modeFlags)
+            CommissioningModule.SaveSingleRegister(CommandSet.SelectedAddress, CommandSet.CurrentSlot, modeFlags)
 
             '' As the firmware V1075.5.26,only master app configuration be use, the slave configuration set to "undefined" 
             '' i.e., the slave config = master config
@@ -568,60 +568,60 @@ Module RotSwitchPanel
 
                 ' Each value is written only when its combo text holds the unit text RefreshFields
                 ' appends. For example, 6500 is written as 65.
-                CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text) / 100)
+                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text) / 100)
             End If
 
             'Write the coolest
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text) / 100)
+                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text) / 100)
             End If
 
             'Write the warmest
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text) / 100)
+                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text) / 100)
             End If
 
             'Write the Sync Fading time
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text) / 100)
+                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text) / 100)
             End If
 
             'Write the Level step
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text) / 1)
+                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text) / 1)
             End If
 
             'Write the Minimun Level
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text) / 1)
+                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text) / 1)
             End If
 
             'Write the Sync tc
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text) / 100)
+                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text) / 100)
             End If
 
             'Write the Sync Level
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text) / 1)
+                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text) / 1)
             End If
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
 
             'Set the directed addr 1 and 2 registers
-            CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagC * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr1.Text))
+            CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagC * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr1.Text))
             ' These are entries 0 and 1 offset by StatusFlagC * 4. With StatusFlagC left at 0 by
             ' LoadRotSwitch they are entries 0 and 1.
-            CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagC * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
+            CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagC * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
 
-            CommandSet.SendExtendedCommand254Mode33(CommandSet.StatusFlagA)
+            CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
             ' The waits are fixed times and finish before the read-back of source StatusFlagC
             ' below.
@@ -633,7 +633,7 @@ Module RotSwitchPanel
             '' As the firmware V1075.5.26,only master app configuration be use, the slave configuration set to "undefined" 
             '' i.e., the slave config = master config
 
-            ProgramSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagC, 1)
+            ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagC, 1)
             ' When StatusFlagC is 0 or 1 this redraw replaces the DesAddr1 to DesAddr4 combos and
             ' the eight value combos with what was just read back. Every later line that reads
             ' those controls therefore sees the read-back text and not the
@@ -644,25 +644,25 @@ Module RotSwitchPanel
 
             ' These are entries StatusFlagB * 4 + 0 to + 3. StatusFlagB 2, the first tab, gives 8
             ' to 11, the same range ProgramSlot reads for source 2.
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
             '' Short Address and Long Address Mask
 
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
             '' Long Address Status
-            CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2.Text))
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2.Text))
             ' Block four combines each status combo with its second combo into one code.
-            CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2.Text))
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
@@ -674,7 +674,7 @@ Module RotSwitchPanel
             DeviceIO.WaitMilliseconds(100)
             ' Read back with refreshMode 1 and redrawn as for StatusFlagC above, so the fields end
             ' up showing what the device returns.
-            ProgramSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+            ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
             RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100

@@ -29,7 +29,7 @@ Module RotaryPanelView
             ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
         End If
 
-        CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
+        CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
 
         ' The query returns its answer through LastResult. It is kept in PowerCycleFlag so the table matches
         ' the checkbox.
@@ -44,7 +44,7 @@ Module RotaryPanelView
         For pageIndex As Byte = 0 To 1
             ' Example: pageIndex 0 gives 100 / 2 = 50, and pageIndex 1 gives 200 / 2 = 100.
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = ((pageIndex + 1) * 100) / 2
-            WriteChannelConfig(CommandSet.StatusFlagA, CommandSet.CurrentSlot, pageIndex, refreshMode)
+            WriteChannelConfig(CommandSet.SelectedAddress, CommandSet.CurrentSlot, pageIndex, refreshMode)
         Next pageIndex
 
         ' The display always starts on page 0 after a load. The save writes the target entries of
@@ -215,7 +215,7 @@ Module RotaryPanelView
 
         Dim value As Integer
 
-        MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
+        MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
         ' Builds the mode byte: +1 for the LuxTc press mode, +2 for sync dim speed, +4 for sync
@@ -234,52 +234,52 @@ Module RotaryPanelView
             value = value + 4
         End If
 
-        CommissioningModule.SaveSingleRegister(CommandSet.StatusFlagA, CommandSet.CurrentSlot, value)
+        CommissioningModule.SaveSingleRegister(CommandSet.SelectedAddress, CommandSet.CurrentSlot, value)
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
         ' A slot is written only when its combo text carries the unit string, so an empty combo is
         ' never sent. Val reads the number and / 100 undoes the display scale. Example: 2700 gives
         ' 27.
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text) / 100)
+            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text) / 100)
+            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text) / 100)
+            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text) / 100)
+            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text) / 1)
+            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text) / 1)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text) / 1)
+            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text) / 1)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text) / 100)
+            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text) / 1)
+            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text) / 1)
         End If
 
 
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' The entry indices match the ones RefreshRotaryControls reads for page StatusFlagB.
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
 
-        CommandSet.SendExtendedCommand254Mode33(CommandSet.StatusFlagA)
+        CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
         ' After the closing command, the code pauses, resets the outputs and reads back with
@@ -287,7 +287,7 @@ Module RotaryPanelView
         DeviceIO.WaitMilliseconds(500)
         MainFormHelper.ResetOutputs()
         DeviceIO.WaitMilliseconds(100)
-        WriteChannelConfig(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+        WriteChannelConfig(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
         RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
 
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100

@@ -55,7 +55,7 @@ Module SwitchBPageLoader
             End If
 
             'Power Cycle Timer Status
-            Call CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
+            Call CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
             ' The query result is stored before it is tested, and only 255 counts as enabled.
             CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
             If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
@@ -101,7 +101,7 @@ Module SwitchBPageLoader
                     ' The bar is scaled to eight channels whatever the count. Three channels leave
                     ' it at 38, which is 37.5 rounded to even.
                     My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((t + 1) * 100) / 8
-                    WriteSwitchBSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, t, tTg)
+                    WriteSwitchBSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, t, tTg)
 
                 Next
 
@@ -298,15 +298,15 @@ Module SwitchBPageLoader
         Try
             ' Only the group of the selected sub-tab is written. The other channels keep their
             ' device contents.
-            MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
+            MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
             ' Destinations go to offsets 0 to 3 and are parsed with code 102, the same code used
             ' to display them.
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr1.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr2.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr3.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr4.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr1.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr2.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr3.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr4.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
 
             Dim tTemp As Integer
@@ -322,25 +322,25 @@ Module SwitchBPageLoader
                 tTemp += 0
             End If
             ' The toggle word is written at the channel index itself, matching LoadBlockOneEntry.
-            CommissioningModule.SaveBlockOneEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, tTemp)
+            CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, tTemp)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
             ' Offsets 0 to 3 take Short1, Long1, Short3 and Long3 in turn. This mirrors the
             ' alternating layout read in RefreshSwitchBComboBoxes.
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
             ' Each value combines the command text with the text of its value box.
-            CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0,
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text, My.Forms.MainForm.Switch_B_ComboBox_CommShort2.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1,
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text, My.Forms.MainForm.Switch_B_ComboBox_CommLong2.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2,
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text, My.Forms.MainForm.Switch_B_ComboBox_CommShort4.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3,
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text, My.Forms.MainForm.Switch_B_ComboBox_CommLong4.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
@@ -352,7 +352,7 @@ Module SwitchBPageLoader
 
             ' Passing 1 as tTtg reads the saved group back before the boxes are redrawn from the
             ' table.
-            Call WriteSwitchBSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+            Call WriteSwitchBSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
             Call RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 

@@ -38,7 +38,7 @@ Module SwitchPageLoader
             End If
 
             'Power Cycle Timer Status
-            Call CommandSet.QueryExtendedCommand254Mode69(CommandSet.StatusFlagA)
+            Call CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
             ' The query result is stored in the table before it is tested. Only 255 counts as
             ' enabled; any other value clears the box.
             CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
@@ -51,7 +51,7 @@ Module SwitchPageLoader
             For t As Byte = 0 To 3
                 ' Progress steps through 25, 50, 75 and 100 for the four groups.
                 My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((t + 1) * 100) / 4
-                WriteSwitchSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, t, tTg)
+                WriteSwitchSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, t, tTg)
             Next
 
             'Refresh AppTab
@@ -192,25 +192,25 @@ Module SwitchPageLoader
 
         ' Only the group selected by StatusFlagB is written. The other groups keep their device
         ' contents.
-        MainFormHelper.SendChannelLevel(CommandSet.StatusFlagA)
+        MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
         ' Offsets follow the read layout, with destinations at 0 to 3 of the group.
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr2.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr3.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr4.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr3.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr4.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
         ' Block three takes the mode code from the command text alone. Block four below combines
         ' the command and value texts.
-        CommissioningModule.SaveBlockThreeEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text))
-        CommissioningModule.SaveBlockThreeEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text))
+        CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text))
+        CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
-        CommissioningModule.SaveBlockFourEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0,
+        CommissioningModule.SaveBlockFourEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0,
                               MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text, My.Forms.MainForm.Switch_ComboBox_CommShort2.Text))
-        CommissioningModule.SaveBlockFourEntry(CommandSet.StatusFlagA, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1,
+        CommissioningModule.SaveBlockFourEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1,
                               MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text, My.Forms.MainForm.Switch_ComboBox_CommLong2.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
@@ -221,7 +221,7 @@ Module SwitchPageLoader
 
         ' Passing 1 as tTtg reads the saved group back before the boxes are redrawn from the
         ' table.
-        Call WriteSwitchSlot(CommandSet.StatusFlagA, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+        Call WriteSwitchSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
         Call RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub

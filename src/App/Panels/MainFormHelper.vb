@@ -81,11 +81,11 @@ Module MainFormHelper
             If address = 103 Then
                 CommandSet.SendDeviceCommand193Value48(index)
                 CommandSet.SendDeviceCommand193Value49(0)
-                CommandSet.QueryExtendedCommand254Mode60(CommandSet.StatusFlagA)
+                CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
             Else
                 CommandSet.SendCommand163Value(index)
                 CommandSet.SendCommand195(0)
-                CommandSet.QueryCommand197(CommandSet.StatusFlagA)
+                CommandSet.QueryCommand197(CommandSet.SelectedAddress)
             End If
             ' A negative LastResult stops the loop at once. The check after the loop sees the same
             ' value, so one failed byte discards everything read so far and returns the message

@@ -26,7 +26,7 @@ Module PirPageModule
         End If
         ' The reply arrives in LastResult rather than as a return value. It is copied at once
         ' because the light-level query later in this module also reports through LastResult.
-        Device.Protocol.CommandSet.QueryExtendedCommand254Mode69(Device.Protocol.CommandSet.StatusFlagA)
+        Device.Protocol.CommandSet.QueryExtendedCommand254Mode69(Device.Protocol.CommandSet.SelectedAddress)
         Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.LastResult
         If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
@@ -34,7 +34,7 @@ Module PirPageModule
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
         End If
 
-        LoadSensorConfig(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
+        LoadSensorConfig(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
 
         ' Saving writes to entries StatusFlagB*4+n, so StatusFlagB must equal the group index that
         ' was just loaded and displayed, which is 0.
@@ -215,7 +215,7 @@ Module PirPageModule
                 ' whether or not a reading came back. If no instance has type 4, the label keeps
                 ' its previous text.
                 If (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceTypes(index) = 4) Then
-                    Device.Protocol.CommandSet.QueryPairedExtendedCommand140(Device.Protocol.CommandSet.StatusFlagA, index)
+                    Device.Protocol.CommandSet.QueryPairedExtendedCommand140(Device.Protocol.CommandSet.SelectedAddress, index)
                     If (Device.Protocol.CommandSet.LastResult >= 0) Then
                         AppModel.ApplicationHost.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658) & CStr(Device.Protocol.CommandSet.LastResult)
                         Exit For
@@ -230,12 +230,12 @@ Module PirPageModule
     End Sub
 
     ''' <summary>
-    ''' This writes the page back to device StatusFlagA, slot CurrentSlot and group StatusFlagB,
+    ''' This writes the page back to device SelectedAddress, slot CurrentSlot and group StatusFlagB,
     ''' then reloads and redraws. Every value is parsed from control text, so the boxes must hold
     ''' text in the formats DisplayPirConfig produces.
     ''' </summary>
     Public Sub SavePirConfig()
-        App.Panels.MainFormHelper.SendChannelLevel(Device.Protocol.CommandSet.StatusFlagA)
+        App.Panels.MainFormHelper.SendChannelLevel(Device.Protocol.CommandSet.SelectedAddress)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
         Dim value As Integer
@@ -250,53 +250,53 @@ Module PirPageModule
 
         ' The register is rebuilt from the two checkboxes alone, with bit 0 for sensor enable and
         ' bit 1 for power-up sync. Any other bit that was set in OptionFlags is written as zero.
-        DaliCommissioning.CommissioningModule.SaveSingleRegister(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(value))
+        DaliCommissioning.CommissioningModule.SaveSingleRegister(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(value))
         value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
         seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
         ' Run-on time is stored as one byte counting 10-second steps: minutes times 6 plus seconds
         ' divided by 10. For example, 3 min 50 s becomes 3*6+5 = 23. A total above 255 steps (past
         ' 42 min 30 s), or a negative entry, makes CByte throw OverflowException before anything
         ' is sent.
-        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
+        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
 
         If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True) Then
-            DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
+            DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
         Else
             value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
             seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
             ' This uses the same encoding as run-on time. A delay of exactly 42 min 30 s encodes
             ' to 255, which DisplayPirConfig reads back as never off. An empty minute or second
             ' box gives Val 0, so it contributes nothing to the stored delay.
-            DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
+            DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
         End If
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
-        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
-        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_LihtControl.Text.Replace(StringTable.GetString(37924), "")) / 1))
-        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 7, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(37876), "")) / 1))
+        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_LihtControl.Text.Replace(StringTable.GetString(37924), "")) / 1))
+        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 7, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(37876), "")) / 1))
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
         ' Entries StatusFlagB*4+0 to +3 must match the group that DisplayPirConfig showed. Code
         ' 102 must be the same code DescribeValue used, so the displayed text parses back to the
         ' stored address.
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' Entries +0 and +1 of block three are always written with the fixed value 6, whatever was
         ' read. Entry +2 is loaded but never written here.
-        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), 6)
-        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), 6)
+        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), 6)
+        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), 6)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         ' This is sent after all block writes. The 100 ms wait below follows it, before outputs
         ' are reset and the settings are read back.
-        Device.Protocol.CommandSet.SendExtendedCommand254Mode33(Device.Protocol.CommandSet.StatusFlagA)
+        Device.Protocol.CommandSet.SendExtendedCommand254Mode33(Device.Protocol.CommandSet.SelectedAddress)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
         Device.DeviceIO.WaitMilliseconds(100)
@@ -305,7 +305,7 @@ Module PirPageModule
         ' This reloads with refreshMode 1 instead of the caller's mode and then redisplays, so the
         ' page reflects the device after the write. The progress bar drops back from 90 to 10
         ' during this reload and ends at 100.
-        LoadSensorConfig(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
+        LoadSensorConfig(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
         DisplayPirConfig(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100

@@ -37,7 +37,7 @@ Module PirPageModuleV2
         End If
 
         ' Here the query's return value is stored directly, and 255 ticks the power-cycle box.
-        Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.QueryExtendedCommand254Mode69(Device.Protocol.CommandSet.StatusFlagA)
+        Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.QueryExtendedCommand254Mode69(Device.Protocol.CommandSet.SelectedAddress)
         If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
@@ -49,11 +49,11 @@ Module PirPageModuleV2
         If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount > 0) Then
             Dim instance As Integer
             For instance = 0 To (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount - 1)
-                DaliCommissioning.CommissioningModule.ReadDeviceFlags(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(instance), refreshMode)
+                DaliCommissioning.CommissioningModule.ReadDeviceFlags(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(instance), refreshMode)
             Next
         End If
 
-        LoadSensorConfigV2(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
+        LoadSensorConfigV2(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
 
         Device.Protocol.CommandSet.StatusFlagB = 0
         DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
@@ -245,13 +245,13 @@ Module PirPageModuleV2
                         auxValue = 12
                     End If
 
-                    Device.Protocol.CommandSet.QueryPairedExtendedCommand140(Device.Protocol.CommandSet.StatusFlagA, index)
+                    Device.Protocol.CommandSet.QueryPairedExtendedCommand140(Device.Protocol.CommandSet.SelectedAddress, index)
 
                     ' A failed 140 query leaves only the prefix text in the label. In both cases
                     ' the loop stops at the first instance of type 4.
                     If (Device.Protocol.CommandSet.LastResult >= 0) Then
                         value = Device.Protocol.CommandSet.LastResult
-                        Device.Protocol.CommandSet.QueryPairedExtendedCommand141(Device.Protocol.CommandSet.StatusFlagA, index)
+                        Device.Protocol.CommandSet.QueryPairedExtendedCommand141(Device.Protocol.CommandSet.SelectedAddress, index)
                         If (Device.Protocol.CommandSet.LastResult >= 0) Then
                             ' Command 140 supplies the high byte and 141 the low byte. For
                             ' example, 2 and 88 give 600, and a shift of 2 shows 150. If 141
@@ -272,12 +272,12 @@ Module PirPageModuleV2
     End Sub
 
     ''' <summary>
-    ''' This writes the page back to device StatusFlagA, slot CurrentSlot and group StatusFlagB,
+    ''' This writes the page back to device SelectedAddress, slot CurrentSlot and group StatusFlagB,
     ''' then re-reads and redraws. Values are parsed from control text in the formats
     ''' DisplayPirConfigV2 produces.
     ''' </summary>
     Public Sub SavePirConfigV2()
-        App.Panels.MainFormHelper.SendChannelLevel(Device.Protocol.CommandSet.StatusFlagA)
+        App.Panels.MainFormHelper.SendChannelLevel(Device.Protocol.CommandSet.SelectedAddress)
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
@@ -296,25 +296,25 @@ Module PirPageModuleV2
 
         ' The register is rebuilt from the checkboxes alone: bit 0 for sensor enable, bit 1 for
         ' power-up sync and bit 3 for status LED. Any other bit is written as zero.
-        DaliCommissioning.CommissioningModule.SaveStatusRegister(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(value))
+        DaliCommissioning.CommissioningModule.SaveStatusRegister(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(value))
         value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
         seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
         ' This uses the same encoding the display reverses, minutes*6 plus seconds/10, so 3 min 50
         ' s becomes 23. Totals above 255 or below 0 make CByte throw before the write.
-        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
+        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
 
         If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True) Then
-            DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
+            DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
         Else
             value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
             seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
             ' A delay of 42 min 30 s encodes to 255, which reads back as never off.
-            DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
+            DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
         End If
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
-        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
 
         ' Negative text makes CUInt throw OverflowException, and non-numeric text gives Val 0.
         ' Values above 65535 are capped so both bytes fit. For example, 300 is written as 44 in
@@ -323,8 +323,8 @@ Module PirPageModuleV2
         If (value > 65535) Then
             value = 65535
         End If
-        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(value Mod 256))
-        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, 4, CByte(value \ 256))
+        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(value Mod 256))
+        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 4, CByte(value \ 256))
 
         ' Sensitivity is sent only while its box is visible, which is when the model contains
         ' 37962. It does not go through block one. The value is sent first, then command 38 for
@@ -337,28 +337,28 @@ Module PirPageModuleV2
                 value = 255
             End If
             Device.Protocol.CommandSet.SendDeviceCommand193Value48(CByte(value))
-            Device.Protocol.CommandSet.SendPairedExtendedCommand38(Device.Protocol.CommandSet.StatusFlagA, 0)
+            Device.Protocol.CommandSet.SendPairedExtendedCommand38(Device.Protocol.CommandSet.SelectedAddress, 0)
         End If
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
         ' StatusFlagB must be the group that is being shown. Code 102 must match the code
         ' DescribeValue used for display.
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' The fixed value 6 is written to entries +0 and +1 of block three, regardless of what was
         ' read.
-        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), 6)
-        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), 6)
+        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), 6)
+        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), 6)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
-        Device.Protocol.CommandSet.SendExtendedCommand254Mode33(Device.Protocol.CommandSet.StatusFlagA)
+        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        Device.Protocol.CommandSet.SendExtendedCommand254Mode33(Device.Protocol.CommandSet.SelectedAddress)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
         ' This waits 100 ms after the final command before outputs are reset and the settings are
@@ -372,11 +372,11 @@ Module PirPageModuleV2
         If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount > 0) Then
             Dim instance As Integer
             For instance = 0 To (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount - 1)
-                DaliCommissioning.CommissioningModule.ReadDeviceFlags(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, CByte(instance), 1)
+                DaliCommissioning.CommissioningModule.ReadDeviceFlags(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(instance), 1)
             Next
         End If
 
-        LoadSensorConfigV2(Device.Protocol.CommandSet.StatusFlagA, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
+        LoadSensorConfigV2(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
 
         DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100

@@ -16,8 +16,8 @@ Namespace Device.Protocol
         ''' to 255, but the tables below accept only 0 to 64.
         ''' </summary>
         Public CurrentSlot As Byte
-        Public StatusFlagA As Byte
-        Public CounterA As Integer
+        Public SelectedAddress As Byte
+        Public SelectedNodeKind As Integer
         Public CounterB As Integer
         Public StatusFlagB As Byte
         Public StatusFlagC As Byte

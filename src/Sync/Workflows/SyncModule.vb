@@ -221,9 +221,9 @@ Namespace Sync.Workflows
                     If mode = 1 Then                                                                        '本機選動
                         ' A mode 1 selection of this kind sets slot 255.
                         CommandSet.CurrentSlot = 255
-                        CommandSet.StatusFlagA = 255
-                        CommandSet.CounterA = 101
-                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.StatusFlagA)
+                        CommandSet.SelectedAddress = 255
+                        CommandSet.SelectedNodeKind = 101
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.SelectedAddress)
                     End If
 
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
@@ -241,18 +241,18 @@ Namespace Sync.Workflows
                     ElseIf mode = 1 Then
                         CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
                         ' This uses the same address form as the sync loop, so slot 3 gives 7.
-                        CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 1
-                        ' CounterA records which handler RouteByte should use for later bytes: 102
+                        CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 1
+                        ' SelectedNodeKind records which handler RouteByte should use for later bytes: 102
                         ' for lamp views and 103 for input devices.
-                        CommandSet.CounterA = 102
-                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.StatusFlagA)
+                        CommandSet.SelectedNodeKind = 102
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.SelectedAddress)
                     End If
 
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
                         CommandSet.SendCommand6(&HFF)
-                        CommandSet.SendCommand5(CommandSet.StatusFlagA)
+                        CommandSet.SendCommand5(CommandSet.SelectedAddress)
                     Else
-                        DaliOperations.RefreshDeviceView(CommandSet.StatusFlagA, &H0)
+                        DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, &H0)
                     End If
                 ElseIf Left(command, 2) = StringTable.GetString(38360) Then                                                          '單一裝置
                     If mode = 0 Then '接收來自裝置的數值
@@ -261,14 +261,14 @@ Namespace Sync.Workflows
                         CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
                         ' This adds 128 on top of the single-device form, so slot 3 gives 135 here
                         ' instead of 7.
-                        CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 129
-                        CommandSet.CounterA = 102
-                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CStr(CommandSet.StatusFlagA))
+                        CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 129
+                        CommandSet.SelectedNodeKind = 102
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CStr(CommandSet.SelectedAddress))
                     End If
 
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
                         CommandSet.SendCommand6(&HFF)
-                        CommandSet.SendCommand5(CommandSet.StatusFlagA)
+                        CommandSet.SendCommand5(CommandSet.SelectedAddress)
                     Else
                         MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Group102)
                     End If
@@ -277,31 +277,31 @@ Namespace Sync.Workflows
                         If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
                     ElseIf mode = 1 Then
                         CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
-                        CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 1
-                        CommandSet.CounterA = 103
-                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.StatusFlagA)
+                        CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 1
+                        CommandSet.SelectedNodeKind = 103
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.SelectedAddress)
                     End If
 
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
                         ' With the checkbox set, the command goes straight to the bus instead of
                         ' opening a view.
-                        CommandSet.SendExtendedCommand254Mode0(CommandSet.StatusFlagA)
+                        CommandSet.SendExtendedCommand254Mode0(CommandSet.SelectedAddress)
                         DeviceIO.SendCommand(6, 1, 1)
                     Else
-                        CommissioningModule.ShowSelectedDeviceDetails(CommandSet.StatusFlagA, &H0)
+                        CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, &H0)
                     End If
                 ElseIf Left(command, 2) = StringTable.GetString(38450) Then                                                          '單一裝置
                     If mode = 0 Then '接收來自裝置的數值
                         If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
                     ElseIf mode = 1 Then
                         CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
-                        CommandSet.StatusFlagA = CommandSet.CurrentSlot * 2 + 129
-                        CommandSet.CounterA = 103
-                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.StatusFlagA)
+                        CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 129
+                        CommandSet.SelectedNodeKind = 103
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.SelectedAddress)
                     End If
 
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
-                        CommandSet.SendExtendedCommand254Mode0(CommandSet.StatusFlagA)
+                        CommandSet.SendExtendedCommand254Mode0(CommandSet.SelectedAddress)
                         DeviceIO.SendCommand(6, 1, 1)
                     Else
                         MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Group103)
@@ -313,9 +313,9 @@ Namespace Sync.Workflows
         Public Sub RouteByte(ByVal value As Byte) '驅動單一面板
             ' Values other than 102 and 103, including the 101 set for the first command kind,
             ' drop the byte.
-            If CommandSet.CounterA = 102 Then
+            If CommandSet.SelectedNodeKind = 102 Then
                 DaliOperations.RefreshCurrentTab(value)
-            ElseIf CommandSet.CounterA = 103 Then
+            ElseIf CommandSet.SelectedNodeKind = 103 Then
                 CommissioningModule.RunSelectedDeviceCommand(value)
             End If
         End Sub
