@@ -145,7 +145,7 @@ Public Class InputDeviceTests
                    Assert.True(MainForm.Switch_B_Panel_ToggleAB.Visible)
                    MainForm.Switch_B_CheckBox_ToggleAB.Checked = True
                    MainForm.Switch_B_CheckBox_ToggleCD.Checked = True
-                   CommandSet.StatusFlagB = 0
+                   CommandSet.SelectedSourceIndex = 0
                    SwitchBPageLoader.SaveSwitchBSettings()
                    Assert.Equal(3, Bank3(4))
                End Sub)
@@ -215,7 +215,7 @@ Public Class InputDeviceTests
         Ui.Run(Sub()
                    Open(2)
                    RotSwitchPanel.LoadRotSwitch(1)
-                   CommandSet.StatusFlagB = 2 ' the first extra source's tab
+                   CommandSet.SelectedSourceIndex = 2 ' the first extra source's tab
                    Dim boxes = {MainForm.RotSwitch_ComboBox_DesAddr5, MainForm.RotSwitch_ComboBox_DesAddr6,
                                 MainForm.RotSwitch_ComboBox_DesAddr7, MainForm.RotSwitch_ComboBox_DesAddr8}
                    For n = 0 To 3

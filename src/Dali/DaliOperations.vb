@@ -467,9 +467,9 @@ Namespace Dali
 				Else
 					CommandSet.ChannelStates(addr).GroupIndex = -1
 				End If
-				' RefreshCurrentTab uses CounterB to choose the dimming writer (8) or the level
-				' writer, so CounterB must take the sj set above.
-				CommandSet.CounterB = CommandSet.ChannelStates(addr).GroupIndex
+				' RefreshCurrentTab uses SelectedDeviceType to choose the dimming writer (8) or the level
+				' writer, so SelectedDeviceType must take the sj set above.
+				CommandSet.SelectedDeviceType = CommandSet.ChannelStates(addr).GroupIndex
 				Dim Temp_String_To_Write As String = ""
 				CommandSet.SendCommand195(2)
 				CommandSet.SendCommand163Value(12)
@@ -1261,13 +1261,13 @@ Namespace Dali
 				End If
 				If active_function_status = 0 Then
 					' Outside the handled tabs, settings are written only when SelectedNodeKind is 102.
-					' CounterB from ReadDeviceDetails picks the dimming writer (8) or the level
+					' SelectedDeviceType from ReadDeviceDetails picks the dimming writer (8) or the level
 					' writer.
 					If CommandSet.SelectedNodeKind = 102 Then
-						If CommandSet.CounterB = 8 Then
+						If CommandSet.SelectedDeviceType = 8 Then
 							WriteDimmingSettings()
 						Else
-							WriteLevelSettings(CByte(CommandSet.CounterB))
+							WriteLevelSettings(CByte(CommandSet.SelectedDeviceType))
 						End If
 					End If
 				End If

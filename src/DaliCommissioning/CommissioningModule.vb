@@ -808,7 +808,7 @@ Module CommissioningModule
                     Call CommandSet.QueryPairedExtendedCommand128(er1, imin)                  'QueryStringCharacter
                     CommandSet.ChannelLimitTable(eq1).InstanceTypes(imin) = CommandSet.LastResult
                     ' Always ends equal to the first entry read.
-                    CommandSet.CounterB = CommandSet.ChannelLimitTable(eq1).InstanceTypes(0)
+                    CommandSet.SelectedDeviceType = CommandSet.ChannelLimitTable(eq1).InstanceTypes(0)
                 Next
 
             End If

@@ -338,10 +338,10 @@ Partial Public Class DeviceConfigForm
 
     Private Sub SwitchAppTab(ByVal e As Object, ByVal o As System.Windows.Forms.TabControlEventArgs) Handles TabControlT103SwitchApp.Selected
         SwitchPageLoader.ResetLayout()
-        ' The tab index becomes StatusFlagB before the combo boxes are refreshed for it.
-        CommandSet.StatusFlagB = TabControlT103SwitchApp.SelectedIndex
-        SwitchPageLoader.RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
-        DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CommandSet.StatusFlagB)
+        ' The tab index becomes SelectedSourceIndex before the combo boxes are refreshed for it.
+        CommandSet.SelectedSourceIndex = TabControlT103SwitchApp.SelectedIndex
+        SwitchPageLoader.RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
+        DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CommandSet.SelectedSourceIndex)
     End Sub
 
     Private Sub SelectAddressChanged(ByVal e As Object, ByVal o As System.EventArgs) Handles _

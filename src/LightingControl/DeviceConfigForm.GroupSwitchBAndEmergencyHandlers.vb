@@ -160,11 +160,11 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SwitchAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103SwitchBApp.Selected
-        ' StatusFlagB is shared with the rotary-switch tabs, which add 2 to their index; this tab
+        ' SelectedSourceIndex is shared with the rotary-switch tabs, which add 2 to their index; this tab
         ' writes its own index unchanged.
-        CommandSet.StatusFlagB = TabControlT103SwitchBApp.SelectedIndex
-        SwitchBPageLoader.RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
-        DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CStr(CommandSet.StatusFlagB))
+        CommandSet.SelectedSourceIndex = TabControlT103SwitchBApp.SelectedIndex
+        SwitchBPageLoader.RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
+        DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CStr(CommandSet.SelectedSourceIndex))
     End Sub
 
     Private Sub NotifyT102Reload(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_DesAddr4.Enter, Switch_B_ComboBox_DesAddr3.Enter,
@@ -369,11 +369,11 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SwitchRotAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103RotSwitchApp.Selected
-        ' Rotary-switch indices are shifted by 2 in the shared StatusFlagB, so the first rotary
+        ' Rotary-switch indices are shifted by 2 in the shared SelectedSourceIndex, so the first rotary
         ' tab gives 2.
-        CommandSet.StatusFlagB = TabControlT103RotSwitchApp.SelectedIndex + 2
-        RotSwitchPanel.RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
-        DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CStr(CommandSet.StatusFlagB))
+        CommandSet.SelectedSourceIndex = TabControlT103RotSwitchApp.SelectedIndex + 2
+        RotSwitchPanel.RefreshFields(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
+        DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CStr(CommandSet.SelectedSourceIndex))
     End Sub
 
     Private Sub NotifyT102Sync(sender As Object, e As EventArgs) Handles RotSwitch_ComboBox_DesAddr8.Enter, RotSwitch_ComboBox_DesAddr7.Enter, RotSwitch_ComboBox_DesAddr6.Enter, RotSwitch_ComboBox_DesAddr5.Enter,

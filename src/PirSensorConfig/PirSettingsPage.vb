@@ -62,10 +62,10 @@ Module PirSettingsPage
         End If
 
         ' The page always loads group 0. StatusFlagB holds the group that SavePirSettings writes back.
-        CommandSet.StatusFlagB = 0
-        PopulatePirControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        CommandSet.SelectedSourceIndex = 0
+        PopulatePirControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
         If features.Contains(StringTable.GetString(39154)) Then
-            PopulatePirInputControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+            PopulatePirInputControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
         End If
     End Sub
 
@@ -320,26 +320,26 @@ Module PirSettingsPage
             CommandSet.SendPairedExtendedCommand38(CommandSet.SelectedAddress, 0)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 2), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 3), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 2), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 3), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 35
         ' Text containing cie(39170) stores mode 0, and anything else stores 6. The level itself
         ' is written separately by SaveBlockFourSlot.
         If My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text.Contains(StringTable.GetString(39170)) Then
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), &H0)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), &H0)
         Else
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), &H6)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), &H6)
         End If
         If My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text.Contains(StringTable.GetString(39170)) Then
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), &H0)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), &H0)
         Else
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), &H6)
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), &H6)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
-        CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 0), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.StatusFlagB * 4 + 1), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 45
         TimingHelper.zr(100)
@@ -376,9 +376,9 @@ Module PirSettingsPage
                 CommissioningModule.ReadDeviceFlags(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(index), 1)
             Next
         End If
-        WritePirConfigBlocks(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
+        WritePirConfigBlocks(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
 
-        PopulatePirControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        PopulatePirControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
     End Sub
 
@@ -475,8 +475,8 @@ Module PirSettingsPage
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
         TimingHelper.zr(100)
         MainFormHelper.ResetOutputs()
-        WritePirInputBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
-        PopulatePirInputControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        WritePirInputBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+        PopulatePirInputControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub
 End Module

@@ -18,7 +18,7 @@ Module RotSwitchPanel
 
     ''' <summary>
     ''' Fills the rotary switch tab. It reads master source 0, then one tab per extra source, with 9
-    ''' sources at most. Finally it sets StatusFlagC and StatusFlagB, which SaveToDevice uses as
+    ''' sources at most. Finally it sets FirstSourceIndex and SelectedSourceIndex, which SaveToDevice uses as
     ''' write offsets. refreshMode reaches only the source 0 read.
     ''' </summary>
     Sub LoadRotSwitch(ByVal refreshMode As Byte) 'DisplayRotSwitch
@@ -160,16 +160,16 @@ Module RotSwitchPanel
 
 
             'Set the address index to the first dynamic
-            CommandSet.StatusFlagC = 0
+            CommandSet.FirstSourceIndex = 0
 
             'Update the pointer to the source control value registers
-            CommandSet.StatusFlagB = ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.SelectedIndex + 2
+            CommandSet.SelectedSourceIndex = ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.SelectedIndex + 2
 
             'Update the GUI to reflect the destination address for the selected source
-            RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagC)
+            RefreshFields(CommandSet.CurrentSlot, CommandSet.FirstSourceIndex)
 
             'Update the GUI to reflect the destination address for the selected source
-            RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+            RefreshFields(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
         Catch ex As Exception
             ' Any failure, a bad source count included, skips the remaining tab updates and the
@@ -522,8 +522,8 @@ Module RotSwitchPanel
 
     ''' <summary>
     ''' Writes the form back in a fixed order. First come the channel level, the mode register and
-    ''' the eight block one values, then the StatusFlagC destination pair, then the StatusFlagB
-    ''' entries. A read-back and redraw follows each half. It relies on StatusFlagB and StatusFlagC
+    ''' the eight block one values, then the FirstSourceIndex destination pair, then the SelectedSourceIndex
+    ''' entries. A read-back and redraw follows each half. It relies on SelectedSourceIndex and FirstSourceIndex
     ''' as set by LoadRotSwitch.
     ''' </summary>
     Sub SaveToDevice() 'Set Rotary Switch 
@@ -616,14 +616,14 @@ Module RotSwitchPanel
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
 
             'Set the directed addr 1 and 2 registers
-            CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagC * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr1.Text))
-            ' These are entries 0 and 1 offset by StatusFlagC * 4. With StatusFlagC left at 0 by
+            CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr1.Text))
+            ' These are entries 0 and 1 offset by FirstSourceIndex * 4. With FirstSourceIndex left at 0 by
             ' LoadRotSwitch they are entries 0 and 1.
-            CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagC * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
+            CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
 
             CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
-            ' The waits are fixed times and finish before the read-back of source StatusFlagC
+            ' The waits are fixed times and finish before the read-back of source FirstSourceIndex
             ' below.
             DeviceIO.WaitMilliseconds(500)
 
@@ -633,36 +633,36 @@ Module RotSwitchPanel
             '' As the firmware V1075.5.26,only master app configuration be use, the slave configuration set to "undefined" 
             '' i.e., the slave config = master config
 
-            ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagC, 1)
-            ' When StatusFlagC is 0 or 1 this redraw replaces the DesAddr1 to DesAddr4 combos and
+            ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.FirstSourceIndex, 1)
+            ' When FirstSourceIndex is 0 or 1 this redraw replaces the DesAddr1 to DesAddr4 combos and
             ' the eight value combos with what was just read back. Every later line that reads
             ' those controls therefore sees the read-back text and not the
             ' text present when the save began.
-            RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagC)
+            RefreshFields(CommandSet.CurrentSlot, CommandSet.FirstSourceIndex)
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
-            ' These are entries StatusFlagB * 4 + 0 to + 3. StatusFlagB 2, the first tab, gives 8
+            ' These are entries SelectedSourceIndex * 4 + 0 to + 3. SelectedSourceIndex 2, the first tab, gives 8
             ' to 11, the same range ProgramSlot reads for source 2.
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3 + (CommandSet.StatusFlagB * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
             '' Short Address and Long Address Mask
 
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
             '' Long Address Status
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.StatusFlagB * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2.Text))
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2.Text))
             ' Block four combines each status combo with its second combo into one code.
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.StatusFlagB * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2.Text))
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
@@ -672,10 +672,10 @@ Module RotSwitchPanel
             'Add the receive frame here
             MainFormHelper.ResetOutputs()
             DeviceIO.WaitMilliseconds(100)
-            ' Read back with refreshMode 1 and redrawn as for StatusFlagC above, so the fields end
+            ' Read back with refreshMode 1 and redrawn as for FirstSourceIndex above, so the fields end
             ' up showing what the device returns.
-            ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
-            RefreshFields(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+            ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+            RefreshFields(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 

@@ -48,9 +48,9 @@ Module RotaryPanelView
         Next pageIndex
 
         ' The display always starts on page 0 after a load. The save writes the target entries of
-        ' page StatusFlagB.
-        CommandSet.StatusFlagB = 0
-        RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        ' page SelectedSourceIndex.
+        CommandSet.SelectedSourceIndex = 0
+        RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
     End Sub
 
 
@@ -275,9 +275,9 @@ Module RotaryPanelView
 
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
-        ' The entry indices match the ones RefreshRotaryControls reads for page StatusFlagB.
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
+        ' The entry indices match the ones RefreshRotaryControls reads for page SelectedSourceIndex.
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
 
         CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
@@ -287,8 +287,8 @@ Module RotaryPanelView
         DeviceIO.WaitMilliseconds(500)
         MainFormHelper.ResetOutputs()
         DeviceIO.WaitMilliseconds(100)
-        WriteChannelConfig(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
-        RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        WriteChannelConfig(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+        RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 

@@ -121,10 +121,10 @@ Module SwitchBPageLoader
             End If
 
             'Refresh AppTab
-            CommandSet.StatusFlagB = My.Forms.MainForm.TabControlT103SwitchBApp.SelectedIndex
-            ' The selected sub-tab index becomes StatusFlagB and picks the group that is shown and
+            CommandSet.SelectedSourceIndex = My.Forms.MainForm.TabControlT103SwitchBApp.SelectedIndex
+            ' The selected sub-tab index becomes SelectedSourceIndex and picks the group that is shown and
             ' later saved.
-            RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+            RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
         Catch ex As Exception
             DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
@@ -303,10 +303,10 @@ Module SwitchBPageLoader
 
             ' Destinations go to offsets 0 to 3 and are parsed with code 102, the same code used
             ' to display them.
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr1.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr2.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr3.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr4.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr1.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr2.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr3.Text))
+            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr4.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
 
             Dim tTemp As Integer
@@ -322,25 +322,25 @@ Module SwitchBPageLoader
                 tTemp += 0
             End If
             ' The toggle word is written at the channel index itself, matching LoadBlockOneEntry.
-            CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, tTemp)
+            CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, tTemp)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
             ' Offsets 0 to 3 take Short1, Long1, Short3 and Long3 in turn. This mirrors the
             ' alternating layout read in RefreshSwitchBComboBoxes.
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text))
+            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
             ' Each value combines the command text with the text of its value box.
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0,
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text, My.Forms.MainForm.Switch_B_ComboBox_CommShort2.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1,
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text, My.Forms.MainForm.Switch_B_ComboBox_CommLong2.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2,
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text, My.Forms.MainForm.Switch_B_ComboBox_CommShort4.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3,
+            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text, My.Forms.MainForm.Switch_B_ComboBox_CommLong4.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
@@ -352,8 +352,8 @@ Module SwitchBPageLoader
 
             ' Passing 1 as tTtg reads the saved group back before the boxes are redrawn from the
             ' table.
-            Call WriteSwitchBSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
-            Call RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+            Call WriteSwitchBSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+            Call RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 
         Catch ex As Exception

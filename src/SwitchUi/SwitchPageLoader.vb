@@ -55,8 +55,8 @@ Module SwitchPageLoader
             Next
 
             'Refresh AppTab
-            CommandSet.StatusFlagB = My.Forms.MainForm.TabControlT103SwitchApp.SelectedIndex
-            RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+            CommandSet.SelectedSourceIndex = My.Forms.MainForm.TabControlT103SwitchApp.SelectedIndex
+            RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
         Catch ex As Exception
             DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
@@ -190,27 +190,27 @@ Module SwitchPageLoader
     '---------------------------------------------------------------------------------
     Sub SaveSwitchSettings()
 
-        ' Only the group selected by StatusFlagB is written. The other groups keep their device
+        ' Only the group selected by SelectedSourceIndex is written. The other groups keep their device
         ' contents.
         MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
         ' Offsets follow the read layout, with destinations at 0 to 3 of the group.
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr2.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr3.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr4.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr3.Text))
+        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr4.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
         ' Block three takes the mode code from the command text alone. Block four below combines
         ' the command and value texts.
-        CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text))
-        CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text))
+        CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text))
+        CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
-        CommissioningModule.SaveBlockFourEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 0,
+        CommissioningModule.SaveBlockFourEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0,
                               MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text, My.Forms.MainForm.Switch_ComboBox_CommShort2.Text))
-        CommissioningModule.SaveBlockFourEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.StatusFlagB * 4) + 1,
+        CommissioningModule.SaveBlockFourEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1,
                               MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text, My.Forms.MainForm.Switch_ComboBox_CommLong2.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
@@ -221,8 +221,8 @@ Module SwitchPageLoader
 
         ' Passing 1 as tTtg reads the saved group back before the boxes are redrawn from the
         ' table.
-        Call WriteSwitchSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.StatusFlagB, 1)
-        Call RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.StatusFlagB)
+        Call WriteSwitchSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+        Call RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub
     '---------------------------------------------------------------------------------

@@ -36,10 +36,10 @@ Module PirPageModule
 
         LoadSensorConfig(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
 
-        ' Saving writes to entries StatusFlagB*4+n, so StatusFlagB must equal the group index that
+        ' Saving writes to entries SelectedSourceIndex*4+n, so SelectedSourceIndex must equal the group index that
         ' was just loaded and displayed, which is 0.
-        Device.Protocol.CommandSet.StatusFlagB = 0
-        DisplayPirConfig(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
+        Device.Protocol.CommandSet.SelectedSourceIndex = 0
+        DisplayPirConfig(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex)
     End Sub
 
     ''' <summary>
@@ -230,7 +230,7 @@ Module PirPageModule
     End Sub
 
     ''' <summary>
-    ''' This writes the page back to device SelectedAddress, slot CurrentSlot and group StatusFlagB,
+    ''' This writes the page back to device SelectedAddress, slot CurrentSlot and group SelectedSourceIndex,
     ''' then reloads and redraws. Every value is parsed from control text, so the boxes must hold
     ''' text in the formats DisplayPirConfig produces.
     ''' </summary>
@@ -277,23 +277,23 @@ Module PirPageModule
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
-        ' Entries StatusFlagB*4+0 to +3 must match the group that DisplayPirConfig showed. Code
+        ' Entries SelectedSourceIndex*4+0 to +3 must match the group that DisplayPirConfig showed. Code
         ' 102 must be the same code DescribeValue used, so the displayed text parses back to the
         ' stored address.
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' Entries +0 and +1 of block three are always written with the fixed value 6, whatever was
         ' read. Entry +2 is loaded but never written here.
-        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), 6)
-        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), 6)
+        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), 6)
+        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), 6)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         ' This is sent after all block writes. The 100 ms wait below follows it, before outputs
         ' are reset and the settings are read back.
         Device.Protocol.CommandSet.SendExtendedCommand254Mode33(Device.Protocol.CommandSet.SelectedAddress)
@@ -305,8 +305,8 @@ Module PirPageModule
         ' This reloads with refreshMode 1 instead of the caller's mode and then redisplays, so the
         ' page reflects the device after the write. The progress bar drops back from 90 to 10
         ' during this reload and ends at 100.
-        LoadSensorConfig(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
-        DisplayPirConfig(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
+        LoadSensorConfig(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex, 1)
+        DisplayPirConfig(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex)
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub

@@ -55,8 +55,8 @@ Module PirPageModuleV2
 
         LoadSensorConfigV2(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
 
-        Device.Protocol.CommandSet.StatusFlagB = 0
-        DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
+        Device.Protocol.CommandSet.SelectedSourceIndex = 0
+        DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex)
 
     End Sub
 
@@ -272,7 +272,7 @@ Module PirPageModuleV2
     End Sub
 
     ''' <summary>
-    ''' This writes the page back to device SelectedAddress, slot CurrentSlot and group StatusFlagB,
+    ''' This writes the page back to device SelectedAddress, slot CurrentSlot and group SelectedSourceIndex,
     ''' then re-reads and redraws. Values are parsed from control text in the formats
     ''' DisplayPirConfigV2 produces.
     ''' </summary>
@@ -342,22 +342,22 @@ Module PirPageModuleV2
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
-        ' StatusFlagB must be the group that is being shown. Code 102 must match the code
+        ' SelectedSourceIndex must be the group that is being shown. Code 102 must match the code
         ' DescribeValue used for display.
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' The fixed value 6 is written to entries +0 and +1 of block three, regardless of what was
         ' read.
-        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), 6)
-        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), 6)
+        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), 6)
+        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), 6)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.StatusFlagB * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         Device.Protocol.CommandSet.SendExtendedCommand254Mode33(Device.Protocol.CommandSet.SelectedAddress)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
@@ -376,9 +376,9 @@ Module PirPageModuleV2
             Next
         End If
 
-        LoadSensorConfigV2(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB, 1)
+        LoadSensorConfigV2(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex, 1)
 
-        DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.StatusFlagB)
+        DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub
 End Module

@@ -18,9 +18,9 @@ Namespace Device.Protocol
         Public CurrentSlot As Byte
         Public SelectedAddress As Byte
         Public SelectedNodeKind As Integer
-        Public CounterB As Integer
-        Public StatusFlagB As Byte
-        Public StatusFlagC As Byte
+        Public SelectedDeviceType As Integer
+        Public SelectedSourceIndex As Byte
+        Public FirstSourceIndex As Byte
         ''' <summary>
         ''' Every per-channel table here is declared with upper bound 64, giving 65 entries indexed
         ''' 0 to 64, so an index valid in one table is valid in all. Declaring an array of a class
