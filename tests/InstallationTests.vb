@@ -18,7 +18,7 @@ Public Class InstallationTests
         Ui.Run(Sub()
                    Scan(DialogResult.OK)
                    Assert.Equal({0, 1, -1, -1}, Enumerable.Range(0, 4).Select(Function(i) CommandSet.ChannelStates(i).ShortAddress))
-                   Assert.Equal({6, 7}, {CommandSet.ChannelStates(0).GroupIndex, CommandSet.ChannelStates(1).GroupIndex})
+                   Assert.Equal({6, 7}, {CommandSet.ChannelStates(0).DeviceType, CommandSet.ChannelStates(1).DeviceType})
                    Assert.Equal({3, 2}, {CommandSet.ChannelStates(0).GroupMask, CommandSet.ChannelStates(1).GroupMask})
                    Assert.Equal({0, -1, 2}, Enumerable.Range(0, 3).Select(Function(i) CommandSet.ChannelLimitTable(i).ShortAddress))
                    Assert.Equal({"PIR 360 DL", "Rotary dim"}, {CommandSet.ChannelLimitTable(0).ProductName, CommandSet.ChannelLimitTable(2).ProductName})

@@ -59,7 +59,7 @@ Namespace Dali
 		''' </summary>
 		Public Sub WriteEmergencySettings(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-			If CommandSet.ChannelStates(addr).GroupIndex = 1 Then
+			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				CommandSet.SendCommand163Value(7)
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand242(buses)

@@ -56,7 +56,7 @@ Namespace Dali
 		''' </summary>
 		Public Sub ReadSwitchStatus(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-			If CommandSet.ChannelStates(addr).GroupIndex = 7 Then
+			If CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand240(buses)
 				CommandSet.ChannelRouteTable(addr).RouteH = CommandSet.LastResult

@@ -319,7 +319,7 @@ Namespace Dali
 				End If
 				' f is the device type that ReadDeviceDetails leaves at -1 or 0 to 8. It picks the
 				' tabs below and which settings loader runs.
-				f = CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupIndex
+				f = CommandSet.ChannelStates(CommandSet.CurrentSlot).DeviceType
 				' Types 0 to 8 use the common page; any other value, -1 included, goes to the NC
 				' page.
 				If (f >= 0 And f < 9) Then
@@ -390,8 +390,8 @@ Namespace Dali
 		''' </summary>
 		Public Function ReadDeviceDetails(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte) As Integer
 			CommandSet.QueryCommand144(buses)
-			CommandSet.ChannelStates(addr).LevelC = CommandSet.LastResult
-			If CommandSet.ChannelStates(addr).LevelC < 0 Then
+			CommandSet.ChannelStates(addr).GearStatus = CommandSet.LastResult
+			If CommandSet.ChannelStates(addr).GearStatus < 0 Then
 				CommandSet.ChannelStates(addr).ShortAddress = -1
 			Else
 				CommandSet.ChannelStates(addr).ShortAddress = addr
@@ -417,7 +417,7 @@ Namespace Dali
 			' A missing identity byte counts as 0. Example: 0x12, 0x34 and 0x56 give 0x123456 =
 			' 1193046. Three answers of 255 give &HFFFFFF, which NeedsRefresh always treats as
 			' changed.
-			CommandSet.ChannelStates(addr).StampLongC = (idHigh << 16) + (idMid << 8) + idLow
+			CommandSet.ChannelStates(addr).RandomAddress = (idHigh << 16) + (idMid << 8) + idLow
 			If NeedsRefresh(addr, subfunction) <> 0 Then
 				CommandSet.QueryCommand192(buses)
 				lowLevel = CommandSet.LastResult
@@ -438,7 +438,7 @@ Namespace Dali
 				If (CommandSet.LastResult >= 0 And CommandSet.LastResult < 9) Or (CommandSet.LastResult = 255) Then
 					' sk is cleared first, so entries past the end of the list read below stay -1.
 					For index = 0 To 8
-						CommandSet.ChannelStates(addr).GroupValues(index) = -1
+						CommandSet.ChannelStates(addr).DeviceTypes(index) = -1
 					Next
 					If (CommandSet.LastResult = 255) Then
 						max_index_found = -1
@@ -452,24 +452,24 @@ Namespace Dali
 							' Example: a list of 1 and 6 gives sj 6. Entries of 9 or more are kept
 							' in sk but never chosen.
 							If (max_index_found < CommandSet.LastResult And CommandSet.LastResult < 9) Then max_index_found = CommandSet.LastResult
-							CommandSet.ChannelStates(addr).GroupValues(index) = CommandSet.LastResult
+							CommandSet.ChannelStates(addr).DeviceTypes(index) = CommandSet.LastResult
 						Next
 						If max_index_found >= 0 And max_index_found < 9 Then
-							CommandSet.ChannelStates(addr).GroupIndex = max_index_found
-							CommandSet.ChannelStates(addr).GroupValues(0) = max_index_found
+							CommandSet.ChannelStates(addr).DeviceType = max_index_found
+							CommandSet.ChannelStates(addr).DeviceTypes(0) = max_index_found
 							CommandSet.ChannelStates(addr).StatusText = StringTable.GetString(38330) & CStr(max_index_found + 1) & StringTable.GetString(38340)
 						Else
-							CommandSet.ChannelStates(addr).GroupIndex = -1
+							CommandSet.ChannelStates(addr).DeviceType = -1
 						End If
 					Else
-						CommandSet.ChannelStates(addr).GroupIndex = CommandSet.LastResult
+						CommandSet.ChannelStates(addr).DeviceType = CommandSet.LastResult
 					End If
 				Else
-					CommandSet.ChannelStates(addr).GroupIndex = -1
+					CommandSet.ChannelStates(addr).DeviceType = -1
 				End If
 				' RefreshCurrentTab uses SelectedDeviceType to choose the dimming writer (8) or the level
 				' writer, so SelectedDeviceType must take the sj set above.
-				CommandSet.SelectedDeviceType = CommandSet.ChannelStates(addr).GroupIndex
+				CommandSet.SelectedDeviceType = CommandSet.ChannelStates(addr).DeviceType
 				Dim Temp_String_To_Write As String = ""
 				CommandSet.SendCommand195(2)
 				CommandSet.SendCommand163Value(12)
@@ -515,10 +515,10 @@ Namespace Dali
 				' For a valid type, the device texts are replaced by the group label and a type
 				' text ending in sj + 1 (type 6 gives 7), unless qw contains cax(38892). Without a
 				' valid type, both get fixed texts.
-				If CommandSet.ChannelStates(addr).GroupIndex >= 0 And CommandSet.ChannelStates(addr).GroupIndex < 9 Then
+				If CommandSet.ChannelStates(addr).DeviceType >= 0 And CommandSet.ChannelStates(addr).DeviceType < 9 Then
 					If Not CommandSet.ChannelStates(addr).TypeName.Contains(StringTable.GetString(38892)) Then
-						CommandSet.ChannelStates(addr).Caption = GetGroupName(CByte(CommandSet.ChannelStates(addr).GroupIndex))
-						CommandSet.ChannelStates(addr).TypeName = StringTable.GetString(38330) & CStr(CommandSet.ChannelStates(addr).GroupIndex + 1)
+						CommandSet.ChannelStates(addr).Caption = GetGroupName(CByte(CommandSet.ChannelStates(addr).DeviceType))
+						CommandSet.ChannelStates(addr).TypeName = StringTable.GetString(38330) & CStr(CommandSet.ChannelStates(addr).DeviceType + 1)
 					End If
 				Else
 					CommandSet.ChannelStates(addr).Caption = StringTable.GetString(38906)
@@ -541,10 +541,10 @@ Namespace Dali
 		End Function
 
 		Public Sub ShowDeviceType(ByVal addr As Byte)
-			If CommandSet.ChannelStates(addr).GroupIndex < 0 Then
+			If CommandSet.ChannelStates(addr).DeviceType < 0 Then
 				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = CStr(CommandSet.ChannelStates(addr).GroupIndex)
+				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = CStr(CommandSet.ChannelStates(addr).DeviceType)
 			End If
 			ShowStatusFlags(addr)
 			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Clear()
@@ -577,12 +577,12 @@ Namespace Dali
 		Public Sub ReadDeviceInfo(ByVal buses As Byte, ByVal addr As Byte)
 			If NeedsRefresh(addr, 0) <> 0 Then
 				CommandSet.QueryCommand151(buses)
-				CommandSet.ChannelStates(addr).IndexB = CommandSet.LastResult
-				CommandSet.ChannelStates(addr).NameFive = MainFormHelper.ReadValueString(102)
+				CommandSet.ChannelStates(addr).VersionNumber = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).GtinText = MainFormHelper.ReadValueString(102)
 				CommandSet.SendCommand195(0)
 				CommandSet.SendCommand163Value(0)
 				For index As UShort = 0 To 2
-					CommandSet.ChannelStates(addr).TableM(index) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank0(index) = CommandSet.QueryCommand197(buses)
 				Next
 				' Each optional block is probed with 193 and 255 first. Only a positive answer
 				' leads to reading its length byte. Otherwise the length is set to -1, so
@@ -592,18 +592,18 @@ Namespace Dali
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(201)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).TableE(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.QueryCommand197(buses)
 				Else
-					CommandSet.ChannelStates(addr).TableE(0) = -1
+					CommandSet.ChannelStates(addr).MemoryBank201(0) = -1
 				End If
 				CommandSet.SendCommand193(50)
 				CommandSet.QueryCommand255(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(1)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).TableB(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.QueryCommand197(buses)
 				Else
-					CommandSet.ChannelStates(addr).TableB(0) = -1
+					CommandSet.ChannelStates(addr).MemoryBank1(0) = -1
 				End If
 				' The probe with 51 covers three lengths, read with 202, 203 and 204. All three
 				' become -1 together when the probe fails.
@@ -612,47 +612,47 @@ Namespace Dali
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(202)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).TableF(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.QueryCommand197(buses)
 					CommandSet.SendCommand195(203)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).TableG(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.QueryCommand197(buses)
 					CommandSet.SendCommand195(204)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).TableH(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.QueryCommand197(buses)
 				Else
-					CommandSet.ChannelStates(addr).TableF(0) = -1
-					CommandSet.ChannelStates(addr).TableG(0) = -1
-					CommandSet.ChannelStates(addr).TableH(0) = -1
+					CommandSet.ChannelStates(addr).MemoryBank202(0) = -1
+					CommandSet.ChannelStates(addr).MemoryBank203(0) = -1
+					CommandSet.ChannelStates(addr).MemoryBank204(0) = -1
 				End If
 				CommandSet.SendCommand193(52)
 				CommandSet.QueryCommand255(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(205)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).TableI(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.QueryCommand197(buses)
 					CommandSet.SendCommand195(206)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).TableJ(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.QueryCommand197(buses)
 					CommandSet.SendCommand195(207)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).TableK(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.QueryCommand197(buses)
 				Else
-					CommandSet.ChannelStates(addr).TableI(0) = -1
-					CommandSet.ChannelStates(addr).TableJ(0) = -1
-					CommandSet.ChannelStates(addr).TableK(0) = -1
+					CommandSet.ChannelStates(addr).MemoryBank205(0) = -1
+					CommandSet.ChannelStates(addr).MemoryBank206(0) = -1
+					CommandSet.ChannelStates(addr).MemoryBank207(0) = -1
 				End If
 			End If
 		End Sub
 
 		Public Sub ShowDeviceVersion(ByVal addr As Byte)
-			If CommandSet.ChannelStates(addr).IndexB < 0 Then
+			If CommandSet.ChannelStates(addr).VersionNumber < 0 Then
 				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = StringTable.GetString(36178)
 			Else
 				' si splits into si \ 4 and si Mod 4 around the cax(38948) text. Example: si 9
 				' gives 2 and 1.
-				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).IndexB \ 4) & StringTable.GetString(38948) & CStr(CommandSet.ChannelStates(addr).IndexB Mod 4)
+				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).VersionNumber \ 4) & StringTable.GetString(38948) & CStr(CommandSet.ChannelStates(addr).VersionNumber Mod 4)
 			End If
-			ApplicationHost.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).NameFive
+			ApplicationHost.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).GtinText
 			' All four block tabs are removed first, so the adds below never create a duplicate
 			' page.
 			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
@@ -662,16 +662,16 @@ Namespace Dali
 			' These thresholds match the minimum lengths in ReadPowerSupplyBlock (6),
 			' ReadLuminaireBlock (119), ReadMeasurementBlock (15) and ReadOperatingBlock (28, 32,
 			' 7). Keep them equal, or a tab can open on a block its reader refused to read.
-			If CommandSet.ChannelStates(addr).TableE(0) >= 6 Then
+			If CommandSet.ChannelStates(addr).MemoryBank201(0) >= 6 Then
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
 			End If
-			If CommandSet.ChannelStates(addr).TableB(0) >= 119 Then
+			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 119 Then
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
 			End If
-			If CommandSet.ChannelStates(addr).TableF(0) >= 15 And CommandSet.ChannelStates(addr).TableG(0) >= 15 And CommandSet.ChannelStates(addr).TableH(0) >= 15 Then
+			If CommandSet.ChannelStates(addr).MemoryBank202(0) >= 15 And CommandSet.ChannelStates(addr).MemoryBank203(0) >= 15 And CommandSet.ChannelStates(addr).MemoryBank204(0) >= 15 Then
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
 			End If
-			If CommandSet.ChannelStates(addr).TableI(0) >= 28 And CommandSet.ChannelStates(addr).TableJ(0) >= 32 And CommandSet.ChannelStates(addr).TableK(0) >= 7 Then
+			If CommandSet.ChannelStates(addr).MemoryBank205(0) >= 28 And CommandSet.ChannelStates(addr).MemoryBank206(0) >= 32 And CommandSet.ChannelStates(addr).MemoryBank207(0) >= 7 Then
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
 			End If
 		End Sub
@@ -693,34 +693,34 @@ Namespace Dali
 				CommandSet.ChannelLevelTable(addr).CurveType = CommandSet.LastResult
 			End If
 			CommandSet.QueryCommand160(buses)
-			CommandSet.ChannelStates(addr).Timeout = CommandSet.LastResult
+			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
 			If NeedsRefresh(addr, subfunction) <> 0 Then
 				CommandSet.QueryCommand154(buses)
 				' A positive answer is stored. Otherwise sh keeps its old value, raised to at
 				' least 1.
 				If CommandSet.LastResult > 0 Then
-					CommandSet.ChannelStates(addr).IndexA = CommandSet.LastResult
-				ElseIf CommandSet.ChannelStates(addr).IndexA < 1 Then
-					CommandSet.ChannelStates(addr).IndexA = 1
+					CommandSet.ChannelStates(addr).PhysicalMinLevel = CommandSet.LastResult
+				ElseIf CommandSet.ChannelStates(addr).PhysicalMinLevel < 1 Then
+					CommandSet.ChannelStates(addr).PhysicalMinLevel = 1
 				End If
 				CommandSet.QueryCommand161(buses)
 				CommandSet.ChannelStates(addr).MaxLevel = CommandSet.LastResult
 				CommandSet.QueryCommand162(buses)
 				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
 				CommandSet.QueryCommand163(buses)
-				CommandSet.ChannelStates(addr).GainA = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).PowerOnLevel = CommandSet.LastResult
 				CommandSet.QueryCommand164(buses)
-				CommandSet.ChannelStates(addr).GainB = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
 				CommandSet.QueryCommand165(buses)
 				' One answer carries two 4-bit fields: the high nibble goes to rp and the low
 				' nibble to ro. Example: 122 (0x7A) gives rp 7 and ro 10.
-				CommandSet.ChannelStates(addr).CountB = CommandSet.LastResult \ 16
-				CommandSet.ChannelStates(addr).CountA = CommandSet.LastResult Mod 16
+				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
+				CommandSet.ChannelStates(addr).FadeRate = CommandSet.LastResult Mod 16
 				For index = 0 To 15
 					' Progress runs from 0 to 100 over the 16 reads, as index * 100 / 15.
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					CommandSet.QueryOffsetCommand176(buses, index)
-					CommandSet.ChannelStates(addr).TableA(index) = CommandSet.LastResult
+					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 				Next
 			End If
 		End Sub
@@ -758,43 +758,43 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).GainA >= 0 And CommandSet.ChannelStates(addr).GainA <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).GainA)))
+				If CommandSet.ChannelStates(addr).PowerOnLevel >= 0 And CommandSet.ChannelStates(addr).PowerOnLevel <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).PowerOnLevel)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).GainB >= 0 And CommandSet.ChannelStates(addr).GainB <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).GainB)))
+				If CommandSet.ChannelStates(addr).SystemFailureLevel >= 0 And CommandSet.ChannelStates(addr).SystemFailureLevel <= 255 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).SystemFailureLevel)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Clear()
-				If CommandSet.ChannelStates(addr).CountB >= 0 And CommandSet.ChannelStates(addr).CountB <= 15 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).CountB)))
+				If CommandSet.ChannelStates(addr).FadeTime >= 0 And CommandSet.ChannelStates(addr).FadeTime <= 15 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).FadeTime)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Clear()
-				If CommandSet.ChannelStates(addr).CountA >= 0 And CommandSet.ChannelStates(addr).CountA <= 15 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).CountA)))
+				If CommandSet.ChannelStates(addr).FadeRate >= 0 And CommandSet.ChannelStates(addr).FadeRate <= 15 Then
+					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).FadeRate)))
 					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.SelectedIndex = 0
 				End If
 				For index = 0 To 15
 					MainFormHelper.Tab207Combos(index).Items.Clear()
-					If CommandSet.ChannelStates(addr).TableA(index) >= 0 And CommandSet.ChannelStates(addr).TableA(index) <= 255 Then
-						MainFormHelper.Tab207Combos(index).Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).TableA(index))))
+					If CommandSet.ChannelStates(addr).SceneLevels(index) >= 0 And CommandSet.ChannelStates(addr).SceneLevels(index) <= 255 Then
+						MainFormHelper.Tab207Combos(index).Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).SceneLevels(index))))
 						MainFormHelper.Tab207Combos(index).SelectedIndex = 0
 					End If
 					Application.DoEvents()
 				Next
 				' A level of 255 is not put on the track bar. A level of 0 shows the fixed
 				' cax(36730) text instead of a formatted value.
-				If CommandSet.ChannelStates(addr).Timeout >= 0 And CommandSet.ChannelStates(addr).Timeout < 255 Then
-					ApplicationHost.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).Timeout
-					If CommandSet.ChannelStates(addr).Timeout = 0 Then
+				If CommandSet.ChannelStates(addr).ActualLevel >= 0 And CommandSet.ChannelStates(addr).ActualLevel < 255 Then
+					ApplicationHost.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).ActualLevel
+					If CommandSet.ChannelStates(addr).ActualLevel = 0 Then
 						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = StringTable.GetString(36730)
 					ElseIf ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked Then
-						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(1, CByte(CommandSet.ChannelStates(addr).Timeout))
+						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(1, CByte(CommandSet.ChannelStates(addr).ActualLevel))
 					Else
-						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).Timeout))
+						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).ActualLevel))
 					End If
 				End If
 			Catch ex As Exception
@@ -814,7 +814,7 @@ Namespace Dali
 			Dim index As Byte
 			Dim highByte, lowByte As Long
 			CommandSet.QueryCommand160(buses)
-			CommandSet.ChannelStates(addr).Timeout = CommandSet.LastResult
+			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
 			' ug is read on every call, selected with 2; the other values are read only when
 			' NeedsRefresh allows.
 			CommandSet.SendCommand163Value(2)
@@ -833,16 +833,16 @@ Namespace Dali
 			If NeedsRefresh(addr, subfunction) <> 0 Then
 				CommandSet.QueryCommand154(buses)
 				If CommandSet.LastResult > 0 Then
-					CommandSet.ChannelStates(addr).IndexA = CommandSet.LastResult
-				ElseIf CommandSet.ChannelStates(addr).IndexA < 1 Then
-					CommandSet.ChannelStates(addr).IndexA = 1
+					CommandSet.ChannelStates(addr).PhysicalMinLevel = CommandSet.LastResult
+				ElseIf CommandSet.ChannelStates(addr).PhysicalMinLevel < 1 Then
+					CommandSet.ChannelStates(addr).PhysicalMinLevel = 1
 				End If
 				CommandSet.QueryCommand161(buses)
 				CommandSet.ChannelStates(addr).MaxLevel = CommandSet.LastResult
 				CommandSet.QueryCommand162(buses)
 				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
 				CommandSet.QueryCommand163(buses)
-				CommandSet.ChannelStates(addr).GainA = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).PowerOnLevel = CommandSet.LastResult
 				' This 226 read follows the rk query and is stored in uw. The same read after rl
 				' goes to uy, and after each offset it goes to uu(index). ShowDimmingSettings
 				' pairs them the same way, so keep each read right after its level query.
@@ -858,7 +858,7 @@ Namespace Dali
 					CommandSet.ChannelMapTable(addr).MapM = CInt(highByte * 256 + lowByte)
 				End If
 				CommandSet.QueryCommand164(buses)
-				CommandSet.ChannelStates(addr).GainB = CommandSet.LastResult
+				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
 				CommandSet.SendCommand163Value(226)
 				CommandSet.SendCommand193(8)
 				CommandSet.QueryChannelReadCommand250(buses)
@@ -871,8 +871,8 @@ Namespace Dali
 					CommandSet.ChannelMapTable(addr).MapO = CInt(highByte * 256 + lowByte)
 				End If
 				CommandSet.QueryCommand165(buses)
-				CommandSet.ChannelStates(addr).CountB = CommandSet.LastResult \ 16
-				CommandSet.ChannelStates(addr).CountA = CommandSet.LastResult Mod 16
+				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
+				CommandSet.ChannelStates(addr).FadeRate = CommandSet.LastResult Mod 16
 				' Selectors 129, 131, 128 and 130 fill ur, us, up and uq. ShowDimmingSettings
 				' turns ur and us into the bounds of the Tc track bar.
 				CommandSet.SendCommand163Value(129)
@@ -922,7 +922,7 @@ Namespace Dali
 				For index = 0 To 15
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					CommandSet.QueryOffsetCommand176(buses, index)
-					CommandSet.ChannelStates(addr).TableA(index) = CommandSet.LastResult
+					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 					CommandSet.SendCommand163Value(226)
 					CommandSet.SendCommand193(8)
 					CommandSet.QueryChannelReadCommand250(buses)
@@ -952,8 +952,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).GainA >= 0 And CommandSet.ChannelStates(addr).GainA <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).GainA)))
+				If CommandSet.ChannelStates(addr).PowerOnLevel >= 0 And CommandSet.ChannelStates(addr).PowerOnLevel <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).PowerOnLevel)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Clear()
@@ -962,8 +962,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Clear()
-				If CommandSet.ChannelStates(addr).GainB >= 0 And CommandSet.ChannelStates(addr).GainB <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).GainB)))
+				If CommandSet.ChannelStates(addr).SystemFailureLevel >= 0 And CommandSet.ChannelStates(addr).SystemFailureLevel <= 255 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).SystemFailureLevel)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Clear()
@@ -972,13 +972,13 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Clear()
-				If CommandSet.ChannelStates(addr).CountB >= 0 And CommandSet.ChannelStates(addr).CountB <= 15 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).CountB)))
+				If CommandSet.ChannelStates(addr).FadeTime >= 0 And CommandSet.ChannelStates(addr).FadeTime <= 15 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).FadeTime)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Clear()
-				If CommandSet.ChannelStates(addr).CountA >= 0 And CommandSet.ChannelStates(addr).CountA <= 15 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).CountA)))
+				If CommandSet.ChannelStates(addr).FadeRate >= 0 And CommandSet.ChannelStates(addr).FadeRate <= 15 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).FadeRate)))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Clear()
@@ -1013,8 +1013,8 @@ Namespace Dali
 					' Tab209Combos 0 to 15 hold the offset levels, and 16 to 31 hold the matching
 					' periods from uu.
 					MainFormHelper.Tab209Combos(index + 16).Items.Clear()
-					If CommandSet.ChannelStates(addr).TableA(index) >= 0 And CommandSet.ChannelStates(addr).TableA(index) <= 255 Then
-						MainFormHelper.Tab209Combos(index).Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).TableA(index))))
+					If CommandSet.ChannelStates(addr).SceneLevels(index) >= 0 And CommandSet.ChannelStates(addr).SceneLevels(index) <= 255 Then
+						MainFormHelper.Tab209Combos(index).Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).SceneLevels(index))))
 						MainFormHelper.Tab209Combos(index).SelectedIndex = 0
 					End If
 					If CommandSet.ChannelMapTable(addr).TableB(index) > 0 Then
@@ -1023,12 +1023,12 @@ Namespace Dali
 					End If
 					Application.DoEvents()
 				Next
-				If CommandSet.ChannelStates(addr).Timeout >= 0 And CommandSet.ChannelStates(addr).Timeout < 255 Then
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Level.Value = CommandSet.ChannelStates(addr).Timeout
-					If CommandSet.ChannelStates(addr).Timeout = 0 Then
+				If CommandSet.ChannelStates(addr).ActualLevel >= 0 And CommandSet.ChannelStates(addr).ActualLevel < 255 Then
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Level.Value = CommandSet.ChannelStates(addr).ActualLevel
+					If CommandSet.ChannelStates(addr).ActualLevel = 0 Then
 						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = StringTable.GetString(36730)
 					Else
-						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).Timeout))
+						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).ActualLevel))
 					End If
 				End If
 				' Only a positive ug moves the track bar; -1 leaves it where it was.
@@ -1166,14 +1166,14 @@ Namespace Dali
 		''' </summary>
 		Public Function NeedsRefresh(ByVal addr As Byte, ByVal subfunction As Byte) As Byte
 			'if the stored identity differs, read all data again
-			If Not (CommandSet.ChannelStates(addr).StampLongA = CommandSet.ChannelStates(addr).StampLongC) Or (CommandSet.ChannelStates(addr).StampLongA < 0) Or (CommandSet.ChannelStates(addr).StampLongC = &HFFFFFF) Or subfunction > 0 Then
+			If Not (CommandSet.ChannelStates(addr).CommittedRandomAddress = CommandSet.ChannelStates(addr).RandomAddress) Or (CommandSet.ChannelStates(addr).CommittedRandomAddress < 0) Or (CommandSet.ChannelStates(addr).RandomAddress = &HFFFFFF) Or subfunction > 0 Then
 				Return 1
 			End If
 			Return 0
 		End Function
 
 		Public Sub CommitSnapshot(ByVal addr As Byte)
-			CommandSet.ChannelStates(addr).StampLongA = CommandSet.ChannelStates(addr).StampLongC
+			CommandSet.ChannelStates(addr).CommittedRandomAddress = CommandSet.ChannelStates(addr).RandomAddress
 		End Sub
 
 		''' <summary>
@@ -1182,10 +1182,10 @@ Namespace Dali
 		''' </summary>
 		Public Sub ResetSnapshots(ByVal addr As Byte)
 			If addr < 64 Then
-				CommandSet.ChannelStates(addr).StampLongA = -1
+				CommandSet.ChannelStates(addr).CommittedRandomAddress = -1
 			Else
 				For index As Byte = 0 To 63
-					CommandSet.ChannelStates(index).StampLongA = -1
+					CommandSet.ChannelStates(index).CommittedRandomAddress = -1
 				Next
 			End If
 		End Sub
@@ -1281,8 +1281,8 @@ Namespace Dali
 		''' </summary>
 		Public Sub ReadDeviceStatus(ByVal buses As Byte, ByVal addr As Byte)
 			CommandSet.QueryCommand144(buses)
-			CommandSet.ChannelStates(addr).LevelC = CommandSet.LastResult
-			If CommandSet.ChannelStates(addr).GroupIndex = 1 Then
+			CommandSet.ChannelStates(addr).GearStatus = CommandSet.LastResult
+			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand250(buses)
@@ -1309,7 +1309,7 @@ Namespace Dali
 				CommandSet.QueryChannelCommand249(buses)
 				CommandSet.ChannelTimings(addr).SpanC = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
-			ElseIf CommandSet.ChannelStates(addr).GroupIndex = 7 Then
+			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand241(buses)
@@ -1320,7 +1320,7 @@ Namespace Dali
 
 		Public Sub ShowStatusFlags(ByVal addr As Byte)
 			Dim labels As Label()
-			Dim value As Short = CShort(CommandSet.ChannelStates(addr).LevelC)
+			Dim value As Short = CShort(CommandSet.ChannelStates(addr).GearStatus)
 			labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status102_Gear_b0, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b1, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b2, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b3, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b4, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b5, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b6, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b7}
 			' A negative value (failed read) sets all eight labels to cax(36178); otherwise label
 			' n shows bit n. Example: 5 sets bits 0 and 2.
@@ -1337,7 +1337,7 @@ Namespace Dali
 					End If
 				Next
 			End If
-			If CommandSet.ChannelStates(addr).GroupIndex = 1 Then
+			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				value = CShort(CommandSet.ChannelTimings(addr).StartC)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b0, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b1, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b2, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b3, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b4, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b5, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b6, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b7}
 				If value < 0 Then
@@ -1427,7 +1427,7 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
-			ElseIf CommandSet.ChannelStates(addr).GroupIndex = 7 Then
+			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				value = CShort(CommandSet.ChannelRouteTable(addr).RouteA)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(36178)
@@ -1452,15 +1452,15 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(201)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).TableE(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.QueryCommand197(buses)
 			Dim cnt As UShort
-			Dim length As Integer = CommandSet.ChannelStates(addr).TableE(0)
+			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank201(0)
 			' sa(0) is the block length. The rest is read only when at least 6 entries follow,
 			' because ShowPowerSupplyBlock reads up to sa(6). A shorter block leaves sa(1) onward
 			' holding earlier values.
 			If length >= 6 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).TableE(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank201(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
@@ -1468,19 +1468,19 @@ Namespace Dali
 		End Sub
 
 		Public Sub ShowPowerSupplyBlock(ByVal addr As Byte)
-			If CommandSet.ChannelStates(addr).TableE(6) = 1 Then
+			If CommandSet.ChannelStates(addr).MemoryBank201(6) = 1 Then
 				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
 			Else
 				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
 			End If
 			' Values below 50 show cax(36178).
-			If CommandSet.ChannelStates(addr).TableE(4) >= 50 Then
-				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).TableE(4))
+			If CommandSet.ChannelStates(addr).MemoryBank201(4) >= 50 Then
+				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank201(4))
 			Else
 				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = StringTable.GetString(36178)
 			End If
-			If CommandSet.ChannelStates(addr).TableE(5) >= 50 Then
-				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = CStr(CommandSet.ChannelStates(addr).TableE(5))
+			If CommandSet.ChannelStates(addr).MemoryBank201(5) >= 50 Then
+				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank201(5))
 			Else
 				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = StringTable.GetString(36178)
 			End If
@@ -1490,14 +1490,14 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(1)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).TableB(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.QueryCommand197(buses)
 			Dim cnt As UShort
-			Dim length As Integer = CommandSet.ChannelStates(addr).TableB(0)
+			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank1(0)
 			' 119 is the last position ShowLuminaireBlock reads without checking rx(0). Later
 			' fields are checked against rx(0) one at a time.
 			If length >= 119 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).TableB(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank1(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
@@ -1505,14 +1505,14 @@ Namespace Dali
 		End Sub
 
 		Public Sub ShowLuminaireBlock(ByVal addr As Byte)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_gtin.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 3, 8)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_iden_num.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 9, 16)
-			ApplicationHost.Forms.MainForm.Label_B251_Format_id.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 17, 18)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_gtin.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 3, 8)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_iden_num.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 9, 16)
+			ApplicationHost.Forms.MainForm.Label_B251_Format_id.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 17, 18)
 			' rx(19) up to 99 and rx(20) up to 53 are shown. Negative or larger values show
 			' cax(36178).
-			If CommandSet.ChannelStates(addr).TableB(19) >= 0 And CommandSet.ChannelStates(addr).TableB(20) >= 0 Then
-				If CommandSet.ChannelStates(addr).TableB(19) <= 99 And CommandSet.ChannelStates(addr).TableB(20) <= 53 Then
-					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).TableB(19)) & StringTable.GetString(36644) & CStr(CommandSet.ChannelStates(addr).TableB(20)) & StringTable.GetString(39240)
+			If CommandSet.ChannelStates(addr).MemoryBank1(19) >= 0 And CommandSet.ChannelStates(addr).MemoryBank1(20) >= 0 Then
+				If CommandSet.ChannelStates(addr).MemoryBank1(19) <= 99 And CommandSet.ChannelStates(addr).MemoryBank1(20) <= 53 Then
+					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank1(19)) & StringTable.GetString(36644) & CStr(CommandSet.ChannelStates(addr).MemoryBank1(20)) & StringTable.GetString(39240)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
 				End If
@@ -1521,65 +1521,65 @@ Namespace Dali
 			End If
 			' ToBase256String returns text that CULng parses for the range checks. 65535 or more
 			' shows cax(36178).
-			Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 21, 22))
+			Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 21, 22))
 			If value > 65534UL Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 23, 24))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 23, 24))
 			If value > 65534UL Then
 				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 25, 26))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 25, 26))
 			' Only 90 to 480 is accepted.
 			If value < 90 Or value > 480 Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 27, 28))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 27, 28))
 			If value < 90 Or value > 480 Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 29, 31))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 29, 31))
 			If value > 16777214UL Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 32, 32))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 32, 32))
 			If value > 100 Then
 				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = CStr(value)
 			End If
-			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 33, 34))
+			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 33, 34))
 			If value > 17000 Then
 				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = StringTable.GetString(36178)
 			Else
 				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = CStr(value)
 			End If
-			ApplicationHost.Forms.MainForm.Label_B251_Light_distribution_type.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 35, 35)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_body_colour.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 36, 59)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_identification.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 60, 119)
+			ApplicationHost.Forms.MainForm.Label_B251_Light_distribution_type.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 35, 35)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_body_colour.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 36, 59)
+			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_identification.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 60, 119)
 			' Each optional text is shown only when rx(0) reaches its last position (143, 175, 191
 			' or 193). A shorter block leaves the label's earlier text in place.
-			If CommandSet.ChannelStates(addr).TableB(0) >= 143 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Light_distribution.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 120, 143)
+			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 143 Then
+				ApplicationHost.Forms.MainForm.Label_B251_Light_distribution.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 120, 143)
 			End If
-			If CommandSet.ChannelStates(addr).TableB(0) >= 175 Then
-				ApplicationHost.Forms.MainForm.Label_B251_OEM_name.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 144, 175)
+			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 175 Then
+				ApplicationHost.Forms.MainForm.Label_B251_OEM_name.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 144, 175)
 			End If
-			If CommandSet.ChannelStates(addr).TableB(0) >= 191 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Customer_stocking_number.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).TableB, 176, 191)
+			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 191 Then
+				ApplicationHost.Forms.MainForm.Label_B251_Customer_stocking_number.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 176, 191)
 			End If
-			If CommandSet.ChannelStates(addr).TableB(0) >= 193 Then
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableB, 192, 193))
+			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 193 Then
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 192, 193))
 				If value > 65534UL Then
 					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = StringTable.GetString(36178)
 				Else
@@ -1592,35 +1592,35 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(202)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).TableF(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.QueryCommand197(buses)
 			Dim cnt As UShort
-			Dim length As Integer = CommandSet.ChannelStates(addr).TableF(0)
+			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank202(0)
 			' Three parts, read with 202, 203 and 204, each need at least 15 entries, because
 			' ShowMeasurementBlock reads positions 4 to 15. Progress is split into 0-30, 30-60 and
 			' 60-100.
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).TableF(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank202(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length)
 				Next
 			End If
 			CommandSet.SendCommand195(203)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).TableG(0) = CommandSet.QueryCommand197(buses)
-			length = CommandSet.ChannelStates(addr).TableG(0)
+			CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).MemoryBank203(0)
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).TableG(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank203(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SendCommand195(204)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).TableH(0) = CommandSet.QueryCommand197(buses)
-			length = CommandSet.ChannelStates(addr).TableH(0)
+			CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).MemoryBank204(0)
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).TableH(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank204(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
@@ -1632,7 +1632,7 @@ Namespace Dali
 			' leaves the remaining labels unchanged.
 			Try
 				Dim scale As Byte
-				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableF, 12, 15))
+				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank202, 12, 15))
 				' 4294967294 and 4294967295 count as no value.
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
@@ -1640,7 +1640,7 @@ Namespace Dali
 					' The scale byte, at position 11 for power and 4 for energy, is a power of
 					' ten. Scales 0 to 6 multiply, and 250 to 255 divide by 10 ^ (256 - scale).
 					' Example: 1234 with scale 254 gives 12.34. Any other scale shows cax(36178).
-					scale = CByte(CommandSet.ChannelStates(addr).TableF(11))
+					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank202(11))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1649,11 +1649,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableF, 5, 10))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank202, 5, 10))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).TableF(4))
+					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank202(4))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1664,11 +1664,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableG, 12, 15))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank203, 12, 15))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).TableG(11))
+					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank203(11))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1677,11 +1677,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableG, 5, 10))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank203, 5, 10))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).TableG(4))
+					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank203(4))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1690,11 +1690,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableH, 12, 15))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank204, 12, 15))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).TableH(11))
+					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank204(11))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1703,11 +1703,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
 					End If
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableH, 5, 10))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank204, 5, 10))
 				If value > 4294967293UL Then
 					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.GetString(36178)
 				Else
-					scale = CByte(CommandSet.ChannelStates(addr).TableH(4))
+					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank204(4))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
@@ -1724,34 +1724,34 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(205)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).TableI(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.QueryCommand197(buses)
 			Dim cnt As UShort
-			Dim length As Integer = CommandSet.ChannelStates(addr).TableI(0)
+			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank205(0)
 			' Minimum lengths 28, 32 and 7 are the last positions ShowOperatingBlock reads from
 			' se, sf and sg.
 			If length >= 28 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).TableI(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank205(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 0)
 				Next
 			End If
 			CommandSet.SendCommand195(206)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).TableJ(0) = CommandSet.QueryCommand197(buses)
-			length = CommandSet.ChannelStates(addr).TableJ(0)
+			CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).MemoryBank206(0)
 			If length >= 32 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).TableJ(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank206(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SendCommand195(207)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).TableK(0) = CommandSet.QueryCommand197(buses)
-			length = CommandSet.ChannelStates(addr).TableK(0)
+			CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.QueryCommand197(buses)
+			length = CommandSet.ChannelStates(addr).MemoryBank207(0)
 			If length >= 7 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).TableK(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank207(cnt) = CommandSet.QueryCommand197(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
@@ -1760,7 +1760,7 @@ Namespace Dali
 
 		Public Sub ShowOperatingBlock(ByVal addr As Byte)
 			Try
-				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 4, 7))
+				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 4, 7))
 				If value > 4294967294UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = StringTable.GetString(36178)
 				Else
@@ -1768,105 +1768,105 @@ Namespace Dali
 					' two on-time fields below use the same rule.
 					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 8, 10))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 8, 10))
 				If value > 16777214UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 11, 12))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 11, 12))
 				If value > 65533UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = StringTable.GetString(36178)
 				Else
 					' Shown in tenths: 2305 gives 230.5.
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = CStr(Math.Round(value / 10, 1))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 13, 13))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 13, 13))
 				If value > 253UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 14, 14))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 14, 14))
 				If value > 100 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 15, 15))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 15, 15))
 				' Flag fields accept only 0 or 1; counter fields accept values up to 254.
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 16, 16))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 16, 16))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 17, 17))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 17, 17))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 18, 18))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 18, 18))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 19, 19))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 19, 19))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 20, 20))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 20, 20))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 21, 21))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 21, 21))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 22, 22))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 22, 22))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 23, 23))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 23, 23))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 24, 24))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 24, 24))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 25, 25))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 25, 25))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 26, 26))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 26, 26))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = CStr(value)
 				End If
-				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 27, 27))
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 27, 27))
 				If value > 253UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
@@ -1877,109 +1877,109 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableI, 28, 28))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 28, 28))
 				If value > 100 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 4, 6))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 4, 6))
 				If value > 16777214UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 7, 9))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 7, 9))
 				If value > 16777214UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 10, 13))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 10, 13))
 				If value > 4294967294UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = CStr(Math.Round(value / 3600, 2))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 14, 17))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 14, 17))
 				If value > 4294967294UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 18, 19))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 18, 19))
 				If value > 65533UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = CStr(Math.Round(value / 10, 1))
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 20, 21))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 20, 21))
 				If value > 65533UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 22, 22))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 22, 22))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 23, 23))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 23, 23))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 24, 24))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 24, 24))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 25, 25))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 25, 25))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 26, 26))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 26, 26))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 27, 27))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 27, 27))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 28, 28))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 28, 28))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 29, 29))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 29, 29))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 30, 30))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 30, 30))
 				If value > 1 Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = CStr(value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 31, 31))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 31, 31))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = CStr(value)
 				End If
-				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableJ, 32, 32))
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 32, 32))
 				If value > 253UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
@@ -1987,14 +1987,14 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableK, 4, 4))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank207, 4, 4))
 				If value > 254UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = StringTable.GetString(36178)
 				Else
 					' Scaled by 1000; the start count at the end of this method is scaled by 100.
 					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = CStr(value * 1000)
 				End If
-				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableK, 5, 5))
+				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank207, 5, 5))
 				' This reference temperature rejects only 255, while the two temperatures above
 				' reject both 254 and 255.
 				If value > 254UL Then
@@ -2004,7 +2004,7 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
-				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).TableK, 6, 7))
+				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank207, 6, 7))
 				If value > 65534UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = StringTable.GetString(36178)
 				Else

@@ -1887,61 +1887,61 @@ Namespace Device.Protocol
             Public TypeName As String
             Public StatusText As String
             Public NameFour As String
-            Public NameFive As String
+            Public GtinText As String
             ''' <summary>
-            ''' Starts at -1, while StampLongB and StampLongC start at the Long default of 0.
+            ''' Starts at -1, while StampLongB and RandomAddress start at the Long default of 0.
             ''' </summary>
-            Public StampLongA As Long = -1
-            Public Timeout As Integer
+            Public CommittedRandomAddress As Long = -1
+            Public ActualLevel As Integer
             Public DelayA As Integer
             Public DelayB As Integer
             Public DelayC As Integer
             Public StampLongB As Long
             Public LevelA As Integer
             Public LevelB As Integer
-            Public LevelC As Integer
+            Public GearStatus As Integer
             ''' <summary>
             ''' Every new instance starts with 222. SendCommand197AndStore later overwrites it with
             ''' a byte in 0 to 255.
             ''' </summary>
             Public Mode As Integer = 222
-            Public GainA As Integer
-            Public GainB As Integer
+            Public PowerOnLevel As Integer
+            Public SystemFailureLevel As Integer
             Public MinLevel As Integer
             Public MaxLevel As Integer
-            Public CountA As Integer
-            Public CountB As Integer
+            Public FadeRate As Integer
+            Public FadeTime As Integer
             Public CountC As Integer
             Public CountD As Integer
             Public CountE As Integer
-            Public StampLongC As Long
+            Public RandomAddress As Long
             Public FlagA As Integer
             Public GroupMask As Integer
             ''' <summary>
             ''' Upper bound 16 gives 17 entries, indices 0 to 16.
             ''' </summary>
-            Public TableA(16) As Integer
+            Public SceneLevels(16) As Integer
             ''' <summary>
             ''' Upper bound 256 gives 257 entries, so every Byte value 0 to 255 is a valid index.
             ''' The twelve tables of this size take 12 × 257 × 4 = 12,336 bytes per record, and
             ''' filling all 65 ChannelStates entries allocates about 802,000 bytes for them alone.
             ''' Each instance gets its own arrays.
             ''' </summary>
-            Public TableB(256) As Integer
+            Public MemoryBank1(256) As Integer
             Public TableC(256) As Integer
             Public TableD(256) As Integer
-            Public TableE(256) As Integer
-            Public TableF(256) As Integer
-            Public TableG(256) As Integer
-            Public TableH(256) As Integer
-            Public TableI(256) As Integer
-            Public TableJ(256) As Integer
-            Public TableK(256) As Integer
-            Public IndexA As Integer
-            Public IndexB As Integer
-            Public GroupIndex As Integer
-            Public GroupValues(256) As Integer
-            Public TableM(256) As Integer
+            Public MemoryBank201(256) As Integer
+            Public MemoryBank202(256) As Integer
+            Public MemoryBank203(256) As Integer
+            Public MemoryBank204(256) As Integer
+            Public MemoryBank205(256) As Integer
+            Public MemoryBank206(256) As Integer
+            Public MemoryBank207(256) As Integer
+            Public PhysicalMinLevel As Integer
+            Public VersionNumber As Integer
+            Public DeviceType As Integer
+            Public DeviceTypes(256) As Integer
+            Public MemoryBank0(256) As Integer
         End Class
 
         ''' <summary>
@@ -1998,7 +1998,7 @@ Namespace Device.Protocol
         End Class
 
         ''' <summary>
-        ''' Mixes Integer and Long fields. TableA and TableB each hold 17 entries, indices 0 to 16,
+        ''' Mixes Integer and Long fields. SceneLevels and MemoryBank1 each hold 17 entries, indices 0 to 16,
         ''' allocated per instance.
         ''' </summary>
         Public Class ChannelMap
@@ -2030,7 +2030,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' BoundA and StampA start at -1 and ModeA at 222, the same starting values as SlotIndex,
-        ''' StampLongA and Mode in ChannelState. Arrays with bound 32 hold 33 entries and those with
+        ''' CommittedRandomAddress and Mode in ChannelState. Arrays with bound 32 hold 33 entries and those with
         ''' bound 48 hold 49.
         ''' </summary>
         Public Class ChannelLimits

@@ -65,14 +65,14 @@ Namespace Sync.Workflows
                             ' Any other result skips the device, so it gets no tree node.
                             If (CommandSet.LastResult >= 0 And CommandSet.LastResult < &H9) Or CommandSet.LastResult = &HFF Then '如果沒有錯誤
                                 For IndicateIndex = 0 To 8
-                                    CommandSet.ChannelStates(i).GroupValues(IndicateIndex) = -1
+                                    CommandSet.ChannelStates(i).DeviceTypes(IndicateIndex) = -1
                                 Next
 
                                 If CommandSet.LastResult = &HFF Then '使用自動 
 
                                     ngIndicateIndex = -1
 
-                                    ' Each of the nine queries fills one GroupValues entry. &HFE
+                                    ' Each of the nine queries fills one DeviceTypes entry. &HFE
                                     ' stops the loop early, and ngIndicateIndex keeps the largest
                                     ' result below 9.
                                     For IndicateIndex = 0 To 8
@@ -82,20 +82,20 @@ Namespace Sync.Workflows
                                         ElseIf ngIndicateIndex < CommandSet.LastResult And CommandSet.LastResult < &H9 Then
                                             ngIndicateIndex = CommandSet.LastResult
                                         End If
-                                        CommandSet.ChannelStates(i).GroupValues(IndicateIndex) = CommandSet.LastResult
+                                        CommandSet.ChannelStates(i).DeviceTypes(IndicateIndex) = CommandSet.LastResult
                                     Next
 
                                     If ngIndicateIndex >= 0 And ngIndicateIndex < &H9 Then
-                                        CommandSet.ChannelStates(i).GroupIndex = ngIndicateIndex
+                                        CommandSet.ChannelStates(i).DeviceType = ngIndicateIndex
                                         ' The shown number is one-based, so index 0 is displayed
                                         ' as 1.
                                         CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38330) + CStr(ngIndicateIndex + 1) + StringTable.GetString(38340)
                                     Else
-                                        CommandSet.ChannelStates(i).GroupIndex = -1
+                                        CommandSet.ChannelStates(i).DeviceType = -1
                                     End If
                                 Else '使用單一
-                                    CommandSet.ChannelStates(i).GroupIndex = CommandSet.LastResult
-                                    CommandSet.ChannelStates(i).GroupValues(0) = CommandSet.LastResult
+                                    CommandSet.ChannelStates(i).DeviceType = CommandSet.LastResult
+                                    CommandSet.ChannelStates(i).DeviceTypes(0) = CommandSet.LastResult
 
                                     If CommandSet.LastResult < &H9 Then CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38330) + CStr(CommandSet.LastResult + 1) + StringTable.GetString(38340)
                                 End If
@@ -104,7 +104,7 @@ Namespace Sync.Workflows
                                     ' Devices whose TypeName contains this text are labelled with
                                     ' their group name, and the others with their DisplayName.
                                     If CommandSet.ChannelStates(i).TypeName.Contains(StringTable.GetString(38330)) Then
-                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), DaliOperations.GetGroupName(CommandSet.ChannelStates(i).GroupIndex), CommandSet.ChannelStates(i).StatusText)
+                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), DaliOperations.GetGroupName(CommandSet.ChannelStates(i).DeviceType), CommandSet.ChannelStates(i).StatusText)
                                     Else
                                         DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), CommandSet.ChannelStates(i).Caption, CommandSet.ChannelStates(i).StatusText)
                                     End If
