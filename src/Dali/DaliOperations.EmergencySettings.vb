@@ -63,7 +63,7 @@ Namespace Dali
 				CommandSet.SendCommand163Value(7)
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand242(buses)
-				CommandSet.ChannelTimings(addr).StepB = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).ProlongTime = CommandSet.LastResult
 				CommandSet.SendCommand163Value(0)
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand242(buses)
@@ -77,17 +77,17 @@ Namespace Dali
 						' The high byte comes from selector 0 and the low byte from selector 1.
 						' Example: 2 and 88 give 600. If either byte fails, its negative answer is
 						' stored.
-						CommandSet.ChannelTimings(addr).StepC = highByte * 256 + CommandSet.LastResult
+						CommandSet.ChannelTimings(addr).NextFunctionTestTime = highByte * 256 + CommandSet.LastResult
 					Else
-						CommandSet.ChannelTimings(addr).StepC = CommandSet.LastResult
+						CommandSet.ChannelTimings(addr).NextFunctionTestTime = CommandSet.LastResult
 					End If
 				Else
-					CommandSet.ChannelTimings(addr).StepC = CommandSet.LastResult
+					CommandSet.ChannelTimings(addr).NextFunctionTestTime = CommandSet.LastResult
 				End If
 				CommandSet.SendCommand163Value(4)
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand242(buses)
-				CommandSet.ChannelTimings(addr).LimitA = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).FunctionTestInterval = CommandSet.LastResult
 				CommandSet.SendCommand163Value(2)
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand242(buses)
@@ -97,27 +97,27 @@ Namespace Dali
 					CommandSet.SendCommand193(1)
 					CommandSet.QueryChannelCommand242(buses)
 					If CommandSet.LastResult >= 0 Then
-						CommandSet.ChannelTimings(addr).StepD = highByte * 256 + CommandSet.LastResult
+						CommandSet.ChannelTimings(addr).NextDurationTestTime = highByte * 256 + CommandSet.LastResult
 					Else
-						CommandSet.ChannelTimings(addr).StepD = CommandSet.LastResult
+						CommandSet.ChannelTimings(addr).NextDurationTestTime = CommandSet.LastResult
 					End If
 				Else
-					CommandSet.ChannelTimings(addr).StepD = CommandSet.LastResult
+					CommandSet.ChannelTimings(addr).NextDurationTestTime = CommandSet.LastResult
 				End If
 				CommandSet.SendCommand163Value(5)
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand242(buses)
-				CommandSet.ChannelTimings(addr).LimitB = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).DurationTestInterval = CommandSet.LastResult
 				CommandSet.SendCommand163Value(6)
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand242(buses)
-				CommandSet.ChannelTimings(addr).LimitC = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).TestExecutionTimeout = CommandSet.LastResult
 			End If
 			MainFormHelper.HideWaitCircle()
 		End Sub
 
 		Public Sub ShowEmergencySettings(ByVal addr As Byte)
-			Dim value As Integer = CommandSet.ChannelTimings(addr).StepB
+			Dim value As Integer = CommandSet.ChannelTimings(addr).ProlongTime
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(0)
 			ElseIf value > 255 Then
@@ -125,7 +125,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).StepC
+			value = CommandSet.ChannelTimings(addr).NextFunctionTestTime
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = CStr(0)
 			ElseIf value > 65535 Then
@@ -134,7 +134,7 @@ Namespace Dali
 				' Shown as value / 4 with two decimals. Example: 600 gives 150.
 				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = Math.Round(value / 4, 2).ToString()
 			End If
-			value = CommandSet.ChannelTimings(addr).LimitA
+			value = CommandSet.ChannelTimings(addr).FunctionTestInterval
 			' Values below 1 leave the box empty, so WriteEmergencyTimers skips this write.
 			If value < 1 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = ""
@@ -143,7 +143,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).StepD
+			value = CommandSet.ChannelTimings(addr).NextDurationTestTime
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = CStr(0)
 			ElseIf value > 65535 Then
@@ -151,7 +151,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = Math.Round(value / 4, 2).ToString()
 			End If
-			value = CommandSet.ChannelTimings(addr).LimitB
+			value = CommandSet.ChannelTimings(addr).DurationTestInterval
 			If value < 1 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = ""
 			ElseIf value > 97 Then
@@ -159,7 +159,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).LimitC
+			value = CommandSet.ChannelTimings(addr).TestExecutionTimeout
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = ""
 			ElseIf value > 255 Then
@@ -167,7 +167,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).StepA
+			value = CommandSet.ChannelTimings(addr).EmergencyLevel
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = ""
 			ElseIf value > 255 Then
@@ -175,7 +175,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).HeightC
+			value = CommandSet.ChannelTimings(addr).EmergencyMinLevel
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = ""
 			ElseIf value > 255 Then
@@ -183,7 +183,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).HeightB
+			value = CommandSet.ChannelTimings(addr).EmergencyMaxLevel
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = ""
 			ElseIf value > 255 Then

@@ -1286,28 +1286,28 @@ Namespace Dali
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand250(buses)
-				CommandSet.ChannelTimings(addr).StartC = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).EmergencyMode = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand253(buses)
-				CommandSet.ChannelTimings(addr).WidthA = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).EmergencyStatus = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand252(buses)
-				CommandSet.ChannelTimings(addr).WidthB = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).FailureStatus = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand241(buses)
-				CommandSet.ChannelTimings(addr).StartB = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).BatteryCharge = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand243(buses)
-				CommandSet.ChannelTimings(addr).LimitD = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).DurationTestResult = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand244(buses)
-				CommandSet.ChannelTimings(addr).SpanA = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).LampEmergencyTime = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand245(buses)
-				CommandSet.ChannelTimings(addr).SpanB = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).LampTotalOperationTime = CommandSet.LastResult
 				CommandSet.SendCommand193(1)
 				CommandSet.QueryChannelCommand249(buses)
-				CommandSet.ChannelTimings(addr).SpanC = CommandSet.LastResult
+				CommandSet.ChannelTimings(addr).RatedDuration = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
@@ -1338,7 +1338,7 @@ Namespace Dali
 				Next
 			End If
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
-				value = CShort(CommandSet.ChannelTimings(addr).StartC)
+				value = CShort(CommandSet.ChannelTimings(addr).EmergencyMode)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b0, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b1, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b2, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b3, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b4, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b5, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b6, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1353,7 +1353,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).WidthA)
+				value = CShort(CommandSet.ChannelTimings(addr).EmergencyStatus)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b0, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b1, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b2, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b3, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b4, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b5, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b6, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1368,7 +1368,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).WidthB)
+				value = CShort(CommandSet.ChannelTimings(addr).FailureStatus)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_Faults_b0, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b1, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b2, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b3, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b4, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b5, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b6, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1383,7 +1383,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).StartB)
+				value = CShort(CommandSet.ChannelTimings(addr).BatteryCharge)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1393,7 +1393,7 @@ Namespace Dali
 					' 255 shows a fixed text.
 					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = CStr(Math.Round(value * 100 / 254, 1)) & StringTable.GetString(39014)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).LimitD)
+				value = CShort(CommandSet.ChannelTimings(addr).DurationTestResult)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1402,7 +1402,7 @@ Namespace Dali
 					' The raw value times 2. Example: 30 gives 60.
 					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).SpanA)
+				value = CShort(CommandSet.ChannelTimings(addr).LampEmergencyTime)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1410,7 +1410,7 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = CStr(value) & StringTable.GetString(39058)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).SpanB)
+				value = CShort(CommandSet.ChannelTimings(addr).LampTotalOperationTime)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1419,7 +1419,7 @@ Namespace Dali
 					' The raw value times 4. Example: 30 gives 120.
 					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = CStr(value * 4) & StringTable.GetString(39058)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).SpanC)
+				value = CShort(CommandSet.ChannelTimings(addr).RatedDuration)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then

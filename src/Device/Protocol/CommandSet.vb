@@ -1949,28 +1949,28 @@ Namespace Device.Protocol
         ''' </summary>
         Public Class ChannelTiming
             Public StartA As Integer
-            Public StartB As Integer
-            Public StartC As Integer
+            Public BatteryCharge As Integer
+            Public EmergencyMode As Integer
             Public StartD As Integer
-            Public StepA As Integer
-            Public StepB As Integer
-            Public StepC As Integer
-            Public StepD As Integer
-            Public LimitA As Integer
-            Public LimitB As Integer
-            Public LimitC As Integer
-            Public LimitD As Integer
-            Public SpanA As Integer
-            Public SpanB As Integer
-            Public SpanC As Integer
+            Public EmergencyLevel As Integer
+            Public ProlongTime As Integer
+            Public NextFunctionTestTime As Integer
+            Public NextDurationTestTime As Integer
+            Public FunctionTestInterval As Integer
+            Public DurationTestInterval As Integer
+            Public TestExecutionTimeout As Integer
+            Public DurationTestResult As Integer
+            Public LampEmergencyTime As Integer
+            Public LampTotalOperationTime As Integer
+            Public RatedDuration As Integer
             Public SpanD As Integer
-            Public WidthA As Integer
-            Public WidthB As Integer
+            Public EmergencyStatus As Integer
+            Public FailureStatus As Integer
             Public WidthC As Integer
             Public WidthD As Integer
             Public HeightA As Integer
-            Public HeightB As Integer
-            Public HeightC As Integer
+            Public EmergencyMaxLevel As Integer
+            Public EmergencyMinLevel As Integer
             Public HeightD As Integer
         End Class
 
