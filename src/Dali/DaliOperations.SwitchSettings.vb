@@ -59,22 +59,22 @@ Namespace Dali
 			If CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand240(buses)
-				CommandSet.ChannelRouteTable(addr).RouteH = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).Features = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand241(buses)
-				CommandSet.ChannelRouteTable(addr).RouteA = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).SwitchStatus = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand242(buses)
-				CommandSet.ChannelRouteTable(addr).RouteB = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).UpSwitchOnThreshold = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand243(buses)
-				CommandSet.ChannelRouteTable(addr).RouteC = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).UpSwitchOffThreshold = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand244(buses)
-				CommandSet.ChannelRouteTable(addr).RouteD = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).DownSwitchOnThreshold = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand245(buses)
-				CommandSet.ChannelRouteTable(addr).RouteE = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).DownSwitchOffThreshold = CommandSet.LastResult
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand247(buses)
 				CommandSet.ChannelRouteTable(addr).RouteG = CommandSet.LastResult
@@ -83,7 +83,7 @@ Namespace Dali
 		End Sub
 
 		Public Sub ShowSwitchStatus(ByVal addr As Byte)
-			Dim UnitMin_Tresh As Integer = CommandSet.ChannelRouteTable(addr).RouteB
+			Dim UnitMin_Tresh As Integer = CommandSet.ChannelRouteTable(addr).UpSwitchOnThreshold
 			' Levels 1 and 3 treat 0 like 255 and untick the box, while levels 2 and 4 accept 0.
 			' Any value of 255 or negative unticks, matching the 255 that WriteSwitchSettings
 			' sends for an unticked box. TrackBar.Value throws outside its range, and this method
@@ -99,7 +99,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).RouteE
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).DownSwitchOffThreshold
 			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
@@ -111,7 +111,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).RouteC
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).UpSwitchOffThreshold
 			If UnitMin_Tresh > 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
@@ -123,7 +123,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).RouteD
+			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).DownSwitchOnThreshold
 			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))

@@ -1313,7 +1313,7 @@ Namespace Dali
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.SendCommand193(7)
 				CommandSet.QueryChannelRetryCommand241(buses)
-				CommandSet.ChannelRouteTable(addr).RouteA = CommandSet.LastResult
+				CommandSet.ChannelRouteTable(addr).SwitchStatus = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			End If
 		End Sub
@@ -1428,7 +1428,7 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
-				value = CShort(CommandSet.ChannelRouteTable(addr).RouteA)
+				value = CShort(CommandSet.ChannelRouteTable(addr).SwitchStatus)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(36178)
 				Else

@@ -1987,14 +1987,14 @@ Namespace Device.Protocol
         End Class
 
         Public Class ChannelRoute
-            Public RouteA As Integer
-            Public RouteB As Integer
-            Public RouteC As Integer
-            Public RouteD As Integer
-            Public RouteE As Integer
+            Public SwitchStatus As Integer
+            Public UpSwitchOnThreshold As Integer
+            Public UpSwitchOffThreshold As Integer
+            Public DownSwitchOnThreshold As Integer
+            Public DownSwitchOffThreshold As Integer
             Public RouteF As Integer
             Public RouteG As Integer
-            Public RouteH As Integer
+            Public Features As Integer
         End Class
 
         ''' <summary>
