@@ -826,9 +826,9 @@ Namespace Dali
 			' Example: high 1 and low 244 give 500. A 0 and 0 pair counts as no value, so 0 is
 			' never stored.
 			If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-				CommandSet.ChannelMapTable(addr).StampC = -1
+				CommandSet.ChannelMapTable(addr).ColourTemperature = -1
 			Else
-				CommandSet.ChannelMapTable(addr).StampC = highByte * 256 + lowByte
+				CommandSet.ChannelMapTable(addr).ColourTemperature = highByte * 256 + lowByte
 			End If
 			If NeedsRefresh(addr, subfunction) <> 0 Then
 				CommandSet.QueryCommand154(buses)
@@ -853,9 +853,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).MapM = -1
+					CommandSet.ChannelMapTable(addr).PowerOnTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).MapM = CInt(highByte * 256 + lowByte)
+					CommandSet.ChannelMapTable(addr).PowerOnTc = CInt(highByte * 256 + lowByte)
 				End If
 				CommandSet.QueryCommand164(buses)
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
@@ -866,9 +866,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).MapO = -1
+					CommandSet.ChannelMapTable(addr).SystemFailureTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).MapO = CInt(highByte * 256 + lowByte)
+					CommandSet.ChannelMapTable(addr).SystemFailureTc = CInt(highByte * 256 + lowByte)
 				End If
 				CommandSet.QueryCommand165(buses)
 				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
@@ -882,9 +882,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).StampF = -1
+					CommandSet.ChannelMapTable(addr).PhysicalCoolestTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).StampF = highByte * 256 + lowByte
+					CommandSet.ChannelMapTable(addr).PhysicalCoolestTc = highByte * 256 + lowByte
 				End If
 				CommandSet.SendCommand163Value(131)
 				CommandSet.SendCommand193(8)
@@ -893,9 +893,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).StampG = -1
+					CommandSet.ChannelMapTable(addr).PhysicalWarmestTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).StampG = highByte * 256 + lowByte
+					CommandSet.ChannelMapTable(addr).PhysicalWarmestTc = highByte * 256 + lowByte
 				End If
 				CommandSet.SendCommand163Value(128)
 				CommandSet.SendCommand193(8)
@@ -904,9 +904,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).StampD = -1
+					CommandSet.ChannelMapTable(addr).CoolestTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).StampD = highByte * 256 + lowByte
+					CommandSet.ChannelMapTable(addr).CoolestTc = highByte * 256 + lowByte
 				End If
 				CommandSet.SendCommand163Value(130)
 				CommandSet.SendCommand193(8)
@@ -915,9 +915,9 @@ Namespace Dali
 				CommandSet.QueryCommand152(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).StampE = -1
+					CommandSet.ChannelMapTable(addr).WarmestTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).StampE = highByte * 256 + lowByte
+					CommandSet.ChannelMapTable(addr).WarmestTc = highByte * 256 + lowByte
 				End If
 				For index = 0 To 15
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
@@ -930,9 +930,9 @@ Namespace Dali
 					CommandSet.QueryCommand152(buses)
 					lowByte = CommandSet.LastResult
 					If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-						CommandSet.ChannelMapTable(addr).TableB(index) = -1
+						CommandSet.ChannelMapTable(addr).SceneTc(index) = -1
 					Else
-						CommandSet.ChannelMapTable(addr).TableB(index) = CInt(highByte * 256 + lowByte)
+						CommandSet.ChannelMapTable(addr).SceneTc(index) = CInt(highByte * 256 + lowByte)
 					End If
 				Next
 			End If
@@ -957,8 +957,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).MapM > 0 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).MapM))
+				If CommandSet.ChannelMapTable(addr).PowerOnTc > 0 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).PowerOnTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Clear()
@@ -967,8 +967,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).MapO > 0 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).MapO))
+				If CommandSet.ChannelMapTable(addr).SystemFailureTc > 0 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).SystemFailureTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Clear()
@@ -982,29 +982,29 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).StampF > 0 Then
+				If CommandSet.ChannelMapTable(addr).PhysicalCoolestTc > 0 Then
 					' un and uo are updated only when ur and us are positive. Otherwise the track
 					' bar bounds below keep their earlier values.
-					CommandSet.ChannelMapTable(addr).MapJ = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampF)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).StampF))
+					CommandSet.ChannelMapTable(addr).PhysicalCoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).PhysicalCoolestTc)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).PhysicalCoolestTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).StampG > 0 Then
-					CommandSet.ChannelMapTable(addr).MapK = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampG)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).StampG))
+				If CommandSet.ChannelMapTable(addr).PhysicalWarmestTc > 0 Then
+					CommandSet.ChannelMapTable(addr).PhysicalWarmestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).PhysicalWarmestTc)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).PhysicalWarmestTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).StampD > 0 Then
-					CommandSet.ChannelMapTable(addr).MapH = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampD)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).StampD))
+				If CommandSet.ChannelMapTable(addr).CoolestTc > 0 Then
+					CommandSet.ChannelMapTable(addr).CoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).CoolestTc)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).CoolestTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).StampE > 0 Then
-					CommandSet.ChannelMapTable(addr).MapI = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampE)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).StampE))
+				If CommandSet.ChannelMapTable(addr).WarmestTc > 0 Then
+					CommandSet.ChannelMapTable(addr).WarmestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).WarmestTc)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).WarmestTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.SelectedIndex = 0
 				End If
 				For index = 0 To 15
@@ -1017,8 +1017,8 @@ Namespace Dali
 						MainFormHelper.Tab209Combos(index).Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).SceneLevels(index))))
 						MainFormHelper.Tab209Combos(index).SelectedIndex = 0
 					End If
-					If CommandSet.ChannelMapTable(addr).TableB(index) > 0 Then
-						MainFormHelper.Tab209Combos(index + 16).Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).TableB(index)))
+					If CommandSet.ChannelMapTable(addr).SceneTc(index) > 0 Then
+						MainFormHelper.Tab209Combos(index + 16).Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).SceneTc(index)))
 						MainFormHelper.Tab209Combos(index + 16).SelectedIndex = 0
 					End If
 					Application.DoEvents()
@@ -1032,20 +1032,20 @@ Namespace Dali
 					End If
 				End If
 				' Only a positive ug moves the track bar; -1 leaves it where it was.
-				If CommandSet.ChannelMapTable(addr).StampC > 0 Then
-					CommandSet.ChannelMapTable(addr).MapC = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).StampC)
+				If CommandSet.ChannelMapTable(addr).ColourTemperature > 0 Then
+					CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).ColourTemperature)
 					' TrackBar.Value throws outside Minimum..Maximum, so ud is clamped into uo..un
 					' first. Example: ud 120 with uo 150 and un 370 becomes 150.
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelMapTable(addr).MapK
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelMapTable(addr).MapJ
-					If CommandSet.ChannelMapTable(addr).MapC < CommandSet.ChannelMapTable(addr).MapK Then
-						CommandSet.ChannelMapTable(addr).MapC = CommandSet.ChannelMapTable(addr).MapK
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelMapTable(addr).PhysicalWarmestTcKelvin
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelMapTable(addr).PhysicalCoolestTcKelvin
+					If CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin < CommandSet.ChannelMapTable(addr).PhysicalWarmestTcKelvin Then
+						CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin = CommandSet.ChannelMapTable(addr).PhysicalWarmestTcKelvin
 					End If
-					If CommandSet.ChannelMapTable(addr).MapC > CommandSet.ChannelMapTable(addr).MapJ Then
-						CommandSet.ChannelMapTable(addr).MapC = CommandSet.ChannelMapTable(addr).MapJ
+					If CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin > CommandSet.ChannelMapTable(addr).PhysicalCoolestTcKelvin Then
+						CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin = CommandSet.ChannelMapTable(addr).PhysicalCoolestTcKelvin
 					End If
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelMapTable(addr).MapC
-					ApplicationHost.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelMapTable(addr).MapC)
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin
+					ApplicationHost.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin)
 				End If
 			Catch ex As Exception
 			End Try

@@ -2004,28 +2004,28 @@ Namespace Device.Protocol
         Public Class ChannelMap
             Public MapA As Integer
             Public MapB As Integer
-            Public MapC As Integer
+            Public ColourTemperatureKelvin As Integer
             Public StampA As Long
             Public StampB As Long
-            Public StampC As Long
+            Public ColourTemperature As Long
             Public MapD As Integer
             Public MapE As Integer
             Public MapF As Integer
             Public MapG As Integer
-            Public MapH As Integer
-            Public MapI As Integer
-            Public MapJ As Integer
-            Public MapK As Integer
-            Public StampD As Long
-            Public StampE As Long
-            Public StampF As Long
-            Public StampG As Long
+            Public CoolestTcKelvin As Integer
+            Public WarmestTcKelvin As Integer
+            Public PhysicalCoolestTcKelvin As Integer
+            Public PhysicalWarmestTcKelvin As Integer
+            Public CoolestTc As Long
+            Public WarmestTc As Long
+            Public PhysicalCoolestTc As Long
+            Public PhysicalWarmestTc As Long
             Public TableA(16) As Integer
-            Public TableB(16) As Integer
+            Public SceneTc(16) As Integer
             Public MapL As Integer
-            Public MapM As Integer
+            Public PowerOnTc As Integer
             Public MapN As Integer
-            Public MapO As Integer
+            Public SystemFailureTc As Integer
         End Class
 
         ''' <summary>
