@@ -764,7 +764,7 @@ Module CommissioningModule
 
         ' Builds a 24-bit count from three bytes: 1, 2 and 3 give 65536 + 512 + 3 = 66051. Failed
         ' bytes count as 0, so &HFFFFFF only arises from three 255 replies.
-        CommandSet.ChannelLimitTable(eq1).ReserveCount = (tc_count_h << 16) + (tc_count_m << 8) + tc_count_l             'Save reserve count
+        CommandSet.ChannelLimitTable(eq1).RandomAddress = (tc_count_h << 16) + (tc_count_m << 8) + tc_count_l             'Save reserve count
 
         'Availability mask
         If IsRefreshNeeded(eq1, dg) Then
@@ -1045,7 +1045,7 @@ Module CommissioningModule
         ' invalidated (-1), when the reserve count changed since MarkCacheCurrent, when the count
         ' is &HFFFFFF, or when the caller forces it with el > 0. The Byte result is used as a
         ' Boolean.
-        If (CommandSet.ChannelLimitTable(addr).CachedReserveCount <> CommandSet.ChannelLimitTable(addr).ReserveCount) Or (CommandSet.ChannelLimitTable(addr).CachedReserveCount < 0) Or (CommandSet.ChannelLimitTable(addr).ReserveCount = &HFFFFFF) Or (el > 0) Then
+        If (CommandSet.ChannelLimitTable(addr).CommittedRandomAddress <> CommandSet.ChannelLimitTable(addr).RandomAddress) Or (CommandSet.ChannelLimitTable(addr).CommittedRandomAddress < 0) Or (CommandSet.ChannelLimitTable(addr).RandomAddress = &HFFFFFF) Or (el > 0) Then
             Return 1
         Else
             Return 0
@@ -1055,17 +1055,17 @@ Module CommissioningModule
     Public Sub InvalidateCache(ByVal dg As Byte)
         ' Any dg of &H40 or more invalidates all 64 slots.
         If dg < &H40 Then
-            CommandSet.ChannelLimitTable(dg).CachedReserveCount = -1
+            CommandSet.ChannelLimitTable(dg).CommittedRandomAddress = -1
         Else
             For i = 0 To 63
-                CommandSet.ChannelLimitTable(i).CachedReserveCount = -1
+                CommandSet.ChannelLimitTable(i).CommittedRandomAddress = -1
             Next
         End If
 
     End Sub
 
     Public Sub MarkCacheCurrent(ByVal dg As Byte)
-        CommandSet.ChannelLimitTable(dg).CachedReserveCount = CommandSet.ChannelLimitTable(dg).ReserveCount
+        CommandSet.ChannelLimitTable(dg).CommittedRandomAddress = CommandSet.ChannelLimitTable(dg).RandomAddress
     End Sub
 
     Public Sub ClearDeviceIndexes(ByVal dg As Byte)

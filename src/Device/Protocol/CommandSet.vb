@@ -2042,7 +2042,7 @@ Namespace Device.Protocol
             Public GtinText As String
             Public ManufacturerName As String
             Public ArticleNumber As String
-            Public CachedReserveCount As Long = -1
+            Public CommittedRandomAddress As Long = -1
             Public OptionFlags As Integer
             Public BlockOneValues(32) As Integer
             Public BlockTwoValues(48) As Integer
@@ -2056,7 +2056,7 @@ Namespace Device.Protocol
             Public ArrayF(32) As Integer
             Public ArrayG(32) As Integer
             Public CountA As Integer
-            Public ReserveCount As Long
+            Public RandomAddress As Long
             Public GroupMask As Long
             Public CountB As Integer
             Public CountC As Integer
