@@ -227,7 +227,7 @@ Public Class GearPageTests
                    Assert.NotEqual(bitSet, bitClear)                       ' lamp on, no gear failure
                    Assert.Equal(bitSet, f.Label_Status102_Gear_b7.Text)    ' power cycle seen
                    Assert.Equal(bitClear, f.Label_Status102_Gear_b6.Text)  ' has a short address
-                   CommandSet.SendPairedCommandA(1, 0)
+                   CommandSet.DirectArcPower(1, 0)
                    f.App_Button_TitleRead.PerformClick()
                    Assert.Equal(bitClear, f.Label_Status102_Gear_b2.Text)
                End Sub)

@@ -111,8 +111,8 @@ Public Class NavigationTests
         Dim before As Integer = Bus.Frames().Length
         Ui.Run(Sub()
                    Route(0, 1, 102)
-                   CommandSet.SendCommand6(&HFF)
-                   CommandSet.SendCommand5(CommandSet.SelectedAddress)
+                   CommandSet.RecallMinLevel(&HFF)
+                   CommandSet.RecallMaxLevel(CommandSet.SelectedAddress)
                End Sub)
         Dim frames As String = Bus.Frames().Substring(before)
         Assert.InRange(frames.IndexOf("c1 16b FF 06"), 0, frames.IndexOf("c1 16b 01 05"))

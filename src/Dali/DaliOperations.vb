@@ -30,7 +30,7 @@ Namespace Dali
 			' marks every slot free with qu = -1. Subfunction 255 leaves the slots as they are and
 			' only starts the search with 255.
 			If subfunction = 0 Then
-				CommandSet.SendCommand5(255)
+				CommandSet.RecallMaxLevel(255)
 				CommandSet.SendCommand163Value(255)
 				CommandSet.SendWideCommand128(255)
 				For index = 0 To 15

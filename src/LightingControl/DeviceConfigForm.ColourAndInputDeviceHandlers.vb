@@ -19,7 +19,7 @@ Partial Public Class DeviceConfigForm
         ' the marker text, sends nothing.
         If sT102Value <> "" And Not sT102Value.Contains(StringTable.GetString(36306)) Then
             iT102Addr = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendPairedCommandA(iT102Addr, Ctrl_TrackBar_T102Level.Value)
+            CommandSet.DirectArcPower(iT102Addr, Ctrl_TrackBar_T102Level.Value)
         End If
     End Sub
 
@@ -39,7 +39,7 @@ Partial Public Class DeviceConfigForm
                 ' does not parse gives scene 0. Any exception in this handler is logged, with no
                 ' message box.
                 iT102Scene = Val(Mid(Ctrl_ComboBox_T102Scene.Text, 8, 2))
-                CommandSet.SendPairedCommandB(iT102Addr, iT102Scene)
+                CommandSet.GoToScene(iT102Addr, iT102Scene)
             End If
         Catch ex As Exception
             DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
@@ -92,7 +92,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SetLevelToMaximum(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Max.Click
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 254)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, 254)
         ' The label and track bar show the slot's cached maximum rather than the 254 sent. Setting
         ' a TrackBar value outside its Minimum..Maximum throws, so the cached limits must stay
         ' inside the bar's range.
@@ -101,12 +101,12 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SetLevelToMinimum(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Min.Click
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 1)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, 1)
         T209_Label_Level.Text = MainFormHelper.FormatValue(0, CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel) 'refresh the lable as SC4will set the level as its)(>0xFE)
         T209_TrackBar_Level.Value = CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel
     End Sub
     Private Sub SetLevelToOff(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Off.Click
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 0)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, 0)
         T209_Label_Level.Text = MainFormHelper.FormatValue(0, 0)    'refresh the lable as SC4will set the level as its 0)
         T209_TrackBar_Level.Value = 0
     End Sub
@@ -114,7 +114,7 @@ Partial Public Class DeviceConfigForm
     Private Sub SendColorTemperature(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_Button_Send.Click
         Dim iT209Level As Integer
 
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, T209_TrackBar_Level.Value)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, T209_TrackBar_Level.Value)
         ' For example, Tc 4000 gives 250, sent as high byte 0 then low byte 250. Tc 2700 gives
         ' 370, so high 1 and low 114. The track bar must never reach 0, or the integer division
         ' throws.

@@ -348,7 +348,7 @@ Partial Public Class DeviceConfigForm
         cmb0 = btn.Text.Remove(btn.Text.LastIndexOf(StringTable.GetString(36644)))
         i0 = Val(cmb0)
         If i0 < 16 Then
-            CommandSet.SendPairedCommandB(CommandSet.SelectedAddress, i0)
+            CommandSet.GoToScene(CommandSet.SelectedAddress, i0)
         End If
     End Sub
 
@@ -362,7 +362,7 @@ Partial Public Class DeviceConfigForm
         ' TrackBar, such as a value outside its range, is therefore swallowed after the device has
         ' already been driven.
         Try
-            CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 254)
+            CommandSet.DirectArcPower(CommandSet.SelectedAddress, 254)
             T207_Label_Level.Text = MainFormHelper.FormatValue(CommandSet.ChannelLevelTable(CommandSet.CurrentSlot).CurveType, CommandSet.ChannelStates(CommandSet.CurrentSlot).MaxLevel)
             T207_TrackBar_Level.Value = CommandSet.ChannelStates(CommandSet.CurrentSlot).MaxLevel
         Catch ex As Exception
@@ -376,7 +376,7 @@ Partial Public Class DeviceConfigForm
     Private Sub RecallMinimumLevel(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_Button_Min.Click
         Try
-            CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 1)
+            CommandSet.DirectArcPower(CommandSet.SelectedAddress, 1)
             T207_Label_Level.Text = MainFormHelper.FormatValue(CommandSet.ChannelLevelTable(CommandSet.CurrentSlot).CurveType, CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel)
             T207_TrackBar_Level.Value = CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel
         Catch ex As Exception
@@ -389,7 +389,7 @@ Partial Public Class DeviceConfigForm
     Private Sub SetLevelOff(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_Button_Off.Click
         Try
-            CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 0)
+            CommandSet.DirectArcPower(CommandSet.SelectedAddress, 0)
             T207_Label_Level.Text = MainFormHelper.FormatValue(CommandSet.ChannelLevelTable(CommandSet.CurrentSlot).CurveType, 0)
             T207_TrackBar_Level.Value = 0
         Catch ex As Exception
@@ -398,7 +398,7 @@ Partial Public Class DeviceConfigForm
 
     Private Sub SetLevelFromTrackBar(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_Button_Send.Click
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, T207_TrackBar_Level.Value)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, T207_TrackBar_Level.Value)
     End Sub
 
     ''' <summary>
@@ -622,7 +622,7 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendCommand1(i0)
+            CommandSet.Up(i0)
         End If
     End Sub
 
@@ -633,7 +633,7 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendCommand2(i0)
+            CommandSet.Down(i0)
         End If
     End Sub
 
@@ -644,7 +644,7 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendCommand3(i0)
+            CommandSet.StepUp(i0)
         End If
     End Sub
 
@@ -655,7 +655,7 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendCommand4(i0)
+            CommandSet.StepDown(i0)
         End If
     End Sub
 
@@ -666,7 +666,7 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendCommand8(i0)
+            CommandSet.OnAndStepUp(i0)
         End If
     End Sub
 
@@ -677,12 +677,12 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendCommand7(i0)
+            CommandSet.StepDownAndOff(i0)
         End If
     End Sub
 
     ''' <summary>
-    ''' Sends 254 through SendPairedCommandA, the same value the T207 maximum button sends.
+    ''' Sends 254 through DirectArcPower, the same value the T207 maximum button sends.
     ''' </summary>
     Private Sub TurnOffT102(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Max.Click
@@ -691,7 +691,7 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendPairedCommandA(i0, 254)
+            CommandSet.DirectArcPower(i0, 254)
         End If
     End Sub
 
@@ -705,7 +705,7 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendPairedCommandA(i0, 1)
+            CommandSet.DirectArcPower(i0, 1)
         End If
     End Sub
 
@@ -720,7 +720,7 @@ Partial Public Class DeviceConfigForm
         str0 = Ctrl_ComboBox_T102Addr.Text
         If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
             i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.SendPairedCommandA(i0, 0)
+            CommandSet.DirectArcPower(i0, 0)
         End If
     End Sub
 

@@ -82,45 +82,45 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SetModeFh(sender As Object, e As EventArgs) Handles G102_Button_T102Up.Click
-        CommandSet.SendCommand1(CommandSet.SelectedAddress)
+        CommandSet.Up(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFi(sender As Object, e As EventArgs) Handles G102_Button_T102Down.Click
-        CommandSet.SendCommand2(CommandSet.SelectedAddress)
+        CommandSet.Down(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFj(sender As Object, e As EventArgs) Handles G102_Button_T102StepUp.Click
-        CommandSet.SendCommand3(CommandSet.SelectedAddress)
+        CommandSet.StepUp(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFk(sender As Object, e As EventArgs) Handles G102_Button_T102StepDown.Click
-        CommandSet.SendCommand4(CommandSet.SelectedAddress)
+        CommandSet.StepDown(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFo(sender As Object, e As EventArgs) Handles G102_Button_T102OnAndStepUp.Click
-        CommandSet.SendCommand8(CommandSet.SelectedAddress)
+        CommandSet.OnAndStepUp(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetModeFn(sender As Object, e As EventArgs) Handles G102_Button_T102StepDownAndOff.Click
-        CommandSet.SendCommand7(CommandSet.SelectedAddress)
+        CommandSet.StepDownAndOff(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SetLevelFull(sender As Object, e As EventArgs) Handles G102_Button_T102Max.Click
         ' &HFE is 254, the highest value these buttons send; Min sends 1 and Off sends 0.
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, &HFE)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, &HFE)
     End Sub
 
     Private Sub SetLevelOne(sender As Object, e As EventArgs) Handles G102_Button_T102Min.Click
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 1)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, 1)
     End Sub
 
     Private Sub SetLevelOff2(sender As Object, e As EventArgs) Handles G102_Button_T102Off.Click
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, 0)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, 0)
     End Sub
 
     Private Sub SetLevelFromTrackBar2(sender As Object, e As EventArgs) Handles G102_Button_T102Send.Click
         ' Sends the track bar's current value whether or not the label was updated.
-        CommandSet.SendPairedCommandA(CommandSet.SelectedAddress, G102_TrackBar_T102Level.Value)
+        CommandSet.DirectArcPower(CommandSet.SelectedAddress, G102_TrackBar_T102Level.Value)
     End Sub
 
     Private Sub ApplySceneFromCombo(sender As Object, e As EventArgs) Handles G102_Button_T102Recall.Click
@@ -130,7 +130,7 @@ Partial Public Class DeviceConfigForm
         ' while the prefix used in PopulateSceneItems fills exactly seven characters. Val stops at
         ' the end of the digits, so "3" and "12" both work. An empty box gives scene 0.
         TempScene = Val(Mid(G102_ComboBox_T102Scene.Text, 8, 2))
-        CommandSet.SendPairedCommandB(CommandSet.SelectedAddress, TempScene)
+        CommandSet.GoToScene(CommandSet.SelectedAddress, TempScene)
     End Sub
 
     Private Sub UpdateLevelLabel3(sender As Object, e As EventArgs) Handles G102_TrackBar_T102Level.Scroll

@@ -44,7 +44,7 @@ Namespace Device.Protocol
         ''' OverflowException before anything is sent or logged. The value byte goes through
         ''' unchanged.
         ''' </summary>
-        Public Sub SendPairedCommandA(ByVal address As Byte, ByVal value As Byte)
+        Public Sub DirectArcPower(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(1, CByte(address - 1), value)
             ' The log entry is written only after SendCommand returns, so an exception from the
             ' send leaves no log line for that attempt. Concatenating a Byte with & writes it as
@@ -53,83 +53,83 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Fixed-code family SendCommand0 to SendCommand12. Each passes 1 as the first argument,
+        ''' Fixed-code family SwitchOff to ContinuousDown. Each passes 1 as the first argument,
         ''' the caller's address second and the code in its name third, then logs the address
         ''' between two fragments of its own. The call discards SendCommand's return value.
-        ''' SendCommand5(163) sends (1, 163, 5), the same call SendCommand163Value(5) makes, so log
+        ''' RecallMaxLevel(163) sends (1, 163, 5), the same call SendCommand163Value(5) makes, so log
         ''' wording is the only difference between such pairs.
         ''' </summary>
-        Public Sub SendCommand0(ByVal address As Byte)
+        Public Sub SwitchOff(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(486) & address & StringTable.GetString(524))
         End Sub
 
-        Public Sub SendCommand1(ByVal address As Byte)
+        Public Sub Up(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 1)
             DeviceIO.AppendDebugLog(StringTable.GetString(548) & address & StringTable.GetString(584))
         End Sub
 
-        Public Sub SendCommand2(ByVal address As Byte)
+        Public Sub Down(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 2)
             DeviceIO.AppendDebugLog(StringTable.GetString(608) & address & StringTable.GetString(648))
         End Sub
 
-        Public Sub SendCommand3(ByVal address As Byte)
+        Public Sub StepUp(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 3)
             DeviceIO.AppendDebugLog(StringTable.GetString(672) & address & StringTable.GetString(718))
         End Sub
 
-        Public Sub SendCommand4(ByVal address As Byte)
+        Public Sub StepDown(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 4)
             DeviceIO.AppendDebugLog(StringTable.GetString(742) & address & StringTable.GetString(792))
         End Sub
 
-        Public Sub SendCommand5(ByVal address As Byte)
+        Public Sub RecallMaxLevel(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 5)
             DeviceIO.AppendDebugLog(StringTable.GetString(816) & address & StringTable.GetString(880))
         End Sub
 
-        Public Sub SendCommand6(ByVal address As Byte)
+        Public Sub RecallMinLevel(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 6)
             DeviceIO.AppendDebugLog(StringTable.GetString(904) & address & StringTable.GetString(968))
         End Sub
 
-        Public Sub SendCommand7(ByVal address As Byte)
+        Public Sub StepDownAndOff(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 7)
             DeviceIO.AppendDebugLog(StringTable.GetString(992) & address & StringTable.GetString(1058))
         End Sub
 
-        Public Sub SendCommand8(ByVal address As Byte)
+        Public Sub OnAndStepUp(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 8)
             DeviceIO.AppendDebugLog(StringTable.GetString(1082) & address & StringTable.GetString(1142))
         End Sub
 
-        Public Sub SendCommand9(ByVal address As Byte)
+        Public Sub EnableDapcSequence(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 9)
             DeviceIO.AppendDebugLog(StringTable.GetString(1166) & address & StringTable.GetString(1238))
         End Sub
 
-        Public Sub SendCommand10(ByVal address As Byte)
+        Public Sub GoToLastActiveLevel(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 10)
             DeviceIO.AppendDebugLog(StringTable.GetString(1262) & address & StringTable.GetString(1342))
         End Sub
 
-        Public Sub SendCommand11(ByVal address As Byte)
+        Public Sub ContinuousUp(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 11)
             DeviceIO.AppendDebugLog(StringTable.GetString(1368) & address & StringTable.GetString(1428))
         End Sub
 
-        Public Sub SendCommand12(ByVal address As Byte)
+        Public Sub ContinuousDown(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 12)
             DeviceIO.AppendDebugLog(StringTable.GetString(1454) & address & StringTable.GetString(1518))
         End Sub
 
         ''' <summary>
         ''' Adds 16 to the value before sending, so the byte sent lies in 16 to 255 and never
-        ''' matches the codes 0 to 12 used by SendCommand0 to SendCommand12. Value 5 is sent as 21.
+        ''' matches the codes 0 to 12 used by SwitchOff to ContinuousDown. Value 5 is sent as 21.
         ''' A value above 239 makes CByte throw OverflowException before anything is sent.
         ''' </summary>
-        Public Sub SendPairedCommandB(ByVal address As Byte, ByVal value As Byte)
+        Public Sub GoToScene(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(1, address, CByte(value + 16))
             ' The log recomputes value + 16 as an Integer instead of reusing the sent byte. The
             ' two agree whenever the send above did not throw.
@@ -139,7 +139,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Wide family: same shape as SendCommandN but with 2 as the first DeviceIO argument. The
         ''' codes covered are 32 to 37, 42 to 48, 128 and 129. Because the first argument differs,
-        ''' SendWideCommand32 is not the same call as SendPairedCommandB with value 16, even though
+        ''' SendWideCommand32 is not the same call as GoToScene with value 16, even though
         ''' both carry the byte 32.
         ''' </summary>
         Public Sub SendWideCommand32(ByVal address As Byte)

@@ -249,8 +249,8 @@ Namespace Sync.Workflows
                     End If
 
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
-                        CommandSet.SendCommand6(&HFF)
-                        CommandSet.SendCommand5(CommandSet.SelectedAddress)
+                        CommandSet.RecallMinLevel(&HFF)
+                        CommandSet.RecallMaxLevel(CommandSet.SelectedAddress)
                     Else
                         DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, &H0)
                     End If
@@ -267,8 +267,8 @@ Namespace Sync.Workflows
                     End If
 
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
-                        CommandSet.SendCommand6(&HFF)
-                        CommandSet.SendCommand5(CommandSet.SelectedAddress)
+                        CommandSet.RecallMinLevel(&HFF)
+                        CommandSet.RecallMaxLevel(CommandSet.SelectedAddress)
                     Else
                         MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Group102)
                     End If
