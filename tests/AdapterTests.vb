@@ -17,7 +17,7 @@ Public Class AdapterTests
         Bus.Fresh()
         Ui.Run(Sub()
                    CommandSet.SendCommand163Value(200)
-                   CommandSet.SendWideCommand42(1)
+                   CommandSet.SetMaxLevel(1)
                    Assert.Equal(200, CommandSet.QueryCommand161(1))
                End Sub)
     End Sub

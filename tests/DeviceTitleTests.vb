@@ -27,7 +27,7 @@ Public Class DeviceTitleTests
                    Assert.StartsWith("H:85 ", MainForm.T207_ComboBox_MinLevel.Text)
                    Assert.StartsWith("H:170 ", MainForm.T207_ComboBox_Scene1.Text)
                    CommandSet.SendCommand163Value(200)
-                   CommandSet.SendWideCommand42(1)
+                   CommandSet.SetMaxLevel(1)
                    MainForm.App_Button_TitleRead.PerformClick()
                    Assert.StartsWith("H:200 ", MainForm.T207_ComboBox_Maxlevel.Text)
 
@@ -64,7 +64,7 @@ Public Class DeviceTitleTests
         Ui.Run(Sub()
                    Open(102, 0)
                    CommandSet.SendCommand163Value(200)
-                   CommandSet.SendWideCommand42(1)
+                   CommandSet.SetMaxLevel(1)
                    Ui.Answer(DialogResult.OK)
                    MainForm.App_Button_TitleReset.PerformClick()
                    Assert.Equal(254, CommandSet.QueryCommand161(1))

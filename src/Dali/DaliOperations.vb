@@ -32,9 +32,9 @@ Namespace Dali
 			If subfunction = 0 Then
 				CommandSet.RecallMaxLevel(255)
 				CommandSet.SendCommand163Value(255)
-				CommandSet.SendWideCommand128(255)
+				CommandSet.SetShortAddress(255)
 				For index = 0 To 15
-					CommandSet.SendOffsetCommand112(255, index)
+					CommandSet.RemoveFromGroup(255, index)
 					' DoEvents lets the window repaint between the 16 bus sends.
 					Application.DoEvents()
 				Next
@@ -1057,25 +1057,25 @@ Namespace Dali
 		''' </summary>
 		Public Sub WriteLevelSettings(ByVal deviceType As Byte)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand42(CommandSet.SelectedAddress)
+			CommandSet.SetMaxLevel(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand43(CommandSet.SelectedAddress)
+			CommandSet.SetMinLevel(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand45(CommandSet.SelectedAddress)
+			CommandSet.SetPowerOnLevel(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand44(CommandSet.SelectedAddress)
+			CommandSet.SetSystemFailureLevel(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand46(CommandSet.SelectedAddress)
+			CommandSet.SetFadeTime(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand47(CommandSet.SelectedAddress)
+			CommandSet.SetFadeRate(CommandSet.SelectedAddress)
 			For a102WAddLevel_index As Byte = 0 To 15
 				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(a102WAddLevel_index * 100 / 15)
 				' An offset value of 255 uses command 80 instead of storing 255 with 64.
 				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)) = 255 Then
-					CommandSet.SendOffsetCommand80(CommandSet.SelectedAddress, a102WAddLevel_index)
+					CommandSet.RemoveFromScene(CommandSet.SelectedAddress, a102WAddLevel_index)
 				Else
 					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)))
-					CommandSet.SendOffsetCommand64(CommandSet.SelectedAddress, a102WAddLevel_index)
+					CommandSet.SetScene(CommandSet.SelectedAddress, a102WAddLevel_index)
 				End If
 			Next
 			' subfunction 1 makes NeedsRefresh return 1, so every setting is read back and the
@@ -1085,9 +1085,9 @@ Namespace Dali
 
 		Public Sub WriteDimmingSettings()
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand42(CommandSet.SelectedAddress)
+			CommandSet.SetMaxLevel(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand43(CommandSet.SelectedAddress)
+			CommandSet.SetMinLevel(CommandSet.SelectedAddress)
 			Dim index As Byte
 			Dim period As Integer = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Text, StringTable.GetString(36644))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
@@ -1099,7 +1099,7 @@ Namespace Dali
 			CommandSet.SendCommand193(8)
 			CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand45(CommandSet.SelectedAddress)
+			CommandSet.SetPowerOnLevel(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.GetString(36644))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
 			CommandSet.SendCommand195(CByte(period \ 256))
@@ -1107,11 +1107,11 @@ Namespace Dali
 			CommandSet.SendCommand193(8)
 			CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand44(CommandSet.SelectedAddress)
+			CommandSet.SetSystemFailureLevel(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand46(CommandSet.SelectedAddress)
+			CommandSet.SetFadeTime(CommandSet.SelectedAddress)
 			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
-			CommandSet.SendWideCommand47(CommandSet.SelectedAddress)
+			CommandSet.SetFadeRate(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Text, StringTable.GetString(36644))
 			CommandSet.SendCommand195(CByte(period \ 256))
 			CommandSet.SendCommand163Value(CByte(period Mod 256))
@@ -1143,7 +1143,7 @@ Namespace Dali
 				' A level of 255 sends command 80 and skips the period. Otherwise the period from
 				' combo index + 16 is written before the level.
 				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)) = 255 Then
-					CommandSet.SendOffsetCommand80(CommandSet.SelectedAddress, index)
+					CommandSet.RemoveFromScene(CommandSet.SelectedAddress, index)
 				Else
 					period = MainFormHelper.ParseIntBeforeMarker(MainFormHelper.Tab209Combos(index + 16).Text, StringTable.GetString(36644))
 					DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
@@ -1152,7 +1152,7 @@ Namespace Dali
 					CommandSet.SendCommand193(8)
 					CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
 					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)))
-					CommandSet.SendOffsetCommand64(CommandSet.SelectedAddress, index)
+					CommandSet.SetScene(CommandSet.SelectedAddress, index)
 				End If
 			Next
 			' Forced re-read, as in WriteLevelSettings.
@@ -1228,7 +1228,7 @@ Namespace Dali
 							' none, unticks it.
 							CommandSet.SendCommand195(201)
 							CommandSet.SendCommand163Value(2)
-							CommandSet.SendWideCommand129(CommandSet.SelectedAddress)
+							CommandSet.EnableWriteMemory(CommandSet.SelectedAddress)
 							CommandSet.QueryCommand199(85)
 							CommandSet.SendCommand163Value(6)
 							If ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True Then

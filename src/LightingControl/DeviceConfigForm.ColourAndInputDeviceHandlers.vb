@@ -63,27 +63,27 @@ Partial Public Class DeviceConfigForm
                 ' written.
                 If Not Ctrl_ComboBox_T102MaxLevel.Text = "" Then
                     CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102MaxLevel.Text, StringTable.GetString(36644)))
-                    CommandSet.SendWideCommand42(iT102Addr)
+                    CommandSet.SetMaxLevel(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102MinLevel.Text = "" Then
                     CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102MinLevel.Text, StringTable.GetString(36644)))
-                    CommandSet.SendWideCommand43(iT102Addr)
+                    CommandSet.SetMinLevel(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102PowerOnlevel.Text = "" Then
                     CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102PowerOnlevel.Text, StringTable.GetString(36644)))
-                    CommandSet.SendWideCommand45(iT102Addr)
+                    CommandSet.SetPowerOnLevel(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102SystemFailureLevel.Text = "" Then
                     CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102SystemFailureLevel.Text, StringTable.GetString(36644)))
-                    CommandSet.SendWideCommand44(iT102Addr)
+                    CommandSet.SetSystemFailureLevel(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102FadeTime.Text = "" Then
                     CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102FadeTime.Text, StringTable.GetString(36644)))
-                    CommandSet.SendWideCommand46(iT102Addr)
+                    CommandSet.SetFadeTime(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102FadeRate.Text = "" Then
                     CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102FadeRate.Text, StringTable.GetString(36644)))
-                    CommandSet.SendWideCommand47(iT102Addr)
+                    CommandSet.SetFadeRate(iT102Addr)
                 End If
 
             End If

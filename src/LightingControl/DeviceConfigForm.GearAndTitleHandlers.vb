@@ -110,8 +110,8 @@ Partial Public Class DeviceConfigForm
 
     ''' <summary>
     ''' Toggles the current slot's membership in group i, where i is the clicked button's position
-    ''' in Tab102Buttons. Any colour other than Gainsboro takes the SendOffsetCommand112 path, which
-    ''' expects the bit to clear. Gainsboro takes the SendOffsetCommand96 path, which expects it to
+    ''' in Tab102Buttons. Any colour other than Gainsboro takes the RemoveFromGroup path, which
+    ''' expects the bit to clear. Gainsboro takes the AddToGroup path, which expects it to
     ''' set.
     ''' </summary>
     Private Sub ToggleChannelButtons(ByVal sender As Object, ByVal e As EventArgs) Handles _
@@ -123,7 +123,7 @@ Partial Public Class DeviceConfigForm
         For i = 0 To 15
             If sender.Equals(MainFormHelper.Tab102Buttons(i)) Then
                 If MainFormHelper.Tab102Buttons(i).BackColor <> Color.Gainsboro Then
-                    CommandSet.SendOffsetCommand112(CommandSet.SelectedAddress, i)
+                    CommandSet.RemoveFromGroup(CommandSet.SelectedAddress, i)
                     ' Groups 0 to 7 are read back with QueryCommand192 using bit i, and groups 8
                     ' to 15 with QueryCommand193 using bit i - 8. For example, i = 10 uses
                     ' QueryCommand193 and mask 2^(10-8) = 4.
@@ -142,7 +142,7 @@ Partial Public Class DeviceConfigForm
                         CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask And Not Math.Pow(2, i)
                     End If
                 Else
-                    CommandSet.SendOffsetCommand96(CommandSet.SelectedAddress, i)
+                    CommandSet.AddToGroup(CommandSet.SelectedAddress, i)
                     If i < 8 Then
                         CommandSet.QueryCommand192(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i)
@@ -204,7 +204,7 @@ Partial Public Class DeviceConfigForm
                     ' then the device is queried at the new address. A reply of 255 counts as
                     ' confirmation.
                     CommandSet.SendCommand163Value(addr)
-                    CommandSet.SendWideCommand128(frameid)
+                    CommandSet.SetShortAddress(frameid)
                     CommandSet.QueryCommand145(addr)
                     If CommandSet.LastResult = 255 Then
                         ' On confirmation the record is copied to the new slot, and the old slot
@@ -295,7 +295,7 @@ Partial Public Class DeviceConfigForm
                 i1 = CommandSet.CurrentSlot
                 frameid = CommandSet.SelectedAddress
                 CommandSet.SendCommand163Value(255)
-                CommandSet.SendWideCommand128(CommandSet.SelectedAddress)
+                CommandSet.SetShortAddress(CommandSet.SelectedAddress)
                 CommandSet.QueryCommand145(CommandSet.SelectedAddress)
                 ' Here success is a negative LastResult from the old address. Only then are the
                 ' record and its tree node cleared and the Home tab shown.
@@ -525,7 +525,7 @@ Partial Public Class DeviceConfigForm
             If i = DialogResult.OK Then
                 If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                     If CommandSet.SelectedNodeKind = 102 Then
-                        CommandSet.SendWideCommand32(CommandSet.SelectedAddress)
+                        CommandSet.ResetGear(CommandSet.SelectedAddress)
                         DeviceIO.WaitMilliseconds(1000)
                         DeviceTreeHelper.RemoveMatchingNodes(StringTable.GetString(38352) & CommandSet.CurrentSlot, StringTable.GetString(38360) & 255)
                         DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, 1)

@@ -55,27 +55,27 @@ Partial Public Class DeviceConfigForm
                 ' TempLevel. Keep each pair together and in this order. An empty combo skips its
                 ' pair, so that setting is not sent.
                 CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MaxLevel.Text, StringTable.GetString(36644)))
-                CommandSet.SendWideCommand42(TempLevel)
+                CommandSet.SetMaxLevel(TempLevel)
             End If
             If G102_ComboBox_T102MinLevel.Text <> "" Then
                 CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MinLevel.Text, StringTable.GetString(36644)))
-                CommandSet.SendWideCommand43(TempLevel)
+                CommandSet.SetMinLevel(TempLevel)
             End If
             If G102_ComboBox_T102PowerOnlevel.Text <> "" Then
                 CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102PowerOnlevel.Text, StringTable.GetString(36644)))
-                CommandSet.SendWideCommand45(TempLevel)
+                CommandSet.SetPowerOnLevel(TempLevel)
             End If
             If G102_ComboBox_T102SystemFailureLevel.Text <> "" Then
                 CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102SystemFailureLevel.Text, StringTable.GetString(36644)))
-                CommandSet.SendWideCommand44(TempLevel)
+                CommandSet.SetSystemFailureLevel(TempLevel)
             End If
             If G102_ComboBox_T102FadeTime.Text <> "" Then
                 CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeTime.Text, StringTable.GetString(36644)))
-                CommandSet.SendWideCommand46(TempLevel)
+                CommandSet.SetFadeTime(TempLevel)
             End If
             If G102_ComboBox_T102FadeRate.Text <> "" Then
                 CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeRate.Text, StringTable.GetString(36644)))
-                CommandSet.SendWideCommand47(TempLevel)
+                CommandSet.SetFadeRate(TempLevel)
             End If
         End If
         MainFormHelper.HideWaitCircle()
@@ -450,7 +450,7 @@ Partial Public Class DeviceConfigForm
             If UID > 0 And UID <= 255 Then
                 WaitCircle_ProgressBar.Value = 100
                 If Ctrl_CheckBox_ResetNvmT102.Checked Then
-                    CommandSet.SendWideCommand32(UID)
+                    CommandSet.ResetGear(UID)
                     ' LogAndWait(700) keeps a pause between the NVM reset and any later command,
                     ' such as the address delete below.
                     DeviceIO.LogAndWait(700)
@@ -458,7 +458,7 @@ Partial Public Class DeviceConfigForm
                 If Ctrl_CheckBox_DelectAddrT102.Checked Then
                     ' 255 is sent as the value just before the command for UID; keep this order.
                     CommandSet.SendCommand163Value(255)
-                    CommandSet.SendWideCommand128(UID)
+                    CommandSet.SetShortAddress(UID)
                 End If
             End If
             MainFormHelper.HideWaitCircle()

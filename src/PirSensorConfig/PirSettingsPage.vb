@@ -349,22 +349,22 @@ Module PirSettingsPage
         ' non-zero. Each call to SendCommand163Value is followed by SendWideCommand46 for that address.
         If value < 16 And part <> 0 Then
             CommandSet.SendCommand163Value(CByte(value))
-            CommandSet.SendWideCommand46(CByte(part))
+            CommandSet.SetFadeTime(CByte(part))
         End If
         part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text)
         If value < 16 And part <> 0 Then
             CommandSet.SendCommand163Value(CByte(value))
-            CommandSet.SendWideCommand46(CByte(part))
+            CommandSet.SetFadeTime(CByte(part))
         End If
         part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text)
         If value < 16 And part <> 0 Then
             CommandSet.SendCommand163Value(CByte(value))
-            CommandSet.SendWideCommand46(CByte(part))
+            CommandSet.SetFadeTime(CByte(part))
         End If
         part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text)
         If value < 16 And part <> 0 Then
             CommandSet.SendCommand163Value(CByte(value))
-            CommandSet.SendWideCommand46(CByte(part))
+            CommandSet.SetFadeTime(CByte(part))
         End If
         TimingHelper.zr(100)
         MainFormHelper.ResetOutputs()

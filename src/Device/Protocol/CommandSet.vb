@@ -139,70 +139,70 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Wide family: same shape as SendCommandN but with 2 as the first DeviceIO argument. The
         ''' codes covered are 32 to 37, 42 to 48, 128 and 129. Because the first argument differs,
-        ''' SendWideCommand32 is not the same call as GoToScene with value 16, even though
+        ''' ResetGear is not the same call as GoToScene with value 16, even though
         ''' both carry the byte 32.
         ''' </summary>
-        Public Sub SendWideCommand32(ByVal address As Byte)
+        Public Sub ResetGear(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 32)
             DeviceIO.AppendDebugLog(StringTable.GetString(1630) & address & StringTable.GetString(1674))
         End Sub
 
-        Public Sub SendWideCommand33(ByVal address As Byte)
+        Public Sub StoreActualLevelInDtr0(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 33)
             DeviceIO.AppendDebugLog(StringTable.GetString(1724) & address & StringTable.GetString(1810))
         End Sub
 
-        Public Sub SendWideCommand34(ByVal address As Byte)
+        Public Sub SavePersistentVariables(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 34)
             DeviceIO.AppendDebugLog(StringTable.GetString(1860) & address & StringTable.GetString(1944))
         End Sub
 
-        Public Sub SendWideCommand35(ByVal address As Byte)
+        Public Sub SetOperatingMode(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 35)
             DeviceIO.AppendDebugLog(StringTable.GetString(1994) & address & StringTable.GetString(2064))
         End Sub
 
-        Public Sub SendWideCommand36(ByVal address As Byte)
+        Public Sub ResetMemoryBank(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 36)
             DeviceIO.AppendDebugLog(StringTable.GetString(2124) & address & StringTable.GetString(2192))
         End Sub
 
-        Public Sub SendWideCommand37(ByVal address As Byte)
+        Public Sub IdentifyGear(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 37)
             DeviceIO.AppendDebugLog(StringTable.GetString(2252) & address & StringTable.GetString(2316))
         End Sub
 
-        Public Sub SendWideCommand42(ByVal address As Byte)
+        Public Sub SetMaxLevel(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 42)
             DeviceIO.AppendDebugLog(StringTable.GetString(2366) & address & StringTable.GetString(2426))
         End Sub
 
-        Public Sub SendWideCommand43(ByVal address As Byte)
+        Public Sub SetMinLevel(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 43)
             DeviceIO.AppendDebugLog(StringTable.GetString(2486) & address & StringTable.GetString(2546))
         End Sub
 
-        Public Sub SendWideCommand44(ByVal address As Byte)
+        Public Sub SetSystemFailureLevel(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 44)
             DeviceIO.AppendDebugLog(StringTable.GetString(2606) & address & StringTable.GetString(2688))
         End Sub
 
-        Public Sub SendWideCommand45(ByVal address As Byte)
+        Public Sub SetPowerOnLevel(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 45)
             DeviceIO.AppendDebugLog(StringTable.GetString(2748) & address & StringTable.GetString(2818))
         End Sub
 
-        Public Sub SendWideCommand46(ByVal address As Byte)
+        Public Sub SetFadeTime(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 46)
             DeviceIO.AppendDebugLog(StringTable.GetString(2878) & address & StringTable.GetString(2938))
         End Sub
 
-        Public Sub SendWideCommand47(ByVal address As Byte)
+        Public Sub SetFadeRate(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 47)
             DeviceIO.AppendDebugLog(StringTable.GetString(2998) & address & StringTable.GetString(3058))
         End Sub
 
-        Public Sub SendWideCommand48(ByVal address As Byte)
+        Public Sub SetExtendedFadeTime(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 48)
             DeviceIO.AppendDebugLog(StringTable.GetString(3118) & address & StringTable.GetString(3196))
         End Sub
@@ -212,40 +212,40 @@ Namespace Device.Protocol
         ''' before sending: value 3 with base 64 goes out as 67. The accepted value ranges are 0 to
         ''' 191, 0 to 175, 0 to 159 and 0 to 143; anything larger throws OverflowException from
         ''' CByte. With values 0 to 15 the four results stay in separate bands (64 to 79, 80 to 95,
-        ''' 96 to 111, 112 to 127). Larger values run into the next band: SendOffsetCommand64 with
-        ''' value 16 sends 80, the same call as SendOffsetCommand80 with value 0.
+        ''' 96 to 111, 112 to 127). Larger values run into the next band: SetScene with
+        ''' value 16 sends 80, the same call as RemoveFromScene with value 0.
         ''' </summary>
-        Public Sub SendOffsetCommand64(ByVal address As Byte, ByVal value As Byte)
+        Public Sub SetScene(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(2, address, CByte(value + 64))
             DeviceIO.AppendDebugLog(StringTable.GetString(3256) & address & StringTable.GetString(3308) & (value + 64) & StringTable.GetString(3332))
         End Sub
 
-        Public Sub SendOffsetCommand80(ByVal address As Byte, ByVal value As Byte)
+        Public Sub RemoveFromScene(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(2, address, CByte(value + 80))
             DeviceIO.AppendDebugLog(StringTable.GetString(3374) & address & StringTable.GetString(3442) & (value + 80) & StringTable.GetString(3466))
         End Sub
 
-        Public Sub SendOffsetCommand96(ByVal address As Byte, ByVal value As Byte)
+        Public Sub AddToGroup(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(2, address, CByte(value + 96))
             DeviceIO.AppendDebugLog(StringTable.GetString(3498) & address & StringTable.GetString(3556) & (value + 96) & StringTable.GetString(3466))
         End Sub
 
         ''' <summary>
         ''' With value 16 or 17 this sends 128 or 129 with first argument 2, which is exactly what
-        ''' SendWideCommand128 and SendWideCommand129 send for the same address. Only the log
+        ''' SetShortAddress and EnableWriteMemory send for the same address. Only the log
         ''' wording tells the two apart.
         ''' </summary>
-        Public Sub SendOffsetCommand112(ByVal address As Byte, ByVal value As Byte)
+        Public Sub RemoveFromGroup(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(2, address, CByte(value + 112))
             DeviceIO.AppendDebugLog(StringTable.GetString(3580) & address & StringTable.GetString(3650) & (value + 112) & StringTable.GetString(3466))
         End Sub
 
-        Public Sub SendWideCommand128(ByVal address As Byte)
+        Public Sub SetShortAddress(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 128)
             DeviceIO.AppendDebugLog(StringTable.GetString(3676) & address & StringTable.GetString(3746))
         End Sub
 
-        Public Sub SendWideCommand129(ByVal address As Byte)
+        Public Sub EnableWriteMemory(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 129)
             DeviceIO.AppendDebugLog(StringTable.GetString(3808) & address & StringTable.GetString(3882))
         End Sub
