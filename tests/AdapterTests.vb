@@ -18,14 +18,14 @@ Public Class AdapterTests
         Ui.Run(Sub()
                    CommandSet.SendCommand163Value(200)
                    CommandSet.SetMaxLevel(1)
-                   Assert.Equal(200, CommandSet.QueryCommand161(1))
+                   Assert.Equal(200, CommandSet.QueryMaxLevel(1))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub AQueryToAnEmptyAddressGivesMinusOne()
         Bus.Fresh()
-        Ui.Run(Sub() Assert.Equal(-1, CommandSet.QueryCommand161(2 * 40 + 1)))
+        Ui.Run(Sub() Assert.Equal(-1, CommandSet.QueryMaxLevel(2 * 40 + 1)))
     End Sub
 
     <Fact>

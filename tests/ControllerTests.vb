@@ -24,7 +24,7 @@ Public Class ControllerTests
     End Sub
 
     Private Shared Function Level(ByVal address As Byte) As Integer
-        Return CommandSet.QueryCommand160(address)
+        Return CommandSet.QueryActualLevel(address)
     End Function
 
     <Fact>
@@ -66,7 +66,7 @@ Public Class ControllerTests
                    ' ApplyT102Settings cuts the level text at GetString(36644), which it does not hold.
                    Assert.Throws(Of ArgumentOutOfRangeException)(Sub() MainForm.G102_Button_T102Save.PerformClick())
                    MainFormHelper.HideWaitCircle()
-                   Assert.Equal(254, CommandSet.QueryCommand161(1))
+                   Assert.Equal(254, CommandSet.QueryMaxLevel(1))
                End Sub)
         Assert.DoesNotContain("c2 16b 81 2A", Bus.Frames())
     End Sub
@@ -122,8 +122,8 @@ Public Class ControllerTests
                    OpenController(f.Ctrl_ComboBox_T102Addr)
                    f.Ctrl_CheckBox_ResetNvmT102.Checked = True : f.Ctrl_CheckBox_DelectAddrT102.Checked = True
                    f.Ctrl_Button_T102FactorySetting.PerformClick()
-                   Assert.Equal(255, CommandSet.QueryOffsetCommand176(255, 1))   ' scene 1 of the LED gear (170) is gone
-                   Assert.Equal(-1, CommandSet.QueryCommand145(1))
+                   Assert.Equal(255, CommandSet.QuerySceneLevel(255, 1))   ' scene 1 of the LED gear (170) is gone
+                   Assert.Equal(-1, CommandSet.QueryControlGearPresent(1))
                End Sub)
     End Sub
 

@@ -18,7 +18,7 @@ Public Class DeviceIOTests
         Bus.Fresh()
         Ui.Run(Sub()
                    ' Broadcast QUERY PHYSICAL MINIMUM: the gear answer 85 and 254.
-                   Assert.Equal(-2, CommandSet.QueryCommand154(&HFF))
+                   Assert.Equal(-2, CommandSet.QueryPhysicalMinimum(&HFF))
                    Assert.Equal(-1, DeviceIO.ReadWord())
                    GetType(DeviceIO).GetMethod("WriteCommandFrame", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, New Object() {CByte(3), CByte(&HFF), CByte(154)})
                    Assert.Equal(84, DeviceIO.SendCommand(4, 10, 23))
@@ -31,7 +31,7 @@ Public Class DeviceIOTests
         Bus.Fresh()
         Ui.Run(Sub()
                    MainForm.SerialPort8742.Close()
-                   Assert.Equal(254, CommandSet.QueryCommand161(1))
+                   Assert.Equal(254, CommandSet.QueryMaxLevel(1))
                    Assert.True(MainForm.SerialPort8742.IsOpen)
                    MainForm.SerialPort8742.Close()
                    Assert.Equal(-1, DeviceIO.ReadWord())
@@ -52,7 +52,7 @@ Public Class DeviceIOTests
                    Dim click As New Timer With {.Interval = 1}
                    AddHandler click.Tick, Sub()
                                               click.Stop()
-                                              second = CommandSet.QueryCommand162(1)
+                                              second = CommandSet.QueryMinLevel(1)
                                           End Sub
                    click.Start()
                    Threading.Thread.Sleep(20)

@@ -54,7 +54,7 @@ Public Class DeviceTitleTests
                    Assert.True(MainForm.CheckBox_B250_EnablePS.Checked)
                    CommandSet.SendCommand195(201)
                    CommandSet.SendCommand163Value(6)
-                   Assert.Equal(1, CommandSet.QueryCommand197(1))
+                   Assert.Equal(1, CommandSet.ReadMemoryLocation(1))
                End Sub)
     End Sub
 
@@ -67,7 +67,7 @@ Public Class DeviceTitleTests
                    CommandSet.SetMaxLevel(1)
                    Ui.Answer(DialogResult.OK)
                    MainForm.App_Button_TitleReset.PerformClick()
-                   Assert.Equal(254, CommandSet.QueryCommand161(1))
+                   Assert.Equal(254, CommandSet.QueryMaxLevel(1))
                    Assert.StartsWith("H:254 ", MainForm.T207_ComboBox_Maxlevel.Text)
                    Assert.Equal(Color.Gainsboro, MainForm.T102_Button_Group0.BackColor)
                End Sub)
@@ -80,7 +80,7 @@ Public Class DeviceTitleTests
                    Open(102, 1)
                    ' AssignShortAddress cuts the chosen text at GetString(40408), which it does not hold.
                    Assert.Throws(Of ArgumentOutOfRangeException)(Sub() MainForm.T102_Button_SetShortAddr.PerformClick())
-                   Assert.Equal(7, CommandSet.QueryCommand153(3))
+                   Assert.Equal(7, CommandSet.QueryDeviceType(3))
                End Sub)
     End Sub
 
@@ -90,7 +90,7 @@ Public Class DeviceTitleTests
         Ui.Run(Sub()
                    Open(102, 1)
                    MainForm.T102_Button_DelShortAddr.PerformClick()
-                   Assert.Equal(-1, CommandSet.QueryCommand153(3))
+                   Assert.Equal(-1, CommandSet.QueryDeviceType(3))
                    Assert.Equal(-1, CommandSet.ChannelStates(1).ShortAddress)
                    Assert.Same(MainForm.App_TabPage_Home, MainForm.TabControlForm.SelectedTab)
 
@@ -110,7 +110,7 @@ Public Class DeviceTitleTests
                    MainForm.T102_Button_Group5.PerformClick()
                    MainForm.T102_Button_Group9.PerformClick()
                    MainForm.T102_Button_Group0.PerformClick()
-                   Assert.Equal({34, 2}, {CommandSet.QueryCommand192(1), CommandSet.QueryCommand193(1)})
+                   Assert.Equal({34, 2}, {CommandSet.QueryGroups0To7(1), CommandSet.QueryGroups8To15(1)})
                    Assert.Equal({Color.Gainsboro, Color.SkyBlue, Color.SkyBlue}, {MainForm.T102_Button_Group0.BackColor, MainForm.T102_Button_Group5.BackColor, MainForm.T102_Button_Group9.BackColor})
                    Assert.Equal(&H222, CommandSet.ChannelStates(0).GroupMask)
                End Sub)

@@ -19,7 +19,7 @@ Public Class GearPageTests
     End Sub
 
     Private Shared Function Level(ByVal slot As Byte) As Integer
-        Return CommandSet.QueryCommand160(slot * 2 + 1)
+        Return CommandSet.QueryActualLevel(slot * 2 + 1)
     End Function
 
     Private Shared Sub ShowTab(ByVal page As TabPage)
@@ -102,7 +102,7 @@ Public Class GearPageTests
                    ' WriteLevelSettings cuts each level text at GetString(36644), which none holds.
                    Assert.Throws(Of ArgumentOutOfRangeException)(Sub() f.App_Button_TitleSave.PerformClick())
                    MainFormHelper.HideWaitCircle()
-                   Assert.Equal(254, CommandSet.QueryCommand161(1))
+                   Assert.Equal(254, CommandSet.QueryMaxLevel(1))
                End Sub)
         Assert.DoesNotContain("c2 16b 01 2A", Bus.Frames())
     End Sub
@@ -128,7 +128,7 @@ Public Class GearPageTests
                    Assert.Equal(200, Level(2))
                    CommandSet.SendCommand163Value(2) : CommandSet.SendCommand193(8)
                    Assert.Equal(1, CommandSet.QueryChannelReadCommand250(5))
-                   Assert.Equal(77, CommandSet.QueryCommand152(5))   ' 10^6 / 3000 K = 333 mirek
+                   Assert.Equal(77, CommandSet.QueryContentDtr0(5))   ' 10^6 / 3000 K = 333 mirek
                End Sub)
     End Sub
 
@@ -247,7 +247,7 @@ Public Class GearPageTests
                    f.App_Button_TitleSave.PerformClick()
                    Assert.True(f.CheckBox_B250_EnablePS.Checked)
                    CommandSet.SendCommand195(201) : CommandSet.SendCommand163Value(6)
-                   Assert.Equal(1, CommandSet.QueryCommand197(1))
+                   Assert.Equal(1, CommandSet.ReadMemoryLocation(1))
                End Sub)
     End Sub
 

@@ -13,7 +13,7 @@ Public Class HandlerInputTests
                    MainForm.Ctrl_ComboBox_T102Addr.Text = ""
                    Ui.Raise(MainForm.Ctrl_Button_T102Recall, "Click")
                    Ui.Raise(MainForm.Ctrl_Button_T102Save, "Click")
-                   CommandSet.QueryCommand161(1)
+                   CommandSet.QueryMaxLevel(1)
                End Sub)
         Assert.Equal(before + 1, FrameCount())
     End Sub
@@ -35,7 +35,7 @@ Public Class HandlerInputTests
                        Ui.Raise(MainForm.T103_Button_DelShortAddr, "Click")
                        Assert.Equal(flag, CommandSet.SelectedAddress)
                    Next
-                   CommandSet.QueryCommand161(1)
+                   CommandSet.QueryMaxLevel(1)
                End Sub)
         Assert.Equal(before + 1, FrameCount())
     End Sub

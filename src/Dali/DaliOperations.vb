@@ -389,7 +389,7 @@ Namespace Dali
 		''' the group flag read; everything after that follows NeedsRefresh(addr, 0).
 		''' </summary>
 		Public Function ReadDeviceDetails(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte) As Integer
-			CommandSet.QueryCommand144(buses)
+			CommandSet.QueryStatus(buses)
 			CommandSet.ChannelStates(addr).GearStatus = CommandSet.LastResult
 			If CommandSet.ChannelStates(addr).GearStatus < 0 Then
 				CommandSet.ChannelStates(addr).ShortAddress = -1
@@ -401,10 +401,10 @@ Namespace Dali
 			Dim max_index_found As Integer
 			' The identity is read before any NeedsRefresh call, because NeedsRefresh compares
 			' this new rt with the committed ra.
-			Dim idHigh As Integer = CommandSet.QueryCommand194(buses)
+			Dim idHigh As Integer = CommandSet.QueryRandomAddressH(buses)
 			Dim idLow As Integer
-			Dim idMid As Integer = CommandSet.QueryCommand195(buses)
-			idLow = CommandSet.QueryCommand196(buses)
+			Dim idMid As Integer = CommandSet.QueryRandomAddressM(buses)
+			idLow = CommandSet.QueryRandomAddressL(buses)
 			If idHigh < 0 Then
 				idHigh = 0
 			End If
@@ -419,9 +419,9 @@ Namespace Dali
 			' changed.
 			CommandSet.ChannelStates(addr).RandomAddress = (idHigh << 16) + (idMid << 8) + idLow
 			If NeedsRefresh(addr, subfunction) <> 0 Then
-				CommandSet.QueryCommand192(buses)
+				CommandSet.QueryGroups0To7(buses)
 				lowLevel = CommandSet.LastResult
-				CommandSet.QueryCommand193(buses)
+				CommandSet.QueryGroups8To15(buses)
 				highLevel = CommandSet.LastResult
 				' rv holds 16 flags, one per button in ShowDeviceType, and is -1 if either byte is
 				' missing. Example: high 1 and low 128 give 384, which sets flags 7 and 8.
@@ -432,7 +432,7 @@ Namespace Dali
 				End If
 			End If
 			If NeedsRefresh(addr, 0) <> 0 Then
-				CommandSet.QueryCommand153(buses)
+				CommandSet.QueryDeviceType(buses)
 				' An answer of 0 to 8 is the type itself. 255 means several types follow, read one
 				' at a time with 167. Anything else, no answer included, gives -1.
 				If (CommandSet.LastResult >= 0 And CommandSet.LastResult < 9) Or (CommandSet.LastResult = 255) Then
@@ -443,7 +443,7 @@ Namespace Dali
 					If (CommandSet.LastResult = 255) Then
 						max_index_found = -1
 						For index = 0 To 8
-							CommandSet.QueryCommand167(buses)
+							CommandSet.QueryNextDeviceType(buses)
 							' 254 ends the list early; at most nine entries are read.
 							If CommandSet.LastResult = 254 Then
 								Exit For
@@ -477,7 +477,7 @@ Namespace Dali
 				' 12 sent just before. A character equal to cax(38886), or a 0, ends the text. A
 				' negative answer discards what was read so far.
 				For position As Integer = 12 To 23
-					CommandSet.QueryCommand197(buses)
+					CommandSet.ReadMemoryLocation(buses)
 					If CommandSet.LastResult > 0 Then
 						If CStr(Chr(CommandSet.LastResult)) = StringTable.GetString(38886) Then
 							Exit For
@@ -497,7 +497,7 @@ Namespace Dali
 				CommandSet.SendCommand163Value(24)
 				' Same rules as above, for at most 8 characters from position 24, stored in qw.
 				For position As Integer = 24 To 31
-					CommandSet.QueryCommand197(buses)
+					CommandSet.ReadMemoryLocation(buses)
 					If CommandSet.LastResult > 0 Then
 						If CStr(Chr(CommandSet.LastResult)) = StringTable.GetString(38886) Then
 							Exit For
@@ -576,66 +576,66 @@ Namespace Dali
 		''' </summary>
 		Public Sub ReadDeviceInfo(ByVal buses As Byte, ByVal addr As Byte)
 			If NeedsRefresh(addr, 0) <> 0 Then
-				CommandSet.QueryCommand151(buses)
+				CommandSet.QueryVersionNumber(buses)
 				CommandSet.ChannelStates(addr).VersionNumber = CommandSet.LastResult
 				CommandSet.ChannelStates(addr).GtinText = MainFormHelper.ReadValueString(102)
 				CommandSet.SendCommand195(0)
 				CommandSet.SendCommand163Value(0)
 				For index As UShort = 0 To 2
-					CommandSet.ChannelStates(addr).MemoryBank0(index) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank0(index) = CommandSet.ReadMemoryLocation(buses)
 				Next
 				' Each optional block is probed with 193 and 255 first. Only a positive answer
 				' leads to reading its length byte. Otherwise the length is set to -1, so
 				' ShowDeviceVersion hides that tab.
 				CommandSet.SendCommand193(49)
-				CommandSet.QueryCommand255(buses)
+				CommandSet.QueryExtendedVersionNumber(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(201)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(buses)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank201(0) = -1
 				End If
 				CommandSet.SendCommand193(50)
-				CommandSet.QueryCommand255(buses)
+				CommandSet.QueryExtendedVersionNumber(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(1)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(buses)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank1(0) = -1
 				End If
 				' The probe with 51 covers three lengths, read with 202, 203 and 204. All three
 				' become -1 together when the probe fails.
 				CommandSet.SendCommand193(51)
-				CommandSet.QueryCommand255(buses)
+				CommandSet.QueryExtendedVersionNumber(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(202)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.ReadMemoryLocation(buses)
 					CommandSet.SendCommand195(203)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.ReadMemoryLocation(buses)
 					CommandSet.SendCommand195(204)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.ReadMemoryLocation(buses)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank202(0) = -1
 					CommandSet.ChannelStates(addr).MemoryBank203(0) = -1
 					CommandSet.ChannelStates(addr).MemoryBank204(0) = -1
 				End If
 				CommandSet.SendCommand193(52)
-				CommandSet.QueryCommand255(buses)
+				CommandSet.QueryExtendedVersionNumber(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SendCommand195(205)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.ReadMemoryLocation(buses)
 					CommandSet.SendCommand195(206)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.ReadMemoryLocation(buses)
 					CommandSet.SendCommand195(207)
 					CommandSet.SendCommand163Value(0)
-					CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.ReadMemoryLocation(buses)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank205(0) = -1
 					CommandSet.ChannelStates(addr).MemoryBank206(0) = -1
@@ -692,10 +692,10 @@ Namespace Dali
 				CommandSet.QueryChannelCommand238Alt(buses)
 				CommandSet.ChannelLevelTable(addr).CurveType = CommandSet.LastResult
 			End If
-			CommandSet.QueryCommand160(buses)
+			CommandSet.QueryActualLevel(buses)
 			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
 			If NeedsRefresh(addr, subfunction) <> 0 Then
-				CommandSet.QueryCommand154(buses)
+				CommandSet.QueryPhysicalMinimum(buses)
 				' A positive answer is stored. Otherwise sh keeps its old value, raised to at
 				' least 1.
 				If CommandSet.LastResult > 0 Then
@@ -703,15 +703,15 @@ Namespace Dali
 				ElseIf CommandSet.ChannelStates(addr).PhysicalMinLevel < 1 Then
 					CommandSet.ChannelStates(addr).PhysicalMinLevel = 1
 				End If
-				CommandSet.QueryCommand161(buses)
+				CommandSet.QueryMaxLevel(buses)
 				CommandSet.ChannelStates(addr).MaxLevel = CommandSet.LastResult
-				CommandSet.QueryCommand162(buses)
+				CommandSet.QueryMinLevel(buses)
 				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
-				CommandSet.QueryCommand163(buses)
+				CommandSet.QueryPowerOnLevel(buses)
 				CommandSet.ChannelStates(addr).PowerOnLevel = CommandSet.LastResult
-				CommandSet.QueryCommand164(buses)
+				CommandSet.QuerySystemFailureLevel(buses)
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
-				CommandSet.QueryCommand165(buses)
+				CommandSet.QueryFadeTimeFadeRate(buses)
 				' One answer carries two 4-bit fields: the high nibble goes to rp and the low
 				' nibble to ro. Example: 122 (0x7A) gives rp 7 and ro 10.
 				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
@@ -719,7 +719,7 @@ Namespace Dali
 				For index = 0 To 15
 					' Progress runs from 0 to 100 over the 16 reads, as index * 100 / 15.
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
-					CommandSet.QueryOffsetCommand176(buses, index)
+					CommandSet.QuerySceneLevel(buses, index)
 					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 				Next
 			End If
@@ -813,7 +813,7 @@ Namespace Dali
 		Public Sub ReadDimmingSettings(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte)
 			Dim index As Byte
 			Dim highByte, lowByte As Long
-			CommandSet.QueryCommand160(buses)
+			CommandSet.QueryActualLevel(buses)
 			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
 			' ug is read on every call, selected with 2; the other values are read only when
 			' NeedsRefresh allows.
@@ -821,7 +821,7 @@ Namespace Dali
 			CommandSet.SendCommand193(8)
 			CommandSet.QueryChannelReadCommand250(buses)
 			highByte = CommandSet.LastResult
-			CommandSet.QueryCommand152(buses)
+			CommandSet.QueryContentDtr0(buses)
 			lowByte = CommandSet.LastResult
 			' Example: high 1 and low 244 give 500. A 0 and 0 pair counts as no value, so 0 is
 			' never stored.
@@ -831,17 +831,17 @@ Namespace Dali
 				CommandSet.ChannelMapTable(addr).ColourTemperature = highByte * 256 + lowByte
 			End If
 			If NeedsRefresh(addr, subfunction) <> 0 Then
-				CommandSet.QueryCommand154(buses)
+				CommandSet.QueryPhysicalMinimum(buses)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.ChannelStates(addr).PhysicalMinLevel = CommandSet.LastResult
 				ElseIf CommandSet.ChannelStates(addr).PhysicalMinLevel < 1 Then
 					CommandSet.ChannelStates(addr).PhysicalMinLevel = 1
 				End If
-				CommandSet.QueryCommand161(buses)
+				CommandSet.QueryMaxLevel(buses)
 				CommandSet.ChannelStates(addr).MaxLevel = CommandSet.LastResult
-				CommandSet.QueryCommand162(buses)
+				CommandSet.QueryMinLevel(buses)
 				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
-				CommandSet.QueryCommand163(buses)
+				CommandSet.QueryPowerOnLevel(buses)
 				CommandSet.ChannelStates(addr).PowerOnLevel = CommandSet.LastResult
 				' This 226 read follows the rk query and is stored in uw. The same read after rl
 				' goes to uy, and after each offset it goes to uu(index). ShowDimmingSettings
@@ -850,27 +850,27 @@ Namespace Dali
 				CommandSet.SendCommand193(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryCommand152(buses)
+				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelMapTable(addr).PowerOnTc = -1
 				Else
 					CommandSet.ChannelMapTable(addr).PowerOnTc = CInt(highByte * 256 + lowByte)
 				End If
-				CommandSet.QueryCommand164(buses)
+				CommandSet.QuerySystemFailureLevel(buses)
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
 				CommandSet.SendCommand163Value(226)
 				CommandSet.SendCommand193(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryCommand152(buses)
+				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelMapTable(addr).SystemFailureTc = -1
 				Else
 					CommandSet.ChannelMapTable(addr).SystemFailureTc = CInt(highByte * 256 + lowByte)
 				End If
-				CommandSet.QueryCommand165(buses)
+				CommandSet.QueryFadeTimeFadeRate(buses)
 				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
 				CommandSet.ChannelStates(addr).FadeRate = CommandSet.LastResult Mod 16
 				' Selectors 129, 131, 128 and 130 fill ur, us, up and uq. ShowDimmingSettings
@@ -879,7 +879,7 @@ Namespace Dali
 				CommandSet.SendCommand193(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryCommand152(buses)
+				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelMapTable(addr).PhysicalCoolestTc = -1
@@ -890,7 +890,7 @@ Namespace Dali
 				CommandSet.SendCommand193(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryCommand152(buses)
+				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelMapTable(addr).PhysicalWarmestTc = -1
@@ -901,7 +901,7 @@ Namespace Dali
 				CommandSet.SendCommand193(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryCommand152(buses)
+				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelMapTable(addr).CoolestTc = -1
@@ -912,7 +912,7 @@ Namespace Dali
 				CommandSet.SendCommand193(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryCommand152(buses)
+				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelMapTable(addr).WarmestTc = -1
@@ -921,13 +921,13 @@ Namespace Dali
 				End If
 				For index = 0 To 15
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
-					CommandSet.QueryOffsetCommand176(buses, index)
+					CommandSet.QuerySceneLevel(buses, index)
 					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 					CommandSet.SendCommand163Value(226)
 					CommandSet.SendCommand193(8)
 					CommandSet.QueryChannelReadCommand250(buses)
 					highByte = CommandSet.LastResult
-					CommandSet.QueryCommand152(buses)
+					CommandSet.QueryContentDtr0(buses)
 					lowByte = CommandSet.LastResult
 					If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 						CommandSet.ChannelMapTable(addr).SceneTc(index) = -1
@@ -1280,7 +1280,7 @@ Namespace Dali
 		''' (one). Each query is preceded by its own SendCommand193 with the type.
 		''' </summary>
 		Public Sub ReadDeviceStatus(ByVal buses As Byte, ByVal addr As Byte)
-			CommandSet.QueryCommand144(buses)
+			CommandSet.QueryStatus(buses)
 			CommandSet.ChannelStates(addr).GearStatus = CommandSet.LastResult
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
@@ -1452,7 +1452,7 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(201)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(buses)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank201(0)
 			' sa(0) is the block length. The rest is read only when at least 6 entries follow,
@@ -1460,7 +1460,7 @@ Namespace Dali
 			' holding earlier values.
 			If length >= 6 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank201(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank201(cnt) = CommandSet.ReadMemoryLocation(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
@@ -1490,14 +1490,14 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(1)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(buses)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank1(0)
 			' 119 is the last position ShowLuminaireBlock reads without checking rx(0). Later
 			' fields are checked against rx(0) one at a time.
 			If length >= 119 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank1(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank1(cnt) = CommandSet.ReadMemoryLocation(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
@@ -1592,7 +1592,7 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(202)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.ReadMemoryLocation(buses)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank202(0)
 			' Three parts, read with 202, 203 and 204, each need at least 15 entries, because
@@ -1600,27 +1600,27 @@ Namespace Dali
 			' 60-100.
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank202(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank202(cnt) = CommandSet.ReadMemoryLocation(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length)
 				Next
 			End If
 			CommandSet.SendCommand195(203)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.ReadMemoryLocation(buses)
 			length = CommandSet.ChannelStates(addr).MemoryBank203(0)
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank203(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank203(cnt) = CommandSet.ReadMemoryLocation(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SendCommand195(204)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.ReadMemoryLocation(buses)
 			length = CommandSet.ChannelStates(addr).MemoryBank204(0)
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank204(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank204(cnt) = CommandSet.ReadMemoryLocation(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
@@ -1724,34 +1724,34 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SendCommand195(205)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.ReadMemoryLocation(buses)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank205(0)
 			' Minimum lengths 28, 32 and 7 are the last positions ShowOperatingBlock reads from
 			' se, sf and sg.
 			If length >= 28 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank205(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank205(cnt) = CommandSet.ReadMemoryLocation(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 0)
 				Next
 			End If
 			CommandSet.SendCommand195(206)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.ReadMemoryLocation(buses)
 			length = CommandSet.ChannelStates(addr).MemoryBank206(0)
 			If length >= 32 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank206(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank206(cnt) = CommandSet.ReadMemoryLocation(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SendCommand195(207)
 			CommandSet.SendCommand163Value(0)
-			CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.QueryCommand197(buses)
+			CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.ReadMemoryLocation(buses)
 			length = CommandSet.ChannelStates(addr).MemoryBank207(0)
 			If length >= 7 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank207(cnt) = CommandSet.QueryCommand197(buses)
+					CommandSet.ChannelStates(addr).MemoryBank207(cnt) = CommandSet.ReadMemoryLocation(buses)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If

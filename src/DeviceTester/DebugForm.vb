@@ -128,7 +128,7 @@ Public Class infoForm
     End Sub
 
     Private Sub Button_t3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_t3.Click
-        CommandSet.QueryCommand160(1)
+        CommandSet.QueryActualLevel(1)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click

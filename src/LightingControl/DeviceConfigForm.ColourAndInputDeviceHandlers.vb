@@ -456,7 +456,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub TurnOffAllLights(ByVal e As Object, ByVal o As System.EventArgs) Handles ButtonDebug1.Click
-        CommandSet.QueryCommand145(255)
+        CommandSet.QueryControlGearPresent(255)
     End Sub
 
     Private Sub ClearDebugLog(ByVal e As Object, ByVal o As System.EventArgs) Handles Button1.Click

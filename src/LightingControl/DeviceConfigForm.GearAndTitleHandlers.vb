@@ -124,14 +124,14 @@ Partial Public Class DeviceConfigForm
             If sender.Equals(MainFormHelper.Tab102Buttons(i)) Then
                 If MainFormHelper.Tab102Buttons(i).BackColor <> Color.Gainsboro Then
                     CommandSet.RemoveFromGroup(CommandSet.SelectedAddress, i)
-                    ' Groups 0 to 7 are read back with QueryCommand192 using bit i, and groups 8
-                    ' to 15 with QueryCommand193 using bit i - 8. For example, i = 10 uses
-                    ' QueryCommand193 and mask 2^(10-8) = 4.
+                    ' Groups 0 to 7 are read back with QueryGroups0To7 using bit i, and groups 8
+                    ' to 15 with QueryGroups8To15 using bit i - 8. For example, i = 10 uses
+                    ' QueryGroups8To15 and mask 2^(10-8) = 4.
                     If i < 8 Then
-                        CommandSet.QueryCommand192(CommandSet.SelectedAddress)
+                        CommandSet.QueryGroups0To7(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i)
                     Else
-                        CommandSet.QueryCommand193(CommandSet.SelectedAddress)
+                        CommandSet.QueryGroups8To15(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i - 8)
                     End If
                     ' The tree, the button colour and GroupMask change only when the read-back bit
@@ -144,10 +144,10 @@ Partial Public Class DeviceConfigForm
                 Else
                     CommandSet.AddToGroup(CommandSet.SelectedAddress, i)
                     If i < 8 Then
-                        CommandSet.QueryCommand192(CommandSet.SelectedAddress)
+                        CommandSet.QueryGroups0To7(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i)
                     Else
-                        CommandSet.QueryCommand193(CommandSet.SelectedAddress)
+                        CommandSet.QueryGroups8To15(CommandSet.SelectedAddress)
                         no0 = CommandSet.LastResult And Math.Pow(2, i - 8)
                     End If
                     ' A nonzero no0 means bit i is set in the reply.
@@ -205,7 +205,7 @@ Partial Public Class DeviceConfigForm
                     ' confirmation.
                     CommandSet.SendCommand163Value(addr)
                     CommandSet.SetShortAddress(frameid)
-                    CommandSet.QueryCommand145(addr)
+                    CommandSet.QueryControlGearPresent(addr)
                     If CommandSet.LastResult = 255 Then
                         ' On confirmation the record is copied to the new slot, and the old slot
                         ' is marked free with ShortAddress -1 and empty texts. Tree node keys,
@@ -296,7 +296,7 @@ Partial Public Class DeviceConfigForm
                 frameid = CommandSet.SelectedAddress
                 CommandSet.SendCommand163Value(255)
                 CommandSet.SetShortAddress(CommandSet.SelectedAddress)
-                CommandSet.QueryCommand145(CommandSet.SelectedAddress)
+                CommandSet.QueryControlGearPresent(CommandSet.SelectedAddress)
                 ' Here success is a negative LastResult from the old address. Only then are the
                 ' record and its tree node cleared and the Home tab shown.
                 If CommandSet.LastResult < 0 Then

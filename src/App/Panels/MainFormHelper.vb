@@ -85,7 +85,7 @@ Module MainFormHelper
             Else
                 CommandSet.SendCommand163Value(index)
                 CommandSet.SendCommand195(0)
-                CommandSet.QueryCommand197(CommandSet.SelectedAddress)
+                CommandSet.ReadMemoryLocation(CommandSet.SelectedAddress)
             End If
             ' A negative LastResult stops the loop at once. The check after the loop sees the same
             ' value, so one failed byte discards everything read so far and returns the message

@@ -255,160 +255,160 @@ Namespace Device.Protocol
         ''' logged and returned. The log must follow the send because the entry includes the reply.
         ''' The codes covered are 144 to 168, 170, 192 to 197 and 255.
         ''' </summary>
-        Public Function QueryCommand144(ByVal address As Byte) As Integer
+        Public Function QueryStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 144)
             DeviceIO.AppendDebugLog(StringTable.GetString(3934) & address & StringTable.GetString(3994) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand145(ByVal address As Byte) As Integer
+        Public Function QueryControlGearPresent(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 145)
             DeviceIO.AppendDebugLog(StringTable.GetString(4034) & address & StringTable.GetString(4122) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand146(ByVal address As Byte) As Integer
+        Public Function QueryLampFailure(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 146)
             DeviceIO.AppendDebugLog(StringTable.GetString(4162) & address & StringTable.GetString(4234) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand147(ByVal address As Byte) As Integer
+        Public Function QueryLampPowerOn(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 147)
             DeviceIO.AppendDebugLog(StringTable.GetString(4274) & address & StringTable.GetString(4348) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand148(ByVal address As Byte) As Integer
+        Public Function QueryLimitError(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 148)
             DeviceIO.AppendDebugLog(StringTable.GetString(4388) & address & StringTable.GetString(4458) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand149(ByVal address As Byte) As Integer
+        Public Function QueryResetState(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 149)
             DeviceIO.AppendDebugLog(StringTable.GetString(4498) & address & StringTable.GetString(4568) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand150(ByVal address As Byte) As Integer
+        Public Function QueryMissingShortAddress(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 150)
             DeviceIO.AppendDebugLog(StringTable.GetString(4608) & address & StringTable.GetString(4698) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand151(ByVal address As Byte) As Integer
+        Public Function QueryVersionNumber(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 151)
             DeviceIO.AppendDebugLog(StringTable.GetString(4738) & address & StringTable.GetString(4814) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand152(ByVal address As Byte) As Integer
+        Public Function QueryContentDtr0(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 152)
             DeviceIO.AppendDebugLog(StringTable.GetString(4854) & address & StringTable.GetString(4926) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand153(ByVal address As Byte) As Integer
+        Public Function QueryDeviceType(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 153)
             DeviceIO.AppendDebugLog(StringTable.GetString(4966) & address & StringTable.GetString(5036) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand154(ByVal address As Byte) As Integer
+        Public Function QueryPhysicalMinimum(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 154)
             DeviceIO.AppendDebugLog(StringTable.GetString(5076) & address & StringTable.GetString(5156) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand155(ByVal address As Byte) As Integer
+        Public Function QueryPowerFailure(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 155)
             DeviceIO.AppendDebugLog(StringTable.GetString(5196) & address & StringTable.GetString(5270) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand156(ByVal address As Byte) As Integer
+        Public Function QueryContentDtr1(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 156)
             DeviceIO.AppendDebugLog(StringTable.GetString(5310) & address & StringTable.GetString(5382) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand157(ByVal address As Byte) As Integer
+        Public Function QueryContentDtr2(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 157)
             DeviceIO.AppendDebugLog(StringTable.GetString(5422) & address & StringTable.GetString(5494) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand158(ByVal address As Byte) As Integer
+        Public Function QueryOperatingMode(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 158)
             DeviceIO.AppendDebugLog(StringTable.GetString(5534) & address & StringTable.GetString(5610) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand159(ByVal address As Byte) As Integer
+        Public Function QueryLightSourceType(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 159)
-            ' This entry and QueryCommand197's end with their own closing fragments rather than
+            ' This entry and ReadMemoryLocation's end with their own closing fragments rather than
             ' the 478 fragment shared by the other queries. Anything parsing the debug log should
             ' not rely on one common ending.
             DeviceIO.AppendDebugLog(StringTable.GetString(5650) & address & StringTable.GetString(5732) & LastResult & StringTable.GetString(5772))
             Return LastResult
         End Function
 
-        Public Function QueryCommand160(ByVal address As Byte) As Integer
+        Public Function QueryActualLevel(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 160)
             DeviceIO.AppendDebugLog(StringTable.GetString(5812) & address & StringTable.GetString(5884) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand161(ByVal address As Byte) As Integer
+        Public Function QueryMaxLevel(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 161)
             DeviceIO.AppendDebugLog(StringTable.GetString(5924) & address & StringTable.GetString(5990) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand162(ByVal address As Byte) As Integer
+        Public Function QueryMinLevel(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 162)
             DeviceIO.AppendDebugLog(StringTable.GetString(6030) & address & StringTable.GetString(6096) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand163(ByVal address As Byte) As Integer
+        Public Function QueryPowerOnLevel(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 163)
             DeviceIO.AppendDebugLog(StringTable.GetString(6136) & address & StringTable.GetString(6212) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand164(ByVal address As Byte) As Integer
+        Public Function QuerySystemFailureLevel(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 164)
             DeviceIO.AppendDebugLog(StringTable.GetString(6252) & address & StringTable.GetString(6340) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand165(ByVal address As Byte) As Integer
+        Public Function QueryFadeTimeFadeRate(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 165)
             DeviceIO.AppendDebugLog(StringTable.GetString(6380) & address & StringTable.GetString(6466) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand166(ByVal address As Byte) As Integer
+        Public Function QueryManufacturerSpecificMode(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 166)
             DeviceIO.AppendDebugLog(StringTable.GetString(6506) & address & StringTable.GetString(6606) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand167(ByVal address As Byte) As Integer
+        Public Function QueryNextDeviceType(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 167)
             DeviceIO.AppendDebugLog(StringTable.GetString(6646) & address & StringTable.GetString(6726) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand168(ByVal address As Byte) As Integer
+        Public Function QueryExtendedFadeTime(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 168)
             DeviceIO.AppendDebugLog(StringTable.GetString(6766) & address & StringTable.GetString(6850) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand170(ByVal address As Byte) As Integer
+        Public Function QueryControlGearFailure(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 170)
             DeviceIO.AppendDebugLog(StringTable.GetString(6890) & address & StringTable.GetString(6978) & LastResult & StringTable.GetString(478))
             Return LastResult
@@ -418,52 +418,52 @@ Namespace Device.Protocol
         ''' Adds 176 to the value, so only values 0 to 79 are accepted (255 minus 176). Value 4 is
         ''' sent as 180. A larger value makes CByte throw OverflowException before the query is
         ''' sent, and LastResult then keeps the previous reply. Values 16 to 21 produce 192 to 197
-        ''' and value 79 produces 255. These are exactly the calls QueryCommand192 to
-        ''' QueryCommand197 and QueryCommand255 make for the same address.
+        ''' and value 79 produces 255. These are exactly the calls QueryGroups0To7 to
+        ''' ReadMemoryLocation and QueryExtendedVersionNumber make for the same address.
         ''' </summary>
-        Public Function QueryOffsetCommand176(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QuerySceneLevel(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, CByte(value + 176))
             DeviceIO.AppendDebugLog(StringTable.GetString(7018) & address & StringTable.GetString(7096) & (value + 176) & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand192(ByVal address As Byte) As Integer
+        Public Function QueryGroups0To7(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 192)
             DeviceIO.AppendDebugLog(StringTable.GetString(7142) & address & StringTable.GetString(7210) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand193(ByVal address As Byte) As Integer
+        Public Function QueryGroups8To15(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 193)
             DeviceIO.AppendDebugLog(StringTable.GetString(7250) & address & StringTable.GetString(7320) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand194(ByVal address As Byte) As Integer
+        Public Function QueryRandomAddressH(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 194)
             DeviceIO.AppendDebugLog(StringTable.GetString(7360) & address & StringTable.GetString(7440) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand195(ByVal address As Byte) As Integer
+        Public Function QueryRandomAddressM(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 195)
             DeviceIO.AppendDebugLog(StringTable.GetString(7480) & address & StringTable.GetString(7560) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand196(ByVal address As Byte) As Integer
+        Public Function QueryRandomAddressL(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 196)
             DeviceIO.AppendDebugLog(StringTable.GetString(7600) & address & StringTable.GetString(7680) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand197(ByVal address As Byte) As Integer
+        Public Function ReadMemoryLocation(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 197)
             DeviceIO.AppendDebugLog(StringTable.GetString(7720) & address & StringTable.GetString(7796) & LastResult & StringTable.GetString(7836))
             Return LastResult
         End Function
 
-        Public Function QueryCommand255(ByVal address As Byte) As Integer
+        Public Function QueryExtendedVersionNumber(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 255)
             DeviceIO.AppendDebugLog(StringTable.GetString(7866) & address & StringTable.GetString(7960) & LastResult & StringTable.GetString(478))
             Return LastResult
@@ -473,7 +473,7 @@ Namespace Device.Protocol
         ''' From here to SendCommand201 there is no address parameter. The fixed number sits in
         ''' DeviceIO's address position and the caller's value, or 0, in the code position. This is
         ''' the reverse of the per-address wrappers above, so the same triple can be produced from
-        ''' either side. QueryCommand199(144) and QueryCommand144(199) both send (3, 199, 144).
+        ''' either side. QueryCommand199(144) and QueryStatus(199) both send (3, 199, 144).
         ''' </summary>
         Public Sub SendCommand161Reset()
             DeviceIO.SendCommand(1, 161, 0)
@@ -536,7 +536,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' The caller's value fills the third position of a query, and the log shows it before the
-        ''' reply using the same middle fragment as QueryOffsetCommand176.
+        ''' reply using the same middle fragment as QuerySceneLevel.
         ''' </summary>
         Public Function QueryCommand185(ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, 185, value)
@@ -577,7 +577,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' The log closes with the same fragment as QueryCommand197 rather than the common 478
+        ''' The log closes with the same fragment as ReadMemoryLocation rather than the common 478
         ''' ending.
         ''' </summary>
         Public Function QueryCommand199(ByVal value As Byte) As Integer

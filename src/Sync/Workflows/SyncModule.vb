@@ -60,7 +60,7 @@ Namespace Sync.Workflows
                             ' The bus address is twice the slot plus one, so slot 5 is queried at
                             ' 11 and slot 63 at 127.
                             oTargetMID = ((2 * i) + 1)
-                            CommandSet.QueryCommand153(oTargetMID)
+                            CommandSet.QueryDeviceType(oTargetMID)
                             ' Results 0 to 8 are a single group index and &HFF means automatic.
                             ' Any other result skips the device, so it gets no tree node.
                             If (CommandSet.LastResult >= 0 And CommandSet.LastResult < &H9) Or CommandSet.LastResult = &HFF Then '如果沒有錯誤
@@ -76,7 +76,7 @@ Namespace Sync.Workflows
                                     ' stops the loop early, and ngIndicateIndex keeps the largest
                                     ' result below 9.
                                     For IndicateIndex = 0 To 8
-                                        CommandSet.QueryCommand167(oTargetMID)
+                                        CommandSet.QueryNextDeviceType(oTargetMID)
                                         If CommandSet.LastResult = &HFE Then '停止使用感應器 (因為執行過程中，被改變))
                                             Exit For
                                         ElseIf ngIndicateIndex < CommandSet.LastResult And CommandSet.LastResult < &H9 Then
@@ -114,7 +114,7 @@ Namespace Sync.Workflows
                                     '***********************
                                     'Indicate
                                     '***********************
-                                    CommandSet.QueryCommand192(oTargetMID)
+                                    CommandSet.QueryGroups0To7(oTargetMID)
                                     ErrorMode = CommandSet.LastResult
                                     ' Zero or a negative result adds no child nodes.
                                     If ErrorMode > 0 Then
@@ -131,7 +131,7 @@ Namespace Sync.Workflows
                                     '***********************
                                     'Error
                                     '***********************
-                                    CommandSet.QueryCommand193(oTargetMID)
+                                    CommandSet.QueryGroups8To15(oTargetMID)
                                     ErrorMode = CommandSet.LastResult
                                     If ErrorMode > 0 Then
                                         For ErrorIndex = 0 To 7
