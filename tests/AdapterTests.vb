@@ -16,7 +16,7 @@ Public Class AdapterTests
     Public Sub AQueryIsAnsweredFromWhatEarlierCommandsWrote()
         Bus.Fresh()
         Ui.Run(Sub()
-                   CommandSet.SendCommand163Value(200)
+                   CommandSet.SetDtr0(200)
                    CommandSet.SetMaxLevel(1)
                    Assert.Equal(200, CommandSet.QueryMaxLevel(1))
                End Sub)

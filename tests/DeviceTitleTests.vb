@@ -26,7 +26,7 @@ Public Class DeviceTitleTests
                    Open(102, 0)
                    Assert.StartsWith("H:85 ", MainForm.T207_ComboBox_MinLevel.Text)
                    Assert.StartsWith("H:170 ", MainForm.T207_ComboBox_Scene1.Text)
-                   CommandSet.SendCommand163Value(200)
+                   CommandSet.SetDtr0(200)
                    CommandSet.SetMaxLevel(1)
                    MainForm.App_Button_TitleRead.PerformClick()
                    Assert.StartsWith("H:200 ", MainForm.T207_ComboBox_Maxlevel.Text)
@@ -52,8 +52,8 @@ Public Class DeviceTitleTests
                    MainForm.CheckBox_B250_EnablePS.Checked = True
                    MainForm.App_Button_TitleSave.PerformClick()
                    Assert.True(MainForm.CheckBox_B250_EnablePS.Checked)
-                   CommandSet.SendCommand195(201)
-                   CommandSet.SendCommand163Value(6)
+                   CommandSet.SetDtr1(201)
+                   CommandSet.SetDtr0(6)
                    Assert.Equal(1, CommandSet.ReadMemoryLocation(1))
                End Sub)
     End Sub
@@ -63,7 +63,7 @@ Public Class DeviceTitleTests
         Bus.Fresh()
         Ui.Run(Sub()
                    Open(102, 0)
-                   CommandSet.SendCommand163Value(200)
+                   CommandSet.SetDtr0(200)
                    CommandSet.SetMaxLevel(1)
                    Ui.Answer(DialogResult.OK)
                    MainForm.App_Button_TitleReset.PerformClick()

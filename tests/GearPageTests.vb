@@ -69,7 +69,7 @@ Public Class GearPageTests
                    Assert.True(MainForm.T207_RadioButton_Log.Checked)
                    MainForm.T207_RadioButton_Linear.PerformClick()
                    Assert.Equal("H:85 = 33.46%", MainForm.T207_ComboBox_MinLevel.Text)
-                   CommandSet.SendCommand193(6)
+                   CommandSet.EnableDeviceType(6)
                    Assert.Equal(1, CommandSet.QueryChannelCommand238Alt(1))
                End Sub)
     End Sub
@@ -126,7 +126,7 @@ Public Class GearPageTests
                    Assert.Equal("3000", f.T209_Label_Tc.Text)
                    f.T209_Button_Send.PerformClick()
                    Assert.Equal(200, Level(2))
-                   CommandSet.SendCommand163Value(2) : CommandSet.SendCommand193(8)
+                   CommandSet.SetDtr0(2) : CommandSet.EnableDeviceType(8)
                    Assert.Equal(1, CommandSet.QueryChannelReadCommand250(5))
                    Assert.Equal(77, CommandSet.QueryContentDtr0(5))   ' 10^6 / 3000 K = 333 mirek
                End Sub)
@@ -165,9 +165,9 @@ Public Class GearPageTests
                    Next
                    ShowTab(f.TabControlT102A_Status)
                    f.T202_Button_ResetLampBurningHours.PerformClick()
-                   CommandSet.SendCommand193(1)
+                   CommandSet.EnableDeviceType(1)
                    Assert.Equal(&H40, CommandSet.QueryChannelCommand253(7) And &H41)   ' identifying, not inhibited
-                   CommandSet.SendCommand193(1)
+                   CommandSet.EnableDeviceType(1)
                    Assert.Equal(0, CommandSet.QueryChannelCommand244(7))               ' lamp emergency time reset
                End Sub)
         Stubs.WaitFor(Function() Bus.Sent("c2 16b 07 ") = "E3 E5 E4 E5 E1 E0 E2 F0 E8")
@@ -187,7 +187,7 @@ Public Class GearPageTests
                    f.T202_TextBox_DurationInterval.Text = "26" : f.T202_TextBox_TestDelayTime.Text = "3"
                    f.App_Button_TitleSave.PerformClick()
                    Dim timing = Function(selector As Byte)
-                                    CommandSet.SendCommand163Value(selector) : CommandSet.SendCommand193(1)
+                                    CommandSet.SetDtr0(selector) : CommandSet.EnableDeviceType(1)
                                     Return CommandSet.QueryChannelCommand242(7)
                                 End Function
                    Assert.Equal({9, 14, 26, 3}, {timing(7), timing(4), timing(5), timing(6)})
@@ -209,9 +209,9 @@ Public Class GearPageTests
                    f.T208_CheckBox_DimUpSwitchOn.Checked = False
                    f.T208_CheckBox_DimUpSwitchOff.Checked = True : f.T208_TrackBar_Level_3.Value = 200
                    f.App_Button_TitleSave.PerformClick()
-                   CommandSet.SendCommand193(7)
+                   CommandSet.EnableDeviceType(7)
                    Assert.Equal(255, CommandSet.QueryChannelRetryCommand242(3))
-                   CommandSet.SendCommand193(7)
+                   CommandSet.EnableDeviceType(7)
                    Assert.Equal(200, CommandSet.QueryChannelRetryCommand243(3))
                End Sub)
     End Sub
@@ -246,7 +246,7 @@ Public Class GearPageTests
                    f.CheckBox_B250_EnablePS.Checked = True
                    f.App_Button_TitleSave.PerformClick()
                    Assert.True(f.CheckBox_B250_EnablePS.Checked)
-                   CommandSet.SendCommand195(201) : CommandSet.SendCommand163Value(6)
+                   CommandSet.SetDtr1(201) : CommandSet.SetDtr0(6)
                    Assert.Equal(1, CommandSet.ReadMemoryLocation(1))
                End Sub)
     End Sub

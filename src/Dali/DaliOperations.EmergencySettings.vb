@@ -15,8 +15,8 @@ Namespace Dali
 				Dim UnitEmergency_Value As Byte
 				If ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text <> "" Then
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text))
-					CommandSet.SendCommand163Value(UnitEmergency_Value)
-					CommandSet.SendCommand193(1)
+					CommandSet.SetDtr0(UnitEmergency_Value)
+					CommandSet.EnableDeviceType(1)
 					CommandSet.SendChannelCommand239(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text <> "" Then
@@ -26,8 +26,8 @@ Namespace Dali
 					If UnitEmergency_Value < 1 Then
 						UnitEmergency_Value = 1
 					End If
-					CommandSet.SendCommand163Value(UnitEmergency_Value)
-					CommandSet.SendCommand193(1)
+					CommandSet.SetDtr0(UnitEmergency_Value)
+					CommandSet.EnableDeviceType(1)
 					CommandSet.SendChannelCommand236(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text <> "" Then
@@ -36,14 +36,14 @@ Namespace Dali
 					If UnitEmergency_Value > 97 Then
 						UnitEmergency_Value = 97
 					End If
-					CommandSet.SendCommand163Value(UnitEmergency_Value)
-					CommandSet.SendCommand193(1)
+					CommandSet.SetDtr0(UnitEmergency_Value)
+					CommandSet.EnableDeviceType(1)
 					CommandSet.SendChannelCommand237(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text <> "" Then
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text))
-					CommandSet.SendCommand163Value(UnitEmergency_Value)
-					CommandSet.SendCommand193(1)
+					CommandSet.SetDtr0(UnitEmergency_Value)
+					CommandSet.EnableDeviceType(1)
 					CommandSet.SendChannelCommand238(CommandSet.SelectedAddress)
 				End If
 				WriteEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
@@ -53,25 +53,25 @@ Namespace Dali
 		End Sub
 
 		''' <summary>
-		''' Only reads, and only for type 1. Each value is selected with SendCommand163Value and
+		''' Only reads, and only for type 1. Each value is selected with SetDtr0 and
 		''' 193(1), then read with 242: 7 goes to sr, 0 and 1 to ss, 4 to su, 2 and 3 to st, 5 to sv
 		''' and 6 to sw. Other types keep their old values.
 		''' </summary>
 		Public Sub WriteEmergencySettings(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
-				CommandSet.SendCommand163Value(7)
-				CommandSet.SendCommand193(1)
+				CommandSet.SetDtr0(7)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand242(buses)
 				CommandSet.ChannelTimings(addr).ProlongTime = CommandSet.LastResult
-				CommandSet.SendCommand163Value(0)
-				CommandSet.SendCommand193(1)
+				CommandSet.SetDtr0(0)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand242(buses)
 				Dim highByte As Integer
 				If CommandSet.LastResult >= 0 Then
 					highByte = CommandSet.LastResult
-					CommandSet.SendCommand163Value(1)
-					CommandSet.SendCommand193(1)
+					CommandSet.SetDtr0(1)
+					CommandSet.EnableDeviceType(1)
 					CommandSet.QueryChannelCommand242(buses)
 					If CommandSet.LastResult >= 0 Then
 						' The high byte comes from selector 0 and the low byte from selector 1.
@@ -84,17 +84,17 @@ Namespace Dali
 				Else
 					CommandSet.ChannelTimings(addr).NextFunctionTestTime = CommandSet.LastResult
 				End If
-				CommandSet.SendCommand163Value(4)
-				CommandSet.SendCommand193(1)
+				CommandSet.SetDtr0(4)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand242(buses)
 				CommandSet.ChannelTimings(addr).FunctionTestInterval = CommandSet.LastResult
-				CommandSet.SendCommand163Value(2)
-				CommandSet.SendCommand193(1)
+				CommandSet.SetDtr0(2)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand242(buses)
 				If CommandSet.LastResult >= 0 Then
 					highByte = CommandSet.LastResult
-					CommandSet.SendCommand163Value(3)
-					CommandSet.SendCommand193(1)
+					CommandSet.SetDtr0(3)
+					CommandSet.EnableDeviceType(1)
 					CommandSet.QueryChannelCommand242(buses)
 					If CommandSet.LastResult >= 0 Then
 						CommandSet.ChannelTimings(addr).NextDurationTestTime = highByte * 256 + CommandSet.LastResult
@@ -104,12 +104,12 @@ Namespace Dali
 				Else
 					CommandSet.ChannelTimings(addr).NextDurationTestTime = CommandSet.LastResult
 				End If
-				CommandSet.SendCommand163Value(5)
-				CommandSet.SendCommand193(1)
+				CommandSet.SetDtr0(5)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand242(buses)
 				CommandSet.ChannelTimings(addr).DurationTestInterval = CommandSet.LastResult
-				CommandSet.SendCommand163Value(6)
-				CommandSet.SendCommand193(1)
+				CommandSet.SetDtr0(6)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand242(buses)
 				CommandSet.ChannelTimings(addr).TestExecutionTimeout = CommandSet.LastResult
 			End If

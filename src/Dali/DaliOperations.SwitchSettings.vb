@@ -18,32 +18,32 @@ Namespace Dali
 				Else
 					level = 255
 				End If
-				CommandSet.SendCommand163Value(level)
-				CommandSet.SendCommand193(7)
+				CommandSet.SetDtr0(level)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.SendChannelEchoCommand225(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value)
 				Else
 					level = 255
 				End If
-				CommandSet.SendCommand163Value(level)
-				CommandSet.SendCommand193(7)
+				CommandSet.SetDtr0(level)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.SendChannelEchoCommand228(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value)
 				Else
 					level = 255
 				End If
-				CommandSet.SendCommand163Value(level)
-				CommandSet.SendCommand193(7)
+				CommandSet.SetDtr0(level)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.SendChannelEchoCommand226(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value)
 				Else
 					level = 255
 				End If
-				CommandSet.SendCommand163Value(level)
-				CommandSet.SendCommand193(7)
+				CommandSet.SetDtr0(level)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.SendChannelEchoCommand227(CommandSet.SelectedAddress)
 				ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowSwitchStatus(CommandSet.CurrentSlot)
@@ -52,30 +52,30 @@ Namespace Dali
 		End Sub
 
 		''' <summary>
-		''' Only type 7 is read, and each query is preceded by SendCommand193(7).
+		''' Only type 7 is read, and each query is preceded by EnableDeviceType(7).
 		''' </summary>
 		Public Sub ReadSwitchStatus(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			If CommandSet.ChannelStates(addr).DeviceType = 7 Then
-				CommandSet.SendCommand193(7)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.QueryChannelRetryCommand240(buses)
 				CommandSet.ChannelRouteTable(addr).Features = CommandSet.LastResult
-				CommandSet.SendCommand193(7)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.QueryChannelRetryCommand241(buses)
 				CommandSet.ChannelRouteTable(addr).SwitchStatus = CommandSet.LastResult
-				CommandSet.SendCommand193(7)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.QueryChannelRetryCommand242(buses)
 				CommandSet.ChannelRouteTable(addr).UpSwitchOnThreshold = CommandSet.LastResult
-				CommandSet.SendCommand193(7)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.QueryChannelRetryCommand243(buses)
 				CommandSet.ChannelRouteTable(addr).UpSwitchOffThreshold = CommandSet.LastResult
-				CommandSet.SendCommand193(7)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.QueryChannelRetryCommand244(buses)
 				CommandSet.ChannelRouteTable(addr).DownSwitchOnThreshold = CommandSet.LastResult
-				CommandSet.SendCommand193(7)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.QueryChannelRetryCommand245(buses)
 				CommandSet.ChannelRouteTable(addr).DownSwitchOffThreshold = CommandSet.LastResult
-				CommandSet.SendCommand193(7)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.QueryChannelRetryCommand247(buses)
 				CommandSet.ChannelRouteTable(addr).RouteG = CommandSet.LastResult
 			End If

@@ -22,7 +22,7 @@ Namespace Dali
 			' These two commands go out before subfunction is checked, so an unsupported
 			' subfunction that returns 0 below has already sent them.
 			CommandSet.SendExtendedCommand254Mode29(255)
-			CommandSet.SendCommand161Reset()
+			CommandSet.Terminate()
 			Dim restart As Byte
 			Dim restart_busy As Boolean
 			Dim index As Byte
@@ -31,21 +31,21 @@ Namespace Dali
 			' only starts the search with 255.
 			If subfunction = 0 Then
 				CommandSet.RecallMaxLevel(255)
-				CommandSet.SendCommand163Value(255)
+				CommandSet.SetDtr0(255)
 				CommandSet.SetShortAddress(255)
 				For index = 0 To 15
 					CommandSet.RemoveFromGroup(255, index)
 					' DoEvents lets the window repaint between the 16 bus sends.
 					Application.DoEvents()
 				Next
-				CommandSet.SendWideCommand165(0)
-				CommandSet.SendWideCommand167Reset()
+				CommandSet.Initialise(0)
+				CommandSet.Randomise()
 				For index = 0 To 63
 					CommandSet.ChannelStates(index).ShortAddress = -1
 				Next
 			ElseIf subfunction = 255 Then
-				CommandSet.SendWideCommand165(255)
-				CommandSet.SendWideCommand167Reset()
+				CommandSet.Initialise(255)
+				CommandSet.Randomise()
 			Else
 				Return 0
 			End If
@@ -60,11 +60,11 @@ Namespace Dali
 			Do
 				DeviceIO.WaitMilliseconds(200)
 				' Passes after the first repeat the 165 and 167 pair, because each pass ends with
-				' SendCommand161Reset.
+				' Terminate.
 				If restart > 0 Then
 					'Restart the search
-					CommandSet.SendWideCommand165(255)
-					CommandSet.SendWideCommand167Reset()
+					CommandSet.Initialise(255)
+					CommandSet.Randomise()
 				End If
 				DeviceIO.WaitMilliseconds(200)
 				restart_busy = True
@@ -240,13 +240,13 @@ Namespace Dali
 				Loop
 				' Every pass ends with this reset, whether it stopped for lack of answers or at 64
 				' devices. Three passes always run.
-				CommandSet.SendCommand161Reset()
+				CommandSet.Terminate()
 				restart = restart + 1
 			Loop While restart < 3
 			' With no device addressed, only the reset is sent; the mode 30 command and the
 			' closing log lines are skipped.
 			If a102_return_value <= 0 Then
-				CommandSet.SendCommand161Reset()
+				CommandSet.Terminate()
 				Return 0
 			End If
 			CommandSet.SendExtendedCommand254Mode30(255)
@@ -471,8 +471,8 @@ Namespace Dali
 				' writer, so SelectedDeviceType must take the sj set above.
 				CommandSet.SelectedDeviceType = CommandSet.ChannelStates(addr).DeviceType
 				Dim Temp_String_To_Write As String = ""
-				CommandSet.SendCommand195(2)
-				CommandSet.SendCommand163Value(12)
+				CommandSet.SetDtr1(2)
+				CommandSet.SetDtr0(12)
 				' The loop variable only limits the count to 12 reads; the start position is the
 				' 12 sent just before. A character equal to cax(38886), or a 0, ends the text. A
 				' negative answer discards what was read so far.
@@ -493,8 +493,8 @@ Namespace Dali
 				Next
 				CommandSet.ChannelStates(addr).Caption = Temp_String_To_Write
 				Temp_String_To_Write = ""
-				CommandSet.SendCommand195(2)
-				CommandSet.SendCommand163Value(24)
+				CommandSet.SetDtr1(2)
+				CommandSet.SetDtr0(24)
 				' Same rules as above, for at most 8 characters from position 24, stored in qw.
 				For position As Integer = 24 To 31
 					CommandSet.ReadMemoryLocation(buses)
@@ -579,62 +579,62 @@ Namespace Dali
 				CommandSet.QueryVersionNumber(buses)
 				CommandSet.ChannelStates(addr).VersionNumber = CommandSet.LastResult
 				CommandSet.ChannelStates(addr).GtinText = MainFormHelper.ReadValueString(102)
-				CommandSet.SendCommand195(0)
-				CommandSet.SendCommand163Value(0)
+				CommandSet.SetDtr1(0)
+				CommandSet.SetDtr0(0)
 				For index As UShort = 0 To 2
 					CommandSet.ChannelStates(addr).MemoryBank0(index) = CommandSet.ReadMemoryLocation(buses)
 				Next
 				' Each optional block is probed with 193 and 255 first. Only a positive answer
 				' leads to reading its length byte. Otherwise the length is set to -1, so
 				' ShowDeviceVersion hides that tab.
-				CommandSet.SendCommand193(49)
+				CommandSet.EnableDeviceType(49)
 				CommandSet.QueryExtendedVersionNumber(buses)
 				If CommandSet.LastResult > 0 Then
-					CommandSet.SendCommand195(201)
-					CommandSet.SendCommand163Value(0)
+					CommandSet.SetDtr1(201)
+					CommandSet.SetDtr0(0)
 					CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(buses)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank201(0) = -1
 				End If
-				CommandSet.SendCommand193(50)
+				CommandSet.EnableDeviceType(50)
 				CommandSet.QueryExtendedVersionNumber(buses)
 				If CommandSet.LastResult > 0 Then
-					CommandSet.SendCommand195(1)
-					CommandSet.SendCommand163Value(0)
+					CommandSet.SetDtr1(1)
+					CommandSet.SetDtr0(0)
 					CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(buses)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank1(0) = -1
 				End If
 				' The probe with 51 covers three lengths, read with 202, 203 and 204. All three
 				' become -1 together when the probe fails.
-				CommandSet.SendCommand193(51)
+				CommandSet.EnableDeviceType(51)
 				CommandSet.QueryExtendedVersionNumber(buses)
 				If CommandSet.LastResult > 0 Then
-					CommandSet.SendCommand195(202)
-					CommandSet.SendCommand163Value(0)
+					CommandSet.SetDtr1(202)
+					CommandSet.SetDtr0(0)
 					CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.ReadMemoryLocation(buses)
-					CommandSet.SendCommand195(203)
-					CommandSet.SendCommand163Value(0)
+					CommandSet.SetDtr1(203)
+					CommandSet.SetDtr0(0)
 					CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.ReadMemoryLocation(buses)
-					CommandSet.SendCommand195(204)
-					CommandSet.SendCommand163Value(0)
+					CommandSet.SetDtr1(204)
+					CommandSet.SetDtr0(0)
 					CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.ReadMemoryLocation(buses)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank202(0) = -1
 					CommandSet.ChannelStates(addr).MemoryBank203(0) = -1
 					CommandSet.ChannelStates(addr).MemoryBank204(0) = -1
 				End If
-				CommandSet.SendCommand193(52)
+				CommandSet.EnableDeviceType(52)
 				CommandSet.QueryExtendedVersionNumber(buses)
 				If CommandSet.LastResult > 0 Then
-					CommandSet.SendCommand195(205)
-					CommandSet.SendCommand163Value(0)
+					CommandSet.SetDtr1(205)
+					CommandSet.SetDtr0(0)
 					CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.ReadMemoryLocation(buses)
-					CommandSet.SendCommand195(206)
-					CommandSet.SendCommand163Value(0)
+					CommandSet.SetDtr1(206)
+					CommandSet.SetDtr0(0)
 					CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.ReadMemoryLocation(buses)
-					CommandSet.SendCommand195(207)
-					CommandSet.SendCommand163Value(0)
+					CommandSet.SetDtr1(207)
+					CommandSet.SetDtr0(0)
 					CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.ReadMemoryLocation(buses)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank205(0) = -1
@@ -688,7 +688,7 @@ Namespace Dali
 		Public Sub ReadLightSettings(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte, ByVal deviceType As Byte)
 			Dim index As Byte
 			If deviceType = 6 Then
-				CommandSet.SendCommand193(6)
+				CommandSet.EnableDeviceType(6)
 				CommandSet.QueryChannelCommand238Alt(buses)
 				CommandSet.ChannelLevelTable(addr).CurveType = CommandSet.LastResult
 			End If
@@ -817,8 +817,8 @@ Namespace Dali
 			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
 			' ug is read on every call, selected with 2; the other values are read only when
 			' NeedsRefresh allows.
-			CommandSet.SendCommand163Value(2)
-			CommandSet.SendCommand193(8)
+			CommandSet.SetDtr0(2)
+			CommandSet.EnableDeviceType(8)
 			CommandSet.QueryChannelReadCommand250(buses)
 			highByte = CommandSet.LastResult
 			CommandSet.QueryContentDtr0(buses)
@@ -846,8 +846,8 @@ Namespace Dali
 				' This 226 read follows the rk query and is stored in uw. The same read after rl
 				' goes to uy, and after each offset it goes to uu(index). ShowDimmingSettings
 				' pairs them the same way, so keep each read right after its level query.
-				CommandSet.SendCommand163Value(226)
-				CommandSet.SendCommand193(8)
+				CommandSet.SetDtr0(226)
+				CommandSet.EnableDeviceType(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
@@ -859,8 +859,8 @@ Namespace Dali
 				End If
 				CommandSet.QuerySystemFailureLevel(buses)
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
-				CommandSet.SendCommand163Value(226)
-				CommandSet.SendCommand193(8)
+				CommandSet.SetDtr0(226)
+				CommandSet.EnableDeviceType(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
@@ -875,8 +875,8 @@ Namespace Dali
 				CommandSet.ChannelStates(addr).FadeRate = CommandSet.LastResult Mod 16
 				' Selectors 129, 131, 128 and 130 fill ur, us, up and uq. ShowDimmingSettings
 				' turns ur and us into the bounds of the Tc track bar.
-				CommandSet.SendCommand163Value(129)
-				CommandSet.SendCommand193(8)
+				CommandSet.SetDtr0(129)
+				CommandSet.EnableDeviceType(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
@@ -886,8 +886,8 @@ Namespace Dali
 				Else
 					CommandSet.ChannelMapTable(addr).PhysicalCoolestTc = highByte * 256 + lowByte
 				End If
-				CommandSet.SendCommand163Value(131)
-				CommandSet.SendCommand193(8)
+				CommandSet.SetDtr0(131)
+				CommandSet.EnableDeviceType(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
@@ -897,8 +897,8 @@ Namespace Dali
 				Else
 					CommandSet.ChannelMapTable(addr).PhysicalWarmestTc = highByte * 256 + lowByte
 				End If
-				CommandSet.SendCommand163Value(128)
-				CommandSet.SendCommand193(8)
+				CommandSet.SetDtr0(128)
+				CommandSet.EnableDeviceType(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
@@ -908,8 +908,8 @@ Namespace Dali
 				Else
 					CommandSet.ChannelMapTable(addr).CoolestTc = highByte * 256 + lowByte
 				End If
-				CommandSet.SendCommand163Value(130)
-				CommandSet.SendCommand193(8)
+				CommandSet.SetDtr0(130)
+				CommandSet.EnableDeviceType(8)
 				CommandSet.QueryChannelReadCommand250(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
@@ -923,8 +923,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					CommandSet.QuerySceneLevel(buses, index)
 					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
-					CommandSet.SendCommand163Value(226)
-					CommandSet.SendCommand193(8)
+					CommandSet.SetDtr0(226)
+					CommandSet.EnableDeviceType(8)
 					CommandSet.QueryChannelReadCommand250(buses)
 					highByte = CommandSet.LastResult
 					CommandSet.QueryContentDtr0(buses)
@@ -1052,21 +1052,21 @@ Namespace Dali
 		End Sub
 
 		''' <summary>
-		''' Each value is sent with SendCommand163Value and then stored by the command that follows,
+		''' Each value is sent with SetDtr0 and then stored by the command that follows,
 		''' so each pair must stay together and in this order.
 		''' </summary>
 		Public Sub WriteLevelSettings(ByVal deviceType As Byte)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetMaxLevel(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetMinLevel(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetPowerOnLevel(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetSystemFailureLevel(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeTime(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeRate(CommandSet.SelectedAddress)
 			For a102WAddLevel_index As Byte = 0 To 15
 				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(a102WAddLevel_index * 100 / 15)
@@ -1074,7 +1074,7 @@ Namespace Dali
 				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)) = 255 Then
 					CommandSet.RemoveFromScene(CommandSet.SelectedAddress, a102WAddLevel_index)
 				Else
-					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)))
+					CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)))
 					CommandSet.SetScene(CommandSet.SelectedAddress, a102WAddLevel_index)
 				End If
 			Next
@@ -1084,9 +1084,9 @@ Namespace Dali
 		End Sub
 
 		Public Sub WriteDimmingSettings()
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetMaxLevel(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetMinLevel(CommandSet.SelectedAddress)
 			Dim index As Byte
 			Dim period As Integer = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Text, StringTable.GetString(36644))
@@ -1094,49 +1094,49 @@ Namespace Dali
 			' A period is sent as two bytes: the high byte with 195 and the low byte with 163.
 			' Example: 500 gives 1 and 244. A period outside 0 to 65535 makes CByte fail, and this
 			' method has no Try.
-			CommandSet.SendCommand195(CByte(period \ 256))
-			CommandSet.SendCommand163Value(CByte(period Mod 256))
-			CommandSet.SendCommand193(8)
+			CommandSet.SetDtr1(CByte(period \ 256))
+			CommandSet.SetDtr0(CByte(period Mod 256))
+			CommandSet.EnableDeviceType(8)
 			CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetPowerOnLevel(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.GetString(36644))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
-			CommandSet.SendCommand195(CByte(period \ 256))
-			CommandSet.SendCommand163Value(CByte(period Mod 256))
-			CommandSet.SendCommand193(8)
+			CommandSet.SetDtr1(CByte(period \ 256))
+			CommandSet.SetDtr0(CByte(period Mod 256))
+			CommandSet.EnableDeviceType(8)
 			CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetSystemFailureLevel(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeTime(CommandSet.SelectedAddress)
-			CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeRate(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Text, StringTable.GetString(36644))
-			CommandSet.SendCommand195(CByte(period \ 256))
-			CommandSet.SendCommand163Value(CByte(period Mod 256))
-			' The value given to SendCommand197AndStore picks which colour period 242 stores: 2
+			CommandSet.SetDtr1(CByte(period \ 256))
+			CommandSet.SetDtr0(CByte(period Mod 256))
+			' The value given to SetDtr2AndStore picks which colour period 242 stores: 2
 			' for CoolLed, 3 for WarmLed, 0 for Coolest, 1 for Warmest.
-			CommandSet.SendCommand197AndStore(2)
-			CommandSet.SendCommand193(8)
+			CommandSet.SetDtr2AndStore(2)
+			CommandSet.EnableDeviceType(8)
 			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Text, StringTable.GetString(36644))
-			CommandSet.SendCommand195(CByte(period \ 256))
-			CommandSet.SendCommand163Value(CByte(period Mod 256))
-			CommandSet.SendCommand197AndStore(3)
-			CommandSet.SendCommand193(8)
+			CommandSet.SetDtr1(CByte(period \ 256))
+			CommandSet.SetDtr0(CByte(period Mod 256))
+			CommandSet.SetDtr2AndStore(3)
+			CommandSet.EnableDeviceType(8)
 			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Text, StringTable.GetString(36644))
-			CommandSet.SendCommand195(CByte(period \ 256))
-			CommandSet.SendCommand163Value(CByte(period Mod 256))
-			CommandSet.SendCommand197AndStore(0)
-			CommandSet.SendCommand193(8)
+			CommandSet.SetDtr1(CByte(period \ 256))
+			CommandSet.SetDtr0(CByte(period Mod 256))
+			CommandSet.SetDtr2AndStore(0)
+			CommandSet.EnableDeviceType(8)
 			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Text, StringTable.GetString(36644))
-			CommandSet.SendCommand195(CByte(period \ 256))
-			CommandSet.SendCommand163Value(CByte(period Mod 256))
-			CommandSet.SendCommand197AndStore(1)
-			CommandSet.SendCommand193(8)
+			CommandSet.SetDtr1(CByte(period \ 256))
+			CommandSet.SetDtr0(CByte(period Mod 256))
+			CommandSet.SetDtr2AndStore(1)
+			CommandSet.EnableDeviceType(8)
 			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
 			For index = 0 To 15
 				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
@@ -1147,11 +1147,11 @@ Namespace Dali
 				Else
 					period = MainFormHelper.ParseIntBeforeMarker(MainFormHelper.Tab209Combos(index + 16).Text, StringTable.GetString(36644))
 					DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
-					CommandSet.SendCommand195(CByte(period \ 256))
-					CommandSet.SendCommand163Value(CByte(period Mod 256))
-					CommandSet.SendCommand193(8)
+					CommandSet.SetDtr1(CByte(period \ 256))
+					CommandSet.SetDtr0(CByte(period Mod 256))
+					CommandSet.EnableDeviceType(8)
 					CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
-					CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)))
+					CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)))
 					CommandSet.SetScene(CommandSet.SelectedAddress, index)
 				End If
 			Next
@@ -1223,18 +1223,18 @@ Namespace Dali
 						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
 							active_function_status = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
-							' Sends the checkbox state as 1 or 0 with QueryCommand199, then ticks
+							' Sends the checkbox state as 1 or 0 with WriteMemoryLocation, then ticks
 							' the box only if the last answer was 1. Any other answer, including
 							' none, unticks it.
-							CommandSet.SendCommand195(201)
-							CommandSet.SendCommand163Value(2)
+							CommandSet.SetDtr1(201)
+							CommandSet.SetDtr0(2)
 							CommandSet.EnableWriteMemory(CommandSet.SelectedAddress)
-							CommandSet.QueryCommand199(85)
-							CommandSet.SendCommand163Value(6)
+							CommandSet.WriteMemoryLocation(85)
+							CommandSet.SetDtr0(6)
 							If ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True Then
-								CommandSet.QueryCommand199(1)
+								CommandSet.WriteMemoryLocation(1)
 							Else
-								CommandSet.QueryCommand199(0)
+								CommandSet.WriteMemoryLocation(0)
 							End If
 							If CommandSet.LastResult = 1 Then
 								ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
@@ -1277,41 +1277,41 @@ Namespace Dali
 
 		''' <summary>
 		''' ri is read for every type; extra values are read only for type 1 (eight) and type 7
-		''' (one). Each query is preceded by its own SendCommand193 with the type.
+		''' (one). Each query is preceded by its own EnableDeviceType with the type.
 		''' </summary>
 		Public Sub ReadDeviceStatus(ByVal buses As Byte, ByVal addr As Byte)
 			CommandSet.QueryStatus(buses)
 			CommandSet.ChannelStates(addr).GearStatus = CommandSet.LastResult
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-				CommandSet.SendCommand193(1)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand250(buses)
 				CommandSet.ChannelTimings(addr).EmergencyMode = CommandSet.LastResult
-				CommandSet.SendCommand193(1)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand253(buses)
 				CommandSet.ChannelTimings(addr).EmergencyStatus = CommandSet.LastResult
-				CommandSet.SendCommand193(1)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand252(buses)
 				CommandSet.ChannelTimings(addr).FailureStatus = CommandSet.LastResult
-				CommandSet.SendCommand193(1)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand241(buses)
 				CommandSet.ChannelTimings(addr).BatteryCharge = CommandSet.LastResult
-				CommandSet.SendCommand193(1)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand243(buses)
 				CommandSet.ChannelTimings(addr).DurationTestResult = CommandSet.LastResult
-				CommandSet.SendCommand193(1)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand244(buses)
 				CommandSet.ChannelTimings(addr).LampEmergencyTime = CommandSet.LastResult
-				CommandSet.SendCommand193(1)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand245(buses)
 				CommandSet.ChannelTimings(addr).LampTotalOperationTime = CommandSet.LastResult
-				CommandSet.SendCommand193(1)
+				CommandSet.EnableDeviceType(1)
 				CommandSet.QueryChannelCommand249(buses)
 				CommandSet.ChannelTimings(addr).RatedDuration = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-				CommandSet.SendCommand193(7)
+				CommandSet.EnableDeviceType(7)
 				CommandSet.QueryChannelRetryCommand241(buses)
 				CommandSet.ChannelRouteTable(addr).SwitchStatus = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
@@ -1450,8 +1450,8 @@ Namespace Dali
 
 		Public Sub ReadPowerSupplyBlock(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-			CommandSet.SendCommand195(201)
-			CommandSet.SendCommand163Value(0)
+			CommandSet.SetDtr1(201)
+			CommandSet.SetDtr0(0)
 			CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(buses)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank201(0)
@@ -1488,8 +1488,8 @@ Namespace Dali
 
 		Public Sub ReadLuminaireBlock(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-			CommandSet.SendCommand195(1)
-			CommandSet.SendCommand163Value(0)
+			CommandSet.SetDtr1(1)
+			CommandSet.SetDtr0(0)
 			CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(buses)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank1(0)
@@ -1590,8 +1590,8 @@ Namespace Dali
 
 		Public Sub ReadMeasurementBlock(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-			CommandSet.SendCommand195(202)
-			CommandSet.SendCommand163Value(0)
+			CommandSet.SetDtr1(202)
+			CommandSet.SetDtr0(0)
 			CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.ReadMemoryLocation(buses)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank202(0)
@@ -1604,8 +1604,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length)
 				Next
 			End If
-			CommandSet.SendCommand195(203)
-			CommandSet.SendCommand163Value(0)
+			CommandSet.SetDtr1(203)
+			CommandSet.SetDtr0(0)
 			CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.ReadMemoryLocation(buses)
 			length = CommandSet.ChannelStates(addr).MemoryBank203(0)
 			If length >= 15 Then
@@ -1614,8 +1614,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
-			CommandSet.SendCommand195(204)
-			CommandSet.SendCommand163Value(0)
+			CommandSet.SetDtr1(204)
+			CommandSet.SetDtr0(0)
 			CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.ReadMemoryLocation(buses)
 			length = CommandSet.ChannelStates(addr).MemoryBank204(0)
 			If length >= 15 Then
@@ -1722,8 +1722,8 @@ Namespace Dali
 
 		Public Sub ReadOperatingBlock(ByVal buses As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-			CommandSet.SendCommand195(205)
-			CommandSet.SendCommand163Value(0)
+			CommandSet.SetDtr1(205)
+			CommandSet.SetDtr0(0)
 			CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.ReadMemoryLocation(buses)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank205(0)
@@ -1735,8 +1735,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 0)
 				Next
 			End If
-			CommandSet.SendCommand195(206)
-			CommandSet.SendCommand163Value(0)
+			CommandSet.SetDtr1(206)
+			CommandSet.SetDtr0(0)
 			CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.ReadMemoryLocation(buses)
 			length = CommandSet.ChannelStates(addr).MemoryBank206(0)
 			If length >= 32 Then
@@ -1745,8 +1745,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
-			CommandSet.SendCommand195(207)
-			CommandSet.SendCommand163Value(0)
+			CommandSet.SetDtr1(207)
+			CommandSet.SetDtr0(0)
 			CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.ReadMemoryLocation(buses)
 			length = CommandSet.ChannelStates(addr).MemoryBank207(0)
 			If length >= 7 Then

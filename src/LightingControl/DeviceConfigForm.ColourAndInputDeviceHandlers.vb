@@ -62,27 +62,27 @@ Partial Public Class DeviceConfigForm
                 ' an adjacent pair. Empty fields are skipped, so only the filled limits are
                 ' written.
                 If Not Ctrl_ComboBox_T102MaxLevel.Text = "" Then
-                    CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102MaxLevel.Text, StringTable.GetString(36644)))
+                    CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102MaxLevel.Text, StringTable.GetString(36644)))
                     CommandSet.SetMaxLevel(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102MinLevel.Text = "" Then
-                    CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102MinLevel.Text, StringTable.GetString(36644)))
+                    CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102MinLevel.Text, StringTable.GetString(36644)))
                     CommandSet.SetMinLevel(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102PowerOnlevel.Text = "" Then
-                    CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102PowerOnlevel.Text, StringTable.GetString(36644)))
+                    CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102PowerOnlevel.Text, StringTable.GetString(36644)))
                     CommandSet.SetPowerOnLevel(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102SystemFailureLevel.Text = "" Then
-                    CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102SystemFailureLevel.Text, StringTable.GetString(36644)))
+                    CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102SystemFailureLevel.Text, StringTable.GetString(36644)))
                     CommandSet.SetSystemFailureLevel(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102FadeTime.Text = "" Then
-                    CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102FadeTime.Text, StringTable.GetString(36644)))
+                    CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102FadeTime.Text, StringTable.GetString(36644)))
                     CommandSet.SetFadeTime(iT102Addr)
                 End If
                 If Not Ctrl_ComboBox_T102FadeRate.Text = "" Then
-                    CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102FadeRate.Text, StringTable.GetString(36644)))
+                    CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(Ctrl_ComboBox_T102FadeRate.Text, StringTable.GetString(36644)))
                     CommandSet.SetFadeRate(iT102Addr)
                 End If
 
@@ -121,9 +121,9 @@ Partial Public Class DeviceConfigForm
         iT209Level = 1000000 \ T209_TrackBar_Tc.Value
         ' The high byte, the low byte, then command 193 with 8 go out in this fixed order, and the
         ' two reads follow the write.
-        CommandSet.SendCommand195(iT209Level \ 256)
-        CommandSet.SendCommand163Value(iT209Level Mod 256)
-        CommandSet.SendCommand193(8)
+        CommandSet.SetDtr1(iT209Level \ 256)
+        CommandSet.SetDtr0(iT209Level Mod 256)
+        CommandSet.EnableDeviceType(8)
         CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
         CommandSet.SendChannelReadCommand226(CommandSet.SelectedAddress)
     End Sub

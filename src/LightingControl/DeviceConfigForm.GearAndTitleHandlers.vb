@@ -203,7 +203,7 @@ Partial Public Class DeviceConfigForm
                     ' The new value is sent first, then command 128 goes to the old address, and
                     ' then the device is queried at the new address. A reply of 255 counts as
                     ' confirmation.
-                    CommandSet.SendCommand163Value(addr)
+                    CommandSet.SetDtr0(addr)
                     CommandSet.SetShortAddress(frameid)
                     CommandSet.QueryControlGearPresent(addr)
                     If CommandSet.LastResult = 255 Then
@@ -294,7 +294,7 @@ Partial Public Class DeviceConfigForm
             If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                 i1 = CommandSet.CurrentSlot
                 frameid = CommandSet.SelectedAddress
-                CommandSet.SendCommand163Value(255)
+                CommandSet.SetDtr0(255)
                 CommandSet.SetShortAddress(CommandSet.SelectedAddress)
                 CommandSet.QueryControlGearPresent(CommandSet.SelectedAddress)
                 ' Here success is a negative LastResult from the old address. Only then are the
@@ -421,15 +421,15 @@ Partial Public Class DeviceConfigForm
         T207_RadioButton_Linear.Click, T207_RadioButton_Log.Click
         MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
         If T207_RadioButton_Linear.Checked Then
-            CommandSet.SendCommand163Value(1)
+            CommandSet.SetDtr0(1)
         Else
-            CommandSet.SendCommand163Value(0)
+            CommandSet.SetDtr0(0)
         End If
-        ' SendCommand193(6) is sent once in front of each of the next two calls, not once for
+        ' EnableDeviceType(6) is sent once in front of each of the next two calls, not once for
         ' both.
-        CommandSet.SendCommand193(6)
+        CommandSet.EnableDeviceType(6)
         CommandSet.SendChannelCommand227Alt(CommandSet.SelectedAddress)
-        CommandSet.SendCommand193(6)
+        CommandSet.EnableDeviceType(6)
         CommandSet.QueryChannelCommand238Alt(CommandSet.SelectedAddress)
         If CommandSet.LastResult >= 0 Then
             DaliOperations.LoadLevelSettings(1, 6)

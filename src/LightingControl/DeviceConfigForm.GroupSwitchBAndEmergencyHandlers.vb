@@ -54,27 +54,27 @@ Partial Public Class DeviceConfigForm
                 ' Each setting goes out as a pair: the parsed value first, then the command for
                 ' TempLevel. Keep each pair together and in this order. An empty combo skips its
                 ' pair, so that setting is not sent.
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MaxLevel.Text, StringTable.GetString(36644)))
+                CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MaxLevel.Text, StringTable.GetString(36644)))
                 CommandSet.SetMaxLevel(TempLevel)
             End If
             If G102_ComboBox_T102MinLevel.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MinLevel.Text, StringTable.GetString(36644)))
+                CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MinLevel.Text, StringTable.GetString(36644)))
                 CommandSet.SetMinLevel(TempLevel)
             End If
             If G102_ComboBox_T102PowerOnlevel.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102PowerOnlevel.Text, StringTable.GetString(36644)))
+                CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102PowerOnlevel.Text, StringTable.GetString(36644)))
                 CommandSet.SetPowerOnLevel(TempLevel)
             End If
             If G102_ComboBox_T102SystemFailureLevel.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102SystemFailureLevel.Text, StringTable.GetString(36644)))
+                CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102SystemFailureLevel.Text, StringTable.GetString(36644)))
                 CommandSet.SetSystemFailureLevel(TempLevel)
             End If
             If G102_ComboBox_T102FadeTime.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeTime.Text, StringTable.GetString(36644)))
+                CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeTime.Text, StringTable.GetString(36644)))
                 CommandSet.SetFadeTime(TempLevel)
             End If
             If G102_ComboBox_T102FadeRate.Text <> "" Then
-                CommandSet.SendCommand163Value(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeRate.Text, StringTable.GetString(36644)))
+                CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeRate.Text, StringTable.GetString(36644)))
                 CommandSet.SetFadeRate(TempLevel)
             End If
         End If
@@ -457,7 +457,7 @@ Partial Public Class DeviceConfigForm
                 End If
                 If Ctrl_CheckBox_DelectAddrT102.Checked Then
                     ' 255 is sent as the value just before the command for UID; keep this order.
-                    CommandSet.SendCommand163Value(255)
+                    CommandSet.SetDtr0(255)
                     CommandSet.SetShortAddress(UID)
                 End If
             End If
@@ -538,50 +538,50 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SendCommandIy(sender As Object, e As EventArgs) Handles T202_Button_ResetLampBurningHours.Click
-        ' Each emergency button sends SendCommand193(1) just before its channel command; keep the
+        ' Each emergency button sends EnableDeviceType(1) just before its channel command; keep the
         ' two together and in this order.
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         CommandSet.SendChannelCommand232(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIt(sender As Object, e As EventArgs) Handles T202_Button_FunctionStart.Click
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         CommandSet.SendChannelCommand227(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIv(sender As Object, e As EventArgs) Handles T202_Button_FunctionStop.Click
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         CommandSet.SendChannelCommand229(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIu(sender As Object, e As EventArgs) Handles T202_Button_DurationStart.Click
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         CommandSet.SendChannelCommand228(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIvAlt(sender As Object, e As EventArgs) Handles T202_Button_DurationStop.Click
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         ' Sends the same command 229 as the function-stop button.
         CommandSet.SendChannelCommand229(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIq(sender As Object, e As EventArgs) Handles T202_Button_GotoInhibitMode.Click
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         CommandSet.SendChannelCommand225(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIp(sender As Object, e As EventArgs) Handles T202_Button_GotoRestMode.Click
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         CommandSet.SendChannelCommand224(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIr(sender As Object, e As EventArgs) Handles T202_Button_TerminateInhibitRestMode.Click
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         CommandSet.SendChannelCommand226(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandJg(sender As Object, e As EventArgs) Handles T202_Button_Identify.Click
-        CommandSet.SendCommand193(1)
+        CommandSet.EnableDeviceType(1)
         CommandSet.SendChannelCommand240(CommandSet.SelectedAddress)
     End Sub
 

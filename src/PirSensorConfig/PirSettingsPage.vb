@@ -348,22 +348,22 @@ Module PirSettingsPage
         ' Only fade codes below 16 are sent, and only to target addresses whose ParseCodeByte result is
         ' non-zero. Each call to SendCommand163Value is followed by SendWideCommand46 for that address.
         If value < 16 And part <> 0 Then
-            CommandSet.SendCommand163Value(CByte(value))
+            CommandSet.SetDtr0(CByte(value))
             CommandSet.SetFadeTime(CByte(part))
         End If
         part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text)
         If value < 16 And part <> 0 Then
-            CommandSet.SendCommand163Value(CByte(value))
+            CommandSet.SetDtr0(CByte(value))
             CommandSet.SetFadeTime(CByte(part))
         End If
         part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text)
         If value < 16 And part <> 0 Then
-            CommandSet.SendCommand163Value(CByte(value))
+            CommandSet.SetDtr0(CByte(value))
             CommandSet.SetFadeTime(CByte(part))
         End If
         part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text)
         If value < 16 And part <> 0 Then
-            CommandSet.SendCommand163Value(CByte(value))
+            CommandSet.SetDtr0(CByte(value))
             CommandSet.SetFadeTime(CByte(part))
         End If
         TimingHelper.zr(100)

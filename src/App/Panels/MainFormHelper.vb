@@ -83,8 +83,8 @@ Module MainFormHelper
                 CommandSet.SendDeviceCommand193Value49(0)
                 CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
             Else
-                CommandSet.SendCommand163Value(index)
-                CommandSet.SendCommand195(0)
+                CommandSet.SetDtr0(index)
+                CommandSet.SetDtr1(0)
                 CommandSet.ReadMemoryLocation(CommandSet.SelectedAddress)
             End If
             ' A negative LastResult stops the loop at once. The check after the loop sees the same

@@ -12,7 +12,7 @@ Namespace Device.Protocol
         ''' </summary>
         Public LastResult As Integer
         ''' <summary>
-        ''' Used as the index into ChannelStates by SendCommand197AndStore. As a Byte it can hold 0
+        ''' Used as the index into ChannelStates by SetDtr2AndStore. As a Byte it can hold 0
         ''' to 255, but the tables below accept only 0 to 64.
         ''' </summary>
         Public CurrentSlot As Byte
@@ -56,7 +56,7 @@ Namespace Device.Protocol
         ''' Fixed-code family SwitchOff to ContinuousDown. Each passes 1 as the first argument,
         ''' the caller's address second and the code in its name third, then logs the address
         ''' between two fragments of its own. The call discards SendCommand's return value.
-        ''' RecallMaxLevel(163) sends (1, 163, 5), the same call SendCommand163Value(5) makes, so log
+        ''' RecallMaxLevel(163) sends (1, 163, 5), the same call SetDtr0(5) makes, so log
         ''' wording is the only difference between such pairs.
         ''' </summary>
         Public Sub SwitchOff(ByVal address As Byte)
@@ -470,27 +470,27 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' From here to SendCommand201 there is no address parameter. The fixed number sits in
+        ''' From here to WriteMemoryLocationNoReply there is no address parameter. The fixed number sits in
         ''' DeviceIO's address position and the caller's value, or 0, in the code position. This is
         ''' the reverse of the per-address wrappers above, so the same triple can be produced from
-        ''' either side. QueryCommand199(144) and QueryStatus(199) both send (3, 199, 144).
+        ''' either side. WriteMemoryLocation(144) and QueryStatus(199) both send (3, 199, 144).
         ''' </summary>
-        Public Sub SendCommand161Reset()
+        Public Sub Terminate()
             DeviceIO.SendCommand(1, 161, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(8000))
         End Sub
 
-        Public Sub SendCommand163Value(ByVal value As Byte)
+        Public Sub SetDtr0(ByVal value As Byte)
             DeviceIO.SendCommand(1, 163, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(8080) & value & StringTable.GetString(478))
         End Sub
 
-        Public Sub SendWideCommand165(ByVal value As Byte)
+        Public Sub Initialise(ByVal value As Byte)
             DeviceIO.SendCommand(2, 165, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(8144) & value & StringTable.GetString(3466))
         End Sub
 
-        Public Sub SendWideCommand167Reset()
+        Public Sub Randomise()
             DeviceIO.SendCommand(2, 167, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(8220))
         End Sub
@@ -498,38 +498,38 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Sends 0 in the third position. It overwrites LastResult like the per-address queries.
         ''' </summary>
-        Public Function QueryCommand169() As Integer
+        Public Function Compare() As Integer
             LastResult = DeviceIO.SendCommand(3, 169, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(8324) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Sub SendCommand171Reset()
+        Public Sub Withdraw()
             DeviceIO.SendCommand(1, 171, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(8412))
         End Sub
 
-        Public Sub SendCommand173Reset()
+        Public Sub Ping()
             DeviceIO.SendCommand(1, 173, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(8490))
         End Sub
 
-        Public Sub SendCommand177(ByVal value As Byte)
+        Public Sub SearchAddrH(ByVal value As Byte)
             DeviceIO.SendCommand(1, 177, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(8560) & value & StringTable.GetString(478))
         End Sub
 
-        Public Sub SendCommand179(ByVal value As Byte)
+        Public Sub SearchAddrM(ByVal value As Byte)
             DeviceIO.SendCommand(1, 179, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(8638) & value & StringTable.GetString(478))
         End Sub
 
-        Public Sub SendCommand181(ByVal value As Byte)
+        Public Sub SearchAddrL(ByVal value As Byte)
             DeviceIO.SendCommand(1, 181, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(8716) & value & StringTable.GetString(478))
         End Sub
 
-        Public Sub SendCommand183(ByVal value As Byte)
+        Public Sub ProgramShortAddress(ByVal value As Byte)
             DeviceIO.SendCommand(1, 183, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(8794) & value & StringTable.GetString(478))
         End Sub
@@ -538,24 +538,24 @@ Namespace Device.Protocol
         ''' The caller's value fills the third position of a query, and the log shows it before the
         ''' reply using the same middle fragment as QuerySceneLevel.
         ''' </summary>
-        Public Function QueryCommand185(ByVal value As Byte) As Integer
+        Public Function VerifyShortAddress(ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, 185, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(8892) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryCommand187() As Integer
+        Public Function QueryShortAddress() As Integer
             LastResult = DeviceIO.SendCommand(3, 187, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(8988) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Sub SendCommand193(ByVal value As Byte)
+        Public Sub EnableDeviceType(ByVal value As Byte)
             DeviceIO.SendCommand(1, 193, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(9100) & value & StringTable.GetString(478))
         End Sub
 
-        Public Sub SendCommand195(ByVal value As Byte)
+        Public Sub SetDtr1(ByVal value As Byte)
             DeviceIO.SendCommand(1, 195, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(9192) & value & StringTable.GetString(478))
         End Sub
@@ -567,7 +567,7 @@ Namespace Device.Protocol
         ''' NullReferenceException or IndexOutOfRangeException after the command has already gone
         ''' out and been logged.
         ''' </summary>
-        Public Sub SendCommand197AndStore(ByVal value As Byte)
+        Public Sub SetDtr2AndStore(ByVal value As Byte)
             DeviceIO.SendCommand(1, 197, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(9256) & value & StringTable.GetString(478))
             ' This write comes after SendCommand and AppendDebugLog have both returned, so an
@@ -580,13 +580,13 @@ Namespace Device.Protocol
         ''' The log closes with the same fragment as ReadMemoryLocation rather than the common 478
         ''' ending.
         ''' </summary>
-        Public Function QueryCommand199(ByVal value As Byte) As Integer
+        Public Function WriteMemoryLocation(ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, 199, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(9320) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(7836))
             Return LastResult
         End Function
 
-        Public Sub SendCommand201(ByVal value As Byte)
+        Public Sub WriteMemoryLocationNoReply(ByVal value As Byte)
             DeviceIO.SendCommand(1, 201, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(9418) & value & StringTable.GetString(7836))
         End Sub
@@ -1648,7 +1648,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' The index goes in the third position and the value in the fourth. Both are logged,
         ''' separated by the fragment that SendPairedCommand199 and 201 also use.
-        ''' QueryPairedCommand197 goes through SendExtendedCommand, unlike SendCommand197AndStore,
+        ''' QueryPairedCommand197 goes through SendExtendedCommand, unlike SetDtr2AndStore,
         ''' and does not touch ChannelStates.
         ''' </summary>
         Public Function QueryPairedCommand197(ByVal index As Byte, ByVal value As Byte) As Integer
@@ -1658,8 +1658,8 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' SendPairedCommand199 and 201 use first argument 1 and send four numbers. QueryCommand199
-        ''' and SendCommand201 above send only three through SendCommand, so the index-taking forms
+        ''' SendPairedCommand199 and 201 use first argument 1 and send four numbers. WriteMemoryLocation
+        ''' and WriteMemoryLocationNoReply above send only three through SendCommand, so the index-taking forms
         ''' are distinct calls.
         ''' </summary>
         Public Sub SendPairedCommand199(ByVal index As Byte, ByVal value As Byte)
@@ -1875,7 +1875,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' Per-slot record held in ChannelStates. It holds public fields only, and the one field
-        ''' written in this module is Mode, by SendCommand197AndStore.
+        ''' written in this module is Mode, by SetDtr2AndStore.
         ''' </summary>
         Public Class ChannelState
             ''' <summary>
@@ -1901,7 +1901,7 @@ Namespace Device.Protocol
             Public LevelB As Integer
             Public GearStatus As Integer
             ''' <summary>
-            ''' Every new instance starts with 222. SendCommand197AndStore later overwrites it with
+            ''' Every new instance starts with 222. SetDtr2AndStore later overwrites it with
             ''' a byte in 0 to 255.
             ''' </summary>
             Public Mode As Integer = 222
