@@ -166,9 +166,9 @@ Public Class GearPageTests
                    ShowTab(f.TabControlT102A_Status)
                    f.T202_Button_ResetLampBurningHours.PerformClick()
                    CommandSet.EnableDeviceType(1)
-                   Assert.Equal(&H40, CommandSet.QueryChannelCommand253(7) And &H41)   ' identifying, not inhibited
+                   Assert.Equal(&H40, CommandSet.EmergencyQueryEmergencyStatus(7) And &H41)   ' identifying, not inhibited
                    CommandSet.EnableDeviceType(1)
-                   Assert.Equal(0, CommandSet.QueryChannelCommand244(7))               ' lamp emergency time reset
+                   Assert.Equal(0, CommandSet.EmergencyQueryLampEmergencyTime(7))               ' lamp emergency time reset
                End Sub)
         Stubs.WaitFor(Function() Bus.Sent("c2 16b 07 ") = "E3 E5 E4 E5 E1 E0 E2 F0 E8")
     End Sub
@@ -188,7 +188,7 @@ Public Class GearPageTests
                    f.App_Button_TitleSave.PerformClick()
                    Dim timing = Function(selector As Byte)
                                     CommandSet.SetDtr0(selector) : CommandSet.EnableDeviceType(1)
-                                    Return CommandSet.QueryChannelCommand242(7)
+                                    Return CommandSet.EmergencyQueryTestTiming(7)
                                 End Function
                    Assert.Equal({9, 14, 26, 3}, {timing(7), timing(4), timing(5), timing(6)})
                End Sub)

@@ -17,7 +17,7 @@ Namespace Dali
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text))
 					CommandSet.SetDtr0(UnitEmergency_Value)
 					CommandSet.EnableDeviceType(1)
-					CommandSet.SendChannelCommand239(CommandSet.SelectedAddress)
+					CommandSet.EmergencyStoreProlongTime(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text <> "" Then
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text))
@@ -28,7 +28,7 @@ Namespace Dali
 					End If
 					CommandSet.SetDtr0(UnitEmergency_Value)
 					CommandSet.EnableDeviceType(1)
-					CommandSet.SendChannelCommand236(CommandSet.SelectedAddress)
+					CommandSet.EmergencyStoreFunctionTestInterval(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text <> "" Then
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text))
@@ -38,13 +38,13 @@ Namespace Dali
 					End If
 					CommandSet.SetDtr0(UnitEmergency_Value)
 					CommandSet.EnableDeviceType(1)
-					CommandSet.SendChannelCommand237(CommandSet.SelectedAddress)
+					CommandSet.EmergencyStoreDurationTestInterval(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text <> "" Then
 					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text))
 					CommandSet.SetDtr0(UnitEmergency_Value)
 					CommandSet.EnableDeviceType(1)
-					CommandSet.SendChannelCommand238(CommandSet.SelectedAddress)
+					CommandSet.EmergencyStoreTestExecutionTimeout(CommandSet.SelectedAddress)
 				End If
 				WriteEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowEmergencySettings(CommandSet.CurrentSlot)
@@ -62,17 +62,17 @@ Namespace Dali
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				CommandSet.SetDtr0(7)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.EmergencyQueryTestTiming(buses)
 				CommandSet.ChannelTimings(addr).ProlongTime = CommandSet.LastResult
 				CommandSet.SetDtr0(0)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.EmergencyQueryTestTiming(buses)
 				Dim highByte As Integer
 				If CommandSet.LastResult >= 0 Then
 					highByte = CommandSet.LastResult
 					CommandSet.SetDtr0(1)
 					CommandSet.EnableDeviceType(1)
-					CommandSet.QueryChannelCommand242(buses)
+					CommandSet.EmergencyQueryTestTiming(buses)
 					If CommandSet.LastResult >= 0 Then
 						' The high byte comes from selector 0 and the low byte from selector 1.
 						' Example: 2 and 88 give 600. If either byte fails, its negative answer is
@@ -86,16 +86,16 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(4)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.EmergencyQueryTestTiming(buses)
 				CommandSet.ChannelTimings(addr).FunctionTestInterval = CommandSet.LastResult
 				CommandSet.SetDtr0(2)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.EmergencyQueryTestTiming(buses)
 				If CommandSet.LastResult >= 0 Then
 					highByte = CommandSet.LastResult
 					CommandSet.SetDtr0(3)
 					CommandSet.EnableDeviceType(1)
-					CommandSet.QueryChannelCommand242(buses)
+					CommandSet.EmergencyQueryTestTiming(buses)
 					If CommandSet.LastResult >= 0 Then
 						CommandSet.ChannelTimings(addr).NextDurationTestTime = highByte * 256 + CommandSet.LastResult
 					Else
@@ -106,11 +106,11 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(5)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.EmergencyQueryTestTiming(buses)
 				CommandSet.ChannelTimings(addr).DurationTestInterval = CommandSet.LastResult
 				CommandSet.SetDtr0(6)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand242(buses)
+				CommandSet.EmergencyQueryTestTiming(buses)
 				CommandSet.ChannelTimings(addr).TestExecutionTimeout = CommandSet.LastResult
 			End If
 			MainFormHelper.HideWaitCircle()

@@ -1285,28 +1285,28 @@ Namespace Dali
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand250(buses)
+				CommandSet.EmergencyQueryEmergencyMode(buses)
 				CommandSet.ChannelTimings(addr).EmergencyMode = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand253(buses)
+				CommandSet.EmergencyQueryEmergencyStatus(buses)
 				CommandSet.ChannelTimings(addr).EmergencyStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand252(buses)
+				CommandSet.EmergencyQueryFailureStatus(buses)
 				CommandSet.ChannelTimings(addr).FailureStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand241(buses)
+				CommandSet.EmergencyQueryBatteryCharge(buses)
 				CommandSet.ChannelTimings(addr).BatteryCharge = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand243(buses)
+				CommandSet.EmergencyQueryDurationTestResult(buses)
 				CommandSet.ChannelTimings(addr).DurationTestResult = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand244(buses)
+				CommandSet.EmergencyQueryLampEmergencyTime(buses)
 				CommandSet.ChannelTimings(addr).LampEmergencyTime = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand245(buses)
+				CommandSet.EmergencyQueryLampTotalOperationTime(buses)
 				CommandSet.ChannelTimings(addr).LampTotalOperationTime = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.QueryChannelCommand249(buses)
+				CommandSet.EmergencyQueryRatedDuration(buses)
 				CommandSet.ChannelTimings(addr).RatedDuration = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then

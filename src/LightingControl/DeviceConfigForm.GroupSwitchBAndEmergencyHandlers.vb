@@ -541,48 +541,48 @@ Partial Public Class DeviceConfigForm
         ' Each emergency button sends EnableDeviceType(1) just before its channel command; keep the
         ' two together and in this order.
         CommandSet.EnableDeviceType(1)
-        CommandSet.SendChannelCommand232(CommandSet.SelectedAddress)
+        CommandSet.EmergencyResetLampTime(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIt(sender As Object, e As EventArgs) Handles T202_Button_FunctionStart.Click
         CommandSet.EnableDeviceType(1)
-        CommandSet.SendChannelCommand227(CommandSet.SelectedAddress)
+        CommandSet.EmergencyStartFunctionTest(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIv(sender As Object, e As EventArgs) Handles T202_Button_FunctionStop.Click
         CommandSet.EnableDeviceType(1)
-        CommandSet.SendChannelCommand229(CommandSet.SelectedAddress)
+        CommandSet.EmergencyStopTest(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIu(sender As Object, e As EventArgs) Handles T202_Button_DurationStart.Click
         CommandSet.EnableDeviceType(1)
-        CommandSet.SendChannelCommand228(CommandSet.SelectedAddress)
+        CommandSet.EmergencyStartDurationTest(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIvAlt(sender As Object, e As EventArgs) Handles T202_Button_DurationStop.Click
         CommandSet.EnableDeviceType(1)
         ' Sends the same command 229 as the function-stop button.
-        CommandSet.SendChannelCommand229(CommandSet.SelectedAddress)
+        CommandSet.EmergencyStopTest(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIq(sender As Object, e As EventArgs) Handles T202_Button_GotoInhibitMode.Click
         CommandSet.EnableDeviceType(1)
-        CommandSet.SendChannelCommand225(CommandSet.SelectedAddress)
+        CommandSet.EmergencyInhibit(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIp(sender As Object, e As EventArgs) Handles T202_Button_GotoRestMode.Click
         CommandSet.EnableDeviceType(1)
-        CommandSet.SendChannelCommand224(CommandSet.SelectedAddress)
+        CommandSet.EmergencyRest(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandIr(sender As Object, e As EventArgs) Handles T202_Button_TerminateInhibitRestMode.Click
         CommandSet.EnableDeviceType(1)
-        CommandSet.SendChannelCommand226(CommandSet.SelectedAddress)
+        CommandSet.EmergencyReLightResetInhibit(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub SendCommandJg(sender As Object, e As EventArgs) Handles T202_Button_Identify.Click
         CommandSet.EnableDeviceType(1)
-        CommandSet.SendChannelCommand240(CommandSet.SelectedAddress)
+        CommandSet.EmergencyStartIdentification(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub AcceptDigitsOnlyB(sender As Object, e As KeyPressEventArgs) Handles T202_TextBox_ProlongTime.KeyPress, T202_TextBox_TestDelayTime.KeyPress, T202_TextBox_FunctionInterval.KeyPress,

@@ -596,87 +596,87 @@ Namespace Device.Protocol
         ''' further down send identical arguments for the codes they share, so only the opening log
         ''' fragment tells them apart.
         ''' </summary>
-        Public Sub SendChannelCommand224(ByVal address As Byte)
+        Public Sub EmergencyRest(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 224)
             DeviceIO.AppendDebugLog(StringTable.GetString(9534) & address & StringTable.GetString(9588))
         End Sub
 
-        Public Sub SendChannelCommand225(ByVal address As Byte)
+        Public Sub EmergencyInhibit(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 225)
             DeviceIO.AppendDebugLog(StringTable.GetString(9640) & address & StringTable.GetString(9698))
         End Sub
 
-        Public Sub SendChannelCommand226(ByVal address As Byte)
+        Public Sub EmergencyReLightResetInhibit(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 226)
             DeviceIO.AppendDebugLog(StringTable.GetString(9750) & address & StringTable.GetString(9838))
         End Sub
 
-        Public Sub SendChannelCommand227(ByVal address As Byte)
+        Public Sub EmergencyStartFunctionTest(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 227)
             DeviceIO.AppendDebugLog(StringTable.GetString(9890) & address & StringTable.GetString(9976))
         End Sub
 
-        Public Sub SendChannelCommand228(ByVal address As Byte)
+        Public Sub EmergencyStartDurationTest(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 228)
             DeviceIO.AppendDebugLog(StringTable.GetString(10028) & address & StringTable.GetString(10114))
         End Sub
 
-        Public Sub SendChannelCommand229(ByVal address As Byte)
+        Public Sub EmergencyStopTest(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 229)
             DeviceIO.AppendDebugLog(StringTable.GetString(10166) & address & StringTable.GetString(10228))
         End Sub
 
-        Public Sub SendChannelCommand230(ByVal address As Byte)
+        Public Sub EmergencyResetFunctionTestDoneFlag(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 230)
             DeviceIO.AppendDebugLog(StringTable.GetString(10280) & address & StringTable.GetString(10382))
         End Sub
 
-        Public Sub SendChannelCommand231(ByVal address As Byte)
+        Public Sub EmergencyResetDurationTestDoneFlag(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 231)
             DeviceIO.AppendDebugLog(StringTable.GetString(10434) & address & StringTable.GetString(10536))
         End Sub
 
-        Public Sub SendChannelCommand232(ByVal address As Byte)
+        Public Sub EmergencyResetLampTime(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 232)
             DeviceIO.AppendDebugLog(StringTable.GetString(10588) & address & StringTable.GetString(10662))
         End Sub
 
-        Public Sub SendChannelCommand233(ByVal address As Byte)
+        Public Sub EmergencyStoreDtrAsEmergencyLevel(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 233)
             DeviceIO.AppendDebugLog(StringTable.GetString(10714) & address & StringTable.GetString(10800))
         End Sub
 
-        Public Sub SendChannelCommand234(ByVal address As Byte)
+        Public Sub EmergencyStoreTestDelayTimeHighByte(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 234)
             DeviceIO.AppendDebugLog(StringTable.GetString(10852) & address & StringTable.GetString(10958))
         End Sub
 
-        Public Sub SendChannelCommand235(ByVal address As Byte)
+        Public Sub EmergencyStoreTestDelayTimeLowByte(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 235)
             DeviceIO.AppendDebugLog(StringTable.GetString(11010) & address & StringTable.GetString(11114))
         End Sub
 
-        Public Sub SendChannelCommand236(ByVal address As Byte)
+        Public Sub EmergencyStoreFunctionTestInterval(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 236)
             DeviceIO.AppendDebugLog(StringTable.GetString(11166) & address & StringTable.GetString(11266))
         End Sub
 
-        Public Sub SendChannelCommand237(ByVal address As Byte)
+        Public Sub EmergencyStoreDurationTestInterval(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 237)
             DeviceIO.AppendDebugLog(StringTable.GetString(11318) & address & StringTable.GetString(11418))
         End Sub
 
-        Public Sub SendChannelCommand238(ByVal address As Byte)
+        Public Sub EmergencyStoreTestExecutionTimeout(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 238)
             DeviceIO.AppendDebugLog(StringTable.GetString(11470) & address & StringTable.GetString(11570))
         End Sub
 
-        Public Sub SendChannelCommand239(ByVal address As Byte)
+        Public Sub EmergencyStoreProlongTime(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 239)
             DeviceIO.AppendDebugLog(StringTable.GetString(11622) & address & StringTable.GetString(11702))
         End Sub
 
-        Public Sub SendChannelCommand240(ByVal address As Byte)
+        Public Sub EmergencyStartIdentification(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 240)
             DeviceIO.AppendDebugLog(StringTable.GetString(11754) & address & StringTable.GetString(11838))
         End Sub
@@ -685,92 +685,92 @@ Namespace Device.Protocol
         ''' Channel query family 241 to 254, first argument 3. The Alt, Retry and Read variants of
         ''' these codes reuse both the arguments and the closing log fragment.
         ''' </summary>
-        Public Function QueryChannelCommand241(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryBatteryCharge(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 241)
             DeviceIO.AppendDebugLog(StringTable.GetString(11890) & address & StringTable.GetString(11974) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand242(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryTestTiming(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 242)
             DeviceIO.AppendDebugLog(StringTable.GetString(12014) & address & StringTable.GetString(12104) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand243(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryDurationTestResult(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 243)
             DeviceIO.AppendDebugLog(StringTable.GetString(12144) & address & StringTable.GetString(12240) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand244(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryLampEmergencyTime(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 244)
             DeviceIO.AppendDebugLog(StringTable.GetString(12280) & address & StringTable.GetString(12374) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand245(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryLampTotalOperationTime(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 245)
             DeviceIO.AppendDebugLog(StringTable.GetString(12414) & address & StringTable.GetString(12520) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand246(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryEmergencyLevel(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 246)
             DeviceIO.AppendDebugLog(StringTable.GetString(12560) & address & StringTable.GetString(12646) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand247(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryEmergencyMinLevel(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 247)
             DeviceIO.AppendDebugLog(StringTable.GetString(12686) & address & StringTable.GetString(12798) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand248(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryEmergencyMaxLevel(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 248)
             DeviceIO.AppendDebugLog(StringTable.GetString(12838) & address & StringTable.GetString(12950) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand249(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryRatedDuration(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 249)
             DeviceIO.AppendDebugLog(StringTable.GetString(12990) & address & StringTable.GetString(13074) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand250(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryEmergencyMode(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 250)
             DeviceIO.AppendDebugLog(StringTable.GetString(13114) & address & StringTable.GetString(13198) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand251(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryFeatures(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 251)
             DeviceIO.AppendDebugLog(StringTable.GetString(13238) & address & StringTable.GetString(13310) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand252(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryFailureStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 252)
             DeviceIO.AppendDebugLog(StringTable.GetString(13350) & address & StringTable.GetString(13434) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand253(ByVal address As Byte) As Integer
+        Public Function EmergencyQueryEmergencyStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 253)
             DeviceIO.AppendDebugLog(StringTable.GetString(13474) & address & StringTable.GetString(13562) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand254(ByVal address As Byte) As Integer
+        Public Function EmergencyPerformDtrSelectedFunction(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 254)
             DeviceIO.AppendDebugLog(StringTable.GetString(13602) & address & StringTable.GetString(13696) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
         ''' <summary>
-        ''' Sends exactly the same arguments as SendChannelCommand224 and ends its log line with the
+        ''' Sends exactly the same arguments as EmergencyRest and ends its log line with the
         ''' same fragment. Only the opening log text differs, so the two calls have the same effect
         ''' on the bus.
         ''' </summary>
@@ -780,7 +780,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Same arguments as SendChannelCommand227 and SendChannelEchoCommand227, but this variant
+        ''' Same arguments as EmergencyStartFunctionTest and SendChannelEchoCommand227, but this variant
         ''' has its own closing log fragment.
         ''' </summary>
         Public Sub SendChannelCommand227Alt(ByVal address As Byte)
@@ -794,7 +794,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Uses first argument 3 with code 237 and returns the reply. SendChannelCommand237 and
+        ''' Uses first argument 3 with code 237 and returns the reply. EmergencyStoreDurationTestInterval and
         ''' SendChannelReadCommand237 carry the same code with first arguments 2 and 1, so these
         ''' three calls are not interchangeable. The same holds for the 238 and 240 Alt queries.
         ''' </summary>
@@ -817,7 +817,7 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' Same arguments and closing fragment as QueryChannelCommand241; only the opening log text
+        ''' Same arguments and closing fragment as EmergencyQueryBatteryCharge; only the opening log text
         ''' differs. The other Alt queries for 244, 245, 247 to 250, 253 and 254 follow this
         ''' pattern, and each one overwrites LastResult.
         ''' </summary>
@@ -876,7 +876,7 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' Echo family 224 to 229: arguments and closing log fragments match SendChannelCommand224
+        ''' Echo family 224 to 229: arguments and closing log fragments match EmergencyRest
         ''' to 229 exactly.
         ''' </summary>
         Public Sub SendChannelEchoCommand224(ByVal address As Byte)
@@ -975,9 +975,9 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' Read family 224 to 238 passes 1 as the first argument, whereas SendChannelCommand224 to
+        ''' Read family 224 to 238 passes 1 as the first argument, whereas EmergencyRest to
         ''' 238 pass 2 for the same codes. From 240 on the Read sends pass 2.
-        ''' SendChannelReadCommand240 then makes the same call as SendChannelCommand240, including
+        ''' SendChannelReadCommand240 then makes the same call as EmergencyStartIdentification, including
         ''' the closing log fragment.
         ''' </summary>
         Public Sub SendChannelReadCommand224(ByVal address As Byte)
@@ -1096,7 +1096,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' QueryChannelReadCommand247 to 252 send the same arguments and use the same closing
-        ''' fragments as QueryChannelCommand247 to 252.
+        ''' fragments as EmergencyQueryEmergencyMinLevel to 252.
         ''' </summary>
         Public Function QueryChannelReadCommand247(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 247)
