@@ -70,7 +70,7 @@ Public Class GearPageTests
                    MainForm.T207_RadioButton_Linear.PerformClick()
                    Assert.Equal("H:85 = 33.46%", MainForm.T207_ComboBox_MinLevel.Text)
                    CommandSet.EnableDeviceType(6)
-                   Assert.Equal(1, CommandSet.QueryChannelCommand238Alt(1))
+                   Assert.Equal(1, CommandSet.LedQueryDimmingCurve(1))
                End Sub)
     End Sub
 

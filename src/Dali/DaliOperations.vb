@@ -689,7 +689,7 @@ Namespace Dali
 			Dim index As Byte
 			If deviceType = 6 Then
 				CommandSet.EnableDeviceType(6)
-				CommandSet.QueryChannelCommand238Alt(buses)
+				CommandSet.LedQueryDimmingCurve(buses)
 				CommandSet.ChannelLevelTable(addr).CurveType = CommandSet.LastResult
 			End If
 			CommandSet.QueryActualLevel(buses)

@@ -414,7 +414,7 @@ Partial Public Class DeviceConfigForm
 
     ''' <summary>
     ''' Writes 1 for the linear option and 0 for the log option, applies it with
-    ''' SendChannelCommand227Alt, then queries with QueryChannelCommand238Alt. Level settings reload
+    ''' LedSelectDimmingCurve, then queries with LedQueryDimmingCurve. Level settings reload
     ''' only on a reply of 0 or more.
     ''' </summary>
     Private Sub ApplyLinearSettings(ByVal sender As Object, ByVal e As EventArgs) Handles _
@@ -428,9 +428,9 @@ Partial Public Class DeviceConfigForm
         ' EnableDeviceType(6) is sent once in front of each of the next two calls, not once for
         ' both.
         CommandSet.EnableDeviceType(6)
-        CommandSet.SendChannelCommand227Alt(CommandSet.SelectedAddress)
+        CommandSet.LedSelectDimmingCurve(CommandSet.SelectedAddress)
         CommandSet.EnableDeviceType(6)
-        CommandSet.QueryChannelCommand238Alt(CommandSet.SelectedAddress)
+        CommandSet.LedQueryDimmingCurve(CommandSet.SelectedAddress)
         If CommandSet.LastResult >= 0 Then
             DaliOperations.LoadLevelSettings(1, 6)
         End If

@@ -774,7 +774,7 @@ Namespace Device.Protocol
         ''' same fragment. Only the opening log text differs, so the two calls have the same effect
         ''' on the bus.
         ''' </summary>
-        Public Sub SendChannelCommand224Alt(ByVal address As Byte)
+        Public Sub LedReferenceSystemPower(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 224)
             DeviceIO.AppendDebugLog(StringTable.GetString(13736) & address & StringTable.GetString(9588))
         End Sub
@@ -783,12 +783,12 @@ Namespace Device.Protocol
         ''' Same arguments as EmergencyStartFunctionTest and SendChannelEchoCommand227, but this variant
         ''' has its own closing log fragment.
         ''' </summary>
-        Public Sub SendChannelCommand227Alt(ByVal address As Byte)
+        Public Sub LedSelectDimmingCurve(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 227)
             DeviceIO.AppendDebugLog(StringTable.GetString(13824) & address & StringTable.GetString(13908))
         End Sub
 
-        Public Sub SendChannelCommand228Alt(ByVal address As Byte)
+        Public Sub LedStoreDtrAsFastFadeTime(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 228)
             DeviceIO.AppendDebugLog(StringTable.GetString(13970) & address & StringTable.GetString(14050))
         End Sub
@@ -798,19 +798,19 @@ Namespace Device.Protocol
         ''' SendChannelReadCommand237 carry the same code with first arguments 2 and 1, so these
         ''' three calls are not interchangeable. The same holds for the 238 and 240 Alt queries.
         ''' </summary>
-        Public Function QueryChannelCommand237Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryGearType(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 237)
             DeviceIO.AppendDebugLog(StringTable.GetString(14112) & address & StringTable.GetString(14202) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand238Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryDimmingCurve(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 238)
             DeviceIO.AppendDebugLog(StringTable.GetString(14242) & address & StringTable.GetString(14324) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand240Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryFeatures(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 240)
             DeviceIO.AppendDebugLog(StringTable.GetString(14364) & address & StringTable.GetString(14436) & LastResult & StringTable.GetString(478))
             Return LastResult
@@ -821,55 +821,55 @@ Namespace Device.Protocol
         ''' differs. The other Alt queries for 244, 245, 247 to 250, 253 and 254 follow this
         ''' pattern, and each one overwrites LastResult.
         ''' </summary>
-        Public Function QueryChannelCommand241Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryFailureStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 241)
             DeviceIO.AppendDebugLog(StringTable.GetString(14476) & address & StringTable.GetString(11974) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand244Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryLoadDecrease(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 244)
             DeviceIO.AppendDebugLog(StringTable.GetString(14560) & address & StringTable.GetString(12374) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand245Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryLoadIncrease(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 245)
             DeviceIO.AppendDebugLog(StringTable.GetString(14642) & address & StringTable.GetString(12520) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand247Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryThermalShutdown(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 247)
             DeviceIO.AppendDebugLog(StringTable.GetString(14724) & address & StringTable.GetString(12798) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand248Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryThermalOverload(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 248)
             DeviceIO.AppendDebugLog(StringTable.GetString(14812) & address & StringTable.GetString(12950) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand249Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryReferenceRunning(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 249)
             DeviceIO.AppendDebugLog(StringTable.GetString(14900) & address & StringTable.GetString(13074) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand250Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryReferenceMeasurementFailed(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 250)
             DeviceIO.AppendDebugLog(StringTable.GetString(14990) & address & StringTable.GetString(13198) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand253Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryFastFadeTime(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 253)
             DeviceIO.AppendDebugLog(StringTable.GetString(15102) & address & StringTable.GetString(13562) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelCommand254Alt(ByVal address As Byte) As Integer
+        Public Function LedQueryMinFastFadeTime(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 254)
             DeviceIO.AppendDebugLog(StringTable.GetString(15186) & address & StringTable.GetString(13696) & LastResult & StringTable.GetString(478))
             Return LastResult
