@@ -210,9 +210,9 @@ Public Class GearPageTests
                    f.T208_CheckBox_DimUpSwitchOff.Checked = True : f.T208_TrackBar_Level_3.Value = 200
                    f.App_Button_TitleSave.PerformClick()
                    CommandSet.EnableDeviceType(7)
-                   Assert.Equal(255, CommandSet.QueryChannelRetryCommand242(3))
+                   Assert.Equal(255, CommandSet.SwitchingQueryUpSwitchOnThreshold(3))
                    CommandSet.EnableDeviceType(7)
-                   Assert.Equal(200, CommandSet.QueryChannelRetryCommand243(3))
+                   Assert.Equal(200, CommandSet.SwitchingQueryUpSwitchOffThreshold(3))
                End Sub)
     End Sub
 

@@ -20,7 +20,7 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(level)
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SendChannelEchoCommand225(CommandSet.SelectedAddress)
+				CommandSet.SwitchingStoreUpSwitchOnThreshold(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value)
 				Else
@@ -28,7 +28,7 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(level)
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SendChannelEchoCommand228(CommandSet.SelectedAddress)
+				CommandSet.SwitchingStoreDownSwitchOffThreshold(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value)
 				Else
@@ -36,7 +36,7 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(level)
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SendChannelEchoCommand226(CommandSet.SelectedAddress)
+				CommandSet.SwitchingStoreUpSwitchOffThreshold(CommandSet.SelectedAddress)
 				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True Then
 					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value)
 				Else
@@ -44,7 +44,7 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(level)
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SendChannelEchoCommand227(CommandSet.SelectedAddress)
+				CommandSet.SwitchingStoreDownSwitchOnThreshold(CommandSet.SelectedAddress)
 				ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowSwitchStatus(CommandSet.CurrentSlot)
 			Catch ex As Exception
@@ -58,25 +58,25 @@ Namespace Dali
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			If CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				CommandSet.EnableDeviceType(7)
-				CommandSet.QueryChannelRetryCommand240(buses)
+				CommandSet.SwitchingQueryFeatures(buses)
 				CommandSet.ChannelRouteTable(addr).Features = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.QueryChannelRetryCommand241(buses)
+				CommandSet.SwitchingQuerySwitchStatus(buses)
 				CommandSet.ChannelRouteTable(addr).SwitchStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.QueryChannelRetryCommand242(buses)
+				CommandSet.SwitchingQueryUpSwitchOnThreshold(buses)
 				CommandSet.ChannelRouteTable(addr).UpSwitchOnThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.QueryChannelRetryCommand243(buses)
+				CommandSet.SwitchingQueryUpSwitchOffThreshold(buses)
 				CommandSet.ChannelRouteTable(addr).UpSwitchOffThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.QueryChannelRetryCommand244(buses)
+				CommandSet.SwitchingQueryDownSwitchOnThreshold(buses)
 				CommandSet.ChannelRouteTable(addr).DownSwitchOnThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.QueryChannelRetryCommand245(buses)
+				CommandSet.SwitchingQueryDownSwitchOffThreshold(buses)
 				CommandSet.ChannelRouteTable(addr).DownSwitchOffThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.QueryChannelRetryCommand247(buses)
+				CommandSet.SwitchingQueryGearType(buses)
 				CommandSet.ChannelRouteTable(addr).RouteG = CommandSet.LastResult
 			End If
 			MainFormHelper.HideWaitCircle()

@@ -1312,7 +1312,7 @@ Namespace Dali
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.EnableDeviceType(7)
-				CommandSet.QueryChannelRetryCommand241(buses)
+				CommandSet.SwitchingQuerySwitchStatus(buses)
 				CommandSet.ChannelRouteTable(addr).SwitchStatus = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			End If

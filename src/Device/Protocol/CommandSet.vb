@@ -780,7 +780,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Same arguments as EmergencyStartFunctionTest and SendChannelEchoCommand227, but this variant
+        ''' Same arguments as EmergencyStartFunctionTest and SwitchingStoreDownSwitchOnThreshold, but this variant
         ''' has its own closing log fragment.
         ''' </summary>
         Public Sub LedSelectDimmingCurve(ByVal address As Byte)
@@ -879,32 +879,32 @@ Namespace Device.Protocol
         ''' Echo family 224 to 229: arguments and closing log fragments match EmergencyRest
         ''' to 229 exactly.
         ''' </summary>
-        Public Sub SendChannelEchoCommand224(ByVal address As Byte)
+        Public Sub SwitchingReferenceSystemPower(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 224)
             DeviceIO.AppendDebugLog(StringTable.GetString(15278) & address & StringTable.GetString(9588))
         End Sub
 
-        Public Sub SendChannelEchoCommand225(ByVal address As Byte)
+        Public Sub SwitchingStoreUpSwitchOnThreshold(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 225)
             DeviceIO.AppendDebugLog(StringTable.GetString(15366) & address & StringTable.GetString(9698))
         End Sub
 
-        Public Sub SendChannelEchoCommand226(ByVal address As Byte)
+        Public Sub SwitchingStoreUpSwitchOffThreshold(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 226)
             DeviceIO.AppendDebugLog(StringTable.GetString(15466) & address & StringTable.GetString(9838))
         End Sub
 
-        Public Sub SendChannelEchoCommand227(ByVal address As Byte)
+        Public Sub SwitchingStoreDownSwitchOnThreshold(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 227)
             DeviceIO.AppendDebugLog(StringTable.GetString(15568) & address & StringTable.GetString(9976))
         End Sub
 
-        Public Sub SendChannelEchoCommand228(ByVal address As Byte)
+        Public Sub SwitchingStoreDownSwitchOffThreshold(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 228)
             DeviceIO.AppendDebugLog(StringTable.GetString(15672) & address & StringTable.GetString(10114))
         End Sub
 
-        Public Sub SendChannelEchoCommand229(ByVal address As Byte)
+        Public Sub SwitchingStoreErrorHoldOffTime(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 229)
             DeviceIO.AppendDebugLog(StringTable.GetString(15778) & address & StringTable.GetString(10228))
         End Sub
@@ -914,61 +914,61 @@ Namespace Device.Protocol
         ''' the QueryChannelCommand of the same code. Any repetition is up to the caller. The codes
         ''' covered are 240 to 247, 249 and 250.
         ''' </summary>
-        Public Function QueryChannelRetryCommand240(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryFeatures(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 240)
             DeviceIO.AppendDebugLog(StringTable.GetString(15880) & address & StringTable.GetString(14436) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand241(ByVal address As Byte) As Integer
+        Public Function SwitchingQuerySwitchStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 241)
             DeviceIO.AppendDebugLog(StringTable.GetString(15952) & address & StringTable.GetString(11974) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand242(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryUpSwitchOnThreshold(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 242)
             DeviceIO.AppendDebugLog(StringTable.GetString(16034) & address & StringTable.GetString(12104) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand243(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryUpSwitchOffThreshold(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 243)
             DeviceIO.AppendDebugLog(StringTable.GetString(16120) & address & StringTable.GetString(12240) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand244(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryDownSwitchOnThreshold(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 244)
             DeviceIO.AppendDebugLog(StringTable.GetString(16208) & address & StringTable.GetString(12374) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand245(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryDownSwitchOffThreshold(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 245)
             DeviceIO.AppendDebugLog(StringTable.GetString(16298) & address & StringTable.GetString(12520) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand246(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryErrorHoldOffTime(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 246)
             DeviceIO.AppendDebugLog(StringTable.GetString(16390) & address & StringTable.GetString(12646) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand247(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryGearType(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 247)
             DeviceIO.AppendDebugLog(StringTable.GetString(16478) & address & StringTable.GetString(12798) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand249(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryReferenceRunning(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 249)
             DeviceIO.AppendDebugLog(StringTable.GetString(16552) & address & StringTable.GetString(13074) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelRetryCommand250(ByVal address As Byte) As Integer
+        Public Function SwitchingQueryReferenceMeasurementFailed(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 250)
             DeviceIO.AppendDebugLog(StringTable.GetString(16642) & address & StringTable.GetString(13198) & LastResult & StringTable.GetString(478))
             Return LastResult
