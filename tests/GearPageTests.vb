@@ -127,7 +127,7 @@ Public Class GearPageTests
                    f.T209_Button_Send.PerformClick()
                    Assert.Equal(200, Level(2))
                    CommandSet.SetDtr0(2) : CommandSet.EnableDeviceType(8)
-                   Assert.Equal(1, CommandSet.QueryChannelReadCommand250(5))
+                   Assert.Equal(1, CommandSet.ColourQueryColourValue(5))
                    Assert.Equal(77, CommandSet.QueryContentDtr0(5))   ' 10^6 / 3000 K = 333 mirek
                End Sub)
     End Sub

@@ -819,7 +819,7 @@ Namespace Dali
 			' NeedsRefresh allows.
 			CommandSet.SetDtr0(2)
 			CommandSet.EnableDeviceType(8)
-			CommandSet.QueryChannelReadCommand250(buses)
+			CommandSet.ColourQueryColourValue(buses)
 			highByte = CommandSet.LastResult
 			CommandSet.QueryContentDtr0(buses)
 			lowByte = CommandSet.LastResult
@@ -848,7 +848,7 @@ Namespace Dali
 				' pairs them the same way, so keep each read right after its level query.
 				CommandSet.SetDtr0(226)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.QueryChannelReadCommand250(buses)
+				CommandSet.ColourQueryColourValue(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
@@ -861,7 +861,7 @@ Namespace Dali
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
 				CommandSet.SetDtr0(226)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.QueryChannelReadCommand250(buses)
+				CommandSet.ColourQueryColourValue(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
@@ -877,7 +877,7 @@ Namespace Dali
 				' turns ur and us into the bounds of the Tc track bar.
 				CommandSet.SetDtr0(129)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.QueryChannelReadCommand250(buses)
+				CommandSet.ColourQueryColourValue(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
@@ -888,7 +888,7 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(131)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.QueryChannelReadCommand250(buses)
+				CommandSet.ColourQueryColourValue(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
@@ -899,7 +899,7 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(128)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.QueryChannelReadCommand250(buses)
+				CommandSet.ColourQueryColourValue(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
@@ -910,7 +910,7 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(130)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.QueryChannelReadCommand250(buses)
+				CommandSet.ColourQueryColourValue(buses)
 				highByte = CommandSet.LastResult
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
@@ -925,7 +925,7 @@ Namespace Dali
 					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 					CommandSet.SetDtr0(226)
 					CommandSet.EnableDeviceType(8)
-					CommandSet.QueryChannelReadCommand250(buses)
+					CommandSet.ColourQueryColourValue(buses)
 					highByte = CommandSet.LastResult
 					CommandSet.QueryContentDtr0(buses)
 					lowByte = CommandSet.LastResult
@@ -1097,7 +1097,7 @@ Namespace Dali
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.EnableDeviceType(8)
-			CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
+			CommandSet.ColourSetTemporaryColourTemperature(CommandSet.SelectedAddress)
 			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetPowerOnLevel(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.GetString(36644))
@@ -1105,7 +1105,7 @@ Namespace Dali
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.EnableDeviceType(8)
-			CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
+			CommandSet.ColourSetTemporaryColourTemperature(CommandSet.SelectedAddress)
 			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetSystemFailureLevel(CommandSet.SelectedAddress)
 			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
@@ -1119,25 +1119,25 @@ Namespace Dali
 			' for CoolLed, 3 for WarmLed, 0 for Coolest, 1 for Warmest.
 			CommandSet.SetDtr2AndStore(2)
 			CommandSet.EnableDeviceType(8)
-			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
+			CommandSet.ColourStoreColourTemperatureLimit(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Text, StringTable.GetString(36644))
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.SetDtr2AndStore(3)
 			CommandSet.EnableDeviceType(8)
-			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
+			CommandSet.ColourStoreColourTemperatureLimit(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Text, StringTable.GetString(36644))
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.SetDtr2AndStore(0)
 			CommandSet.EnableDeviceType(8)
-			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
+			CommandSet.ColourStoreColourTemperatureLimit(CommandSet.SelectedAddress)
 			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Text, StringTable.GetString(36644))
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.SetDtr2AndStore(1)
 			CommandSet.EnableDeviceType(8)
-			CommandSet.SendChannelReadCommand242(CommandSet.SelectedAddress)
+			CommandSet.ColourStoreColourTemperatureLimit(CommandSet.SelectedAddress)
 			For index = 0 To 15
 				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 				' A level of 255 sends command 80 and skips the period. Otherwise the period from
@@ -1150,7 +1150,7 @@ Namespace Dali
 					CommandSet.SetDtr1(CByte(period \ 256))
 					CommandSet.SetDtr0(CByte(period Mod 256))
 					CommandSet.EnableDeviceType(8)
-					CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
+					CommandSet.ColourSetTemporaryColourTemperature(CommandSet.SelectedAddress)
 					CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)))
 					CommandSet.SetScene(CommandSet.SelectedAddress, index)
 				End If

@@ -124,8 +124,8 @@ Partial Public Class DeviceConfigForm
         CommandSet.SetDtr1(iT209Level \ 256)
         CommandSet.SetDtr0(iT209Level Mod 256)
         CommandSet.EnableDeviceType(8)
-        CommandSet.SendChannelReadCommand231(CommandSet.SelectedAddress)
-        CommandSet.SendChannelReadCommand226(CommandSet.SelectedAddress)
+        CommandSet.ColourSetTemporaryColourTemperature(CommandSet.SelectedAddress)
+        CommandSet.ColourActivate(CommandSet.SelectedAddress)
     End Sub
 
     Private Sub PopulateCodeList(ByVal e As Object, ByVal o As System.EventArgs) Handles _

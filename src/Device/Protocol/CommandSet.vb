@@ -795,7 +795,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' Uses first argument 3 with code 237 and returns the reply. EmergencyStoreDurationTestInterval and
-        ''' SendChannelReadCommand237 carry the same code with first arguments 2 and 1, so these
+        ''' ColourSetTemporaryRgbwafControl carry the same code with first arguments 2 and 1, so these
         ''' three calls are not interchangeable. The same holds for the 238 and 240 Alt queries.
         ''' </summary>
         Public Function LedQueryGearType(ByVal address As Byte) As Integer
@@ -977,158 +977,158 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Read family 224 to 238 passes 1 as the first argument, whereas EmergencyRest to
         ''' 238 pass 2 for the same codes. From 240 on the Read sends pass 2.
-        ''' SendChannelReadCommand240 then makes the same call as EmergencyStartIdentification, including
+        ''' ColourStoreTyPrimary then makes the same call as EmergencyStartIdentification, including
         ''' the closing log fragment.
         ''' </summary>
-        Public Sub SendChannelReadCommand224(ByVal address As Byte)
+        Public Sub ColourSetTemporaryXCoordinate(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 224)
             DeviceIO.AppendDebugLog(StringTable.GetString(16754) & address & StringTable.GetString(16850))
         End Sub
 
-        Public Sub SendChannelReadCommand225(ByVal address As Byte)
+        Public Sub ColourSetTemporaryYCoordinate(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 225)
             DeviceIO.AppendDebugLog(StringTable.GetString(16878) & address & StringTable.GetString(16974))
         End Sub
 
-        Public Sub SendChannelReadCommand226(ByVal address As Byte)
+        Public Sub ColourActivate(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 226)
             DeviceIO.AppendDebugLog(StringTable.GetString(17002) & address & StringTable.GetString(17062))
         End Sub
 
-        Public Sub SendChannelReadCommand227(ByVal address As Byte)
+        Public Sub ColourXCoordinateStepUp(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 227)
             DeviceIO.AppendDebugLog(StringTable.GetString(17090) & address & StringTable.GetString(17174))
         End Sub
 
-        Public Sub SendChannelReadCommand228(ByVal address As Byte)
+        Public Sub ColourXCoordinateStepDown(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 228)
             DeviceIO.AppendDebugLog(StringTable.GetString(17202) & address & StringTable.GetString(17290))
         End Sub
 
-        Public Sub SendChannelReadCommand229(ByVal address As Byte)
+        Public Sub ColourYCoordinateStepUp(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 229)
             DeviceIO.AppendDebugLog(StringTable.GetString(17318) & address & StringTable.GetString(17402))
         End Sub
 
-        Public Sub SendChannelReadCommand230(ByVal address As Byte)
+        Public Sub ColourYCoordinateStepDown(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 230)
             DeviceIO.AppendDebugLog(StringTable.GetString(17430) & address & StringTable.GetString(17518))
         End Sub
 
-        Public Sub SendChannelReadCommand231(ByVal address As Byte)
+        Public Sub ColourSetTemporaryColourTemperature(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 231)
             DeviceIO.AppendDebugLog(StringTable.GetString(17546) & address & StringTable.GetString(17660))
         End Sub
 
-        Public Sub SendChannelReadCommand232(ByVal address As Byte)
+        Public Sub ColourTemperatureStepCooler(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 232)
             DeviceIO.AppendDebugLog(StringTable.GetString(17688) & address & StringTable.GetString(17798))
         End Sub
 
-        Public Sub SendChannelReadCommand233(ByVal address As Byte)
+        Public Sub ColourTemperatureStepWarmer(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 233)
             DeviceIO.AppendDebugLog(StringTable.GetString(17826) & address & StringTable.GetString(17936))
         End Sub
 
-        Public Sub SendChannelReadCommand234(ByVal address As Byte)
+        Public Sub ColourSetTemporaryPrimaryDimLevel(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 234)
             DeviceIO.AppendDebugLog(StringTable.GetString(17964) & address & StringTable.GetString(18072))
         End Sub
 
-        Public Sub SendChannelReadCommand235(ByVal address As Byte)
+        Public Sub ColourSetTemporaryRgbDimLevel(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 235)
             DeviceIO.AppendDebugLog(StringTable.GetString(18100) & address & StringTable.GetString(18196))
         End Sub
 
-        Public Sub SendChannelReadCommand236(ByVal address As Byte)
+        Public Sub ColourSetTemporaryWafDimLevel(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 236)
             DeviceIO.AppendDebugLog(StringTable.GetString(18224) & address & StringTable.GetString(18320))
         End Sub
 
-        Public Sub SendChannelReadCommand237(ByVal address As Byte)
+        Public Sub ColourSetTemporaryRgbwafControl(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 237)
             DeviceIO.AppendDebugLog(StringTable.GetString(18348) & address & StringTable.GetString(18448))
         End Sub
 
-        Public Sub SendChannelReadCommand238(ByVal address As Byte)
+        Public Sub ColourCopyReportToTemporary(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 238)
             DeviceIO.AppendDebugLog(StringTable.GetString(18476) & address & StringTable.GetString(18568))
         End Sub
 
-        Public Sub SendChannelReadCommand240(ByVal address As Byte)
+        Public Sub ColourStoreTyPrimary(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 240)
             DeviceIO.AppendDebugLog(StringTable.GetString(18596) & address & StringTable.GetString(11838))
         End Sub
 
-        Public Sub SendChannelReadCommand241(ByVal address As Byte)
+        Public Sub ColourStoreXyCoordinatePrimary(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 241)
             DeviceIO.AppendDebugLog(StringTable.GetString(18676) & address & StringTable.GetString(18776))
         End Sub
 
-        Public Sub SendChannelReadCommand242(ByVal address As Byte)
+        Public Sub ColourStoreColourTemperatureLimit(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 242)
             DeviceIO.AppendDebugLog(StringTable.GetString(18828) & address & StringTable.GetString(18938))
         End Sub
 
-        Public Sub SendChannelReadCommand243(ByVal address As Byte)
+        Public Sub ColourStoreGearFeaturesStatus(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 243)
             DeviceIO.AppendDebugLog(StringTable.GetString(18990) & address & StringTable.GetString(19086))
         End Sub
 
         ''' <summary>
-        ''' Same code as SendChannelReadCommand243, but first argument 1 instead of 2. The two
+        ''' Same code as ColourStoreGearFeaturesStatus, but first argument 1 instead of 2. The two
         ''' variants are distinct calls.
         ''' </summary>
-        Public Sub SendChannelReadCommand243Single(ByVal address As Byte)
+        Public Sub ColourStoreGearFeaturesStatusOnce(ByVal address As Byte)
             DeviceIO.SendCommand(1, address, 243)
             DeviceIO.AppendDebugLog(StringTable.GetString(19138) & address & StringTable.GetString(19252))
         End Sub
 
-        Public Sub SendChannelReadCommand245(ByVal address As Byte)
+        Public Sub ColourAssignColourToLinkedChannel(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 245)
             DeviceIO.AppendDebugLog(StringTable.GetString(19280) & address & StringTable.GetString(19386))
         End Sub
 
-        Public Sub SendChannelReadCommand246(ByVal address As Byte)
+        Public Sub ColourStartAutoCalibration(ByVal address As Byte)
             DeviceIO.SendCommand(2, address, 246)
             DeviceIO.AppendDebugLog(StringTable.GetString(19438) & address & StringTable.GetString(19526))
         End Sub
 
         ''' <summary>
-        ''' QueryChannelReadCommand247 to 252 send the same arguments and use the same closing
+        ''' ColourQueryGearFeaturesStatus to 252 send the same arguments and use the same closing
         ''' fragments as EmergencyQueryEmergencyMinLevel to 252.
         ''' </summary>
-        Public Function QueryChannelReadCommand247(ByVal address As Byte) As Integer
+        Public Function ColourQueryGearFeaturesStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 247)
             DeviceIO.AppendDebugLog(StringTable.GetString(19578) & address & StringTable.GetString(12798) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelReadCommand248(ByVal address As Byte) As Integer
+        Public Function ColourQueryColourStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 248)
             DeviceIO.AppendDebugLog(StringTable.GetString(19674) & address & StringTable.GetString(12950) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelReadCommand249(ByVal address As Byte) As Integer
+        Public Function ColourQueryColourTypeFeatures(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 249)
             DeviceIO.AppendDebugLog(StringTable.GetString(19756) & address & StringTable.GetString(13074) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelReadCommand250(ByVal address As Byte) As Integer
+        Public Function ColourQueryColourValue(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 250)
             DeviceIO.AppendDebugLog(StringTable.GetString(19852) & address & StringTable.GetString(13198) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelReadCommand251(ByVal address As Byte) As Integer
+        Public Function ColourQueryRgbwafControl(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 251)
             DeviceIO.AppendDebugLog(StringTable.GetString(19932) & address & StringTable.GetString(13310) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryChannelReadCommand252(ByVal address As Byte) As Integer
+        Public Function ColourQueryAssignedColour(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 252)
             DeviceIO.AppendDebugLog(StringTable.GetString(20016) & address & StringTable.GetString(13434) & LastResult & StringTable.GetString(478))
             Return LastResult
