@@ -135,8 +135,8 @@ Public Class ControllerTests
                    OpenController(f.Ctrl_ComboBox_T103Addr)
                    f.Ctrl_CheckBox_ResetNvmT103.Checked = True : f.Ctrl_CheckBox_DelectAddrT103.Checked = True
                    f.Ctrl_Button_T103FactorySetting.PerformClick()
-                   Assert.Equal(255, CommandSet.QueryExtendedCommand254Mode57(255))   ' random addresses back to FFFFFF
-                   Assert.Equal(-1, CommandSet.QueryExtendedCommand254Mode48(1))
+                   Assert.Equal(255, CommandSet.DeviceQueryRandomAddressH(255))   ' random addresses back to FFFFFF
+                   Assert.Equal(-1, CommandSet.DeviceQueryStatus(1))
                End Sub)
     End Sub
 End Class

@@ -33,7 +33,7 @@ Public Class DebugTests
         Dim value As Integer
         Ui.Run(Sub()
                    CommandSet.SendPairedCommand199(bank, offset)
-                   value = CommandSet.QueryExtendedCommand254Mode60(1)
+                   value = CommandSet.DeviceReadMemoryLocation(1)
                End Sub)
         Return value
     End Function

@@ -7,8 +7,8 @@ Public Class DeviceIOTests
         Bus.Fresh()
         Ui.Run(Sub()
                    CommandSet.SendPairedCommand199(&H9A, &HB3)
-                   Assert.Equal(&HB3, CommandSet.QueryExtendedCommand254Mode54(1))
-                   Assert.Equal(&H9A, CommandSet.QueryExtendedCommand254Mode55(1))
+                   Assert.Equal(&HB3, CommandSet.DeviceQueryContentDtr0(1))
+                   Assert.Equal(&H9A, CommandSet.DeviceQueryContentDtr1(1))
                End Sub)
         Assert.Contains("c1 24b C7 9A B3 -> none", Bus.Frames())
     End Sub

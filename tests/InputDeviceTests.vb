@@ -21,7 +21,7 @@ Public Class InputDeviceTests
     Private Shared Function Bank3(ByVal offset As Byte) As Integer
         MainForm.SerialPort8742.DiscardInBuffer()
         CommandSet.SendPairedCommand199(3, offset)
-        Return CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
+        Return CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
     End Function
 
     ' Gives the unaddressed push-button device (random address E8207A in the roster) short address 3.
@@ -41,10 +41,10 @@ Public Class InputDeviceTests
                    box.Checked = True
                    Ui.Raise(box, "Click")
                    Assert.False(box.Checked)
-                   Assert.Equal(0, CommandSet.QueryExtendedCommand254Mode48(1) And 8)
+                   Assert.Equal(0, CommandSet.DeviceQueryStatus(1) And 8)
                    Ui.Raise(box, "Click")
                    Assert.True(box.Checked)
-                   Assert.Equal(8, CommandSet.QueryExtendedCommand254Mode48(1) And 8)
+                   Assert.Equal(8, CommandSet.DeviceQueryStatus(1) And 8)
                End Sub)
     End Sub
 
@@ -57,10 +57,10 @@ Public Class InputDeviceTests
                    box.Checked = False
                    Ui.Raise(box, "Click")
                    Assert.True(box.Checked)
-                   Assert.Equal(255, CommandSet.QueryExtendedCommand254Mode69(1))
+                   Assert.Equal(255, CommandSet.DeviceQueryPowerCycleNotification(1))
                    Ui.Raise(box, "Click")
                    Assert.False(box.Checked)
-                   Assert.Equal(-1, CommandSet.QueryExtendedCommand254Mode69(1))
+                   Assert.Equal(-1, CommandSet.DeviceQueryPowerCycleNotification(1))
                End Sub)
     End Sub
 
@@ -135,7 +135,7 @@ Public Class InputDeviceTests
         Bus.Fresh()
         Ui.Run(Sub()
                    AddressButtons()
-                   CommandSet.SendExtendedCommand254Mode31(7) ' power-cycle notification on
+                   CommandSet.DeviceEnablePowerCycleNotification(7) ' power-cycle notification on
                    Open(3)
                    ' The load stops at the channel count, read after a hidden separator (38010).
                    SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), 1)
@@ -157,7 +157,7 @@ Public Class InputDeviceTests
         Ui.Run(Sub()
                    AddressButtons()
                    Open(3)
-                   CommandSet.SendExtendedCommand254Mode21(CommandSet.SelectedAddress)
+                   CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
                    CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, 3, 1, &HA) ' long press: colour mode
                    SwitchPageLoader.LoadSwitchTab(1)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_ComboBox_CommLong1.Items.Cast(Of String)())
@@ -170,7 +170,7 @@ Public Class InputDeviceTests
         Ui.Run(Sub()
                    AddressButtons()
                    Open(3)
-                   CommandSet.SendExtendedCommand254Mode21(CommandSet.SelectedAddress)
+                   CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
                    CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, 3, 1, &HA)
                    SwitchBPageLoader.WriteSwitchBSlot(CommandSet.SelectedAddress, 3, 0, 1)
                    SwitchBPageLoader.RefreshSwitchBComboBoxes(3, 0)
@@ -232,7 +232,7 @@ Public Class InputDeviceTests
         Bus.Fresh()
         Ui.Run(Sub()
                    Open(2)
-                   CommandSet.SendExtendedCommand254Mode21(CommandSet.SelectedAddress)
+                   CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
                    CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, 2, 9, &HA) ' source 2, long press
                    RotSwitchPanel.ProgramSlot(CommandSet.SelectedAddress, 2, 2, 1)
                    RotSwitchPanel.RefreshFields(2, 2)

@@ -45,7 +45,7 @@ Public Class InstallationTests
                    ' gear: LED 0 (types 6, 49-52), relay 1 kept; DT8 and DT1 at 2 and 3. Devices: push-buttons (4 instances) at 1
                    Assert.Equal({255, 7}, {CommandSet.QueryDeviceType(1), CommandSet.QueryDeviceType(3)})
                    Assert.Equal({1, 8}, {5, 7}.Select(Function(a) CommandSet.QueryDeviceType(a)).OrderBy(Function(t) t))
-                   Assert.Equal({2, 4, 2}, {1, 3, 5}.Select(Function(a) CommandSet.QueryExtendedCommand254Mode53(a)))
+                   Assert.Equal({2, 4, 2}, {1, 3, 5}.Select(Function(a) CommandSet.DeviceQueryNumberOfInstances(a)))
                    ' and the sync that follows caches them
                    Assert.Equal({2, 3}, {CommandSet.ChannelStates(2).ShortAddress, CommandSet.ChannelStates(3).ShortAddress})
                    Assert.Equal("Pushbutton 4", CommandSet.ChannelLimitTable(1).ProductName)
@@ -63,7 +63,7 @@ Public Class InstallationTests
                    Ui.Answer(DialogResult.OK)
                    MainForm.Ctrl_Button_Address.PerformClick()
                    Assert.Equal({1, 7, 8, 255}, {1, 3, 5, 7}.Select(Function(a) CommandSet.QueryDeviceType(a)).OrderBy(Function(t) t))
-                   Assert.Equal({2, 2, 4}, {1, 3, 5}.Select(Function(a) CommandSet.QueryExtendedCommand254Mode53(a)).OrderBy(Function(n) n))
+                   Assert.Equal({2, 2, 4}, {1, 3, 5}.Select(Function(a) CommandSet.DeviceQueryNumberOfInstances(a)).OrderBy(Function(n) n))
                    ' groups are cleared
                    Assert.Equal({0, 0, 0, 0}, {1, 3, 5, 7}.Select(Function(a) CommandSet.QueryGroups0To7(a)))
                    Assert.Equal({0, 1, 2}, Enumerable.Range(0, 3).Select(Function(i) CommandSet.ChannelLimitTable(i).ShortAddress))

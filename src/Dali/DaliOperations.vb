@@ -21,7 +21,7 @@ Namespace Dali
 			Dim a102_return_value As Byte = 0
 			' These two commands go out before subfunction is checked, so an unsupported
 			' subfunction that returns 0 below has already sent them.
-			CommandSet.SendExtendedCommand254Mode29(255)
+			CommandSet.DeviceStartQuiescentMode(255)
 			CommandSet.Terminate()
 			Dim restart As Byte
 			Dim restart_busy As Boolean
@@ -249,7 +249,7 @@ Namespace Dali
 				CommandSet.Terminate()
 				Return 0
 			End If
-			CommandSet.SendExtendedCommand254Mode30(255)
+			CommandSet.DeviceStopQuiescentMode(255)
 			DeviceIO.AppendDebugLog(StringTable.GetString(38772) & a102_return_value & StringTable.GetString(38788))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38594) & subfunction & StringTable.GetString(38840))
 			Return a102_return_value

@@ -20,20 +20,20 @@ Module CommissioningModule
         Call DeviceIO.AppendDebugLog(StringTable.GetString(39260) & adx_low & StringTable.GetString(38634))
 
         Dim cg_count As Byte = 0
-        Call CommandSet.SendExtendedCommand254Mode29(&HFF)
+        Call CommandSet.DeviceStartQuiescentMode(&HFF)
         Call CommandSet.SendDeviceCommand193Reset()
         ' 255 starts from a full initialisation and clears all 64 recorded short addresses. 127
         ' searches again and keeps them. Any other value returns 0 after only the two commands
         ' above.
         If adx_low = 255 Then
             Call CommandSet.SendDeviceCommand193Value48(&HFF)
-            Call CommandSet.SendExtendedCommand254Mode20(&HFF)
+            Call CommandSet.DeviceSetShortAddress(&HFF)
             Call CommandSet.SendDeviceCommand193Value49(&HFF)
             Call CommandSet.SendDeviceCommand193Value50(&HFF)
-            Call CommandSet.SendExtendedCommand254Mode27(&HFF)
+            Call CommandSet.DeviceRemoveFromGroups0To15(&HFF)
             Call CommandSet.SendDeviceCommand193Value49(&HFF)
             Call CommandSet.SendDeviceCommand193Value50(&HFF)
-            Call CommandSet.SendExtendedCommand254Mode28(&HFF)
+            Call CommandSet.DeviceRemoveFromGroups16To31(&HFF)
             Call CommandSet.SendDeviceCommand193Value1(&HFF)
             Call CommandSet.SendDeviceCommand193Flag2()
 
@@ -261,7 +261,7 @@ Module CommissioningModule
         ' sent only after at least one gear got an address.
         If cg_count <= 0 Then Call CommandSet.SendDeviceCommand193Reset() : Return Nothing
 
-        Call CommandSet.SendExtendedCommand254Mode30(&HFF)
+        Call CommandSet.DeviceStopQuiescentMode(&HFF)
         Call DeviceIO.AppendDebugLog(StringTable.GetString(38772) & cg_count & StringTable.GetString(39374))
         Call DeviceIO.AppendDebugLog(StringTable.GetString(39260) & adx_low & StringTable.GetString(38840))
         Return cg_count
@@ -411,7 +411,7 @@ Module CommissioningModule
         ' range-checked here.
         If adx < 128 Or adx = 255 Then
             Call CommandSet.SendPairedCommand199(3, 3)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             ' Stores the result as read, including a negative value from a failed query.
             CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
         End If
@@ -433,7 +433,7 @@ Module CommissioningModule
         ' &H4 + fa with fa < 32 covers offsets &H04–&H23, ending just below block two at &H24.
         If (adx < 128 Or adx = 255) And fa < 32 Then
             Call CommandSet.SendPairedCommand199(3, &H4 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
         End If
     End Sub
@@ -452,7 +452,7 @@ Module CommissioningModule
         ' Covers &H24–&H37 for fa < 20; block three starts at &H38.
         If (adx < 128 Or adx = 255) And fa < 20 Then
             Call CommandSet.SendPairedCommand199(3, &H24 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa)
         End If
@@ -472,7 +472,7 @@ Module CommissioningModule
         ' Covers &H38–&H4F; block four starts at &H50.
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.SendPairedCommand199(3, &H38 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa)
         End If
@@ -492,7 +492,7 @@ Module CommissioningModule
         ' Covers &H50–&H67; block five starts at &H68.
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.SendPairedCommand199(3, &H50 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockFourValues(fa)
         End If
@@ -512,7 +512,7 @@ Module CommissioningModule
         ' Covers &H68–&H7F, the last of the five blocks in this layout.
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.SendPairedCommand199(3, &H68 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa)
         End If
@@ -534,7 +534,7 @@ Module CommissioningModule
     Public Sub LoadStatusRegister(ByVal adx As Byte, ByVal dg As Byte)           'DALI-2 213
         If adx < 128 Or adx = 255 Then
             Call CommandSet.SendPairedCommand199(3, 3)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
         End If
     End Sub
@@ -554,7 +554,7 @@ Module CommissioningModule
         ' Uses the same offsets as LoadBlockOneSlot, &H04–&H23.
         If (adx < 128 Or adx = 255) And fa < 32 Then
             Call CommandSet.SendPairedCommand199(3, &H4 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockOneValues(fa)
         End If
@@ -574,7 +574,7 @@ Module CommissioningModule
         ' This layout has 48 entries per block: &H24–&H53, with block three starting at &H54.
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.SendPairedCommand199(3, &H24 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa)
         End If
@@ -594,7 +594,7 @@ Module CommissioningModule
         ' Covers &H54–&H83; block four starts at &H84.
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.SendPairedCommand199(3, &H54 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa)
         End If
@@ -614,7 +614,7 @@ Module CommissioningModule
         ' Covers &H84–&HB3; block five starts at &HB4.
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.SendPairedCommand199(3, &H84 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockFourValues(fa)
         End If
@@ -634,7 +634,7 @@ Module CommissioningModule
         ' Covers &HB4–&HE3 for fa < 48.
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.SendPairedCommand199(3, &HB4 + fa)
-            Call CommandSet.QueryExtendedCommand254Mode60(adx)
+            Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
         End If
     End Sub
@@ -742,7 +742,7 @@ Module CommissioningModule
 
     'Device descriptor
     Public Function ReadDeviceDescriptor(ByVal er1 As Byte, ByVal eq1 As Byte, ByVal dg As Byte) As Integer
-        Call CommandSet.QueryExtendedCommand254Mode48(er1)
+        Call CommandSet.DeviceQueryStatus(er1)
         CommandSet.ChannelLimitTable(eq1).StatusBits = CommandSet.LastResult
         ' A failed device type query marks the slot as having no gear. Otherwise the slot index
         ' itself is recorded as the short address.
@@ -754,9 +754,9 @@ Module CommissioningModule
 
         Dim tc_count_h, tc_count_m, tc_count_l As Integer
 
-        tc_count_h = CommandSet.QueryExtendedCommand254Mode57(er1)
-        tc_count_m = CommandSet.QueryExtendedCommand254Mode58(er1)
-        tc_count_l = CommandSet.QueryExtendedCommand254Mode59(er1)
+        tc_count_h = CommandSet.DeviceQueryRandomAddressH(er1)
+        tc_count_m = CommandSet.DeviceQueryRandomAddressM(er1)
+        tc_count_l = CommandSet.DeviceQueryRandomAddressL(er1)
 
         If tc_count_h < 0 Then tc_count_h = 0
         If tc_count_m < 0 Then tc_count_m = 0
@@ -770,16 +770,16 @@ Module CommissioningModule
         If IsRefreshNeeded(eq1, dg) Then
             ' Long because m << 24 exceeds the Integer range once m is 128 or more.
             Dim ra1, d, h, m As Long
-            Call CommandSet.QueryExtendedCommand254Mode65(er1)                        'Send Command
+            Call CommandSet.DeviceQueryGroups0To7(er1)                        'Send Command
             ra1 = CommandSet.LastResult
 
-            Call CommandSet.QueryExtendedCommand254Mode66(er1)                        'Send Command
+            Call CommandSet.DeviceQueryGroups8To15(er1)                        'Send Command
             d = CommandSet.LastResult
 
-            Call CommandSet.QueryExtendedCommand254Mode67(er1)                        'Send Command
+            Call CommandSet.DeviceQueryGroups16To23(er1)                        'Send Command
             h = CommandSet.LastResult
 
-            Call CommandSet.QueryExtendedCommand254Mode68(er1)                        'Send Command
+            Call CommandSet.DeviceQueryGroups24To31(er1)                        'Send Command
             m = CommandSet.LastResult
 
             If ra1 >= 0 And d >= 0 And h >= 0 And m >= 0 Then
@@ -795,7 +795,7 @@ Module CommissioningModule
         If IsRefreshNeeded(eq1, 0) Then
 
             'GTIN
-            Call CommandSet.QueryExtendedCommand254Mode53(er1)                       'QueryStringLength
+            Call CommandSet.DeviceQueryNumberOfInstances(er1)                       'QueryStringLength
             ' Zero or a failed query gives length 0, and the character loop is skipped.
             If CommandSet.LastResult > 0 Then
                 CommandSet.ChannelLimitTable(eq1).InstanceCount = CommandSet.LastResult          'GTIN-Length
@@ -817,7 +817,7 @@ Module CommissioningModule
             Dim atr As String = ""
             Call CommandSet.SendPairedCommand199(&H2, &H17)
             For min = &H17 To &H22                                                       '23-34
-                Call CommandSet.QueryExtendedCommand254Mode60(er1)                        'Send Command
+                Call CommandSet.DeviceReadMemoryLocation(er1)                        'Send Command
                 ' A byte equal to the terminator text, or a 0, ends the name and keeps what was
                 ' read. A failed read discards the whole name.
                 If CommandSet.LastResult > 0 Then
@@ -841,7 +841,7 @@ Module CommissioningModule
             Call CommandSet.SendPairedCommand199(&H2, &H23)
             ' Product type is at most eight characters.
             For min = &H23 To &H2A                                                       '35-42
-                Call CommandSet.QueryExtendedCommand254Mode60(er1)                        'Send Command
+                Call CommandSet.DeviceReadMemoryLocation(er1)                        'Send Command
                 If CommandSet.LastResult > 0 Then
                     If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
                     atr = atr + Chr(CommandSet.LastResult)
@@ -877,7 +877,7 @@ Module CommissioningModule
     Public Sub ReadDeviceIdentity(ByVal dtrindex As Byte, ByVal addr As Byte)
         If IsRefreshNeeded(addr, 0) Then
             'Query version
-            Call CommandSet.QueryExtendedCommand254Mode52(dtrindex)
+            Call CommandSet.DeviceQueryVersionNumber(dtrindex)
             CommandSet.ChannelLimitTable(addr).VersionNumber = CommandSet.LastResult
 
             CommandSet.ChannelLimitTable(addr).GtinText = MainFormHelper.ReadValueString(&H67)
@@ -890,7 +890,7 @@ Module CommissioningModule
             If ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Visible = True Then
                 Call CommandSet.SendPairedCommand199(2, 7)
                 For dadx = 7 To 18
-                    Call CommandSet.QueryExtendedCommand254Mode60(dtrindex)
+                    Call CommandSet.DeviceReadMemoryLocation(dtrindex)
                     If CommandSet.LastResult > 0 Then
                         If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
                         gtinstr = gtinstr + Chr(CommandSet.LastResult)
@@ -913,7 +913,7 @@ Module CommissioningModule
             If ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Visible = True Then
                 Call CommandSet.SendPairedCommand199(2, 19)
                 For dadx = 19 To 22
-                    Call CommandSet.QueryExtendedCommand254Mode60(dtrindex)
+                    Call CommandSet.DeviceReadMemoryLocation(dtrindex)
                     If CommandSet.LastResult >= 0 Then
                         gtinstr = gtinstr + Hex(CommandSet.LastResult \ 16)
                         gtinstr = gtinstr + Hex(CommandSet.LastResult Mod 16)
@@ -928,7 +928,7 @@ Module CommissioningModule
             CommandSet.ChannelLimitTable(addr).ArticleNumber = gtinstr
 
             'Query DT
-            Call CommandSet.QueryExtendedCommand254Mode48(dtrindex)
+            Call CommandSet.DeviceQueryStatus(dtrindex)
             CommandSet.ChannelLimitTable(addr).StatusBits = CommandSet.LastResult
 
         End If

@@ -63,36 +63,36 @@ Public Class infoForm
 
         ' The closing block at the end repeats these two pairs in reverse order.
         CommandSet.SendPairedCommand199(2, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
+        CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
         CommandSet.SendPairedCommand199(3, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
+        CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
 
         DeviceIO.AppendDebugLog("")
 
         CommandSet.SendDeviceCommand193Value1(CommandSet.CurrentSlot)
-        CommandSet.SendExtendedCommand254Mode21(CommandSet.SelectedAddress)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
+        CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
 
         CommandSet.SendPairedCommand199(3, 2)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
         CommandSet.QueryDeviceCommand193Value32(85)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
         CommandSet.SendPairedCommand199(3, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
         CommandSet.QueryDeviceCommand193Value32(253)
-        CommandSet.QueryExtendedCommand254Mode54(CommandSet.SelectedAddress)
-        CommandSet.QueryExtendedCommand254Mode55(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
 
         DeviceIO.AppendDebugLog("")
 
         CommandSet.SendPairedCommand199(3, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
+        CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
         CommandSet.SendPairedCommand199(2, ff_hextools)
-        CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
+        CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
 
     End Sub
 
@@ -114,7 +114,7 @@ Public Class infoForm
             ' counter never overflows.
             Do
                 CommandSet.SendPairedCommand199(3, i)
-                CommandSet.QueryExtendedCommand254Mode60(bk)
+                CommandSet.DeviceReadMemoryLocation(bk)
 
                 i = i + 1
             Loop While i <= 127
@@ -146,7 +146,7 @@ Public Class infoForm
 
                 CommandSet.SendPairedCommand199(c, d)
 
-                CommandSet.QueryExtendedCommand254Mode60(bk)
+                CommandSet.DeviceReadMemoryLocation(bk)
 
                 TextBox5.Text = CommandSet.LastResult
                 MainFormHelper.ResetOutputs()

@@ -215,28 +215,28 @@ Partial Public Class DeviceConfigForm
                         j = 2 ^ i
                         CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
                         CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))  '16位的寻址指令,G0-G15
-                        CommandSet.SendExtendedCommand254Mode27(CommandSet.SelectedAddress)
+                        CommandSet.DeviceRemoveFromGroups0To15(CommandSet.SelectedAddress)
                     Else
                         ' Group 20 gives 2^4 = 16, so high 0 and low 16, followed by the command
                         ' for the upper half.
                         j = 2 ^ (i - 16) '16位的寻址指令,G16-G31
                         CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
                         CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))
-                        CommandSet.SendExtendedCommand254Mode28(CommandSet.SelectedAddress)
+                        CommandSet.DeviceRemoveFromGroups16To31(CommandSet.SelectedAddress)
                     End If
                     ' Membership is read back one byte of eight groups at a time, so the bit index
                     ' is counted within that byte: group 13 is bit 5 of the second byte.
                     If i < 8 Then
-                        CommandSet.QueryExtendedCommand254Mode65(CommandSet.SelectedAddress)  '读取组的状态
+                        CommandSet.DeviceQueryGroups0To7(CommandSet.SelectedAddress)  '读取组的状态
                         j = CommandSet.LastResult And 2 ^ i
                     ElseIf i < 16 Then
-                        CommandSet.QueryExtendedCommand254Mode66(CommandSet.SelectedAddress)
+                        CommandSet.DeviceQueryGroups8To15(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 8)
                     ElseIf i < 24 Then
-                        CommandSet.QueryExtendedCommand254Mode67(CommandSet.SelectedAddress)
+                        CommandSet.DeviceQueryGroups16To23(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 16)
                     Else
-                        CommandSet.QueryExtendedCommand254Mode68(CommandSet.SelectedAddress)
+                        CommandSet.DeviceQueryGroups24To31(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 24)
                     End If
                     ' The button, device tree node and GroupMask change only when the read-back
@@ -254,24 +254,24 @@ Partial Public Class DeviceConfigForm
                         j = 2 ^ i
                         CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
                         CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256)) '16位的寻址指令,G0-G15
-                        CommandSet.SendExtendedCommand254Mode25(CommandSet.SelectedAddress)
+                        CommandSet.DeviceAddToGroups0To15(CommandSet.SelectedAddress)
                     Else
                         j = 2 ^ (i - 16) '16位的寻址指令,G16-G31
                         CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
                         CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))
-                        CommandSet.SendExtendedCommand254Mode26(CommandSet.SelectedAddress)
+                        CommandSet.DeviceAddToGroups16To31(CommandSet.SelectedAddress)
                     End If
                     If i < 8 Then
-                        CommandSet.QueryExtendedCommand254Mode65(CommandSet.SelectedAddress)  '读取组的状态
+                        CommandSet.DeviceQueryGroups0To7(CommandSet.SelectedAddress)  '读取组的状态
                         j = CommandSet.LastResult And 2 ^ i
                     ElseIf i < 16 Then
-                        CommandSet.QueryExtendedCommand254Mode66(CommandSet.SelectedAddress)
+                        CommandSet.DeviceQueryGroups8To15(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 8)
                     ElseIf i < 24 Then
-                        CommandSet.QueryExtendedCommand254Mode67(CommandSet.SelectedAddress)
+                        CommandSet.DeviceQueryGroups16To23(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 16)
                     Else
-                        CommandSet.QueryExtendedCommand254Mode68(CommandSet.SelectedAddress)
+                        CommandSet.DeviceQueryGroups24To31(CommandSet.SelectedAddress)
                         j = CommandSet.LastResult And 2 ^ (i - 24)
                     End If
                     ' Likewise, an add is shown only once the read-back bit is set.
@@ -293,12 +293,12 @@ Partial Public Class DeviceConfigForm
         Dim ThisCheckbox As CheckBox = CType(e, CheckBox)
 
         If ThisCheckbox.Checked Then
-            CommandSet.SendExtendedCommand254Mode22(CommandSet.SelectedAddress)
+            CommandSet.DeviceEnableApplicationController(CommandSet.SelectedAddress)
         Else
-            CommandSet.SendExtendedCommand254Mode23(CommandSet.SelectedAddress)
+            CommandSet.DeviceDisableApplicationController(CommandSet.SelectedAddress)
         End If
 
-        CommandSet.QueryExtendedCommand254Mode48(CommandSet.SelectedAddress) '1表示禁止;0表示不禁止
+        CommandSet.DeviceQueryStatus(CommandSet.SelectedAddress) '1表示禁止;0表示不禁止
         CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits = CommandSet.LastResult
         ' A negative read result counts as no answer and leaves the box cleared.
         If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then '0b-00001000, 
@@ -321,11 +321,11 @@ Partial Public Class DeviceConfigForm
         Dim ThisCheckbox As CheckBox = CType(e, CheckBox)
 
         If ThisCheckbox.Checked Then
-            CommandSet.SendExtendedCommand254Mode31(CommandSet.SelectedAddress)
+            CommandSet.DeviceEnablePowerCycleNotification(CommandSet.SelectedAddress)
         Else
-            CommandSet.SendExtendedCommand254Mode32(CommandSet.SelectedAddress)
+            CommandSet.DeviceDisablePowerCycleNotification(CommandSet.SelectedAddress)
         End If
-        CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress) '电源循环，1启用，0禁用
+        CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress) '电源循环，1启用，0禁用
         CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
         ' Only a read-back of exactly 255 checks the box. Any other value, including 1 or a failed
         ' read, clears it.

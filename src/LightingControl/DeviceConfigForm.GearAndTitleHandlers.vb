@@ -249,8 +249,8 @@ Partial Public Class DeviceConfigForm
                     i0 = CommandSet.CurrentSlot
                     frameid = CommandSet.SelectedAddress
                     CommandSet.SendDeviceCommand193Value48(shortaddr)
-                    CommandSet.SendExtendedCommand254Mode20(frameid)
-                    CommandSet.QueryExtendedCommand254Mode48(addr)
+                    CommandSet.DeviceSetShortAddress(frameid)
+                    CommandSet.DeviceQueryStatus(addr)
                     If CommandSet.LastResult >= 0 Then
                         CommandSet.ChannelLimitTable(shortaddr).ShortAddress = shortaddr
                         CommandSet.ChannelLimitTable(shortaddr).ProductType = CommandSet.ChannelLimitTable(i0).ProductType
@@ -313,8 +313,8 @@ Partial Public Class DeviceConfigForm
                 i1 = CommandSet.CurrentSlot
                 frameid = CommandSet.SelectedAddress
                 CommandSet.SendDeviceCommand193Value48(255)
-                CommandSet.SendExtendedCommand254Mode20(CommandSet.SelectedAddress)
-                CommandSet.QueryExtendedCommand254Mode48(CommandSet.SelectedAddress)
+                CommandSet.DeviceSetShortAddress(CommandSet.SelectedAddress)
+                CommandSet.DeviceQueryStatus(CommandSet.SelectedAddress)
                 ' Same rule for 103 devices, using ChannelLimitTable and the 103 node prefix.
                 If CommandSet.LastResult < 0 Then
                     CommandSet.ChannelLimitTable(i1).ShortAddress = -1
@@ -530,7 +530,7 @@ Partial Public Class DeviceConfigForm
                         DeviceTreeHelper.RemoveMatchingNodes(StringTable.GetString(38352) & CommandSet.CurrentSlot, StringTable.GetString(38360) & 255)
                         DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, 1)
                     ElseIf CommandSet.SelectedNodeKind = 103 Then
-                        CommandSet.SendExtendedCommand254Mode16(CommandSet.SelectedAddress)
+                        CommandSet.DeviceReset(CommandSet.SelectedAddress)
                         DeviceIO.WaitMilliseconds(1000)
                         DeviceTreeHelper.RemoveMatchingNodes(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & 255)
                         CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, 1)

@@ -481,13 +481,13 @@ Partial Public Class DeviceConfigForm
                 WaitCircle_ProgressBar.Value = 100
                 If Ctrl_CheckBox_ResetNvmT103.Checked Then
                     ' Same sequence as the T102 reset, using the extended command set.
-                    CommandSet.SendExtendedCommand254Mode16(UID)
+                    CommandSet.DeviceReset(UID)
                     DeviceIO.LogAndWait(700)
                 End If
                 If Ctrl_CheckBox_DelectAddrT103.Checked Then
                     ' 255 goes out before the address command for UID, as in the T102 path.
                     CommandSet.SendDeviceCommand193Value48(255)
-                    CommandSet.SendExtendedCommand254Mode20(UID)
+                    CommandSet.DeviceSetShortAddress(UID)
                 End If
             End If
             MainFormHelper.HideWaitCircle()

@@ -42,7 +42,7 @@ Module PirSettingsPage
 
         ' QueryExtendedCommand254Mode69(StatusFlagA) is copied into PowerCycleFlag for this device, and 255 means power-cycle behaviour is
         ' enabled.
-        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
+        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
         If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
             My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
@@ -340,7 +340,7 @@ Module PirSettingsPage
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
         CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
         CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
-        CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
+        CommandSet.DeviceSavePersistentVariables(CommandSet.SelectedAddress)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 45
         TimingHelper.zr(100)
         value = MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644))

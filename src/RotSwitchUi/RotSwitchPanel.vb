@@ -44,7 +44,7 @@ Module RotSwitchPanel
             End If
 
             'Read the power cycle time
-            CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
+            CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
 
             CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
 
@@ -621,7 +621,7 @@ Module RotSwitchPanel
             ' LoadRotSwitch they are entries 0 and 1.
             CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
 
-            CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
+            CommandSet.DeviceSavePersistentVariables(CommandSet.SelectedAddress)
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
             ' The waits are fixed times and finish before the read-back of source FirstSourceIndex
             ' below.

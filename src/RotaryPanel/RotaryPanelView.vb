@@ -29,7 +29,7 @@ Module RotaryPanelView
             ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
         End If
 
-        CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
+        CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
 
         ' The query returns its answer through LastResult. It is kept in PowerCycleFlag so the table matches
         ' the checkbox.
@@ -279,7 +279,7 @@ Module RotaryPanelView
         CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
         CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
 
-        CommandSet.SendExtendedCommand254Mode33(CommandSet.SelectedAddress)
+        CommandSet.DeviceSavePersistentVariables(CommandSet.SelectedAddress)
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
         ' After the closing command, the code pauses, resets the outputs and reads back with

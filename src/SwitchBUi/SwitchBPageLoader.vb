@@ -55,7 +55,7 @@ Module SwitchBPageLoader
             End If
 
             'Power Cycle Timer Status
-            Call CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
+            Call CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
             ' The query result is stored before it is tested, and only 255 counts as enabled.
             CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
             If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then

@@ -38,7 +38,7 @@ Module SwitchPageLoader
             End If
 
             'Power Cycle Timer Status
-            Call CommandSet.QueryExtendedCommand254Mode69(CommandSet.SelectedAddress)
+            Call CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
             ' The query result is stored in the table before it is tested. Only 255 counts as
             ' enabled; any other value clears the box.
             CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult

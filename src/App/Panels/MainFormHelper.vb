@@ -81,7 +81,7 @@ Module MainFormHelper
             If address = 103 Then
                 CommandSet.SendDeviceCommand193Value48(index)
                 CommandSet.SendDeviceCommand193Value49(0)
-                CommandSet.QueryExtendedCommand254Mode60(CommandSet.SelectedAddress)
+                CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
             Else
                 CommandSet.SetDtr0(index)
                 CommandSet.SetDtr1(0)
@@ -635,11 +635,11 @@ Module MainFormHelper
         ' override an earlier setting.
         My.Forms.MainForm.WaitCircle_Button_Cancel.Visible = showCancel
         SetWaitInfo(UiTextLocalizer.TranslateText(message))
-        CommandSet.SendExtendedCommand254Mode29(&HFF)
+        CommandSet.DeviceStartQuiescentMode(&HFF)
 
     End Sub
     Public Sub HideWaitCircle()
-        CommandSet.SendExtendedCommand254Mode30(&HFF)
+        CommandSet.DeviceStopQuiescentMode(&HFF)
         ResetWaitPanel()
 
     End Sub
@@ -704,7 +704,7 @@ Module MainFormHelper
                 target = CByte((code - 1) / 2)
             End If
             CommandSet.SendDeviceCommand193Value1(target)
-            CommandSet.SendExtendedCommand254Mode21(code)
+            CommandSet.DeviceEnableWriteMemory(code)
             CommandSet.SendPairedCommand199(&H3, 2) : CommandSet.QueryDeviceCommand193Value32(&H55)
         End If
     End Sub

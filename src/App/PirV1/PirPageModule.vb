@@ -26,7 +26,7 @@ Module PirPageModule
         End If
         ' The reply arrives in LastResult rather than as a return value. It is copied at once
         ' because the light-level query later in this module also reports through LastResult.
-        Device.Protocol.CommandSet.QueryExtendedCommand254Mode69(Device.Protocol.CommandSet.SelectedAddress)
+        Device.Protocol.CommandSet.DeviceQueryPowerCycleNotification(Device.Protocol.CommandSet.SelectedAddress)
         Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.LastResult
         If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
@@ -296,7 +296,7 @@ Module PirPageModule
         DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         ' This is sent after all block writes. The 100 ms wait below follows it, before outputs
         ' are reset and the settings are read back.
-        Device.Protocol.CommandSet.SendExtendedCommand254Mode33(Device.Protocol.CommandSet.SelectedAddress)
+        Device.Protocol.CommandSet.DeviceSavePersistentVariables(Device.Protocol.CommandSet.SelectedAddress)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
         Device.DeviceIO.WaitMilliseconds(100)

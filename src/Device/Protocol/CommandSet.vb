@@ -1139,92 +1139,92 @@ Namespace Device.Protocol
         ''' mode fourth. Modes 0, 1, 16, 17 and 20 to 33 are sent with first argument 2. Modes 48 to
         ''' 72 are queries with first argument 3 and store their reply in LastResult.
         ''' </summary>
-        Public Sub SendExtendedCommand254Mode0(ByVal address As Byte)
+        Public Sub DeviceIdentify(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(20102) & address & StringTable.GetString(20172))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode1(ByVal address As Byte)
+        Public Sub DeviceResetPowerCycleSeen(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 1)
             DeviceIO.AppendDebugLog(StringTable.GetString(20252) & address & StringTable.GetString(20328))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode16(ByVal address As Byte)
+        Public Sub DeviceReset(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 16)
             DeviceIO.AppendDebugLog(StringTable.GetString(20408) & address & StringTable.GetString(20460))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode17(ByVal address As Byte)
+        Public Sub DeviceResetMemoryBank(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 17)
             DeviceIO.AppendDebugLog(StringTable.GetString(20542) & address & StringTable.GetString(20618))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode20(ByVal address As Byte)
+        Public Sub DeviceSetShortAddress(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 20)
             DeviceIO.AppendDebugLog(StringTable.GetString(20700) & address & StringTable.GetString(20776))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode21(ByVal address As Byte)
+        Public Sub DeviceEnableWriteMemory(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 21)
             DeviceIO.AppendDebugLog(StringTable.GetString(20858) & address & StringTable.GetString(20938))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode22(ByVal address As Byte)
+        Public Sub DeviceEnableApplicationController(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 22)
             DeviceIO.AppendDebugLog(StringTable.GetString(21020) & address & StringTable.GetString(21112))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode23(ByVal address As Byte)
+        Public Sub DeviceDisableApplicationController(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 23)
             DeviceIO.AppendDebugLog(StringTable.GetString(21194) & address & StringTable.GetString(21288))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode24(ByVal address As Byte)
+        Public Sub DeviceSetOperatingMode(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 24)
             DeviceIO.AppendDebugLog(StringTable.GetString(21370) & address & StringTable.GetString(21440))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode25(ByVal address As Byte)
+        Public Sub DeviceAddToGroups0To15(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 25)
             DeviceIO.AppendDebugLog(StringTable.GetString(21522) & address & StringTable.GetString(21606))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode26(ByVal address As Byte)
+        Public Sub DeviceAddToGroups16To31(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 26)
             DeviceIO.AppendDebugLog(StringTable.GetString(21688) & address & StringTable.GetString(21774))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode27(ByVal address As Byte)
+        Public Sub DeviceRemoveFromGroups0To15(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 27)
             DeviceIO.AppendDebugLog(StringTable.GetString(21856) & address & StringTable.GetString(21950))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode28(ByVal address As Byte)
+        Public Sub DeviceRemoveFromGroups16To31(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 28)
             DeviceIO.AppendDebugLog(StringTable.GetString(22032) & address & StringTable.GetString(22128))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode29(ByVal address As Byte)
+        Public Sub DeviceStartQuiescentMode(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 29)
             DeviceIO.AppendDebugLog(StringTable.GetString(22210) & address & StringTable.GetString(22284))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode30(ByVal address As Byte)
+        Public Sub DeviceStopQuiescentMode(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 30)
             DeviceIO.AppendDebugLog(StringTable.GetString(22366) & address & StringTable.GetString(22438))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode31(ByVal address As Byte)
+        Public Sub DeviceEnablePowerCycleNotification(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 31)
             DeviceIO.AppendDebugLog(StringTable.GetString(22520) & address & StringTable.GetString(22616))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode32(ByVal address As Byte)
+        Public Sub DeviceDisablePowerCycleNotification(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 32)
             DeviceIO.AppendDebugLog(StringTable.GetString(22698) & address & StringTable.GetString(22796))
         End Sub
 
-        Public Sub SendExtendedCommand254Mode33(ByVal address As Byte)
+        Public Sub DeviceSavePersistentVariables(ByVal address As Byte)
             DeviceIO.SendExtendedCommand(2, address, 254, 33)
             DeviceIO.AppendDebugLog(StringTable.GetString(22878) & address & StringTable.GetString(22962))
         End Sub
@@ -1235,151 +1235,151 @@ Namespace Device.Protocol
         ''' SendPairedExtendedCommand48 to 51 with value 254 would send first argument 2, so those
         ''' do not coincide.
         ''' </summary>
-        Public Function QueryExtendedCommand254Mode48(ByVal address As Byte) As Integer
+        Public Function DeviceQueryStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 48)
             DeviceIO.AppendDebugLog(StringTable.GetString(23044) & address & StringTable.GetString(23116) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode49(ByVal address As Byte) As Integer
+        Public Function DeviceQueryApplicationControllerError(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 49)
             DeviceIO.AppendDebugLog(StringTable.GetString(23186) & address & StringTable.GetString(23288) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode50(ByVal address As Byte) As Integer
+        Public Function DeviceQueryInputDeviceError(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 50)
             DeviceIO.AppendDebugLog(StringTable.GetString(23358) & address & StringTable.GetString(23440) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode51(ByVal address As Byte) As Integer
+        Public Function DeviceQueryMissingShortAddress(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 51)
             DeviceIO.AppendDebugLog(StringTable.GetString(23510) & address & StringTable.GetString(23598) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode52(ByVal address As Byte) As Integer
+        Public Function DeviceQueryVersionNumber(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 52)
             DeviceIO.AppendDebugLog(StringTable.GetString(23668) & address & StringTable.GetString(23742) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode53(ByVal address As Byte) As Integer
+        Public Function DeviceQueryNumberOfInstances(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 53)
             DeviceIO.AppendDebugLog(StringTable.GetString(23812) & address & StringTable.GetString(23896) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode54(ByVal address As Byte) As Integer
+        Public Function DeviceQueryContentDtr0(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 54)
             DeviceIO.AppendDebugLog(StringTable.GetString(23966) & address & StringTable.GetString(24036) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode55(ByVal address As Byte) As Integer
+        Public Function DeviceQueryContentDtr1(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 55)
             DeviceIO.AppendDebugLog(StringTable.GetString(24106) & address & StringTable.GetString(24176) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode56(ByVal address As Byte) As Integer
+        Public Function DeviceQueryContentDtr2(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 56)
             DeviceIO.AppendDebugLog(StringTable.GetString(24246) & address & StringTable.GetString(24316) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode57(ByVal address As Byte) As Integer
+        Public Function DeviceQueryRandomAddressH(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 57)
             DeviceIO.AppendDebugLog(StringTable.GetString(24386) & address & StringTable.GetString(24464) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode58(ByVal address As Byte) As Integer
+        Public Function DeviceQueryRandomAddressM(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 58)
             DeviceIO.AppendDebugLog(StringTable.GetString(24534) & address & StringTable.GetString(24612) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode59(ByVal address As Byte) As Integer
+        Public Function DeviceQueryRandomAddressL(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 59)
             DeviceIO.AppendDebugLog(StringTable.GetString(24682) & address & StringTable.GetString(24760) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode60(ByVal address As Byte) As Integer
+        Public Function DeviceReadMemoryLocation(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 60)
             DeviceIO.AppendDebugLog(StringTable.GetString(24830) & address & StringTable.GetString(24904) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode61(ByVal address As Byte) As Integer
+        Public Function DeviceQueryApplicationControlEnabled(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 61)
             DeviceIO.AppendDebugLog(StringTable.GetString(24974) & address & StringTable.GetString(25074) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode62(ByVal address As Byte) As Integer
+        Public Function DeviceQueryOperatingMode(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 62)
             DeviceIO.AppendDebugLog(StringTable.GetString(25144) & address & StringTable.GetString(25218) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode63(ByVal address As Byte) As Integer
+        Public Function DeviceQueryManufacturerSpecificMode(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 63)
             DeviceIO.AppendDebugLog(StringTable.GetString(25288) & address & StringTable.GetString(25386) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode64(ByVal address As Byte) As Integer
+        Public Function DeviceQueryQuiescentMode(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 64)
             DeviceIO.AppendDebugLog(StringTable.GetString(25456) & address & StringTable.GetString(25530) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode65(ByVal address As Byte) As Integer
+        Public Function DeviceQueryGroups0To7(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 65)
             DeviceIO.AppendDebugLog(StringTable.GetString(25600) & address & StringTable.GetString(25680) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode66(ByVal address As Byte) As Integer
+        Public Function DeviceQueryGroups8To15(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 66)
             DeviceIO.AppendDebugLog(StringTable.GetString(25750) & address & StringTable.GetString(25832) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode67(ByVal address As Byte) As Integer
+        Public Function DeviceQueryGroups16To23(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 67)
             DeviceIO.AppendDebugLog(StringTable.GetString(25902) & address & StringTable.GetString(25986) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode68(ByVal address As Byte) As Integer
+        Public Function DeviceQueryGroups24To31(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 68)
             DeviceIO.AppendDebugLog(StringTable.GetString(26056) & address & StringTable.GetString(26140) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode69(ByVal address As Byte) As Integer
+        Public Function DeviceQueryPowerCycleNotification(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 69)
             DeviceIO.AppendDebugLog(StringTable.GetString(26210) & address & StringTable.GetString(26304) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode70(ByVal address As Byte) As Integer
+        Public Function DeviceQueryCapabilities(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 70)
             DeviceIO.AppendDebugLog(StringTable.GetString(26374) & address & StringTable.GetString(26458) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode71(ByVal address As Byte) As Integer
+        Public Function DeviceQueryExtendedVersionNumber(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 71)
             DeviceIO.AppendDebugLog(StringTable.GetString(26528) & address & StringTable.GetString(26620) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryExtendedCommand254Mode72(ByVal address As Byte) As Integer
+        Public Function DeviceQueryResetState(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 72)
             DeviceIO.AppendDebugLog(StringTable.GetString(26690) & address & StringTable.GetString(26758) & LastResult & StringTable.GetString(478))
             Return LastResult
@@ -1390,9 +1390,9 @@ Namespace Device.Protocol
         ''' fixed code in the fourth. These are the same positions that carry 254 and the mode
         ''' number in the SendExtendedCommand254 wrappers above. Passing 254 as the value therefore
         ''' reproduces a Mode call whenever the first argument and code match.
-        ''' SendPairedExtendedCommandA0(a, 254) equals SendExtendedCommand254Mode0(a), and
-        ''' SendPairedExtendedCommand33(a, 254) equals SendExtendedCommand254Mode33(a).
-        ''' QueryPairedExtendedCommand60 to 63 with 254 equal QueryExtendedCommand254Mode60 to 63.
+        ''' SendPairedExtendedCommandA0(a, 254) equals DeviceIdentify(a), and
+        ''' SendPairedExtendedCommand33(a, 254) equals DeviceSavePersistentVariables(a).
+        ''' QueryPairedExtendedCommand60 to 63 with 254 equal DeviceReadMemoryLocation to 63.
         ''' </summary>
         Public Sub SendPairedExtendedCommand97(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 97)
@@ -1674,7 +1674,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' Codes 0 to 3 go in the fourth position with first argument 2. A0 and A1 with value 254
-        ''' coincide with SendExtendedCommand254Mode0 and Mode1 for the same address.
+        ''' coincide with DeviceIdentify and Mode1 for the same address.
         ''' </summary>
         Public Sub SendPairedExtendedCommandA0(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 0)
@@ -1847,7 +1847,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' Codes 60 to 63 are queries with first argument 3. With value 254 each makes exactly the
-        ''' call of QueryExtendedCommand254Mode60 to 63.
+        ''' call of DeviceReadMemoryLocation to 63.
         ''' </summary>
         Public Function QueryPairedExtendedCommand60(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 60)

@@ -178,7 +178,7 @@ Namespace Sync.Workflows
 
                             CommandSet.ChannelLimitTable(i).ShortAddress = -1 : CommandSet.ChannelLimitTable(i).ProductName = "" : CommandSet.ChannelLimitTable(i).ProductFileName = StringTable.GetString(38422)
                             oTargetMID = ((2 * i) + 1)
-                            CommandSet.QueryExtendedCommand254Mode48(oTargetMID)
+                            CommandSet.DeviceQueryStatus(oTargetMID)
                             CommandSet.ChannelLimitTable(i).StatusBits = CommandSet.LastResult
                             ' A negative type means no reply, so the slot is skipped and counted
                             ' as empty.
@@ -285,7 +285,7 @@ Namespace Sync.Workflows
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
                         ' With the checkbox set, the command goes straight to the bus instead of
                         ' opening a view.
-                        CommandSet.SendExtendedCommand254Mode0(CommandSet.SelectedAddress)
+                        CommandSet.DeviceIdentify(CommandSet.SelectedAddress)
                         DeviceIO.SendCommand(6, 1, 1)
                     Else
                         CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, &H0)
@@ -301,7 +301,7 @@ Namespace Sync.Workflows
                     End If
 
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
-                        CommandSet.SendExtendedCommand254Mode0(CommandSet.SelectedAddress)
+                        CommandSet.DeviceIdentify(CommandSet.SelectedAddress)
                         DeviceIO.SendCommand(6, 1, 1)
                     Else
                         MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Group103)
