@@ -32,7 +32,7 @@ Public Class DebugTests
     Private Shared Function ReadBack(ByVal bank As Byte, ByVal offset As Byte) As Integer
         Dim value As Integer
         Ui.Run(Sub()
-                   CommandSet.SendPairedCommand199(bank, offset)
+                   CommandSet.DeviceSetDtr1Dtr0(bank, offset)
                    value = CommandSet.DeviceReadMemoryLocation(1)
                End Sub)
         Return value

@@ -6,7 +6,7 @@ Public Class DeviceIOTests
     Public Sub ExtendedFramesCarryAllThreeHighBits()
         Bus.Fresh()
         Ui.Run(Sub()
-                   CommandSet.SendPairedCommand199(&H9A, &HB3)
+                   CommandSet.DeviceSetDtr1Dtr0(&H9A, &HB3)
                    Assert.Equal(&HB3, CommandSet.DeviceQueryContentDtr0(1))
                    Assert.Equal(&H9A, CommandSet.DeviceQueryContentDtr1(1))
                End Sub)

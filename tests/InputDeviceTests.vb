@@ -20,16 +20,16 @@ Public Class InputDeviceTests
     ' that came too late for the program, which would shift every later answer by one).
     Private Shared Function Bank3(ByVal offset As Byte) As Integer
         MainForm.SerialPort8742.DiscardInBuffer()
-        CommandSet.SendPairedCommand199(3, offset)
+        CommandSet.DeviceSetDtr1Dtr0(3, offset)
         Return CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
     End Function
 
     ' Gives the unaddressed push-button device (random address E8207A in the roster) short address 3.
     Private Shared Sub AddressButtons()
-        CommandSet.SendDeviceCommand193Value1(&H7F)
-        CommandSet.SendDeviceCommand193Value5(&HE8) : CommandSet.SendDeviceCommand193Value6(&H20) : CommandSet.SendDeviceCommand193Value7(&H7A)
-        CommandSet.SendDeviceCommand193Value8(3)
-        CommandSet.SendDeviceCommand193Reset()
+        CommandSet.DeviceInitialise(&H7F)
+        CommandSet.DeviceSearchAddrH(&HE8) : CommandSet.DeviceSearchAddrM(&H20) : CommandSet.DeviceSearchAddrL(&H7A)
+        CommandSet.DeviceProgramShortAddress(3)
+        CommandSet.DeviceTerminate()
     End Sub
 
     <Fact>

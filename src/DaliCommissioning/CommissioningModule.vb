@@ -21,29 +21,29 @@ Module CommissioningModule
 
         Dim cg_count As Byte = 0
         Call CommandSet.DeviceStartQuiescentMode(&HFF)
-        Call CommandSet.SendDeviceCommand193Reset()
+        Call CommandSet.DeviceTerminate()
         ' 255 starts from a full initialisation and clears all 64 recorded short addresses. 127
         ' searches again and keeps them. Any other value returns 0 after only the two commands
         ' above.
         If adx_low = 255 Then
-            Call CommandSet.SendDeviceCommand193Value48(&HFF)
+            Call CommandSet.DeviceSetDtr0(&HFF)
             Call CommandSet.DeviceSetShortAddress(&HFF)
-            Call CommandSet.SendDeviceCommand193Value49(&HFF)
-            Call CommandSet.SendDeviceCommand193Value50(&HFF)
+            Call CommandSet.DeviceSetDtr1(&HFF)
+            Call CommandSet.DeviceSetDtr2(&HFF)
             Call CommandSet.DeviceRemoveFromGroups0To15(&HFF)
-            Call CommandSet.SendDeviceCommand193Value49(&HFF)
-            Call CommandSet.SendDeviceCommand193Value50(&HFF)
+            Call CommandSet.DeviceSetDtr1(&HFF)
+            Call CommandSet.DeviceSetDtr2(&HFF)
             Call CommandSet.DeviceRemoveFromGroups16To31(&HFF)
-            Call CommandSet.SendDeviceCommand193Value1(&HFF)
-            Call CommandSet.SendDeviceCommand193Flag2()
+            Call CommandSet.DeviceInitialise(&HFF)
+            Call CommandSet.DeviceRandomise()
 
             For dg_low = 0 To 63
                 ' -1 marks a slot as free for a later 127 search.
                 CommandSet.ChannelLimitTable(dg_low).ShortAddress = -1              'Init short address
             Next
         ElseIf adx_low = 127 Then
-            Call CommandSet.SendDeviceCommand193Value1(&H7F)
-            Call CommandSet.SendDeviceCommand193Flag2()
+            Call CommandSet.DeviceInitialise(&H7F)
+            Call CommandSet.DeviceRandomise()
         Else
             Return Nothing
         End If
@@ -55,8 +55,8 @@ Module CommissioningModule
             Call DeviceIO.WaitMilliseconds(200)
 
             If i > 0 Then
-                Call CommandSet.SendDeviceCommand193Value1(&H7F)
-                Call CommandSet.SendDeviceCommand193Flag2()
+                Call CommandSet.DeviceInitialise(&H7F)
+                Call CommandSet.DeviceRandomise()
             End If
             Call DeviceIO.WaitMilliseconds(200)
 
@@ -78,9 +78,9 @@ Module CommissioningModule
                 ' within the byte. All search values restart at 0 for every device.
                 rt = 128
 
-                Call CommandSet.SendDeviceCommand193Value5(rr)
-                Call CommandSet.SendDeviceCommand193Value6(rs1)
-                Call CommandSet.SendDeviceCommand193Value7(rh)
+                Call CommandSet.DeviceSearchAddrH(rr)
+                Call CommandSet.DeviceSearchAddrM(rs1)
+                Call CommandSet.DeviceSearchAddrL(rh)
                 ' Starts non-negative, so step 0 of each device can never keep a bit left over
                 ' from the previous device.
                 Dim reply As Integer = 1
@@ -114,7 +114,7 @@ Module CommissioningModule
                                 rh = rr1 + 1
                             End If
                         End If
-                        Call CommandSet.SendDeviceCommand193Value7(rh)
+                        Call CommandSet.DeviceSearchAddrL(rh)
                         Exit For
                     ElseIf dg_high < 8 Then
                         If reply < 0 Then
@@ -127,13 +127,13 @@ Module CommissioningModule
                             ' 16, and rr = &H40 then yields rm = &H50. The quotient is always an
                             ' exact power of two, so the Or stays integral.
                             rm = rr Or rt / (2 ^ (dg_high))                                      'rm=rr|(rt>>dg_high)
-                            Call CommandSet.SendDeviceCommand193Value5(rm)                       'searchAddrH(rm)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrH(rm)                       'searchAddrH(rm)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
                             rm = rr Or rt / (2 ^ (dg_high))                                      'rm=rr|(rt>>dg_high)
-                            Call CommandSet.SendDeviceCommand193Value5(rm)                       'searchAddrH(rm)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrH(rm)                       'searchAddrH(rm)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
                     ElseIf dg_high = 8 Then
@@ -145,28 +145,28 @@ Module CommissioningModule
                             ' the gear compares against the kept high byte and not against the
                             ' last trial rm.
                             rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
-                            Call CommandSet.SendDeviceCommand193Value5(rr)                       'searchAddrH(rr)
-                            Call CommandSet.SendDeviceCommand193Value6(rd)                       'searchAddrM(rd)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrH(rr)                       'searchAddrH(rr)
+                            Call CommandSet.DeviceSearchAddrM(rd)                       'searchAddrM(rd)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
                             rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
-                            Call CommandSet.SendDeviceCommand193Value5(rr)                       'searchAddrH(rr)
-                            Call CommandSet.SendDeviceCommand193Value6(rd)                       'searchAddrM(rd)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrH(rr)                       'searchAddrH(rr)
+                            Call CommandSet.DeviceSearchAddrM(rd)                       'searchAddrM(rd)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
                     ElseIf dg_high > 8 And dg_high < 16 Then
                         If reply < 0 Then
                             rs1 = rd                                                             'Save rs1
                             rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
-                            Call CommandSet.SendDeviceCommand193Value6(rd)                       'searchAddrM(rd)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrM(rd)                       'searchAddrM(rd)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
                             rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
-                            Call CommandSet.SendDeviceCommand193Value6(rd)                       'searchAddrM(rd)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrM(rd)                       'searchAddrM(rd)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
                     ElseIf dg_high = 16 Then
@@ -176,28 +176,28 @@ Module CommissioningModule
                             ' Step 16 closes the middle byte in the same way: rs1 is re-sent as
                             ' the kept value, then the top bit of the low byte is tried.
                             rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
-                            Call CommandSet.SendDeviceCommand193Value6(rs1)                      'searchAddrM(rs1)
-                            Call CommandSet.SendDeviceCommand193Value7(rr1)                      'searchAddrL(rr1)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrM(rs1)                      'searchAddrM(rs1)
+                            Call CommandSet.DeviceSearchAddrL(rr1)                      'searchAddrL(rr1)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
                             rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
-                            Call CommandSet.SendDeviceCommand193Value6(rs1)                      'searchAddrM(rs1)
-                            Call CommandSet.SendDeviceCommand193Value7(rr1)                      'searchAddrL(rr1)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrM(rs1)                      'searchAddrM(rs1)
+                            Call CommandSet.DeviceSearchAddrL(rr1)                      'searchAddrL(rr1)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
                     ElseIf dg_high > 16 And dg_high < 24 Then
                         If reply < 0 Then
                             rh = rr1                                                             'Save rh
                             rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
-                            Call CommandSet.SendDeviceCommand193Value7(rr1)                      'searchAddrL(rr1)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrL(rr1)                      'searchAddrL(rr1)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
                             rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
-                            Call CommandSet.SendDeviceCommand193Value7(rr1)                      'searchAddrL(rr1)
-                            Call CommandSet.QueryDeviceCommand193Flag3()                         'Setup Command
+                            Call CommandSet.DeviceSearchAddrL(rr1)                      'searchAddrL(rr1)
+                            Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
                     End If
@@ -207,7 +207,7 @@ Module CommissioningModule
                     Call System.Windows.Forms.Application.DoEvents()
                 Next
 
-                Call CommandSet.QueryDeviceCommand193Flag3()                                     'Setup Command
+                Call CommandSet.DeviceCompare()                                     'Setup Command
                 reply = CommandSet.LastResult
                 ' Only 255 counts as a match. Any other result, including no answer, ends this
                 ' pass.
@@ -236,12 +236,12 @@ Module CommissioningModule
                         Exit While
                     End If
 
-                    Call CommandSet.SendDeviceCommand193Value8(newAddr)                          'Program Short Address (Write new address)
-                    Call CommandSet.QueryDeviceCommand193Value9(newAddr)                         'Verify Short Address
+                    Call CommandSet.DeviceProgramShortAddress(newAddr)                          'Program Short Address (Write new address)
+                    Call CommandSet.DeviceVerifyShortAddress(newAddr)                         'Verify Short Address
                     reply = CommandSet.LastResult
                     ' Flag4 is sent and the gear counted only after a verified write.
                     If reply = 255 Then
-                        Call CommandSet.SendDeviceCommand193Flag4()
+                        Call CommandSet.DeviceWithdraw()
                         cg_count = cg_count + 1
                     End If
 
@@ -253,13 +253,13 @@ Module CommissioningModule
 
             End While
             ' Each pass ends with a reset so the next pass starts from its own initialisation.
-            Call CommandSet.SendDeviceCommand193Reset()
+            Call CommandSet.DeviceTerminate()
 
         Next
 
         ' A result of 0 means either nothing was addressed or adx_low was unsupported. Mode30 is
         ' sent only after at least one gear got an address.
-        If cg_count <= 0 Then Call CommandSet.SendDeviceCommand193Reset() : Return Nothing
+        If cg_count <= 0 Then Call CommandSet.DeviceTerminate() : Return Nothing
 
         Call CommandSet.DeviceStopQuiescentMode(&HFF)
         Call DeviceIO.AppendDebugLog(StringTable.GetString(38772) & cg_count & StringTable.GetString(39374))
@@ -410,7 +410,7 @@ Module CommissioningModule
         ' Accepts addresses 0–127 and 255; anything else leaves the table untouched. dg is not
         ' range-checked here.
         If adx < 128 Or adx = 255 Then
-            Call CommandSet.SendPairedCommand199(3, 3)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             ' Stores the result as read, including a negative value from a failed query.
             CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
@@ -419,8 +419,8 @@ Module CommissioningModule
 
     Public Sub SaveSingleRegister(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
         If adx < 128 Or adx = 255 Then
-            Call CommandSet.SendPairedCommand199(3, 3)
-            Call CommandSet.QueryDeviceCommand193Value32(fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
+            Call CommandSet.DeviceWriteMemoryLocation(fa)
             ' Only a non-negative reply replaces the cached value, so a failed write keeps the
             ' last known one.
             If CommandSet.LastResult >= 0 Then
@@ -432,7 +432,7 @@ Module CommissioningModule
     Public Sub LoadBlockOneSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
         ' &H4 + fa with fa < 32 covers offsets &H04–&H23, ending just below block two at &H24.
         If (adx < 128 Or adx = 255) And fa < 32 Then
-            Call CommandSet.SendPairedCommand199(3, &H4 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
         End If
@@ -440,8 +440,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockOneSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 32 Then
-            Call CommandSet.SendPairedCommand199(3, &H4 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
             End If
@@ -451,7 +451,7 @@ Module CommissioningModule
     Public Function LoadBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H24–&H37 for fa < 20; block three starts at &H38.
         If (adx < 128 Or adx = 255) And fa < 20 Then
-            Call CommandSet.SendPairedCommand199(3, &H24 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa)
@@ -460,8 +460,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 20 Then
-            Call CommandSet.SendPairedCommand199(3, &H24 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
             End If
@@ -471,7 +471,7 @@ Module CommissioningModule
     Public Function LoadBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H38–&H4F; block four starts at &H50.
         If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.SendPairedCommand199(3, &H38 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa)
@@ -480,8 +480,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.SendPairedCommand199(3, &H38 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
             End If
@@ -491,7 +491,7 @@ Module CommissioningModule
     Public Function LoadBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H50–&H67; block five starts at &H68.
         If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.SendPairedCommand199(3, &H50 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockFourValues(fa)
@@ -500,8 +500,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.SendPairedCommand199(3, &H50 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
             End If
@@ -511,7 +511,7 @@ Module CommissioningModule
     Public Function LoadBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H68–&H7F, the last of the five blocks in this layout.
         If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.SendPairedCommand199(3, &H68 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa)
@@ -520,8 +520,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.SendPairedCommand199(3, &H68 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
             End If
@@ -533,7 +533,7 @@ Module CommissioningModule
     ''' </summary>
     Public Sub LoadStatusRegister(ByVal adx As Byte, ByVal dg As Byte)           'DALI-2 213
         If adx < 128 Or adx = 255 Then
-            Call CommandSet.SendPairedCommand199(3, 3)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
         End If
@@ -541,8 +541,8 @@ Module CommissioningModule
 
     Public Sub SaveStatusRegister(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
         If adx < 128 Or adx = 255 Then
-            Call CommandSet.SendPairedCommand199(3, 3)
-            Call CommandSet.QueryDeviceCommand193Value32(fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
+            Call CommandSet.DeviceWriteMemoryLocation(fa)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
             End If
@@ -553,7 +553,7 @@ Module CommissioningModule
     Public Function LoadBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Uses the same offsets as LoadBlockOneSlot, &H04–&H23.
         If (adx < 128 Or adx = 255) And fa < 32 Then
-            Call CommandSet.SendPairedCommand199(3, &H4 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockOneValues(fa)
@@ -562,8 +562,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 32 Then
-            Call CommandSet.SendPairedCommand199(3, &H4 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
             End If
@@ -573,7 +573,7 @@ Module CommissioningModule
     Public Function LoadBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' This layout has 48 entries per block: &H24–&H53, with block three starting at &H54.
         If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.SendPairedCommand199(3, &H24 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa)
@@ -582,8 +582,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.SendPairedCommand199(3, &H24 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
             End If
@@ -593,7 +593,7 @@ Module CommissioningModule
     Public Function LoadBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H54–&H83; block four starts at &H84.
         If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.SendPairedCommand199(3, &H54 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa)
@@ -602,8 +602,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.SendPairedCommand199(3, &H54 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
             End If
@@ -613,7 +613,7 @@ Module CommissioningModule
     Public Function LoadBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
         ' Covers &H84–&HB3; block five starts at &HB4.
         If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.SendPairedCommand199(3, &H84 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
             Return CommandSet.ChannelLimitTable(dg).BlockFourValues(fa)
@@ -622,8 +622,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.SendPairedCommand199(3, &H84 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
             End If
@@ -633,7 +633,7 @@ Module CommissioningModule
     Public Sub LoadBlockFiveSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
         ' Covers &HB4–&HE3 for fa < 48.
         If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.SendPairedCommand199(3, &HB4 + fa)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
         End If
@@ -641,8 +641,8 @@ Module CommissioningModule
 
     Public Sub SaveBlockFiveSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
         If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.SendPairedCommand199(3, &HB4 + fa)
-            Call CommandSet.QueryDeviceCommand193Value32(db)
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + fa)
+            Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
                 CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
             End If
@@ -815,7 +815,7 @@ Module CommissioningModule
 
             'Query Product
             Dim atr As String = ""
-            Call CommandSet.SendPairedCommand199(&H2, &H17)
+            Call CommandSet.DeviceSetDtr1Dtr0(&H2, &H17)
             For min = &H17 To &H22                                                       '23-34
                 Call CommandSet.DeviceReadMemoryLocation(er1)                        'Send Command
                 ' A byte equal to the terminator text, or a 0, ends the name and keeps what was
@@ -838,7 +838,7 @@ Module CommissioningModule
             atr = ""
 
             'Query Product Type
-            Call CommandSet.SendPairedCommand199(&H2, &H23)
+            Call CommandSet.DeviceSetDtr1Dtr0(&H2, &H23)
             ' Product type is at most eight characters.
             For min = &H23 To &H2A                                                       '35-42
                 Call CommandSet.DeviceReadMemoryLocation(er1)                        'Send Command
@@ -888,7 +888,7 @@ Module CommissioningModule
             ' Read only while its label is visible. Otherwise ManufacturerName stays empty and is
             ' shown as unknown.
             If ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Visible = True Then
-                Call CommandSet.SendPairedCommand199(2, 7)
+                Call CommandSet.DeviceSetDtr1Dtr0(2, 7)
                 For dadx = 7 To 18
                     Call CommandSet.DeviceReadMemoryLocation(dtrindex)
                     If CommandSet.LastResult > 0 Then
@@ -911,7 +911,7 @@ Module CommissioningModule
             gtinstr = ""
             ' Read only while its label is visible. Otherwise ArticleNumber stays empty.
             If ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Visible = True Then
-                Call CommandSet.SendPairedCommand199(2, 19)
+                Call CommandSet.DeviceSetDtr1Dtr0(2, 19)
                 For dadx = 19 To 22
                     Call CommandSet.DeviceReadMemoryLocation(dtrindex)
                     If CommandSet.LastResult >= 0 Then

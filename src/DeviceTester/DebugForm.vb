@@ -62,36 +62,36 @@ Public Class infoForm
         Dim ff_hextools As Byte = 22
 
         ' The closing block at the end repeats these two pairs in reverse order.
-        CommandSet.SendPairedCommand199(2, ff_hextools)
+        CommandSet.DeviceSetDtr1Dtr0(2, ff_hextools)
         CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
-        CommandSet.SendPairedCommand199(3, ff_hextools)
+        CommandSet.DeviceSetDtr1Dtr0(3, ff_hextools)
         CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
 
         DeviceIO.AppendDebugLog("")
 
-        CommandSet.SendDeviceCommand193Value1(CommandSet.CurrentSlot)
+        CommandSet.DeviceInitialise(CommandSet.CurrentSlot)
         CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
         CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
         CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
 
-        CommandSet.SendPairedCommand199(3, 2)
+        CommandSet.DeviceSetDtr1Dtr0(3, 2)
         CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
         CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
-        CommandSet.QueryDeviceCommand193Value32(85)
+        CommandSet.DeviceWriteMemoryLocation(85)
         CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
         CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
-        CommandSet.SendPairedCommand199(3, ff_hextools)
+        CommandSet.DeviceSetDtr1Dtr0(3, ff_hextools)
         CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
         CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
-        CommandSet.QueryDeviceCommand193Value32(253)
+        CommandSet.DeviceWriteMemoryLocation(253)
         CommandSet.DeviceQueryContentDtr0(CommandSet.SelectedAddress)
         CommandSet.DeviceQueryContentDtr1(CommandSet.SelectedAddress)
 
         DeviceIO.AppendDebugLog("")
 
-        CommandSet.SendPairedCommand199(3, ff_hextools)
+        CommandSet.DeviceSetDtr1Dtr0(3, ff_hextools)
         CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
-        CommandSet.SendPairedCommand199(2, ff_hextools)
+        CommandSet.DeviceSetDtr1Dtr0(2, ff_hextools)
         CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
 
     End Sub
@@ -113,7 +113,7 @@ Public Class infoForm
             ' Scans 0 to 127, 128 reads in all. The Do form stops once i reaches 128, so the Byte
             ' counter never overflows.
             Do
-                CommandSet.SendPairedCommand199(3, i)
+                CommandSet.DeviceSetDtr1Dtr0(3, i)
                 CommandSet.DeviceReadMemoryLocation(bk)
 
                 i = i + 1
@@ -144,7 +144,7 @@ Public Class infoForm
             If bk < 128 Then
                 MainFormHelper.SendChannelLevel(bk)
 
-                CommandSet.SendPairedCommand199(c, d)
+                CommandSet.DeviceSetDtr1Dtr0(c, d)
 
                 CommandSet.DeviceReadMemoryLocation(bk)
 
@@ -167,10 +167,10 @@ Public Class infoForm
             If bk < 128 Then
                 MainFormHelper.SendChannelLevel(bk)
 
-                CommandSet.SendPairedCommand199(c, d)
+                CommandSet.DeviceSetDtr1Dtr0(c, d)
 
                 ' The value comes from the second Cmd box, and the reply shows in the Byte box.
-                CommandSet.QueryDeviceCommand193Value32(dat)
+                CommandSet.DeviceWriteMemoryLocation(dat)
                 TextBox5.Text = CommandSet.LastResult
                 MainFormHelper.ResetOutputs()
             End If

@@ -213,15 +213,15 @@ Partial Public Class DeviceConfigForm
                         ' low byte, and the command that follows picks the half. Group 10 gives
                         ' 1024, so high 4 and low 0.
                         j = 2 ^ i
-                        CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
-                        CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))  '16位的寻址指令,G0-G15
+                        CommandSet.DeviceSetDtr2(CByte(j \ 256))
+                        CommandSet.DeviceSetDtr1(CByte(j Mod 256))  '16位的寻址指令,G0-G15
                         CommandSet.DeviceRemoveFromGroups0To15(CommandSet.SelectedAddress)
                     Else
                         ' Group 20 gives 2^4 = 16, so high 0 and low 16, followed by the command
                         ' for the upper half.
                         j = 2 ^ (i - 16) '16位的寻址指令,G16-G31
-                        CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
-                        CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))
+                        CommandSet.DeviceSetDtr2(CByte(j \ 256))
+                        CommandSet.DeviceSetDtr1(CByte(j Mod 256))
                         CommandSet.DeviceRemoveFromGroups16To31(CommandSet.SelectedAddress)
                     End If
                     ' Membership is read back one byte of eight groups at a time, so the bit index
@@ -252,13 +252,13 @@ Partial Public Class DeviceConfigForm
 
                     If i < 16 Then
                         j = 2 ^ i
-                        CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
-                        CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256)) '16位的寻址指令,G0-G15
+                        CommandSet.DeviceSetDtr2(CByte(j \ 256))
+                        CommandSet.DeviceSetDtr1(CByte(j Mod 256)) '16位的寻址指令,G0-G15
                         CommandSet.DeviceAddToGroups0To15(CommandSet.SelectedAddress)
                     Else
                         j = 2 ^ (i - 16) '16位的寻址指令,G16-G31
-                        CommandSet.SendDeviceCommand193Value50(CByte(j \ 256))
-                        CommandSet.SendDeviceCommand193Value49(CByte(j Mod 256))
+                        CommandSet.DeviceSetDtr2(CByte(j \ 256))
+                        CommandSet.DeviceSetDtr1(CByte(j Mod 256))
                         CommandSet.DeviceAddToGroups16To31(CommandSet.SelectedAddress)
                     End If
                     If i < 8 Then

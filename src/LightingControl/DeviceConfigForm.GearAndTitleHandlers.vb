@@ -248,7 +248,7 @@ Partial Public Class DeviceConfigForm
                     addr = shortaddr * 2 + 1
                     i0 = CommandSet.CurrentSlot
                     frameid = CommandSet.SelectedAddress
-                    CommandSet.SendDeviceCommand193Value48(shortaddr)
+                    CommandSet.DeviceSetDtr0(shortaddr)
                     CommandSet.DeviceSetShortAddress(frameid)
                     CommandSet.DeviceQueryStatus(addr)
                     If CommandSet.LastResult >= 0 Then
@@ -312,7 +312,7 @@ Partial Public Class DeviceConfigForm
             If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                 i1 = CommandSet.CurrentSlot
                 frameid = CommandSet.SelectedAddress
-                CommandSet.SendDeviceCommand193Value48(255)
+                CommandSet.DeviceSetDtr0(255)
                 CommandSet.DeviceSetShortAddress(CommandSet.SelectedAddress)
                 CommandSet.DeviceQueryStatus(CommandSet.SelectedAddress)
                 ' Same rule for 103 devices, using ChannelLimitTable and the 103 node prefix.

@@ -486,7 +486,7 @@ Partial Public Class DeviceConfigForm
                 End If
                 If Ctrl_CheckBox_DelectAddrT103.Checked Then
                     ' 255 goes out before the address command for UID, as in the T102 path.
-                    CommandSet.SendDeviceCommand193Value48(255)
+                    CommandSet.DeviceSetDtr0(255)
                     CommandSet.DeviceSetShortAddress(UID)
                 End If
             End If

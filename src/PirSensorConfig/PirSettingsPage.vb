@@ -316,7 +316,7 @@ Module PirSettingsPage
             Else
                 value = 255
             End If
-            CommandSet.SendDeviceCommand193Value48(CByte(value))
+            CommandSet.DeviceSetDtr0(CByte(value))
             CommandSet.SendPairedExtendedCommand38(CommandSet.SelectedAddress, 0)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30

@@ -79,8 +79,8 @@ Module MainFormHelper
         ' goes through the extended command path, and every other address through the plain one.
         For index As Byte = 3 To 8
             If address = 103 Then
-                CommandSet.SendDeviceCommand193Value48(index)
-                CommandSet.SendDeviceCommand193Value49(0)
+                CommandSet.DeviceSetDtr0(index)
+                CommandSet.DeviceSetDtr1(0)
                 CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
             Else
                 CommandSet.SetDtr0(index)
@@ -703,14 +703,14 @@ Module MainFormHelper
             Else
                 target = CByte((code - 1) / 2)
             End If
-            CommandSet.SendDeviceCommand193Value1(target)
+            CommandSet.DeviceInitialise(target)
             CommandSet.DeviceEnableWriteMemory(code)
-            CommandSet.SendPairedCommand199(&H3, 2) : CommandSet.QueryDeviceCommand193Value32(&H55)
+            CommandSet.DeviceSetDtr1Dtr0(&H3, 2) : CommandSet.DeviceWriteMemoryLocation(&H55)
         End If
     End Sub
     Public Sub ResetOutputs()
-        CommandSet.SendPairedCommand199(&H3, 2) : CommandSet.QueryDeviceCommand193Value32(&HFF)
-        CommandSet.SendDeviceCommand193Reset()
+        CommandSet.DeviceSetDtr1Dtr0(&H3, 2) : CommandSet.DeviceWriteMemoryLocation(&HFF)
+        CommandSet.DeviceTerminate()
     End Sub
     ''' <summary>
     ''' Index k holds channel k's label, 64 entries in all. Addresses other than 102 and 103 leave

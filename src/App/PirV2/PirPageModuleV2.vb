@@ -336,7 +336,7 @@ Module PirPageModuleV2
             Else
                 value = 255
             End If
-            Device.Protocol.CommandSet.SendDeviceCommand193Value48(CByte(value))
+            Device.Protocol.CommandSet.DeviceSetDtr0(CByte(value))
             Device.Protocol.CommandSet.SendPairedExtendedCommand38(Device.Protocol.CommandSet.SelectedAddress, 0)
         End If
 

@@ -1548,52 +1548,52 @@ Namespace Device.Protocol
         ''' 2. Value5 to Value8, Value33 and Value48 to Value51 use 1, and sub-codes 3, 9, 10 and 32
         ''' are queries with 3.
         ''' </summary>
-        Public Sub SendDeviceCommand193Reset()
+        Public Sub DeviceTerminate()
             DeviceIO.SendExtendedCommand(1, 193, 0, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(29948))
         End Sub
 
-        Public Sub SendDeviceCommand193Value1(ByVal value As Byte)
+        Public Sub DeviceInitialise(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, 193, 1, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(30058) & value & StringTable.GetString(3466))
         End Sub
 
-        Public Sub SendDeviceCommand193Flag2()
+        Public Sub DeviceRandomise()
             DeviceIO.SendExtendedCommand(2, 193, 2, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(30162))
         End Sub
 
         ''' <summary>
-        ''' Sends 0 as the fourth argument; only the reply is logged. QueryDeviceCommand193Flag10
+        ''' Sends 0 as the fourth argument; only the reply is logged. DeviceQueryShortAddress
         ''' follows the same pattern.
         ''' </summary>
-        Public Function QueryDeviceCommand193Flag3() As Integer
+        Public Function DeviceCompare() As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, 193, 3, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(30294) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Sub SendDeviceCommand193Flag4()
+        Public Sub DeviceWithdraw()
             DeviceIO.SendExtendedCommand(1, 193, 4, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(30410))
         End Sub
 
-        Public Sub SendDeviceCommand193Value5(ByVal value As Byte)
+        Public Sub DeviceSearchAddrH(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 5, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(30518) & value & StringTable.GetString(30624))
         End Sub
 
-        Public Sub SendDeviceCommand193Value6(ByVal value As Byte)
+        Public Sub DeviceSearchAddrM(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 6, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(30634) & value & StringTable.GetString(30624))
         End Sub
 
-        Public Sub SendDeviceCommand193Value7(ByVal value As Byte)
+        Public Sub DeviceSearchAddrL(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 7, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(30740) & value & StringTable.GetString(30624))
         End Sub
 
-        Public Sub SendDeviceCommand193Value8(ByVal value As Byte)
+        Public Sub DeviceProgramShortAddress(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 8, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(30846) & value & StringTable.GetString(30624))
         End Sub
@@ -1602,72 +1602,72 @@ Namespace Device.Protocol
         ''' The caller's value is the fourth argument, logged before the reply. The sub-code 9 in
         ''' the third position is fixed.
         ''' </summary>
-        Public Function QueryDeviceCommand193Value9(ByVal value As Byte) As Integer
+        Public Function DeviceVerifyShortAddress(ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, 193, 9, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(30972) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryDeviceCommand193Flag10() As Integer
+        Public Function DeviceQueryShortAddress() As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, 193, 10, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(31096) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryDeviceCommand193Value32(ByVal value As Byte) As Integer
+        Public Function DeviceWriteMemoryLocation(ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, 193, 32, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(31238) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Sub SendDeviceCommand193Value33(ByVal value As Byte)
+        Public Sub DeviceWriteMemoryLocationNoReply(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 33, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(31366) & value & StringTable.GetString(30624))
         End Sub
 
-        Public Sub SendDeviceCommand193Value48(ByVal value As Byte)
+        Public Sub DeviceSetDtr0(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 48, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(31512) & value & StringTable.GetString(30624))
         End Sub
 
-        Public Sub SendDeviceCommand193Value49(ByVal value As Byte)
+        Public Sub DeviceSetDtr1(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 49, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(31606) & value & StringTable.GetString(30624))
         End Sub
 
-        Public Sub SendDeviceCommand193Value50(ByVal value As Byte)
+        Public Sub DeviceSetDtr2(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 50, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(31700) & value & StringTable.GetString(30624))
         End Sub
 
-        Public Sub SendDeviceCommand193Value51(ByVal value As Byte)
+        Public Sub DeviceSendTestframe(ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 193, 51, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(31794) & value & StringTable.GetString(30624))
         End Sub
 
         ''' <summary>
         ''' The index goes in the third position and the value in the fourth. Both are logged,
-        ''' separated by the fragment that SendPairedCommand199 and 201 also use.
-        ''' QueryPairedCommand197 goes through SendExtendedCommand, unlike SetDtr2AndStore,
+        ''' separated by the fragment that DeviceSetDtr1Dtr0 and 201 also use.
+        ''' DeviceDirectWriteMemory goes through SendExtendedCommand, unlike SetDtr2AndStore,
         ''' and does not touch ChannelStates.
         ''' </summary>
-        Public Function QueryPairedCommand197(ByVal index As Byte, ByVal value As Byte) As Integer
+        Public Function DeviceDirectWriteMemory(ByVal index As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, 197, index, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(31908) & index & StringTable.GetString(32010) & value & StringTable.GetString(7122) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
         ''' <summary>
-        ''' SendPairedCommand199 and 201 use first argument 1 and send four numbers. WriteMemoryLocation
+        ''' DeviceSetDtr1Dtr0 and 201 use first argument 1 and send four numbers. WriteMemoryLocation
         ''' and WriteMemoryLocationNoReply above send only three through SendCommand, so the index-taking forms
         ''' are distinct calls.
         ''' </summary>
-        Public Sub SendPairedCommand199(ByVal index As Byte, ByVal value As Byte)
+        Public Sub DeviceSetDtr1Dtr0(ByVal index As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 199, index, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(32032) & index & StringTable.GetString(32010) & value & StringTable.GetString(30624))
         End Sub
 
-        Public Sub SendPairedCommand201(ByVal index As Byte, ByVal value As Byte)
+        Public Sub DeviceSetDtr2Dtr1(ByVal index As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, 201, index, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(32114) & index & StringTable.GetString(32010) & value & StringTable.GetString(30624))
         End Sub
