@@ -805,7 +805,7 @@ Module CommissioningModule
 
             If CommandSet.ChannelLimitTable(eq1).InstanceCount > 0 Then
                 For imin = 0 To CommandSet.ChannelLimitTable(eq1).InstanceCount - 1
-                    Call CommandSet.QueryPairedExtendedCommand128(er1, imin)                  'QueryStringCharacter
+                    Call CommandSet.QueryInstanceType(er1, imin)                  'QueryStringCharacter
                     CommandSet.ChannelLimitTable(eq1).InstanceTypes(imin) = CommandSet.LastResult
                     ' Always ends equal to the first entry read.
                     CommandSet.SelectedDeviceType = CommandSet.ChannelLimitTable(eq1).InstanceTypes(0)
@@ -937,7 +937,7 @@ Module CommissioningModule
     Public Sub ReadExtendedSetting(ByVal dtrindex As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal el As Byte)
         'Query Name
         If IsRefreshNeeded(addr, el) Then
-            Call CommandSet.QueryPairedExtendedCommand129(dtrindex, name)
+            Call CommandSet.QueryResolution(dtrindex, name)
             CommandSet.ChannelLimitTable(addr).ExtendedSettings(name) = CommandSet.LastResult
         End If
     End Sub

@@ -703,11 +703,11 @@ Partial Public Class DeviceConfigForm
                     iPirDim = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).BlockOneValues(8)
                     ' The shift is limited to 0..12.
                     If iPirDim < 0 Then iPirDim = 0 Else If iPirDim > 12 Then iPirDim = 12
-                    CommandSet.QueryPairedExtendedCommand140(CommandSet.SelectedAddress, i)
+                    CommandSet.QueryInputValue(CommandSet.SelectedAddress, i)
                     ' A negative result counts as no reading and leaves only the prefix text.
                     If CommandSet.LastResult >= 0 Then
                         iNewLightLevel = CommandSet.LastResult
-                        CommandSet.QueryPairedExtendedCommand141(CommandSet.SelectedAddress, i)
+                        CommandSet.QueryInputValueLatch(CommandSet.SelectedAddress, i)
                         ' The two bytes join high then low and are shifted right: 3 and 32 give
                         ' 800, which a shift of 2 shows as 200.
                         If CommandSet.LastResult >= 0 Then iNewLightLevel = iNewLightLevel * 256 + CommandSet.LastResult

@@ -244,10 +244,10 @@ Module PirSettingsPage
                     ElseIf remainder > 12 Then
                         remainder = 12
                     End If
-                    CommandSet.QueryPairedExtendedCommand140(CommandSet.SelectedAddress, slot)
+                    CommandSet.QueryInputValue(CommandSet.SelectedAddress, slot)
                     If CommandSet.LastResult >= 0 Then
                         value = CommandSet.LastResult
-                        CommandSet.QueryPairedExtendedCommand141(CommandSet.SelectedAddress, slot)
+                        CommandSet.QueryInputValueLatch(CommandSet.SelectedAddress, slot)
                         If CommandSet.LastResult >= 0 Then
                             value = value * 256 + CommandSet.LastResult
                         End If

@@ -215,7 +215,7 @@ Module PirPageModule
                 ' whether or not a reading came back. If no instance has type 4, the label keeps
                 ' its previous text.
                 If (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceTypes(index) = 4) Then
-                    Device.Protocol.CommandSet.QueryPairedExtendedCommand140(Device.Protocol.CommandSet.SelectedAddress, index)
+                    Device.Protocol.CommandSet.QueryInputValue(Device.Protocol.CommandSet.SelectedAddress, index)
                     If (Device.Protocol.CommandSet.LastResult >= 0) Then
                         AppModel.ApplicationHost.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658) & CStr(Device.Protocol.CommandSet.LastResult)
                         Exit For

@@ -245,13 +245,13 @@ Module PirPageModuleV2
                         auxValue = 12
                     End If
 
-                    Device.Protocol.CommandSet.QueryPairedExtendedCommand140(Device.Protocol.CommandSet.SelectedAddress, index)
+                    Device.Protocol.CommandSet.QueryInputValue(Device.Protocol.CommandSet.SelectedAddress, index)
 
                     ' A failed 140 query leaves only the prefix text in the label. In both cases
                     ' the loop stops at the first instance of type 4.
                     If (Device.Protocol.CommandSet.LastResult >= 0) Then
                         value = Device.Protocol.CommandSet.LastResult
-                        Device.Protocol.CommandSet.QueryPairedExtendedCommand141(Device.Protocol.CommandSet.SelectedAddress, index)
+                        Device.Protocol.CommandSet.QueryInputValueLatch(Device.Protocol.CommandSet.SelectedAddress, index)
                         If (Device.Protocol.CommandSet.LastResult >= 0) Then
                             ' Command 140 supplies the high byte and 141 the low byte. For
                             ' example, 2 and 88 give 600, and a shift of 2 shows 150. If 141

@@ -1394,42 +1394,42 @@ Namespace Device.Protocol
         ''' SendPairedExtendedCommand33(a, 254) equals DeviceSavePersistentVariables(a).
         ''' QueryPairedExtendedCommand60 to 63 with 254 equal DeviceReadMemoryLocation to 63.
         ''' </summary>
-        Public Sub SendPairedExtendedCommand97(ByVal address As Byte, ByVal value As Byte)
+        Public Sub SetEventPriority(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 97)
             DeviceIO.AppendDebugLog(StringTable.GetString(26828) & address & StringTable.GetString(26898) & value & StringTable.GetString(26924))
         End Sub
 
-        Public Sub SendPairedExtendedCommand98(ByVal address As Byte, ByVal value As Byte)
+        Public Sub EnableInstance(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 98)
             DeviceIO.AppendDebugLog(StringTable.GetString(26978) & address & StringTable.GetString(26898) & value & StringTable.GetString(27042))
         End Sub
 
-        Public Sub SendPairedExtendedCommand99(ByVal address As Byte, ByVal value As Byte)
+        Public Sub DisableInstance(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 99)
             DeviceIO.AppendDebugLog(StringTable.GetString(27096) & address & StringTable.GetString(26898) & value & StringTable.GetString(27162))
         End Sub
 
-        Public Sub SendPairedExtendedCommand100(ByVal address As Byte, ByVal value As Byte)
+        Public Sub SetPrimaryInstanceGroup(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 100)
             DeviceIO.AppendDebugLog(StringTable.GetString(27216) & address & StringTable.GetString(26898) & value & StringTable.GetString(27304))
         End Sub
 
-        Public Sub SendPairedExtendedCommand101(ByVal address As Byte, ByVal value As Byte)
+        Public Sub SetInstanceGroup1(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 101)
             DeviceIO.AppendDebugLog(StringTable.GetString(27360) & address & StringTable.GetString(26898) & value & StringTable.GetString(27436))
         End Sub
 
-        Public Sub SendPairedExtendedCommand102(ByVal address As Byte, ByVal value As Byte)
+        Public Sub SetInstanceGroup2(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 102)
             DeviceIO.AppendDebugLog(StringTable.GetString(27492) & address & StringTable.GetString(26898) & value & StringTable.GetString(27568))
         End Sub
 
-        Public Sub SendPairedExtendedCommand103(ByVal address As Byte, ByVal value As Byte)
+        Public Sub SetEventScheme(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 103)
             DeviceIO.AppendDebugLog(StringTable.GetString(27624) & address & StringTable.GetString(26898) & value & StringTable.GetString(27692))
         End Sub
 
-        Public Sub SendPairedExtendedCommand104(ByVal address As Byte, ByVal value As Byte)
+        Public Sub SetEventFilter(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 104)
             DeviceIO.AppendDebugLog(StringTable.GetString(27748) & address & StringTable.GetString(26898) & value & StringTable.GetString(27816))
         End Sub
@@ -1439,103 +1439,103 @@ Namespace Device.Protocol
         ''' position and the code in the fourth are logged around the shared middle fragment before
         ''' the reply.
         ''' </summary>
-        Public Function QueryPairedExtendedCommand128(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryInstanceType(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 128)
             DeviceIO.AppendDebugLog(StringTable.GetString(27872) & address & StringTable.GetString(26898) & value & StringTable.GetString(27946) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand129(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryResolution(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 129)
             DeviceIO.AppendDebugLog(StringTable.GetString(27990) & address & StringTable.GetString(26898) & value & StringTable.GetString(28058) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand130(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryInstanceError(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 130)
             DeviceIO.AppendDebugLog(StringTable.GetString(28102) & address & StringTable.GetString(26898) & value & StringTable.GetString(28178) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand131(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryInstanceStatus(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 131)
             DeviceIO.AppendDebugLog(StringTable.GetString(28222) & address & StringTable.GetString(26898) & value & StringTable.GetString(28300) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand132(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryEventPriority(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 132)
             DeviceIO.AppendDebugLog(StringTable.GetString(28344) & address & StringTable.GetString(26898) & value & StringTable.GetString(28420) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand134(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryInstanceEnabled(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 134)
             DeviceIO.AppendDebugLog(StringTable.GetString(28464) & address & StringTable.GetString(26898) & value & StringTable.GetString(28544) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand136(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryPrimaryInstanceGroup(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 136)
             DeviceIO.AppendDebugLog(StringTable.GetString(28588) & address & StringTable.GetString(26898) & value & StringTable.GetString(28680) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand137(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryInstanceGroup1(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 137)
             DeviceIO.AppendDebugLog(StringTable.GetString(28724) & address & StringTable.GetString(26898) & value & StringTable.GetString(28804) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand138(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryInstanceGroup2(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 138)
             DeviceIO.AppendDebugLog(StringTable.GetString(28848) & address & StringTable.GetString(26898) & value & StringTable.GetString(28928) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand139(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryEventScheme(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 139)
             DeviceIO.AppendDebugLog(StringTable.GetString(28972) & address & StringTable.GetString(26898) & value & StringTable.GetString(29044) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand140(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryInputValue(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 140)
             DeviceIO.AppendDebugLog(StringTable.GetString(29088) & address & StringTable.GetString(26898) & value & StringTable.GetString(29158) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand141(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryInputValueLatch(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 141)
             DeviceIO.AppendDebugLog(StringTable.GetString(29202) & address & StringTable.GetString(26898) & value & StringTable.GetString(29284) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand142(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryFeatureType(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 142)
             DeviceIO.AppendDebugLog(StringTable.GetString(29328) & address & StringTable.GetString(26898) & value & StringTable.GetString(29400) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand143(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryNextFeatureType(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 143)
             DeviceIO.AppendDebugLog(StringTable.GetString(29444) & address & StringTable.GetString(26898) & value & StringTable.GetString(29526) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand144(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryEventFilter0To7(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 144)
             DeviceIO.AppendDebugLog(StringTable.GetString(29570) & address & StringTable.GetString(26898) & value & StringTable.GetString(29650) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand145(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryEventFilter8To15(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 145)
             DeviceIO.AppendDebugLog(StringTable.GetString(29694) & address & StringTable.GetString(26898) & value & StringTable.GetString(29776) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand146(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QueryEventFilter16To23(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 146)
             DeviceIO.AppendDebugLog(StringTable.GetString(29820) & address & StringTable.GetString(26898) & value & StringTable.GetString(29904) & LastResult & StringTable.GetString(478))
             Return LastResult
