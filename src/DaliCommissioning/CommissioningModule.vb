@@ -948,17 +948,17 @@ Module CommissioningModule
             ' Read only when the DeviceTypes entry at index name is 1. Otherwise the buffer values
             ' are left as they were.
             If CommandSet.ChannelLimitTable(addr).InstanceTypes(name) = 1 Then
-                Call CommandSet.QueryPairedExtendedCommand11(dtrindex, name)
+                Call CommandSet.ButtonQueryShortTimerMin(dtrindex, name)
                 CommandSet.ChannelBufferTable(addr).Setting11(name) = CommandSet.LastResult
-                Call CommandSet.QueryPairedExtendedCommand13(dtrindex, name)
+                Call CommandSet.ButtonQueryDoubleTimerMin(dtrindex, name)
                 CommandSet.ChannelBufferTable(addr).Setting13(name) = CommandSet.LastResult
-                Call CommandSet.QueryPairedExtendedCommand10(dtrindex, name)
+                Call CommandSet.ButtonQueryShortTimer(dtrindex, name)
                 CommandSet.ChannelBufferTable(addr).Setting10(name) = CommandSet.LastResult
-                Call CommandSet.QueryPairedExtendedCommand12(dtrindex, name)
+                Call CommandSet.ButtonQueryDoubleTimer(dtrindex, name)
                 CommandSet.ChannelBufferTable(addr).Setting12(name) = CommandSet.LastResult
-                Call CommandSet.QueryPairedExtendedCommand14(dtrindex, name)
+                Call CommandSet.ButtonQueryRepeatTimer(dtrindex, name)
                 CommandSet.ChannelBufferTable(addr).Setting14(name) = CommandSet.LastResult
-                Call CommandSet.QueryPairedExtendedCommand15(dtrindex, name)
+                Call CommandSet.ButtonQueryStuckTimer(dtrindex, name)
                 CommandSet.ChannelBufferTable(addr).Setting15(name) = CommandSet.LastResult
             End If
         End If
@@ -969,7 +969,7 @@ Module CommissioningModule
         If IsRefreshNeeded(addr, el) Then
             ' Read only when the DeviceTypes entry at index name is 3.
             If CommandSet.ChannelLimitTable(addr).InstanceTypes(name) = 3 Then
-                Call CommandSet.QueryPairedExtendedCommand43(dtrindex, name)
+                Call CommandSet.QuerySensitivity(dtrindex, name)
                 CommandSet.ChannelFilterTable(addr).SensitivityValues(name) = CommandSet.LastResult
             End If
         End If

@@ -317,7 +317,7 @@ Module PirSettingsPage
                 value = 255
             End If
             CommandSet.DeviceSetDtr0(CByte(value))
-            CommandSet.SendPairedExtendedCommand38(CommandSet.SelectedAddress, 0)
+            CommandSet.SetSensitivity(CommandSet.SelectedAddress, 0)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
         CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))

@@ -337,7 +337,7 @@ Module PirPageModuleV2
                 value = 255
             End If
             Device.Protocol.CommandSet.DeviceSetDtr0(CByte(value))
-            Device.Protocol.CommandSet.SendPairedExtendedCommand38(Device.Protocol.CommandSet.SelectedAddress, 0)
+            Device.Protocol.CommandSet.SetSensitivity(Device.Protocol.CommandSet.SelectedAddress, 0)
         End If
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50

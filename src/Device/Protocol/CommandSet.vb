@@ -1390,8 +1390,8 @@ Namespace Device.Protocol
         ''' fixed code in the fourth. These are the same positions that carry 254 and the mode
         ''' number in the SendExtendedCommand254 wrappers above. Passing 254 as the value therefore
         ''' reproduces a Mode call whenever the first argument and code match.
-        ''' SendPairedExtendedCommandA0(a, 254) equals DeviceIdentify(a), and
-        ''' SendPairedExtendedCommand33(a, 254) equals DeviceSavePersistentVariables(a).
+        ''' ButtonSetShortTimer(a, 254) equals DeviceIdentify(a), and
+        ''' OccupancySetHoldTimer(a, 254) equals DeviceSavePersistentVariables(a).
         ''' QueryPairedExtendedCommand60 to 63 with 254 equal DeviceReadMemoryLocation to 63.
         ''' </summary>
         Public Sub SetEventPriority(ByVal address As Byte, ByVal value As Byte)
@@ -1676,22 +1676,22 @@ Namespace Device.Protocol
         ''' Codes 0 to 3 go in the fourth position with first argument 2. A0 and A1 with value 254
         ''' coincide with DeviceIdentify and Mode1 for the same address.
         ''' </summary>
-        Public Sub SendPairedExtendedCommandA0(ByVal address As Byte, ByVal value As Byte)
+        Public Sub ButtonSetShortTimer(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 0)
             DeviceIO.AppendDebugLog(StringTable.GetString(32196) & address & StringTable.GetString(26898) & value & StringTable.GetString(32266))
         End Sub
 
-        Public Sub SendPairedExtendedCommandA1(ByVal address As Byte, ByVal value As Byte)
+        Public Sub ButtonSetDoubleTimer(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 1)
             DeviceIO.AppendDebugLog(StringTable.GetString(32318) & address & StringTable.GetString(26898) & value & StringTable.GetString(32390))
         End Sub
 
-        Public Sub SendPairedExtendedCommandA2(ByVal address As Byte, ByVal value As Byte)
+        Public Sub ButtonSetRepeatTimer(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 2)
             DeviceIO.AppendDebugLog(StringTable.GetString(32442) & address & StringTable.GetString(26898) & value & StringTable.GetString(32514))
         End Sub
 
-        Public Sub SendPairedExtendedCommandA3(ByVal address As Byte, ByVal value As Byte)
+        Public Sub ButtonSetStuckTimer(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 3)
             DeviceIO.AppendDebugLog(StringTable.GetString(32566) & address & StringTable.GetString(26898) & value & StringTable.GetString(32636))
         End Sub
@@ -1700,68 +1700,68 @@ Namespace Device.Protocol
         ''' Paired extended queries for codes 10 to 15. Each stores its reply in LastResult before
         ''' logging it.
         ''' </summary>
-        Public Function QueryPairedExtendedCommand10(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function ButtonQueryShortTimer(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 10)
             DeviceIO.AppendDebugLog(StringTable.GetString(32688) & address & StringTable.GetString(26898) & value & StringTable.GetString(32764) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand11(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function ButtonQueryShortTimerMin(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 11)
             DeviceIO.AppendDebugLog(StringTable.GetString(32806) & address & StringTable.GetString(26898) & value & StringTable.GetString(32890) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand12(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function ButtonQueryDoubleTimer(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 12)
             DeviceIO.AppendDebugLog(StringTable.GetString(32932) & address & StringTable.GetString(26898) & value & StringTable.GetString(33010) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand13(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function ButtonQueryDoubleTimerMin(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 13)
             DeviceIO.AppendDebugLog(StringTable.GetString(33052) & address & StringTable.GetString(26898) & value & StringTable.GetString(33138) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand14(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function ButtonQueryRepeatTimer(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 14)
             DeviceIO.AppendDebugLog(StringTable.GetString(33180) & address & StringTable.GetString(26898) & value & StringTable.GetString(33258) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand15(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function ButtonQueryStuckTimer(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 15)
             DeviceIO.AppendDebugLog(StringTable.GetString(33300) & address & StringTable.GetString(26898) & value & StringTable.GetString(33376) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
         ''' <summary>
-        ''' Within codes 32 to 38, this wrapper and SendPairedExtendedCommand36 pass 1 as the first
+        ''' Within codes 32 to 38, this wrapper and OccupancyCancelHoldTimer pass 1 as the first
         ''' argument. Codes 33 to 35, 37 and 38 pass 2, so the first argument cannot be inferred
         ''' from the code.
         ''' </summary>
-        Public Sub SendPairedExtendedCommand32(ByVal address As Byte, ByVal value As Byte)
+        Public Sub OccupancyCatchMovement(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, address, value, 32)
             DeviceIO.AppendDebugLog(StringTable.GetString(33418) & address & StringTable.GetString(26898) & value & StringTable.GetString(33488))
         End Sub
 
-        Public Sub SendPairedExtendedCommand33(ByVal address As Byte, ByVal value As Byte)
+        Public Sub OccupancySetHoldTimer(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 33)
             DeviceIO.AppendDebugLog(StringTable.GetString(33518) & address & StringTable.GetString(26898) & value & StringTable.GetString(33588))
         End Sub
 
-        Public Sub SendPairedExtendedCommand34(ByVal address As Byte, ByVal value As Byte)
+        Public Sub OccupancySetReportTimer(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 34)
             DeviceIO.AppendDebugLog(StringTable.GetString(33642) & address & StringTable.GetString(26898) & value & StringTable.GetString(33716))
         End Sub
 
-        Public Sub SendPairedExtendedCommand35(ByVal address As Byte, ByVal value As Byte)
+        Public Sub OccupancySetDeadtimeTimer(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 35)
             DeviceIO.AppendDebugLog(StringTable.GetString(33770) & address & StringTable.GetString(26898) & value & StringTable.GetString(33848))
         End Sub
 
-        Public Sub SendPairedExtendedCommand36(ByVal address As Byte, ByVal value As Byte)
+        Public Sub OccupancyCancelHoldTimer(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(1, address, value, 36)
             DeviceIO.AppendDebugLog(StringTable.GetString(33902) & address & StringTable.GetString(26898) & value & StringTable.GetString(33978))
         End Sub
@@ -1771,7 +1771,7 @@ Namespace Device.Protocol
             DeviceIO.AppendDebugLog(StringTable.GetString(34032) & address & StringTable.GetString(26898) & value & StringTable.GetString(34112))
         End Sub
 
-        Public Sub SendPairedExtendedCommand38(ByVal address As Byte, ByVal value As Byte)
+        Public Sub SetSensitivity(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendExtendedCommand(2, address, value, 38)
             DeviceIO.AppendDebugLog(StringTable.GetString(34166) & address & StringTable.GetString(26898) & value & StringTable.GetString(34238))
         End Sub
@@ -1791,7 +1791,7 @@ Namespace Device.Protocol
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand43(ByVal address As Byte, ByVal value As Byte) As Integer
+        Public Function QuerySensitivity(ByVal address As Byte, ByVal value As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, value, 43)
             DeviceIO.AppendDebugLog(StringTable.GetString(34556) & address & StringTable.GetString(26898) & value & StringTable.GetString(34632) & LastResult & StringTable.GetString(478))
             Return LastResult
