@@ -97,7 +97,7 @@ Public Class DeviceTitleTests
                    Open(103, 2)
                    MainForm.T103_Button_DelShortAddr.PerformClick()
                    Assert.Equal(-1, CommandSet.DeviceQueryStatus(5))
-                   Assert.Equal(-1, CommandSet.ChannelLimitTable(2).ShortAddress)
+                   Assert.Equal(-1, CommandSet.InputDeviceTable(2).ShortAddress)
                    Assert.Same(MainForm.App_TabPage_Home, MainForm.TabControlForm.SelectedTab)
                End Sub)
     End Sub
@@ -128,11 +128,11 @@ Public Class DeviceTitleTests
                    Assert.Equal(mask, CommandSet.ChannelStates(0).GroupMask)
 
                    Open(103, 0)
-                   Dim groups = CommandSet.ChannelLimitTable(0).GroupMask
+                   Dim groups = CommandSet.InputDeviceTable(0).GroupMask
                    CommandSet.SelectedAddress = 121
                    MainForm.T103_Button_Group20.PerformClick()
                    Assert.Equal(Color.Gainsboro, MainForm.T103_Button_Group20.BackColor)
-                   Assert.Equal(groups, CommandSet.ChannelLimitTable(0).GroupMask)
+                   Assert.Equal(groups, CommandSet.InputDeviceTable(0).GroupMask)
                End Sub)
     End Sub
 
@@ -147,7 +147,7 @@ Public Class DeviceTitleTests
                    MainForm.T103_Button_Group3.PerformClick()
                    Assert.Equal({0, 16, 64}, {CommandSet.DeviceQueryGroups0To7(1), CommandSet.DeviceQueryGroups16To23(1), CommandSet.DeviceQueryGroups24To31(1)})
                    Assert.Equal({Color.Gainsboro, Color.SkyBlue, Color.SkyBlue}, {MainForm.T103_Button_Group3.BackColor, MainForm.T103_Button_Group20.BackColor, MainForm.T103_Button_Group30.BackColor})
-                   Assert.Equal(&H40100000, CommandSet.ChannelLimitTable(0).GroupMask)
+                   Assert.Equal(&H40100000, CommandSet.InputDeviceTable(0).GroupMask)
                End Sub)
     End Sub
 End Class

@@ -20,9 +20,9 @@ Public Class InstallationTests
                    Assert.Equal({0, 1, -1, -1}, Enumerable.Range(0, 4).Select(Function(i) CommandSet.ChannelStates(i).ShortAddress))
                    Assert.Equal({6, 7}, {CommandSet.ChannelStates(0).DeviceType, CommandSet.ChannelStates(1).DeviceType})
                    Assert.Equal({3, 2}, {CommandSet.ChannelStates(0).GroupMask, CommandSet.ChannelStates(1).GroupMask})
-                   Assert.Equal({0, -1, 2}, Enumerable.Range(0, 3).Select(Function(i) CommandSet.ChannelLimitTable(i).ShortAddress))
-                   Assert.Equal({"PIR 360 DL", "Rotary dim"}, {CommandSet.ChannelLimitTable(0).ProductName, CommandSet.ChannelLimitTable(2).ProductName})
-                   Assert.Equal({3, 2}, {CommandSet.ChannelLimitTable(0).InstanceTypes(0), CommandSet.ChannelLimitTable(2).InstanceTypes(0)})
+                   Assert.Equal({0, -1, 2}, Enumerable.Range(0, 3).Select(Function(i) CommandSet.InputDeviceTable(i).ShortAddress))
+                   Assert.Equal({"PIR 360 DL", "Rotary dim"}, {CommandSet.InputDeviceTable(0).ProductName, CommandSet.InputDeviceTable(2).ProductName})
+                   Assert.Equal({3, 2}, {CommandSet.InputDeviceTable(0).InstanceTypes(0), CommandSet.InputDeviceTable(2).InstanceTypes(0)})
                    Assert.False(MainForm.PanelWaitCircle.Visible)
                End Sub)
         ' the last of the 64 gear and 64 input-device slots
@@ -48,7 +48,7 @@ Public Class InstallationTests
                    Assert.Equal({2, 4, 2}, {1, 3, 5}.Select(Function(a) CommandSet.DeviceQueryNumberOfInstances(a)))
                    ' and the sync that follows caches them
                    Assert.Equal({2, 3}, {CommandSet.ChannelStates(2).ShortAddress, CommandSet.ChannelStates(3).ShortAddress})
-                   Assert.Equal("Pushbutton 4", CommandSet.ChannelLimitTable(1).ProductName)
+                   Assert.Equal("Pushbutton 4", CommandSet.InputDeviceTable(1).ProductName)
                End Sub)
     End Sub
 
@@ -66,7 +66,7 @@ Public Class InstallationTests
                    Assert.Equal({2, 2, 4}, {1, 3, 5}.Select(Function(a) CommandSet.DeviceQueryNumberOfInstances(a)).OrderBy(Function(n) n))
                    ' groups are cleared
                    Assert.Equal({0, 0, 0, 0}, {1, 3, 5, 7}.Select(Function(a) CommandSet.QueryGroups0To7(a)))
-                   Assert.Equal({0, 1, 2}, Enumerable.Range(0, 3).Select(Function(i) CommandSet.ChannelLimitTable(i).ShortAddress))
+                   Assert.Equal({0, 1, 2}, Enumerable.Range(0, 3).Select(Function(i) CommandSet.InputDeviceTable(i).ShortAddress))
                End Sub)
     End Sub
 End Class

@@ -63,7 +63,7 @@ Namespace Dali
 				CommandSet.SetDtr0(7)
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryTestTiming(buses)
-				CommandSet.ChannelTimings(addr).ProlongTime = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).ProlongTime = CommandSet.LastResult
 				CommandSet.SetDtr0(0)
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryTestTiming(buses)
@@ -77,17 +77,17 @@ Namespace Dali
 						' The high byte comes from selector 0 and the low byte from selector 1.
 						' Example: 2 and 88 give 600. If either byte fails, its negative answer is
 						' stored.
-						CommandSet.ChannelTimings(addr).NextFunctionTestTime = highByte * 256 + CommandSet.LastResult
+						CommandSet.ChannelEmergencyTable(addr).NextFunctionTestTime = highByte * 256 + CommandSet.LastResult
 					Else
-						CommandSet.ChannelTimings(addr).NextFunctionTestTime = CommandSet.LastResult
+						CommandSet.ChannelEmergencyTable(addr).NextFunctionTestTime = CommandSet.LastResult
 					End If
 				Else
-					CommandSet.ChannelTimings(addr).NextFunctionTestTime = CommandSet.LastResult
+					CommandSet.ChannelEmergencyTable(addr).NextFunctionTestTime = CommandSet.LastResult
 				End If
 				CommandSet.SetDtr0(4)
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryTestTiming(buses)
-				CommandSet.ChannelTimings(addr).FunctionTestInterval = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).FunctionTestInterval = CommandSet.LastResult
 				CommandSet.SetDtr0(2)
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryTestTiming(buses)
@@ -97,27 +97,27 @@ Namespace Dali
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyQueryTestTiming(buses)
 					If CommandSet.LastResult >= 0 Then
-						CommandSet.ChannelTimings(addr).NextDurationTestTime = highByte * 256 + CommandSet.LastResult
+						CommandSet.ChannelEmergencyTable(addr).NextDurationTestTime = highByte * 256 + CommandSet.LastResult
 					Else
-						CommandSet.ChannelTimings(addr).NextDurationTestTime = CommandSet.LastResult
+						CommandSet.ChannelEmergencyTable(addr).NextDurationTestTime = CommandSet.LastResult
 					End If
 				Else
-					CommandSet.ChannelTimings(addr).NextDurationTestTime = CommandSet.LastResult
+					CommandSet.ChannelEmergencyTable(addr).NextDurationTestTime = CommandSet.LastResult
 				End If
 				CommandSet.SetDtr0(5)
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryTestTiming(buses)
-				CommandSet.ChannelTimings(addr).DurationTestInterval = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).DurationTestInterval = CommandSet.LastResult
 				CommandSet.SetDtr0(6)
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryTestTiming(buses)
-				CommandSet.ChannelTimings(addr).TestExecutionTimeout = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).TestExecutionTimeout = CommandSet.LastResult
 			End If
 			MainFormHelper.HideWaitCircle()
 		End Sub
 
 		Public Sub ShowEmergencySettings(ByVal addr As Byte)
-			Dim value As Integer = CommandSet.ChannelTimings(addr).ProlongTime
+			Dim value As Integer = CommandSet.ChannelEmergencyTable(addr).ProlongTime
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(0)
 			ElseIf value > 255 Then
@@ -125,7 +125,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).NextFunctionTestTime
+			value = CommandSet.ChannelEmergencyTable(addr).NextFunctionTestTime
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = CStr(0)
 			ElseIf value > 65535 Then
@@ -134,7 +134,7 @@ Namespace Dali
 				' Shown as value / 4 with two decimals. Example: 600 gives 150.
 				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = Math.Round(value / 4, 2).ToString()
 			End If
-			value = CommandSet.ChannelTimings(addr).FunctionTestInterval
+			value = CommandSet.ChannelEmergencyTable(addr).FunctionTestInterval
 			' Values below 1 leave the box empty, so WriteEmergencyTimers skips this write.
 			If value < 1 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = ""
@@ -143,7 +143,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).NextDurationTestTime
+			value = CommandSet.ChannelEmergencyTable(addr).NextDurationTestTime
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = CStr(0)
 			ElseIf value > 65535 Then
@@ -151,7 +151,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = Math.Round(value / 4, 2).ToString()
 			End If
-			value = CommandSet.ChannelTimings(addr).DurationTestInterval
+			value = CommandSet.ChannelEmergencyTable(addr).DurationTestInterval
 			If value < 1 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = ""
 			ElseIf value > 97 Then
@@ -159,7 +159,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).TestExecutionTimeout
+			value = CommandSet.ChannelEmergencyTable(addr).TestExecutionTimeout
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = ""
 			ElseIf value > 255 Then
@@ -167,7 +167,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).EmergencyLevel
+			value = CommandSet.ChannelEmergencyTable(addr).EmergencyLevel
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = ""
 			ElseIf value > 255 Then
@@ -175,7 +175,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).EmergencyMinLevel
+			value = CommandSet.ChannelEmergencyTable(addr).EmergencyMinLevel
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = ""
 			ElseIf value > 255 Then
@@ -183,7 +183,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = CStr(value)
 			End If
-			value = CommandSet.ChannelTimings(addr).EmergencyMaxLevel
+			value = CommandSet.ChannelEmergencyTable(addr).EmergencyMaxLevel
 			If value < 0 Then
 				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = ""
 			ElseIf value > 255 Then

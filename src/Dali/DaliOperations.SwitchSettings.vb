@@ -59,31 +59,31 @@ Namespace Dali
 			If CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingQueryFeatures(buses)
-				CommandSet.ChannelRouteTable(addr).Features = CommandSet.LastResult
+				CommandSet.ChannelSwitchingTable(addr).Features = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingQuerySwitchStatus(buses)
-				CommandSet.ChannelRouteTable(addr).SwitchStatus = CommandSet.LastResult
+				CommandSet.ChannelSwitchingTable(addr).SwitchStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingQueryUpSwitchOnThreshold(buses)
-				CommandSet.ChannelRouteTable(addr).UpSwitchOnThreshold = CommandSet.LastResult
+				CommandSet.ChannelSwitchingTable(addr).UpSwitchOnThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingQueryUpSwitchOffThreshold(buses)
-				CommandSet.ChannelRouteTable(addr).UpSwitchOffThreshold = CommandSet.LastResult
+				CommandSet.ChannelSwitchingTable(addr).UpSwitchOffThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingQueryDownSwitchOnThreshold(buses)
-				CommandSet.ChannelRouteTable(addr).DownSwitchOnThreshold = CommandSet.LastResult
+				CommandSet.ChannelSwitchingTable(addr).DownSwitchOnThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingQueryDownSwitchOffThreshold(buses)
-				CommandSet.ChannelRouteTable(addr).DownSwitchOffThreshold = CommandSet.LastResult
+				CommandSet.ChannelSwitchingTable(addr).DownSwitchOffThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingQueryGearType(buses)
-				CommandSet.ChannelRouteTable(addr).RouteG = CommandSet.LastResult
+				CommandSet.ChannelSwitchingTable(addr).RouteG = CommandSet.LastResult
 			End If
 			MainFormHelper.HideWaitCircle()
 		End Sub
 
 		Public Sub ShowSwitchStatus(ByVal addr As Byte)
-			Dim UnitMin_Tresh As Integer = CommandSet.ChannelRouteTable(addr).UpSwitchOnThreshold
+			Dim UnitMin_Tresh As Integer = CommandSet.ChannelSwitchingTable(addr).UpSwitchOnThreshold
 			' Levels 1 and 3 treat 0 like 255 and untick the box, while levels 2 and 4 accept 0.
 			' Any value of 255 or negative unticks, matching the 255 that WriteSwitchSettings
 			' sends for an unticked box. TrackBar.Value throws outside its range, and this method
@@ -99,7 +99,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).DownSwitchOffThreshold
+			UnitMin_Tresh = CommandSet.ChannelSwitchingTable(addr).DownSwitchOffThreshold
 			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
@@ -111,7 +111,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).UpSwitchOffThreshold
+			UnitMin_Tresh = CommandSet.ChannelSwitchingTable(addr).UpSwitchOffThreshold
 			If UnitMin_Tresh > 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
@@ -123,7 +123,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelRouteTable(addr).DownSwitchOnThreshold
+			UnitMin_Tresh = CommandSet.ChannelSwitchingTable(addr).DownSwitchOnThreshold
 			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value = UnitMin_Tresh
 				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))

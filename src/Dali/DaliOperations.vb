@@ -826,9 +826,9 @@ Namespace Dali
 			' Example: high 1 and low 244 give 500. A 0 and 0 pair counts as no value, so 0 is
 			' never stored.
 			If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-				CommandSet.ChannelMapTable(addr).ColourTemperature = -1
+				CommandSet.ChannelColourTable(addr).ColourTemperature = -1
 			Else
-				CommandSet.ChannelMapTable(addr).ColourTemperature = highByte * 256 + lowByte
+				CommandSet.ChannelColourTable(addr).ColourTemperature = highByte * 256 + lowByte
 			End If
 			If NeedsRefresh(addr, subfunction) <> 0 Then
 				CommandSet.QueryPhysicalMinimum(buses)
@@ -853,9 +853,9 @@ Namespace Dali
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).PowerOnTc = -1
+					CommandSet.ChannelColourTable(addr).PowerOnTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).PowerOnTc = CInt(highByte * 256 + lowByte)
+					CommandSet.ChannelColourTable(addr).PowerOnTc = CInt(highByte * 256 + lowByte)
 				End If
 				CommandSet.QuerySystemFailureLevel(buses)
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
@@ -866,9 +866,9 @@ Namespace Dali
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).SystemFailureTc = -1
+					CommandSet.ChannelColourTable(addr).SystemFailureTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).SystemFailureTc = CInt(highByte * 256 + lowByte)
+					CommandSet.ChannelColourTable(addr).SystemFailureTc = CInt(highByte * 256 + lowByte)
 				End If
 				CommandSet.QueryFadeTimeFadeRate(buses)
 				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
@@ -882,9 +882,9 @@ Namespace Dali
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).PhysicalCoolestTc = -1
+					CommandSet.ChannelColourTable(addr).PhysicalCoolestTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).PhysicalCoolestTc = highByte * 256 + lowByte
+					CommandSet.ChannelColourTable(addr).PhysicalCoolestTc = highByte * 256 + lowByte
 				End If
 				CommandSet.SetDtr0(131)
 				CommandSet.EnableDeviceType(8)
@@ -893,9 +893,9 @@ Namespace Dali
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).PhysicalWarmestTc = -1
+					CommandSet.ChannelColourTable(addr).PhysicalWarmestTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).PhysicalWarmestTc = highByte * 256 + lowByte
+					CommandSet.ChannelColourTable(addr).PhysicalWarmestTc = highByte * 256 + lowByte
 				End If
 				CommandSet.SetDtr0(128)
 				CommandSet.EnableDeviceType(8)
@@ -904,9 +904,9 @@ Namespace Dali
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).CoolestTc = -1
+					CommandSet.ChannelColourTable(addr).CoolestTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).CoolestTc = highByte * 256 + lowByte
+					CommandSet.ChannelColourTable(addr).CoolestTc = highByte * 256 + lowByte
 				End If
 				CommandSet.SetDtr0(130)
 				CommandSet.EnableDeviceType(8)
@@ -915,9 +915,9 @@ Namespace Dali
 				CommandSet.QueryContentDtr0(buses)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-					CommandSet.ChannelMapTable(addr).WarmestTc = -1
+					CommandSet.ChannelColourTable(addr).WarmestTc = -1
 				Else
-					CommandSet.ChannelMapTable(addr).WarmestTc = highByte * 256 + lowByte
+					CommandSet.ChannelColourTable(addr).WarmestTc = highByte * 256 + lowByte
 				End If
 				For index = 0 To 15
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
@@ -930,9 +930,9 @@ Namespace Dali
 					CommandSet.QueryContentDtr0(buses)
 					lowByte = CommandSet.LastResult
 					If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
-						CommandSet.ChannelMapTable(addr).SceneTc(index) = -1
+						CommandSet.ChannelColourTable(addr).SceneTc(index) = -1
 					Else
-						CommandSet.ChannelMapTable(addr).SceneTc(index) = CInt(highByte * 256 + lowByte)
+						CommandSet.ChannelColourTable(addr).SceneTc(index) = CInt(highByte * 256 + lowByte)
 					End If
 				Next
 			End If
@@ -957,8 +957,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).PowerOnTc > 0 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).PowerOnTc))
+				If CommandSet.ChannelColourTable(addr).PowerOnTc > 0 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PowerOnTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Clear()
@@ -967,8 +967,8 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).SystemFailureTc > 0 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).SystemFailureTc))
+				If CommandSet.ChannelColourTable(addr).SystemFailureTc > 0 Then
+					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).SystemFailureTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Clear()
@@ -982,29 +982,29 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).PhysicalCoolestTc > 0 Then
+				If CommandSet.ChannelColourTable(addr).PhysicalCoolestTc > 0 Then
 					' un and uo are updated only when ur and us are positive. Otherwise the track
 					' bar bounds below keep their earlier values.
-					CommandSet.ChannelMapTable(addr).PhysicalCoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).PhysicalCoolestTc)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).PhysicalCoolestTc))
+					CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).PhysicalCoolestTc)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PhysicalCoolestTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).PhysicalWarmestTc > 0 Then
-					CommandSet.ChannelMapTable(addr).PhysicalWarmestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).PhysicalWarmestTc)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).PhysicalWarmestTc))
+				If CommandSet.ChannelColourTable(addr).PhysicalWarmestTc > 0 Then
+					CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).PhysicalWarmestTc)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PhysicalWarmestTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).CoolestTc > 0 Then
-					CommandSet.ChannelMapTable(addr).CoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).CoolestTc)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).CoolestTc))
+				If CommandSet.ChannelColourTable(addr).CoolestTc > 0 Then
+					CommandSet.ChannelColourTable(addr).CoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).CoolestTc)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).CoolestTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.SelectedIndex = 0
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Clear()
-				If CommandSet.ChannelMapTable(addr).WarmestTc > 0 Then
-					CommandSet.ChannelMapTable(addr).WarmestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).WarmestTc)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).WarmestTc))
+				If CommandSet.ChannelColourTable(addr).WarmestTc > 0 Then
+					CommandSet.ChannelColourTable(addr).WarmestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).WarmestTc)
+					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).WarmestTc))
 					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.SelectedIndex = 0
 				End If
 				For index = 0 To 15
@@ -1017,8 +1017,8 @@ Namespace Dali
 						MainFormHelper.Tab209Combos(index).Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).SceneLevels(index))))
 						MainFormHelper.Tab209Combos(index).SelectedIndex = 0
 					End If
-					If CommandSet.ChannelMapTable(addr).SceneTc(index) > 0 Then
-						MainFormHelper.Tab209Combos(index + 16).Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelMapTable(addr).SceneTc(index)))
+					If CommandSet.ChannelColourTable(addr).SceneTc(index) > 0 Then
+						MainFormHelper.Tab209Combos(index + 16).Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).SceneTc(index)))
 						MainFormHelper.Tab209Combos(index + 16).SelectedIndex = 0
 					End If
 					Application.DoEvents()
@@ -1032,20 +1032,20 @@ Namespace Dali
 					End If
 				End If
 				' Only a positive ug moves the track bar; -1 leaves it where it was.
-				If CommandSet.ChannelMapTable(addr).ColourTemperature > 0 Then
-					CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelMapTable(addr).ColourTemperature)
+				If CommandSet.ChannelColourTable(addr).ColourTemperature > 0 Then
+					CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).ColourTemperature)
 					' TrackBar.Value throws outside Minimum..Maximum, so ud is clamped into uo..un
 					' first. Example: ud 120 with uo 150 and un 370 becomes 150.
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelMapTable(addr).PhysicalWarmestTcKelvin
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelMapTable(addr).PhysicalCoolestTcKelvin
-					If CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin < CommandSet.ChannelMapTable(addr).PhysicalWarmestTcKelvin Then
-						CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin = CommandSet.ChannelMapTable(addr).PhysicalWarmestTcKelvin
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin
+					If CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin < CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin Then
+						CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin = CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin
 					End If
-					If CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin > CommandSet.ChannelMapTable(addr).PhysicalCoolestTcKelvin Then
-						CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin = CommandSet.ChannelMapTable(addr).PhysicalCoolestTcKelvin
+					If CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin > CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin Then
+						CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin = CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin
 					End If
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin
-					ApplicationHost.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelMapTable(addr).ColourTemperatureKelvin)
+					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin
+					ApplicationHost.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin)
 				End If
 			Catch ex As Exception
 			End Try
@@ -1286,34 +1286,34 @@ Namespace Dali
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryEmergencyMode(buses)
-				CommandSet.ChannelTimings(addr).EmergencyMode = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).EmergencyMode = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryEmergencyStatus(buses)
-				CommandSet.ChannelTimings(addr).EmergencyStatus = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).EmergencyStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryFailureStatus(buses)
-				CommandSet.ChannelTimings(addr).FailureStatus = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).FailureStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryBatteryCharge(buses)
-				CommandSet.ChannelTimings(addr).BatteryCharge = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).BatteryCharge = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryDurationTestResult(buses)
-				CommandSet.ChannelTimings(addr).DurationTestResult = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).DurationTestResult = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryLampEmergencyTime(buses)
-				CommandSet.ChannelTimings(addr).LampEmergencyTime = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).LampEmergencyTime = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryLampTotalOperationTime(buses)
-				CommandSet.ChannelTimings(addr).LampTotalOperationTime = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).LampTotalOperationTime = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
 				CommandSet.EmergencyQueryRatedDuration(buses)
-				CommandSet.ChannelTimings(addr).RatedDuration = CommandSet.LastResult
+				CommandSet.ChannelEmergencyTable(addr).RatedDuration = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingQuerySwitchStatus(buses)
-				CommandSet.ChannelRouteTable(addr).SwitchStatus = CommandSet.LastResult
+				CommandSet.ChannelSwitchingTable(addr).SwitchStatus = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			End If
 		End Sub
@@ -1338,7 +1338,7 @@ Namespace Dali
 				Next
 			End If
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
-				value = CShort(CommandSet.ChannelTimings(addr).EmergencyMode)
+				value = CShort(CommandSet.ChannelEmergencyTable(addr).EmergencyMode)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b0, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b1, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b2, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b3, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b4, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b5, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b6, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1353,7 +1353,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).EmergencyStatus)
+				value = CShort(CommandSet.ChannelEmergencyTable(addr).EmergencyStatus)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b0, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b1, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b2, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b3, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b4, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b5, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b6, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1368,7 +1368,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).FailureStatus)
+				value = CShort(CommandSet.ChannelEmergencyTable(addr).FailureStatus)
 				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_Faults_b0, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b1, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b2, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b3, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b4, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b5, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b6, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
@@ -1383,7 +1383,7 @@ Namespace Dali
 						End If
 					Next
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).BatteryCharge)
+				value = CShort(CommandSet.ChannelEmergencyTable(addr).BatteryCharge)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1393,7 +1393,7 @@ Namespace Dali
 					' 255 shows a fixed text.
 					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = CStr(Math.Round(value * 100 / 254, 1)) & StringTable.GetString(39014)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).DurationTestResult)
+				value = CShort(CommandSet.ChannelEmergencyTable(addr).DurationTestResult)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1402,7 +1402,7 @@ Namespace Dali
 					' The raw value times 2. Example: 30 gives 60.
 					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).LampEmergencyTime)
+				value = CShort(CommandSet.ChannelEmergencyTable(addr).LampEmergencyTime)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1410,7 +1410,7 @@ Namespace Dali
 				Else
 					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = CStr(value) & StringTable.GetString(39058)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).LampTotalOperationTime)
+				value = CShort(CommandSet.ChannelEmergencyTable(addr).LampTotalOperationTime)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1419,7 +1419,7 @@ Namespace Dali
 					' The raw value times 4. Example: 30 gives 120.
 					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = CStr(value * 4) & StringTable.GetString(39058)
 				End If
-				value = CShort(CommandSet.ChannelTimings(addr).RatedDuration)
+				value = CShort(CommandSet.ChannelEmergencyTable(addr).RatedDuration)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
@@ -1428,7 +1428,7 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
-				value = CShort(CommandSet.ChannelRouteTable(addr).SwitchStatus)
+				value = CShort(CommandSet.ChannelSwitchingTable(addr).SwitchStatus)
 				If value < 0 Then
 					ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(36178)
 				Else

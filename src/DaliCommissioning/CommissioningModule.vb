@@ -39,7 +39,7 @@ Module CommissioningModule
 
             For dg_low = 0 To 63
                 ' -1 marks a slot as free for a later 127 search.
-                CommandSet.ChannelLimitTable(dg_low).ShortAddress = -1              'Init short address
+                CommandSet.InputDeviceTable(dg_low).ShortAddress = -1              'Init short address
             Next
         ElseIf adx_low = 127 Then
             Call CommandSet.DeviceInitialise(&H7F)
@@ -224,8 +224,8 @@ Module CommissioningModule
                             ' skipped. The first free slot is claimed before the write and stays
                             ' claimed even if verification fails. When all 64 slots are taken, the
                             ' pass ends.
-                            If CommandSet.ChannelLimitTable(dg_low).ShortAddress < 0 Then
-                                CommandSet.ChannelLimitTable(dg_low).ShortAddress = dg_low
+                            If CommandSet.InputDeviceTable(dg_low).ShortAddress < 0 Then
+                                CommandSet.InputDeviceTable(dg_low).ShortAddress = dg_low
                                 newAddr = dg_low
                                 Exit For
                             ElseIf dg_low = 63 Then
@@ -413,7 +413,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
             Call CommandSet.DeviceReadMemoryLocation(adx)
             ' Stores the result as read, including a negative value from a failed query.
-            CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
+            CommandSet.InputDeviceTable(dg).OptionFlags = CommandSet.LastResult
         End If
     End Sub
 
@@ -424,7 +424,7 @@ Module CommissioningModule
             ' Only a non-negative reply replaces the cached value, so a failed write keeps the
             ' last known one.
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).OptionFlags = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -434,7 +434,7 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 32 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+            CommandSet.InputDeviceTable(dg).BlockOneValues(fa) = CommandSet.LastResult
         End If
     End Sub
 
@@ -443,7 +443,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockOneValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -453,8 +453,8 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 20 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
-            Return CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa)
+            CommandSet.InputDeviceTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(dg).BlockTwoValues(fa)
         End If
     End Function
 
@@ -463,7 +463,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -473,8 +473,8 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
-            Return CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa)
+            CommandSet.InputDeviceTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(dg).BlockThreeValues(fa)
         End If
     End Function
 
@@ -483,7 +483,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -493,8 +493,8 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
-            Return CommandSet.ChannelLimitTable(dg).BlockFourValues(fa)
+            CommandSet.InputDeviceTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(dg).BlockFourValues(fa)
         End If
     End Function
 
@@ -503,7 +503,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockFourValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -513,8 +513,8 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
-            Return CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa)
+            CommandSet.InputDeviceTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(dg).BlockFiveValues(fa)
         End If
     End Function
 
@@ -523,7 +523,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -535,7 +535,7 @@ Module CommissioningModule
         If adx < 128 Or adx = 255 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
+            CommandSet.InputDeviceTable(dg).OptionFlags = CommandSet.LastResult
         End If
     End Sub
 
@@ -544,7 +544,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
             Call CommandSet.DeviceWriteMemoryLocation(fa)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).OptionFlags = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).OptionFlags = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -555,8 +555,8 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 32 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
-            Return CommandSet.ChannelLimitTable(dg).BlockOneValues(fa)
+            CommandSet.InputDeviceTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(dg).BlockOneValues(fa)
         End If
     End Function
 
@@ -565,7 +565,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockOneValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -575,8 +575,8 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
-            Return CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa)
+            CommandSet.InputDeviceTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(dg).BlockTwoValues(fa)
         End If
     End Function
 
@@ -585,7 +585,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -595,8 +595,8 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
-            Return CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa)
+            CommandSet.InputDeviceTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(dg).BlockThreeValues(fa)
         End If
     End Function
 
@@ -605,7 +605,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -615,8 +615,8 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
-            Return CommandSet.ChannelLimitTable(dg).BlockFourValues(fa)
+            CommandSet.InputDeviceTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(dg).BlockFourValues(fa)
         End If
     End Function
 
@@ -625,7 +625,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockFourValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -635,7 +635,7 @@ Module CommissioningModule
         If (adx < 128 Or adx = 255) And fa < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + fa)
             Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+            CommandSet.InputDeviceTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
         End If
     End Sub
 
@@ -644,7 +644,7 @@ Module CommissioningModule
             Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + fa)
             Call CommandSet.DeviceWriteMemoryLocation(db)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.ChannelLimitTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -658,34 +658,34 @@ Module CommissioningModule
         Call ReadDeviceIdentity(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
         Call ShowDeviceVersionLabels(CommandSet.CurrentSlot)
 
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName.Contains(StringTable.GetString(36644)) Then
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName, StringTable.GetString(36644)))
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName.Contains(StringTable.GetString(36644)) Then
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName, StringTable.GetString(36644)))
         Else
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName)
+            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName)
         End If
 
         'Query Addr103 according product
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39948) Then
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39948) Then
             RotaryPanelView.LoadRotaryPage(dg)
-        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 6) = StringTable.GetString(39958) Then
+        ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 6) = StringTable.GetString(39958) Then
             RotSwitchPanel.LoadRotSwitch(dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39974) Then
+        ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39974) Then
             SwitchPageLoader.LoadSwitchTab(dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39990) Then
+        ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39990) Then
             SwitchPageLoader.LoadSwitchTab(dg)
-        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40008) Then
+        ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40008) Then
             SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(40020), dg)
-        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40048) Then
+        ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40048) Then
             SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(40020), dg)
-        ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40060) Then
+        ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40060) Then
             SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40072) Then
+        ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40072) Then
             PirPageModule.LoadPirPage(dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40082) Then
+        ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40082) Then
             PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40096), dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40126) Then
+        ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40126) Then
             PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(37936), dg)
-        ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40142) Then
+        ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40142) Then
             PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40158), dg)
         Else
             ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_T3x
@@ -709,27 +709,27 @@ Module CommissioningModule
             Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
 
             If CommandSet.SelectedNodeKind = 103 Then
-                If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39974) Then
+                If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39974) Then
                     SwitchPageLoader.SaveSwitchSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39990) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39990) Then
                     SwitchPageLoader.SaveSwitchSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40008)) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40008)) Then
                     SwitchBPageLoader.SaveSwitchBSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40048)) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40048)) Then
                     SwitchBPageLoader.SaveSwitchBSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40060)) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType.Contains(StringTable.GetString(40060)) Then
                     SwitchBPageLoader.SaveSwitchBSettings()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39948) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39948) Then
                     RotaryPanelView.SaveRotarySettings()
-                ElseIf Left(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, 6) = StringTable.GetString(39958) Then
+                ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 6) = StringTable.GetString(39958) Then
                     RotSwitchPanel.SaveToDevice()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40072) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40072) Then
                     PirPageModule.SavePirConfig()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40082) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40082) Then
                     PirPageModuleV2.SavePirConfigV2()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40126) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40126) Then
                     PirPageModuleV2.SavePirConfigV2()
-                ElseIf CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40142) Then
+                ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40142) Then
                     PirPageModuleV2.SavePirConfigV2()
                 End If
 
@@ -743,13 +743,13 @@ Module CommissioningModule
     'Device descriptor
     Public Function ReadDeviceDescriptor(ByVal er1 As Byte, ByVal eq1 As Byte, ByVal dg As Byte) As Integer
         Call CommandSet.DeviceQueryStatus(er1)
-        CommandSet.ChannelLimitTable(eq1).StatusBits = CommandSet.LastResult
+        CommandSet.InputDeviceTable(eq1).StatusBits = CommandSet.LastResult
         ' A failed device type query marks the slot as having no gear. Otherwise the slot index
         ' itself is recorded as the short address.
-        If CommandSet.ChannelLimitTable(eq1).StatusBits < 0 Then
-            CommandSet.ChannelLimitTable(eq1).ShortAddress = -1                      'Reset Short Address
+        If CommandSet.InputDeviceTable(eq1).StatusBits < 0 Then
+            CommandSet.InputDeviceTable(eq1).ShortAddress = -1                      'Reset Short Address
         Else
-            CommandSet.ChannelLimitTable(eq1).ShortAddress = eq1                     'Save ShortAddr
+            CommandSet.InputDeviceTable(eq1).ShortAddress = eq1                     'Save ShortAddr
         End If
 
         Dim tc_count_h, tc_count_m, tc_count_l As Integer
@@ -764,7 +764,7 @@ Module CommissioningModule
 
         ' Builds a 24-bit count from three bytes: 1, 2 and 3 give 65536 + 512 + 3 = 66051. Failed
         ' bytes count as 0, so &HFFFFFF only arises from three 255 replies.
-        CommandSet.ChannelLimitTable(eq1).RandomAddress = (tc_count_h << 16) + (tc_count_m << 8) + tc_count_l             'Save reserve count
+        CommandSet.InputDeviceTable(eq1).RandomAddress = (tc_count_h << 16) + (tc_count_m << 8) + tc_count_l             'Save reserve count
 
         'Availability mask
         If IsRefreshNeeded(eq1, dg) Then
@@ -785,9 +785,9 @@ Module CommissioningModule
             If ra1 >= 0 And d >= 0 And h >= 0 And m >= 0 Then
                 ' ra1 is the lowest byte and m the highest; bit n drives button n in
                 ' ShowDeviceType. If any byte fails, -1 is stored, which shows as all unavailable.
-                CommandSet.ChannelLimitTable(eq1).GroupMask = (m << 24) + (h << 16) + (d << 8) + ra1
+                CommandSet.InputDeviceTable(eq1).GroupMask = (m << 24) + (h << 16) + (d << 8) + ra1
             Else
-                CommandSet.ChannelLimitTable(eq1).GroupMask = -1
+                CommandSet.InputDeviceTable(eq1).GroupMask = -1
             End If
         End If
 
@@ -798,17 +798,17 @@ Module CommissioningModule
             Call CommandSet.DeviceQueryNumberOfInstances(er1)                       'QueryStringLength
             ' Zero or a failed query gives length 0, and the character loop is skipped.
             If CommandSet.LastResult > 0 Then
-                CommandSet.ChannelLimitTable(eq1).InstanceCount = CommandSet.LastResult          'GTIN-Length
+                CommandSet.InputDeviceTable(eq1).InstanceCount = CommandSet.LastResult          'GTIN-Length
             Else
-                CommandSet.ChannelLimitTable(eq1).InstanceCount = 0
+                CommandSet.InputDeviceTable(eq1).InstanceCount = 0
             End If
 
-            If CommandSet.ChannelLimitTable(eq1).InstanceCount > 0 Then
-                For imin = 0 To CommandSet.ChannelLimitTable(eq1).InstanceCount - 1
+            If CommandSet.InputDeviceTable(eq1).InstanceCount > 0 Then
+                For imin = 0 To CommandSet.InputDeviceTable(eq1).InstanceCount - 1
                     Call CommandSet.QueryInstanceType(er1, imin)                  'QueryStringCharacter
-                    CommandSet.ChannelLimitTable(eq1).InstanceTypes(imin) = CommandSet.LastResult
+                    CommandSet.InputDeviceTable(eq1).InstanceTypes(imin) = CommandSet.LastResult
                     ' Always ends equal to the first entry read.
-                    CommandSet.SelectedDeviceType = CommandSet.ChannelLimitTable(eq1).InstanceTypes(0)
+                    CommandSet.SelectedDeviceType = CommandSet.InputDeviceTable(eq1).InstanceTypes(0)
                 Next
 
             End If
@@ -834,7 +834,7 @@ Module CommissioningModule
             Next
 
             'Save Product
-            CommandSet.ChannelLimitTable(eq1).ProductName = atr
+            CommandSet.InputDeviceTable(eq1).ProductName = atr
             atr = ""
 
             'Query Product Type
@@ -856,21 +856,21 @@ Module CommissioningModule
             Next
 
             'Save Product Type
-            CommandSet.ChannelLimitTable(eq1).ProductType = atr
+            CommandSet.InputDeviceTable(eq1).ProductType = atr
 
             ' When the marker is present, only the text before it names the files, so product
             ' names that differ only after the marker share one file.
-            If CommandSet.ChannelLimitTable(eq1).ProductName.Contains(StringTable.GetString(36644)) Then
-                CommandSet.ChannelLimitTable(eq1).ProductFileName = MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(eq1).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38340)
-                CommandSet.ChannelLimitTable(eq1).ProductImageFile = MainFormHelper.TextBeforeMarker(CommandSet.ChannelLimitTable(eq1).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38936)
+            If CommandSet.InputDeviceTable(eq1).ProductName.Contains(StringTable.GetString(36644)) Then
+                CommandSet.InputDeviceTable(eq1).ProductFileName = MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(eq1).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38340)
+                CommandSet.InputDeviceTable(eq1).ProductImageFile = MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(eq1).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38936)
             Else
-                CommandSet.ChannelLimitTable(eq1).ProductFileName = CommandSet.ChannelLimitTable(eq1).ProductName & StringTable.GetString(38340)
-                CommandSet.ChannelLimitTable(eq1).ProductImageFile = CommandSet.ChannelLimitTable(eq1).ProductName & StringTable.GetString(38936)
+                CommandSet.InputDeviceTable(eq1).ProductFileName = CommandSet.InputDeviceTable(eq1).ProductName & StringTable.GetString(38340)
+                CommandSet.InputDeviceTable(eq1).ProductImageFile = CommandSet.InputDeviceTable(eq1).ProductName & StringTable.GetString(38936)
             End If
-            Call DeviceIO.AppendDebugLog(StringTable.GetString(40208) & eq1 & StringTable.GetString(40222) & CommandSet.ChannelLimitTable(eq1).ProductFileName)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(40208) & eq1 & StringTable.GetString(40222) & CommandSet.InputDeviceTable(eq1).ProductFileName)
         End If
 
-        Return CommandSet.ChannelLimitTable(eq1).ShortAddress
+        Return CommandSet.InputDeviceTable(eq1).ShortAddress
     End Function
 
     'Device identity
@@ -878,9 +878,9 @@ Module CommissioningModule
         If IsRefreshNeeded(addr, 0) Then
             'Query version
             Call CommandSet.DeviceQueryVersionNumber(dtrindex)
-            CommandSet.ChannelLimitTable(addr).VersionNumber = CommandSet.LastResult
+            CommandSet.InputDeviceTable(addr).VersionNumber = CommandSet.LastResult
 
-            CommandSet.ChannelLimitTable(addr).GtinText = MainFormHelper.ReadValueString(&H67)
+            CommandSet.InputDeviceTable(addr).GtinText = MainFormHelper.ReadValueString(&H67)
 
 
             'Manufacturer (ASCII)
@@ -904,7 +904,7 @@ Module CommissioningModule
                     System.Windows.Forms.Application.DoEvents()
                 Next
             End If
-            CommandSet.ChannelLimitTable(addr).ManufacturerName = gtinstr
+            CommandSet.InputDeviceTable(addr).ManufacturerName = gtinstr
 
 
             'Query Article Number
@@ -925,11 +925,11 @@ Module CommissioningModule
                     System.Windows.Forms.Application.DoEvents()
                 Next
             End If
-            CommandSet.ChannelLimitTable(addr).ArticleNumber = gtinstr
+            CommandSet.InputDeviceTable(addr).ArticleNumber = gtinstr
 
             'Query DT
             Call CommandSet.DeviceQueryStatus(dtrindex)
-            CommandSet.ChannelLimitTable(addr).StatusBits = CommandSet.LastResult
+            CommandSet.InputDeviceTable(addr).StatusBits = CommandSet.LastResult
 
         End If
     End Sub
@@ -938,7 +938,7 @@ Module CommissioningModule
         'Query Name
         If IsRefreshNeeded(addr, el) Then
             Call CommandSet.QueryResolution(dtrindex, name)
-            CommandSet.ChannelLimitTable(addr).ExtendedSettings(name) = CommandSet.LastResult
+            CommandSet.InputDeviceTable(addr).ExtendedSettings(name) = CommandSet.LastResult
         End If
     End Sub
 
@@ -947,7 +947,7 @@ Module CommissioningModule
         If IsRefreshNeeded(addr, el) Then
             ' Read only when the DeviceTypes entry at index name is 1. Otherwise the buffer values
             ' are left as they were.
-            If CommandSet.ChannelLimitTable(addr).InstanceTypes(name) = 1 Then
+            If CommandSet.InputDeviceTable(addr).InstanceTypes(name) = 1 Then
                 Call CommandSet.ButtonQueryShortTimerMin(dtrindex, name)
                 CommandSet.ChannelBufferTable(addr).Setting11(name) = CommandSet.LastResult
                 Call CommandSet.ButtonQueryDoubleTimerMin(dtrindex, name)
@@ -968,7 +968,7 @@ Module CommissioningModule
         'Query flags
         If IsRefreshNeeded(addr, el) Then
             ' Read only when the DeviceTypes entry at index name is 3.
-            If CommandSet.ChannelLimitTable(addr).InstanceTypes(name) = 3 Then
+            If CommandSet.InputDeviceTable(addr).InstanceTypes(name) = 3 Then
                 Call CommandSet.QuerySensitivity(dtrindex, name)
                 CommandSet.ChannelFilterTable(addr).SensitivityValues(name) = CommandSet.LastResult
             End If
@@ -976,16 +976,16 @@ Module CommissioningModule
     End Sub
 
     Public Sub ShowDeviceType(ByVal dg As Byte)
-        If CommandSet.ChannelLimitTable(dg).InstanceTypes(0) < 0 Then
+        If CommandSet.InputDeviceTable(dg).InstanceTypes(0) < 0 Then
             ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.ChannelLimitTable(dg).InstanceTypes(0)
+            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.InputDeviceTable(dg).InstanceTypes(0)
         End If
 
-        If CommandSet.ChannelLimitTable(dg).ProductName = "" Then
+        If CommandSet.InputDeviceTable(dg).ProductName = "" Then
             ApplicationHost.Forms.MainForm.T103_Label_Product.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.ChannelLimitTable(dg).ProductName
+            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.InputDeviceTable(dg).ProductName
         End If
 
         ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Clear()
@@ -994,7 +994,7 @@ Module CommissioningModule
         ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.SelectedIndex = 0
 
         'Display Control Gear available status
-        If CommandSet.ChannelLimitTable(dg).GroupMask < 0 Then
+        If CommandSet.InputDeviceTable(dg).GroupMask < 0 Then
             ' A negative mask means it could not be read, so every button shows as unavailable.
             For dadx = 0 To 31
                 MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
@@ -1004,7 +1004,7 @@ Module CommissioningModule
             For dadx = 0 To 31
                 ' Tests bit dadx. With a mask of 5, buttons 0 and 2 turn SkyBlue and the rest
                 ' Gainsboro.
-                If ((CommandSet.ChannelLimitTable(dg).GroupMask And (2 ^ dadx)) / (2 ^ dadx)) = 1 Then
+                If ((CommandSet.InputDeviceTable(dg).GroupMask And (2 ^ dadx)) / (2 ^ dadx)) = 1 Then
                     MainFormHelper.Tab103Buttons(dadx).BackColor = Color.SkyBlue
                 Else
                     MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
@@ -1016,27 +1016,27 @@ Module CommissioningModule
 
     Public Sub ShowDeviceVersionLabels(ByVal dg As Byte)
         'Device information
-        If (CommandSet.ChannelLimitTable(dg).VersionNumber < 0) Then
+        If (CommandSet.InputDeviceTable(dg).VersionNumber < 0) Then
             ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = StringTable.GetString(36178)
         Else
             ' Splits the version into v \ 4 and v Mod 4, so 9 shows as 2 and 1 around the
             ' separator.
-            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.ChannelLimitTable(dg).VersionNumber \ 4 & StringTable.GetString(38948) & CommandSet.ChannelLimitTable(dg).VersionNumber Mod 4
+            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.InputDeviceTable(dg).VersionNumber \ 4 & StringTable.GetString(38948) & CommandSet.InputDeviceTable(dg).VersionNumber Mod 4
         End If
 
-        ApplicationHost.Forms.MainForm.T103_Label_Gtin.Text = CommandSet.ChannelLimitTable(dg).GtinText
+        ApplicationHost.Forms.MainForm.T103_Label_Gtin.Text = CommandSet.InputDeviceTable(dg).GtinText
 
 
-        If CommandSet.ChannelLimitTable(dg).ManufacturerName = "" Then
+        If CommandSet.InputDeviceTable(dg).ManufacturerName = "" Then
             ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = CommandSet.ChannelLimitTable(dg).ManufacturerName
+            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = CommandSet.InputDeviceTable(dg).ManufacturerName
         End If
 
-        If CommandSet.ChannelLimitTable(dg).ArticleNumber = "" Then
+        If CommandSet.InputDeviceTable(dg).ArticleNumber = "" Then
             ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = CommandSet.ChannelLimitTable(dg).ArticleNumber
+            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = CommandSet.InputDeviceTable(dg).ArticleNumber
         End If
     End Sub
 
@@ -1045,7 +1045,7 @@ Module CommissioningModule
         ' invalidated (-1), when the reserve count changed since MarkCacheCurrent, when the count
         ' is &HFFFFFF, or when the caller forces it with el > 0. The Byte result is used as a
         ' Boolean.
-        If (CommandSet.ChannelLimitTable(addr).CommittedRandomAddress <> CommandSet.ChannelLimitTable(addr).RandomAddress) Or (CommandSet.ChannelLimitTable(addr).CommittedRandomAddress < 0) Or (CommandSet.ChannelLimitTable(addr).RandomAddress = &HFFFFFF) Or (el > 0) Then
+        If (CommandSet.InputDeviceTable(addr).CommittedRandomAddress <> CommandSet.InputDeviceTable(addr).RandomAddress) Or (CommandSet.InputDeviceTable(addr).CommittedRandomAddress < 0) Or (CommandSet.InputDeviceTable(addr).RandomAddress = &HFFFFFF) Or (el > 0) Then
             Return 1
         Else
             Return 0
@@ -1055,26 +1055,26 @@ Module CommissioningModule
     Public Sub InvalidateCache(ByVal dg As Byte)
         ' Any dg of &H40 or more invalidates all 64 slots.
         If dg < &H40 Then
-            CommandSet.ChannelLimitTable(dg).CommittedRandomAddress = -1
+            CommandSet.InputDeviceTable(dg).CommittedRandomAddress = -1
         Else
             For i = 0 To 63
-                CommandSet.ChannelLimitTable(i).CommittedRandomAddress = -1
+                CommandSet.InputDeviceTable(i).CommittedRandomAddress = -1
             Next
         End If
 
     End Sub
 
     Public Sub MarkCacheCurrent(ByVal dg As Byte)
-        CommandSet.ChannelLimitTable(dg).CommittedRandomAddress = CommandSet.ChannelLimitTable(dg).RandomAddress
+        CommandSet.InputDeviceTable(dg).CommittedRandomAddress = CommandSet.InputDeviceTable(dg).RandomAddress
     End Sub
 
     Public Sub ClearDeviceIndexes(ByVal dg As Byte)
         ' Any dg of &H40 or more clears all 64 slots.
         If dg < &H40 Then
-            CommandSet.ChannelLimitTable(dg).ShortAddress = -1
+            CommandSet.InputDeviceTable(dg).ShortAddress = -1
         Else
             For i = 0 To 63
-                CommandSet.ChannelLimitTable(i).ShortAddress = -1
+                CommandSet.InputDeviceTable(i).ShortAddress = -1
             Next
         End If
     End Sub

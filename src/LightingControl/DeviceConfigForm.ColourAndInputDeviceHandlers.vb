@@ -246,7 +246,7 @@ Partial Public Class DeviceConfigForm
                         DeviceTreeHelper.RemoveMatchingNodes(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i)
                         MainFormHelper.Tab103Buttons(i).BackColor = Color.Gainsboro
                         ' GroupMask holds one bit per group; removing group 3 clears value 8.
-                        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask And Not 2 ^ i
+                        CommandSet.InputDeviceTable(CommandSet.CurrentSlot).GroupMask = CommandSet.InputDeviceTable(CommandSet.CurrentSlot).GroupMask And Not 2 ^ i
                     End If
                 Else
 
@@ -276,9 +276,9 @@ Partial Public Class DeviceConfigForm
                     End If
                     ' Likewise, an add is shown only once the read-back bit is set.
                     If j <> 0 And CommandSet.LastResult >= 0 Then
-                        DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i, CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductName)
+                        DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i, CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName)
                         MainFormHelper.Tab103Buttons(i).BackColor = Color.SkyBlue
-                        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).GroupMask Or 2 ^ i
+                        CommandSet.InputDeviceTable(CommandSet.CurrentSlot).GroupMask = CommandSet.InputDeviceTable(CommandSet.CurrentSlot).GroupMask Or 2 ^ i
                     End If
 
                 End If
@@ -299,12 +299,12 @@ Partial Public Class DeviceConfigForm
         End If
 
         CommandSet.DeviceQueryStatus(CommandSet.SelectedAddress) '1表示禁止;0表示不禁止
-        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits = CommandSet.LastResult
+        CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits = CommandSet.LastResult
         ' A negative read result counts as no answer and leaves the box cleared.
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then '0b-00001000, 
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits >= 0 Then '0b-00001000, 
             ' The checkbox is rewritten from bit 3 (mask 8) of the read-back, so it shows what the
             ' fitting reports after the command, not what was clicked.
-            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And 2 ^ 3 Then
+            If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits And 2 ^ 3 Then
                 ThisCheckbox.Checked = True
             Else
                 ThisCheckbox.Checked = False
@@ -326,10 +326,10 @@ Partial Public Class DeviceConfigForm
             CommandSet.DeviceDisablePowerCycleNotification(CommandSet.SelectedAddress)
         End If
         CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress) '电源循环，1启用，0禁用
-        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
+        CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
         ' Only a read-back of exactly 255 checks the box. Any other value, including 1 or a failed
         ' read, clears it.
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
             ThisCheckbox.Checked = True
         Else
             ThisCheckbox.Checked = False
@@ -695,12 +695,12 @@ Partial Public Class DeviceConfigForm
 
         ' The count check also keeps the loop limit from becoming -1, which the Byte counter
         ' cannot hold.
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
-            For i = 0 To CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount - 1
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
+            For i = 0 To CommandSet.InputDeviceTable(CommandSet.CurrentSlot).InstanceCount - 1
                 ' Only the first instance of type 4 is read, because Exit For ends the search
                 ' there.
-                If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceTypes(i) = 4 Then
-                    iPirDim = CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).BlockOneValues(8)
+                If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).InstanceTypes(i) = 4 Then
+                    iPirDim = CommandSet.InputDeviceTable(CommandSet.CurrentSlot).BlockOneValues(8)
                     ' The shift is limited to 0..12.
                     If iPirDim < 0 Then iPirDim = 0 Else If iPirDim > 12 Then iPirDim = 12
                     CommandSet.QueryInputValue(CommandSet.SelectedAddress, i)

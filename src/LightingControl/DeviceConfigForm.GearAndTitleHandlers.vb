@@ -252,14 +252,14 @@ Partial Public Class DeviceConfigForm
                     CommandSet.DeviceSetShortAddress(frameid)
                     CommandSet.DeviceQueryStatus(addr)
                     If CommandSet.LastResult >= 0 Then
-                        CommandSet.ChannelLimitTable(shortaddr).ShortAddress = shortaddr
-                        CommandSet.ChannelLimitTable(shortaddr).ProductType = CommandSet.ChannelLimitTable(i0).ProductType
-                        CommandSet.ChannelLimitTable(shortaddr).ProductName = CommandSet.ChannelLimitTable(i0).ProductName
-                        CommandSet.ChannelLimitTable(shortaddr).ProductFileName = CommandSet.ChannelLimitTable(i0).ProductFileName
-                        CommandSet.ChannelLimitTable(i0).ShortAddress = -1
-                        CommandSet.ChannelLimitTable(i0).ProductType = ""
-                        CommandSet.ChannelLimitTable(i0).ProductName = ""
-                        CommandSet.ChannelLimitTable(i0).ProductFileName = ""
+                        CommandSet.InputDeviceTable(shortaddr).ShortAddress = shortaddr
+                        CommandSet.InputDeviceTable(shortaddr).ProductType = CommandSet.InputDeviceTable(i0).ProductType
+                        CommandSet.InputDeviceTable(shortaddr).ProductName = CommandSet.InputDeviceTable(i0).ProductName
+                        CommandSet.InputDeviceTable(shortaddr).ProductFileName = CommandSet.InputDeviceTable(i0).ProductFileName
+                        CommandSet.InputDeviceTable(i0).ShortAddress = -1
+                        CommandSet.InputDeviceTable(i0).ProductType = ""
+                        CommandSet.InputDeviceTable(i0).ProductName = ""
+                        CommandSet.InputDeviceTable(i0).ProductFileName = ""
                         T103_ComboBox_ShortAddr.Items.Clear()
                         T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, shortaddr))
                         T103_ComboBox_ShortAddr.SelectedIndex = 0
@@ -315,12 +315,12 @@ Partial Public Class DeviceConfigForm
                 CommandSet.DeviceSetDtr0(255)
                 CommandSet.DeviceSetShortAddress(CommandSet.SelectedAddress)
                 CommandSet.DeviceQueryStatus(CommandSet.SelectedAddress)
-                ' Same rule for 103 devices, using ChannelLimitTable and the 103 node prefix.
+                ' Same rule for 103 devices, using InputDeviceTable and the 103 node prefix.
                 If CommandSet.LastResult < 0 Then
-                    CommandSet.ChannelLimitTable(i1).ShortAddress = -1
-                    CommandSet.ChannelLimitTable(i1).ProductType = ""
-                    CommandSet.ChannelLimitTable(i1).ProductName = ""
-                    CommandSet.ChannelLimitTable(i1).ProductFileName = ""
+                    CommandSet.InputDeviceTable(i1).ShortAddress = -1
+                    CommandSet.InputDeviceTable(i1).ProductType = ""
+                    CommandSet.InputDeviceTable(i1).ProductName = ""
+                    CommandSet.InputDeviceTable(i1).ProductFileName = ""
                     DeviceTreeHelper.RemoveNodeByKey(StringTable.GetString(38442) & i1)
                     MainFormHelper.SelectTab(App_TabPage_Home)
                 End If

@@ -30,8 +30,8 @@ Module PirSettingsPage
 
         ' A negative StatusBits is treated as unknown and leaves the box unchecked. Bit 3 (value 8)
         ' controls it.
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
-            If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And &H8) <> 0 Then
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
+            If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits And &H8) <> 0 Then
                 My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = True
             Else
                 My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
@@ -42,15 +42,15 @@ Module PirSettingsPage
 
         ' QueryExtendedCommand254Mode69(StatusFlagA) is copied into PowerCycleFlag for this device, and 255 means power-cycle behaviour is
         ' enabled.
-        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
+        CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
             My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
         End If
 
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
-            For index = 0 To CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount - 1
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
+            For index = 0 To CommandSet.InputDeviceTable(CommandSet.CurrentSlot).InstanceCount - 1
                 CommissioningModule.ReadDeviceFlags(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(index), readMode)
             Next
         End If
@@ -115,7 +115,7 @@ Module PirSettingsPage
             Else
                 combo = My.Forms.MainForm.Pir_ComboBox_DesAddr4
             End If
-            value = CommandSet.ChannelLimitTable(device).BlockTwoValues(group * 4 + slot)
+            value = CommandSet.InputDeviceTable(device).BlockTwoValues(group * 4 + slot)
             combo.Items.Clear()
             ' Code 102 must match the one passed to ParseCodeByte when saving, or the address will not
             ' round-trip. Each combo holds only the stored value.
@@ -124,19 +124,19 @@ Module PirSettingsPage
         Next
 
         ' Bits 0, 1 and 3 of OptionFlags map to the three checkboxes and are rebuilt as 1, 2 and 8 on save.
-        If (CommandSet.ChannelLimitTable(device).OptionFlags And 1) <> 0 Then
+        If (CommandSet.InputDeviceTable(device).OptionFlags And 1) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = False
         End If
 
-        If (CommandSet.ChannelLimitTable(device).OptionFlags And 2) <> 0 Then
+        If (CommandSet.InputDeviceTable(device).OptionFlags And 2) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = False
         End If
 
-        If (CommandSet.ChannelLimitTable(device).OptionFlags And 8) <> 0 Then
+        If (CommandSet.InputDeviceTable(device).OptionFlags And 8) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = False
@@ -144,7 +144,7 @@ Module PirSettingsPage
 
         combo = My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
         secondsCombo = My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
-        value = CommandSet.ChannelLimitTable(device).BlockOneValues(0)
+        value = CommandSet.InputDeviceTable(device).BlockOneValues(0)
         combo.Items.Clear()
         secondsCombo.Items.Clear()
         If value >= 0 Then
@@ -161,7 +161,7 @@ Module PirSettingsPage
 
         combo = My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
         secondsCombo = My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
-        value = CommandSet.ChannelLimitTable(device).BlockOneValues(1)
+        value = CommandSet.InputDeviceTable(device).BlockOneValues(1)
         If value >= 0 Then
             ' 255 is reserved for never off. The time combos are left empty, and the save path
             ' writes 255 straight from the checkbox instead of reading them.
@@ -186,7 +186,7 @@ Module PirSettingsPage
         End If
 
         combo = My.Forms.MainForm.Pir_ComboBox_Fadetime
-        value = CommandSet.ChannelLimitTable(device).BlockOneValues(2)
+        value = CommandSet.InputDeviceTable(device).BlockOneValues(2)
         combo.Items.Clear()
         ' Fade codes 0..15 are shown through BuildCodeText and 16 as a fixed entry. Any other value leaves
         ' the combo empty.
@@ -198,10 +198,10 @@ Module PirSettingsPage
             combo.SelectedIndex = 0
         End If
 
-        value = CommandSet.ChannelLimitTable(device).BlockOneValues(4)
+        value = CommandSet.InputDeviceTable(device).BlockOneValues(4)
         ' The light threshold is 16 bits, with BlockOneValues(3) as the low byte and BlockOneValues(4) as the high byte.
         ' For example, 2 and 16 give 528.
-        value = value * 256 + CommandSet.ChannelLimitTable(device).BlockOneValues(3)
+        value = value * 256 + CommandSet.InputDeviceTable(device).BlockOneValues(3)
         My.Forms.MainForm.Pir_TextBox_LihtControl.Text = CStr(value)
 
         combo = My.Forms.MainForm.Pir_ComboBox_Sensitivity
@@ -219,26 +219,26 @@ Module PirSettingsPage
         combo = My.Forms.MainForm.Pir_ComboBox_PresenceLevel
         ' Presence uses slot group * 4 + 0 and absence uses + 1. A negative value leaves the combo
         ' empty.
-        value = CommandSet.ChannelLimitTable(device).BlockFourValues(group * 4 + 0)
+        value = CommandSet.InputDeviceTable(device).BlockFourValues(group * 4 + 0)
         combo.Items.Clear()
         If value >= 0 Then
             combo.Items.Add(MainFormHelper.BuildLevelText(value))
             combo.SelectedIndex = 0
         End If
         combo = My.Forms.MainForm.Pir_ComboBox_AbsenceLevel
-        value = CommandSet.ChannelLimitTable(device).BlockFourValues(group * 4 + 1)
+        value = CommandSet.InputDeviceTable(device).BlockFourValues(group * 4 + 1)
         combo.Items.Clear()
         If value >= 0 Then
             combo.Items.Add(MainFormHelper.BuildLevelText(value))
             combo.SelectedIndex = 0
         End If
 
-        If CommandSet.ChannelLimitTable(device).InstanceCount > 0 Then
-            For slot = 0 To CommandSet.ChannelLimitTable(device).InstanceCount - 1
+        If CommandSet.InputDeviceTable(device).InstanceCount > 0 Then
+            For slot = 0 To CommandSet.InputDeviceTable(device).InstanceCount - 1
                 ' Only the first slot whose InstanceTypes is 4 sets the label. The second byte read is
                 ' appended as the low byte only when it is not negative.
-                If CommandSet.ChannelLimitTable(device).InstanceTypes(slot) = 4 Then
-                    remainder = CommandSet.ChannelLimitTable(device).BlockOneValues(8)
+                If CommandSet.InputDeviceTable(device).InstanceTypes(slot) = 4 Then
+                    remainder = CommandSet.InputDeviceTable(device).BlockOneValues(8)
                     If remainder < 0 Then
                         remainder = 0
                     ElseIf remainder > 12 Then
@@ -371,8 +371,8 @@ Module PirSettingsPage
 
         ' After ResetOutputs, readMode 1 is used and the form is refilled from CommandSet. The page then
         ' reflects what these calls leave there, not the typed text.
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
-            For index = 0 To CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).InstanceCount - 1
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).InstanceCount > 0 Then
+            For index = 0 To CommandSet.InputDeviceTable(CommandSet.CurrentSlot).InstanceCount - 1
                 CommissioningModule.ReadDeviceFlags(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(index), 1)
             Next
         End If
@@ -396,29 +396,29 @@ Module PirSettingsPage
         Dim value As Integer
         ' Bits 0 to 3 of BlockOneValues(9) map to the four checkboxes. Bit 4 (movement) wins over bit 5 (no
         ' movement), and if neither is set the state is kept.
-        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 1) <> 0 Then
+        If (CommandSet.InputDeviceTable(device).BlockOneValues(9) And 1) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_EnableOverrideInput.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_EnableOverrideInput.Checked = False
         End If
-        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 2) <> 0 Then
+        If (CommandSet.InputDeviceTable(device).BlockOneValues(9) And 2) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_InvertedInput.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_InvertedInput.Checked = False
         End If
-        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 4) <> 0 Then
+        If (CommandSet.InputDeviceTable(device).BlockOneValues(9) And 4) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_IgnoreSensorInput.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_IgnoreSensorInput.Checked = False
         End If
-        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 8) <> 0 Then
+        If (CommandSet.InputDeviceTable(device).BlockOneValues(9) And 8) <> 0 Then
             My.Forms.MainForm.Pir_CheckBox_SendCommand.Checked = True
         Else
             My.Forms.MainForm.Pir_CheckBox_SendCommand.Checked = False
         End If
-        If (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 16) <> 0 Then
+        If (CommandSet.InputDeviceTable(device).BlockOneValues(9) And 16) <> 0 Then
             My.Forms.MainForm.Pir_RadioButton_Movement.Checked = True
-        ElseIf (CommandSet.ChannelLimitTable(device).BlockOneValues(9) And 32) <> 0 Then
+        ElseIf (CommandSet.InputDeviceTable(device).BlockOneValues(9) And 32) <> 0 Then
             My.Forms.MainForm.Pir_RadioButton_NoMovement.Checked = True
         Else
             My.Forms.MainForm.Pir_RadioButton_KeepCurrentState.Checked = True
@@ -426,9 +426,9 @@ Module PirSettingsPage
 
         ' BlockOneValues(10) goes to ActivationTime1 and BlockOneValues(11) to ActivationTime0. SavePirInputSettings
         ' writes them back in the same crossed order.
-        value = CommandSet.ChannelLimitTable(device).BlockOneValues(10)
+        value = CommandSet.InputDeviceTable(device).BlockOneValues(10)
         My.Forms.MainForm.Pir_TextBox_ActivationTime1.Text = CStr(value)
-        value = CommandSet.ChannelLimitTable(device).BlockOneValues(11)
+        value = CommandSet.InputDeviceTable(device).BlockOneValues(11)
         My.Forms.MainForm.Pir_TextBox_ActivationTime0.Text = CStr(value)
     End Sub
 

@@ -27,10 +27,10 @@ Module RotSwitchPanel
             ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_RotSwitch
 
             'Read the DALI GTIP parameters
-            If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0) Then
+            If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits >= 0) Then
 
                 'Get the app control param
-                If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And 8) Then
+                If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits And 8) Then
                     ' Only bit 8 of StatusBits drives this box. A negative StatusBits is taken as not read and
                     ' clears it.
                     ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked = True
@@ -46,10 +46,10 @@ Module RotSwitchPanel
             'Read the power cycle time
             CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
 
-            CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
+            CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
 
             ' Only exactly 255 ticks the power cycle box. Every other result clears it.
-            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
+            If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
                 ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_PowerCycEnable.Checked = True
             Else
                 ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_PowerCycEnable.Checked = False
@@ -59,7 +59,7 @@ Module RotSwitchPanel
             'Extracts the number of sources from the DALI-2 passive node
 
             'Split on the space so we can extract the sc value from the passive node
-            sourceCount = Asc(Split(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, StringTable.GetString(38010))(1))
+            sourceCount = Asc(Split(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, StringTable.GetString(38010))(1))
 
             ' The count is the character code of the second token of ProductType. If ProductType holds no separator,
             ' the index 1 lookup throws. A code above 255 overflows the Byte. Either way the catch
@@ -290,7 +290,7 @@ Module RotSwitchPanel
 
                     ' Each source owns four consecutive BlockTwoValues entries; for example, source 1 with idx
                     ' 2 reads BlockTwoValues(6).
-                    value = CommandSet.ChannelLimitTable(slot).BlockTwoValues((source * 4) + idx)
+                    value = CommandSet.InputDeviceTable(slot).BlockTwoValues((source * 4) + idx)
 
                     combo.Items.Clear()
                     combo.Items.Add(MainFormHelper.DescribeValue(102, value))
@@ -298,10 +298,10 @@ Module RotSwitchPanel
                 Next
 
                 ' A negative OptionFlags leaves the radio buttons and check boxes as they were.
-                If (CommandSet.ChannelLimitTable(slot).OptionFlags >= 0) Then
+                If (CommandSet.InputDeviceTable(slot).OptionFlags >= 0) Then
 
                     'Check the lux Vs temp control mode
-                    If (CommandSet.ChannelLimitTable(slot).OptionFlags And 1) Then
+                    If (CommandSet.InputDeviceTable(slot).OptionFlags And 1) Then
                         ' luxT/temp
                         ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressOnOff.Checked = False
                         ' Bits 1, 2 and 4 of OptionFlags match the modeFlags built in SaveToDevice, so the
@@ -313,13 +313,13 @@ Module RotSwitchPanel
                         ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressOnOff.Checked = True
                     End If
 
-                    If (CommandSet.ChannelLimitTable(slot).OptionFlags And 2) Then
+                    If (CommandSet.InputDeviceTable(slot).OptionFlags And 2) Then
                         ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = True
                     Else
                         ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = False
                     End If
 
-                    If (CommandSet.ChannelLimitTable(slot).OptionFlags And 4) Then
+                    If (CommandSet.InputDeviceTable(slot).OptionFlags And 4) Then
                         ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = True
                     Else
                         ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = False
@@ -328,7 +328,7 @@ Module RotSwitchPanel
                 End If
 
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep
-                value = CommandSet.ChannelLimitTable(slot).BlockOneValues(0)
+                value = CommandSet.InputDeviceTable(slot).BlockOneValues(0)
                 combo.Items.Clear()
 
                 If value >= 0 Then
@@ -342,7 +342,7 @@ Module RotSwitchPanel
 
                 'Display the coolest
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest
-                value = CommandSet.ChannelLimitTable(slot).BlockOneValues(1)
+                value = CommandSet.InputDeviceTable(slot).BlockOneValues(1)
                 combo.Items.Clear()
 
                 If value >= 0 Then
@@ -352,7 +352,7 @@ Module RotSwitchPanel
 
                 'Display the Warmest
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest
-                value = CommandSet.ChannelLimitTable(slot).BlockOneValues(2)
+                value = CommandSet.InputDeviceTable(slot).BlockOneValues(2)
                 combo.Items.Clear()
 
                 If value >= 0 Then
@@ -362,7 +362,7 @@ Module RotSwitchPanel
 
                 'Display the sync speed fade time
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime
-                value = CommandSet.ChannelLimitTable(slot).BlockOneValues(3)
+                value = CommandSet.InputDeviceTable(slot).BlockOneValues(3)
                 combo.Items.Clear()
 
                 If value >= 0 Then
@@ -374,7 +374,7 @@ Module RotSwitchPanel
 
                 'Display the Level step
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep
-                value = CommandSet.ChannelLimitTable(slot).BlockOneValues(4)
+                value = CommandSet.InputDeviceTable(slot).BlockOneValues(4)
                 combo.Items.Clear()
 
                 ' The level step is shown only for 1 to 100 and is written back unscaled. A value
@@ -386,7 +386,7 @@ Module RotSwitchPanel
 
                 'Display the Minimun Level
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel
-                value = CommandSet.ChannelLimitTable(slot).BlockOneValues(5)
+                value = CommandSet.InputDeviceTable(slot).BlockOneValues(5)
                 combo.Items.Clear()
 
                 ' Unlike the level step, 0 is accepted here.
@@ -397,7 +397,7 @@ Module RotSwitchPanel
 
                 'Display the Sync tc
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc
-                value = CommandSet.ChannelLimitTable(slot).BlockOneValues(6)
+                value = CommandSet.InputDeviceTable(slot).BlockOneValues(6)
                 combo.Items.Clear()
 
                 If value >= 0 Then
@@ -407,7 +407,7 @@ Module RotSwitchPanel
 
                 'Display the Sync Level
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel
-                value = CommandSet.ChannelLimitTable(slot).BlockOneValues(7)
+                value = CommandSet.InputDeviceTable(slot).BlockOneValues(7)
                 combo.Items.Clear()
 
                 ' The sync level has only a lower bound of 0.
@@ -432,7 +432,7 @@ Module RotSwitchPanel
                         combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8
                     End If
 
-                    value = CommandSet.ChannelLimitTable(slot).BlockTwoValues((source * 4) + idx)
+                    value = CommandSet.InputDeviceTable(slot).BlockTwoValues((source * 4) + idx)
 
                     combo.Items.Clear()
                     combo.Items.Add(MainFormHelper.DescribeValue(102, value))
@@ -442,10 +442,10 @@ Module RotSwitchPanel
                 'Display the Short Address Status
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1
                 secondCombo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2
-                value = CommandSet.ChannelLimitTable(slot).BlockThreeValues((source * 4) + 0)
+                value = CommandSet.InputDeviceTable(slot).BlockThreeValues((source * 4) + 0)
                 ' BlockThreeValues holds the status bits and BlockFourValues the linked value for the same index: source * 4
                 ' for the short address, source * 4 + 1 for the long address.
-                Dim linkValue As Int32 = CommandSet.ChannelLimitTable(slot).BlockFourValues((source * 4) + 0)
+                Dim linkValue As Int32 = CommandSet.InputDeviceTable(slot).BlockFourValues((source * 4) + 0)
                 combo.Items.Clear()
                 secondCombo.Items.Clear()
 
@@ -480,8 +480,8 @@ Module RotSwitchPanel
                 'Display the Long Address Status
                 combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1
                 secondCombo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2
-                value = CommandSet.ChannelLimitTable(slot).BlockThreeValues((source * 4) + 1)
-                linkValue = CommandSet.ChannelLimitTable(slot).BlockFourValues((source * 4) + 1)
+                value = CommandSet.InputDeviceTable(slot).BlockThreeValues((source * 4) + 1)
+                linkValue = CommandSet.InputDeviceTable(slot).BlockFourValues((source * 4) + 1)
                 combo.Items.Clear()
                 secondCombo.Items.Clear()
 

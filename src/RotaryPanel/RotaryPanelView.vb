@@ -19,8 +19,8 @@ Module RotaryPanelView
 
         ' A negative StatusBits is treated as not read, so the box is cleared rather than tested.
         ' Otherwise bit &H8 drives the box.
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
-            If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And &H8) Then
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
+            If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits And &H8) Then
                 ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = True
             Else
                 ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
@@ -33,9 +33,9 @@ Module RotaryPanelView
 
         ' The query returns its answer through LastResult. It is kept in PowerCycleFlag so the table matches
         ' the checkbox.
-        CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
+        CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
         ' Only 255 ticks the box. Any other result clears it.
-        If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
+        If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
             ApplicationHost.Forms.MainForm.Rot_CheckBox_PowerCycEnable.Checked = True
         Else
             ApplicationHost.Forms.MainForm.Rot_CheckBox_PowerCycEnable.Checked = False
@@ -102,7 +102,7 @@ Module RotaryPanelView
                 cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr4
             End If
 
-            value = CommandSet.ChannelLimitTable(slot).BlockTwoValues(page * 4 + i)
+            value = CommandSet.InputDeviceTable(slot).BlockTwoValues(page * 4 + i)
 
             cmbb.Items.Clear()
             cmbb.Items.Add(MainFormHelper.DescribeValue(102, value))
@@ -112,9 +112,9 @@ Module RotaryPanelView
 
         ' A negative OptionFlags leaves the radios and sync boxes as they were. Bits &H1, &H2 and &H4 match
         ' the bits SaveRotarySettings adds up.
-        If CommandSet.ChannelLimitTable(slot).OptionFlags >= 0 Then
+        If CommandSet.InputDeviceTable(slot).OptionFlags >= 0 Then
 
-            If (CommandSet.ChannelLimitTable(slot).OptionFlags And &H1) Then
+            If (CommandSet.InputDeviceTable(slot).OptionFlags And &H1) Then
                 ApplicationHost.Forms.MainForm.Rot_Radio_PressOnOff.Checked = False
                 ApplicationHost.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = True
             Else
@@ -123,13 +123,13 @@ Module RotaryPanelView
             End If
 
 
-            If (CommandSet.ChannelLimitTable(slot).OptionFlags And &H2) Then
+            If (CommandSet.InputDeviceTable(slot).OptionFlags And &H2) Then
                 ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = True
             Else
                 ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = False
             End If
 
-            If (CommandSet.ChannelLimitTable(slot).OptionFlags And &H4) Then
+            If (CommandSet.InputDeviceTable(slot).OptionFlags And &H4) Then
                 ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = True
             Else
                 ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = False
@@ -138,7 +138,7 @@ Module RotaryPanelView
         End If
 
         cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep
-        value = CommandSet.ChannelLimitTable(slot).BlockOneValues(0)
+        value = CommandSet.InputDeviceTable(slot).BlockOneValues(0)
         cmbb.Items.Clear()
         ' Colour-temperature values are stored in hundreds. Example: a stored 27 shows as 2700. A
         ' negative value leaves the combo empty.
@@ -148,7 +148,7 @@ Module RotaryPanelView
         End If
 
         cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest
-        value = CommandSet.ChannelLimitTable(slot).BlockOneValues(1)
+        value = CommandSet.InputDeviceTable(slot).BlockOneValues(1)
         cmbb.Items.Clear()
         If value >= 0 Then
             cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
@@ -156,7 +156,7 @@ Module RotaryPanelView
         End If
 
         cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest
-        value = CommandSet.ChannelLimitTable(slot).BlockOneValues(2)
+        value = CommandSet.InputDeviceTable(slot).BlockOneValues(2)
         cmbb.Items.Clear()
         If value >= 0 Then
             cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
@@ -164,7 +164,7 @@ Module RotaryPanelView
         End If
 
         cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime
-        value = CommandSet.ChannelLimitTable(slot).BlockOneValues(3)
+        value = CommandSet.InputDeviceTable(slot).BlockOneValues(3)
         cmbb.Items.Clear()
         If value >= 0 Then
             cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(38002))
@@ -172,7 +172,7 @@ Module RotaryPanelView
         End If
 
         cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep
-        value = CommandSet.ChannelLimitTable(slot).BlockOneValues(4)
+        value = CommandSet.InputDeviceTable(slot).BlockOneValues(4)
         cmbb.Items.Clear()
         ' Level step is shown only in 1 to 100 and minimum level only in 0 to 100. Out-of-range
         ' values leave the combo empty.
@@ -182,7 +182,7 @@ Module RotaryPanelView
         End If
 
         cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel
-        value = CommandSet.ChannelLimitTable(slot).BlockOneValues(5)
+        value = CommandSet.InputDeviceTable(slot).BlockOneValues(5)
         cmbb.Items.Clear()
         If value <= 100 And value >= 0 Then
             cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
@@ -190,7 +190,7 @@ Module RotaryPanelView
         End If
 
         cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc
-        value = CommandSet.ChannelLimitTable(slot).BlockOneValues(6)
+        value = CommandSet.InputDeviceTable(slot).BlockOneValues(6)
         cmbb.Items.Clear()
         If value >= 0 Then
             cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
@@ -198,7 +198,7 @@ Module RotaryPanelView
         End If
 
         cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel
-        value = CommandSet.ChannelLimitTable(slot).BlockOneValues(7)
+        value = CommandSet.InputDeviceTable(slot).BlockOneValues(7)
         cmbb.Items.Clear()
         If value >= 0 Then
             cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))

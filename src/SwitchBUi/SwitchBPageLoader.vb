@@ -42,10 +42,10 @@ Module SwitchBPageLoader
             End If
 
             'AppCtrl Status
-            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
+            If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
                 ' Bit &H8 of StatusBits ticks the checkbox. A negative StatusBits always leaves
                 ' it cleared.
-                If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And &H8) = &H8 Then
+                If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits And &H8) = &H8 Then
                     My.Forms.MainForm.Switch_B_CheckBox_AppCtrlEnable.Checked = True
                 Else
                     My.Forms.MainForm.Switch_B_CheckBox_AppCtrlEnable.Checked = False
@@ -57,8 +57,8 @@ Module SwitchBPageLoader
             'Power Cycle Timer Status
             Call CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
             ' The query result is stored before it is tested, and only 255 counts as enabled.
-            CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
-            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
+            CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
+            If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
                 My.Forms.MainForm.Switch_B_CheckBox_PowerCycEnable.Checked = True
             Else
                 My.Forms.MainForm.Switch_B_CheckBox_PowerCycEnable.Checked = False
@@ -67,7 +67,7 @@ Module SwitchBPageLoader
             ' The count is the character code of the first character after the first separator in
             ' ProductType. If that part begins with Chr(3), three channels are shown. A ProductType without
             ' the separator, or with nothing after it, throws, and the outer Catch ends the load.
-            SaveChanFound = Asc(Split(CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).ProductType, StringTable.GetString(38010), , CompareMethod.Binary)(1))
+            SaveChanFound = Asc(Split(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, StringTable.GetString(38010), , CompareMethod.Binary)(1))
             DeviceIO.AppendDebugLog(StringTable.GetString(38016) & SaveChanFound)
             ' Eight is the most sub-tabs and progress steps this page handles.
             If SaveChanFound > 8 Then SaveChanFound = 8
@@ -181,21 +181,21 @@ Module SwitchBPageLoader
                 Else
                     CmbBox = My.Forms.MainForm.Switch_B_ComboBox_DesAddr4
                 End If
-                tTempData = CommandSet.ChannelLimitTable(tType).BlockTwoValues(tTg * 4 + t)
+                tTempData = CommandSet.InputDeviceTable(tType).BlockTwoValues(tTg * 4 + t)
                 CmbBox.Items.Clear()
                 CmbBox.Items.Add(MainFormHelper.DescribeValue(102, tTempData))
                 CmbBox.SelectedIndex = 0
             Next
 
             'Toggle
-            If (CommandSet.ChannelLimitTable(tType).BlockOneValues(tTg) And &H1) <> 0 Then
+            If (CommandSet.InputDeviceTable(tType).BlockOneValues(tTg) And &H1) <> 0 Then
                 ' Bit 0 of the toggle word drives ToggleAB and bit 1 drives ToggleCD, the same
                 ' encoding used on save.
                 My.Forms.MainForm.Switch_B_CheckBox_ToggleAB.Checked = True
             Else
                 My.Forms.MainForm.Switch_B_CheckBox_ToggleAB.Checked = False
             End If
-            If (CommandSet.ChannelLimitTable(tType).BlockOneValues(tTg) And &H2) <> 0 Then
+            If (CommandSet.InputDeviceTable(tType).BlockOneValues(tTg) And &H2) <> 0 Then
                 My.Forms.MainForm.Switch_B_CheckBox_ToggleCD.Checked = True
             Else
                 My.Forms.MainForm.Switch_B_CheckBox_ToggleCD.Checked = False
@@ -207,13 +207,13 @@ Module SwitchBPageLoader
                 If i = 0 Then
                     CmbBox = My.Forms.MainForm.Switch_B_ComboBox_CommShort1
                     CmbBox2 = My.Forms.MainForm.Switch_B_ComboBox_CommShort2
-                    tTempData = CommandSet.ChannelLimitTable(tType).BlockThreeValues(tTg * 4 + i)
-                    tTempData2 = CommandSet.ChannelLimitTable(tType).BlockFourValues(tTg * 4 + i)
+                    tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + i)
+                    tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + i)
                 Else
                     CmbBox = My.Forms.MainForm.Switch_B_ComboBox_CommShort3
                     CmbBox2 = My.Forms.MainForm.Switch_B_ComboBox_CommShort4
-                    tTempData = CommandSet.ChannelLimitTable(tType).BlockThreeValues(tTg * 4 + 2)
-                    tTempData2 = CommandSet.ChannelLimitTable(tType).BlockFourValues(tTg * 4 + 2)
+                    tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + 2)
+                    tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + 2)
                 End If
                 CmbBox.Items.Clear()
                 CmbBox2.Items.Clear()
@@ -256,8 +256,8 @@ Module SwitchBPageLoader
                     CmbBox2 = My.Forms.MainForm.Switch_B_ComboBox_CommLong4
                 End If
                 ' (i << 1) + 1 picks offsets 1 and 3, so group 2 with i = 1 reads entry 11.
-                tTempData = CommandSet.ChannelLimitTable(tType).BlockThreeValues(tTg * 4 + (i << 1) + 1)
-                tTempData2 = CommandSet.ChannelLimitTable(tType).BlockFourValues(tTg * 4 + (i << 1) + 1)
+                tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + (i << 1) + 1)
+                tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + (i << 1) + 1)
                 CmbBox.Items.Clear()
                 CmbBox2.Items.Clear()
                 ' With bit &H8 the long command boxes get the same items as the short ones, and the

@@ -25,10 +25,10 @@ Module SwitchPageLoader
             My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_Switch
 
             'AppCtrl Status
-            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
+            If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
                 ' Bit &H8 of StatusBits ticks the checkbox. A negative StatusBits always leaves
                 ' it cleared.
-                If (CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).StatusBits And &H8) = &H8 Then
+                If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits And &H8) = &H8 Then
                     My.Forms.MainForm.Switch_CheckBox_AppCtrlEnable.Checked = True
                 Else
                     My.Forms.MainForm.Switch_CheckBox_AppCtrlEnable.Checked = False
@@ -41,8 +41,8 @@ Module SwitchPageLoader
             Call CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
             ' The query result is stored in the table before it is tested. Only 255 counts as
             ' enabled; any other value clears the box.
-            CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
-            If CommandSet.ChannelLimitTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
+            CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
+            If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
                 My.Forms.MainForm.Switch_CheckBox_PowerCycEnable.Checked = True
             Else
                 My.Forms.MainForm.Switch_CheckBox_PowerCycEnable.Checked = False
@@ -108,7 +108,7 @@ Module SwitchPageLoader
                 CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr4
             End If
             ' tTg selects the group, so tTg = 1 reads destinations 4 to 7.
-            tTempData = CommandSet.ChannelLimitTable(tType).BlockTwoValues(tTg * 4 + t)
+            tTempData = CommandSet.InputDeviceTable(tType).BlockTwoValues(tTg * 4 + t)
             CmbBox.Items.Clear()
             ' Code 102 must match the code ParseCodeByte uses on save, so the shown text parses
             ' back to the same address.
@@ -119,8 +119,8 @@ Module SwitchPageLoader
         'Command 1 (Short)
         CmbBox = My.Forms.MainForm.Switch_ComboBox_CommShort1
         CmbBox2 = My.Forms.MainForm.Switch_ComboBox_CommShort2
-        tTempData = CommandSet.ChannelLimitTable(tType).BlockThreeValues(tTg * 4 + 0)
-        tTempData2 = CommandSet.ChannelLimitTable(tType).BlockFourValues(tTg * 4 + 0)
+        tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + 0)
+        tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + 0)
         CmbBox.Items.Clear()
         CmbBox2.Items.Clear()
         ' Bit &H8 is tested before &H4, so a command with both bits set takes this branch.
@@ -155,8 +155,8 @@ Module SwitchPageLoader
         'Command 2 (Long)
         CmbBox = My.Forms.MainForm.Switch_ComboBox_CommLong1
         CmbBox2 = My.Forms.MainForm.Switch_ComboBox_CommLong2
-        tTempData = CommandSet.ChannelLimitTable(tType).BlockThreeValues(tTg * 4 + 1)
-        tTempData2 = CommandSet.ChannelLimitTable(tType).BlockFourValues(tTg * 4 + 1)
+        tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + 1)
+        tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + 1)
         CmbBox.Items.Clear()
         CmbBox2.Items.Clear()
         ' With bit &H8 the long command boxes get the same items as the short ones, and the

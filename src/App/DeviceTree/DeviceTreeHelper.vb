@@ -74,7 +74,7 @@ Module DeviceTreeHelper
                 ' The image key comes from the state table entry indexed by the channel number.
                 CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelStates(CInt(Val(number))).StatusText)
             ElseIf parentPrefix = StringTable.GetString(38450) Then
-                CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.ChannelLimitTable(CInt(Val(number))).ProductFileName)
+                CreateNode(parentAddress, address, label, Device.Protocol.CommandSet.InputDeviceTable(CInt(Val(number))).ProductFileName)
             End If
         Catch ex As Exception
             Device.DeviceIO.AppendDebugLog(ex.Message)

@@ -419,7 +419,7 @@ Module MainFormHelper
             End If
         ElseIf address = 103 Then
             If index < 64 Then
-                DescribeChannel = "Delais " & Format(index, "00") & "=" & CommandSet.ChannelLimitTable(index).ProductName
+                DescribeChannel = "Delais " & Format(index, "00") & "=" & CommandSet.InputDeviceTable(index).ProductName
             End If
         End If
     End Function
@@ -504,11 +504,11 @@ Module MainFormHelper
         Dim k As Integer
         For k = 0 To 63
             CommandSet.ChannelStates(k) = New CommandSet.ChannelState
-            CommandSet.ChannelTimings(k) = New CommandSet.ChannelTiming
+            CommandSet.ChannelEmergencyTable(k) = New CommandSet.ChannelEmergency
             CommandSet.ChannelLevelTable(k) = New CommandSet.ChannelLevels
-            CommandSet.ChannelRouteTable(k) = New CommandSet.ChannelRoute
-            CommandSet.ChannelMapTable(k) = New CommandSet.ChannelMap
-            CommandSet.ChannelLimitTable(k) = New CommandSet.ChannelLimits
+            CommandSet.ChannelSwitchingTable(k) = New CommandSet.ChannelSwitching
+            CommandSet.ChannelColourTable(k) = New CommandSet.ChannelColour
+            CommandSet.InputDeviceTable(k) = New CommandSet.InputDevice
             CommandSet.ChannelBufferTable(k) = New CommandSet.ChannelBuffers
             CommandSet.ChannelFilterTable(k) = New CommandSet.ChannelFilters
             CommandSet.ChannelWindowTable(k) = New CommandSet.ChannelWindow

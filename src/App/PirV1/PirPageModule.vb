@@ -1,7 +1,7 @@
 Namespace App.PirV1
 ''' <summary>
 ''' This is the settings page for older sensor models. LoadPirPage reads and shows the settings, and
-''' SavePirConfig writes them back. Values pass through ChannelLimitTable(slot), with per-group
+''' SavePirConfig writes them back. Values pass through InputDeviceTable(slot), with per-group
 ''' entries indexed as groupIndex*4+n.
 ''' </summary>
 Module PirPageModule
@@ -15,8 +15,8 @@ Module PirPageModule
         AppModel.ApplicationHost.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = True
         ' A negative StatusBits means the register holds no reading. In that case the box is
         ' cleared instead of testing bit 3.
-        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits >= 0) Then
-            If ((Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits And &H8) <> 0) Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits >= 0) Then
+            If ((Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits And &H8) <> 0) Then
                 AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = True
             Else
                 AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
@@ -27,8 +27,8 @@ Module PirPageModule
         ' The reply arrives in LastResult rather than as a return value. It is copied at once
         ' because the light-level query later in this module also reports through LastResult.
         Device.Protocol.CommandSet.DeviceQueryPowerCycleNotification(Device.Protocol.CommandSet.SelectedAddress)
-        Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.LastResult
-        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
+        Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.LastResult
+        If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
@@ -43,14 +43,14 @@ Module PirPageModule
     End Sub
 
     ''' <summary>
-    ''' This reads the sensor settings into ChannelLimitTable. It loads the option
+    ''' This reads the sensor settings into InputDeviceTable. It loads the option
     ''' register, block one entries 0-3 and 7, four block two entries, and three entries each from
     ''' blocks three and four for the given group. groupIndex must stay below 64 so that
     ''' groupIndex*4+3 fits CByte.
     ''' </summary>
     Public Sub LoadSensorConfig(ByVal deviceAddress As Byte, ByVal slot As Byte, ByVal groupIndex As Byte, ByVal refreshMode As Byte)
         ' When IsRefreshNeeded returns 0, nothing is read and the progress bar is untouched. The
-        ' page then shows whatever ChannelLimitTable already holds.
+        ' page then shows whatever InputDeviceTable already holds.
         If (DaliCommissioning.CommissioningModule.IsRefreshNeeded(slot, refreshMode) <> 0) Then
             DaliCommissioning.CommissioningModule.LoadSingleRegister(deviceAddress, slot)
 
@@ -105,18 +105,18 @@ Module PirPageModule
 
             ' Each of the four boxes holds a single item, which is the stored address for this
             ' group.
-            value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockTwoValues(groupIndex * 4 + index)
+            value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockTwoValues(groupIndex * 4 + index)
             targetBox.Items.Clear()
             targetBox.Items.Add(App.Panels.MainFormHelper.DescribeValue(102, value))
             targetBox.SelectedIndex = 0
             index = index + 1
         Loop While (index <= &H3)
-        If (Device.Protocol.CommandSet.ChannelLimitTable(slot).OptionFlags And 1) <> 0 Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 1) <> 0 Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = False
         End If
-        If (Device.Protocol.CommandSet.ChannelLimitTable(slot).OptionFlags And 2) <> 0 Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 2) <> 0 Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = False
@@ -124,7 +124,7 @@ Module PirPageModule
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
         secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(0)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(0)
         targetBox.Items.Clear()
         secondBox.Items.Clear()
         If (value >= 0) Then
@@ -141,7 +141,7 @@ Module PirPageModule
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
         secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(1)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(1)
         If (value >= 0) Then
             ' 255 marks never off. In that case the minute and second boxes are left as they were.
             If (value = 255) Then
@@ -164,7 +164,7 @@ Module PirPageModule
 
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(2)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(2)
         targetBox.Items.Clear()
         ' Codes 0-15 are shown through BuildCodeText, and 16 is shown as a separate fixed text.
         ' Any other value leaves the box empty.
@@ -177,7 +177,7 @@ Module PirPageModule
         End If
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(7)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(7)
         targetBox.Items.Clear()
         If (value >= 0) Then
             ' Zero gets suffix 37876, which SavePirConfig strips before Val. Other values carry
@@ -194,7 +194,7 @@ Module PirPageModule
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel
         ' Presence and absence are entries +0 and +1 of the group. Entry +2, which
         ' LoadSensorConfig loads, is not shown.
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 0)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockFourValues(groupIndex * 4 + 0)
         targetBox.Items.Clear()
         If (value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildLevelText(value))
@@ -202,19 +202,19 @@ Module PirPageModule
         End If
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 1)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockFourValues(groupIndex * 4 + 1)
         targetBox.Items.Clear()
         If (value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildLevelText(value))
             targetBox.SelectedIndex = 0
         End If
 
-        If (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceCount > 0) Then
-            For index = 0 To (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceCount - 1)
+        If (Device.Protocol.CommandSet.InputDeviceTable(slot).InstanceCount > 0) Then
+            For index = 0 To (Device.Protocol.CommandSet.InputDeviceTable(slot).InstanceCount - 1)
                 ' Only the first instance of type 4 is queried, and the loop exits after it
                 ' whether or not a reading came back. If no instance has type 4, the label keeps
                 ' its previous text.
-                If (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceTypes(index) = 4) Then
+                If (Device.Protocol.CommandSet.InputDeviceTable(slot).InstanceTypes(index) = 4) Then
                     Device.Protocol.CommandSet.QueryInputValue(Device.Protocol.CommandSet.SelectedAddress, index)
                     If (Device.Protocol.CommandSet.LastResult >= 0) Then
                         AppModel.ApplicationHost.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658) & CStr(Device.Protocol.CommandSet.LastResult)

@@ -26,8 +26,8 @@ Module PirPageModuleV2
             AppModel.ApplicationHost.Forms.MainForm.A103_Label_Pir_App_Sensitivity.Visible = False
             AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = False
         End If
-        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits >= 0) Then
-            If ((Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits And &H8) <> 0) Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits >= 0) Then
+            If ((Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits And &H8) <> 0) Then
                 AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = True
             Else
                 AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
@@ -37,8 +37,8 @@ Module PirPageModuleV2
         End If
 
         ' Here the query's return value is stored directly, and 255 ticks the power-cycle box.
-        Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.DeviceQueryPowerCycleNotification(Device.Protocol.CommandSet.SelectedAddress)
-        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
+        Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.DeviceQueryPowerCycleNotification(Device.Protocol.CommandSet.SelectedAddress)
+        If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
@@ -46,9 +46,9 @@ Module PirPageModuleV2
 
         ' Per-instance flags are read with the caller's refreshMode before the block registers are
         ' loaded.
-        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount > 0) Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount > 0) Then
             Dim instance As Integer
-            For instance = 0 To (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount - 1)
+            For instance = 0 To (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount - 1)
                 DaliCommissioning.CommissioningModule.ReadDeviceFlags(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(instance), refreshMode)
             Next
         End If
@@ -61,7 +61,7 @@ Module PirPageModuleV2
     End Sub
 
     ''' <summary>
-    ''' This reads settings into ChannelLimitTable only when IsRefreshNeeded returns non-zero. It
+    ''' This reads settings into InputDeviceTable only when IsRefreshNeeded returns non-zero. It
     ''' loads the status register, block one entries 0-4, 7 and 8, and the group's entries in blocks
     ''' two to four. groupIndex must stay below 64 so that groupIndex*4+3 fits CByte.
     ''' </summary>
@@ -101,7 +101,7 @@ Module PirPageModuleV2
     End Sub
 
     ''' <summary>
-    ''' This shows ChannelLimitTable and ChannelFilterTable data for the given slot and group. Only
+    ''' This shows InputDeviceTable and ChannelFilterTable data for the given slot and group. Only
     ''' the light-level queries talk to the device.
     ''' </summary>
     Public Sub DisplayPirConfigV2(ByVal slot As Byte, ByVal groupIndex As Byte)
@@ -122,25 +122,25 @@ Module PirPageModuleV2
                 targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4
             End If
 
-            value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockTwoValues(groupIndex * 4 + index)
+            value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockTwoValues(groupIndex * 4 + index)
             targetBox.Items.Clear()
             targetBox.Items.Add(App.Panels.MainFormHelper.DescribeValue(102, value))
             targetBox.SelectedIndex = 0
             index = index + 1
         Loop While (index <= &H3)
-        If (Device.Protocol.CommandSet.ChannelLimitTable(slot).OptionFlags And 1) <> 0 Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 1) <> 0 Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = False
         End If
-        If (Device.Protocol.CommandSet.ChannelLimitTable(slot).OptionFlags And 2) <> 0 Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 2) <> 0 Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = False
         End If
 
         ' Bit 3 holds the status LED, and SavePirConfigV2 adds it back as 8.
-        If (Device.Protocol.CommandSet.ChannelLimitTable(slot).OptionFlags And 8) <> 0 Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 8) <> 0 Then
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = True
         Else
             AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = False
@@ -148,7 +148,7 @@ Module PirPageModuleV2
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
         secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(0)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(0)
         targetBox.Items.Clear()
         secondBox.Items.Clear()
         If (value >= 0) Then
@@ -163,7 +163,7 @@ Module PirPageModuleV2
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
         secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(1)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(1)
         If (value >= 0) Then
             ' 255 marks never off, and both time boxes are cleared. If never off is then unticked
             ' and the page saved, Val of the empty text gives 0 and a zero delay is written.
@@ -189,7 +189,7 @@ Module PirPageModuleV2
 
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(2)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(2)
         targetBox.Items.Clear()
         If (value <= &HF And value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildCodeText(value))
@@ -199,10 +199,10 @@ Module PirPageModuleV2
             targetBox.SelectedIndex = 0
         End If
 
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(4)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(4)
         ' Entry 4 is the high byte and entry 3 the low byte. For example, 1 and 44 give 1*256+44 =
         ' 300. The save splits the text box back into the same two entries.
-        value = value * 256 + Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(3)
+        value = value * 256 + Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(3)
         AppModel.ApplicationHost.Forms.MainForm.Pir_TextBox_LihtControl.Text = CStr(value)
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity
@@ -219,7 +219,7 @@ Module PirPageModuleV2
 
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 0)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockFourValues(groupIndex * 4 + 0)
         targetBox.Items.Clear()
         If (value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildLevelText(value))
@@ -227,18 +227,18 @@ Module PirPageModuleV2
         End If
 
         targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel
-        value = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockFourValues(groupIndex * 4 + 1)
+        value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockFourValues(groupIndex * 4 + 1)
         targetBox.Items.Clear()
         If (value >= 0) Then
             targetBox.Items.Add(App.Panels.MainFormHelper.BuildLevelText(value))
             targetBox.SelectedIndex = 0
         End If
-        If (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceCount > 0) Then
-            For index = 0 To (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceCount - 1)
-                If (Device.Protocol.CommandSet.ChannelLimitTable(slot).InstanceTypes(index) = 4) Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(slot).InstanceCount > 0) Then
+            For index = 0 To (Device.Protocol.CommandSet.InputDeviceTable(slot).InstanceCount - 1)
+                If (Device.Protocol.CommandSet.InputDeviceTable(slot).InstanceTypes(index) = 4) Then
                     ' Parameters(8) is clamped to 0-12 and then used as the right shift applied to
                     ' the combined reading.
-                    auxValue = Device.Protocol.CommandSet.ChannelLimitTable(slot).BlockOneValues(8)
+                    auxValue = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(8)
                     If (auxValue < 0) Then
                         auxValue = 0
                     ElseIf (auxValue > 12) Then
@@ -369,9 +369,9 @@ Module PirPageModuleV2
         ' As in LoadPirPageByModel, per-instance flags are re-read before the block registers,
         ' this time with refreshMode 1. The page is then redrawn from the fresh values. The
         ' progress bar drops back from 90 to 10 during this reload.
-        If (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount > 0) Then
+        If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount > 0) Then
             Dim instance As Integer
-            For instance = 0 To (Device.Protocol.CommandSet.ChannelLimitTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount - 1)
+            For instance = 0 To (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).InstanceCount - 1)
                 DaliCommissioning.CommissioningModule.ReadDeviceFlags(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(instance), 1)
             Next
         End If

@@ -28,11 +28,11 @@ Namespace Device.Protocol
         ''' instance before its fields are read or written.
         ''' </summary>
         Public ChannelStates(64) As ChannelState
-        Public ChannelTimings(64) As ChannelTiming
+        Public ChannelEmergencyTable(64) As ChannelEmergency
         Public ChannelLevelTable(64) As ChannelLevels
-        Public ChannelRouteTable(64) As ChannelRoute
-        Public ChannelMapTable(64) As ChannelMap
-        Public ChannelLimitTable(64) As ChannelLimits
+        Public ChannelSwitchingTable(64) As ChannelSwitching
+        Public ChannelColourTable(64) As ChannelColour
+        Public InputDeviceTable(64) As InputDevice
         Public ChannelBufferTable(64) As ChannelBuffers
         Public ChannelFilterTable(64) As ChannelFilters
         Public ChannelWindowTable(64) As ChannelWindow
@@ -1947,7 +1947,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Plain record with no initialisers, so every field of a new instance is 0.
         ''' </summary>
-        Public Class ChannelTiming
+        Public Class ChannelEmergency
             Public StartA As Integer
             Public BatteryCharge As Integer
             Public EmergencyMode As Integer
@@ -1986,7 +1986,7 @@ Namespace Device.Protocol
             Public LevelI As Integer
         End Class
 
-        Public Class ChannelRoute
+        Public Class ChannelSwitching
             Public SwitchStatus As Integer
             Public UpSwitchOnThreshold As Integer
             Public UpSwitchOffThreshold As Integer
@@ -2001,7 +2001,7 @@ Namespace Device.Protocol
         ''' Mixes Integer and Long fields. SceneLevels and MemoryBank1 each hold 17 entries, indices 0 to 16,
         ''' allocated per instance.
         ''' </summary>
-        Public Class ChannelMap
+        Public Class ChannelColour
             Public MapA As Integer
             Public MapB As Integer
             Public ColourTemperatureKelvin As Integer
@@ -2033,7 +2033,7 @@ Namespace Device.Protocol
         ''' CommittedRandomAddress and Mode in ChannelState. Arrays with bound 32 hold 33 entries and those with
         ''' bound 48 hold 49.
         ''' </summary>
-        Public Class ChannelLimits
+        Public Class InputDevice
             Public ShortAddress As Integer = -1
             Public ProductName As String
             Public ProductType As String

@@ -164,7 +164,7 @@ Namespace Sync.Workflows
                     For i = 0 To 63
                         If My.Forms.MainForm.WaitCircle_Button_Cancel.ForeColor = Color.Red Then Exit For
                         If oPanels > 0 Then
-                            If CommandSet.ChannelLimitTable(i).ShortAddress < 0 Then oReadFlag = 1 Else oReadFlag = 0
+                            If CommandSet.InputDeviceTable(i).ShortAddress < 0 Then oReadFlag = 1 Else oReadFlag = 0
                         Else
                             oReadFlag = 1
                         End If
@@ -176,22 +176,22 @@ Namespace Sync.Workflows
                             ' range.
                             My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((i) * 15 / 63) + (oPanels * 15) + 55
 
-                            CommandSet.ChannelLimitTable(i).ShortAddress = -1 : CommandSet.ChannelLimitTable(i).ProductName = "" : CommandSet.ChannelLimitTable(i).ProductFileName = StringTable.GetString(38422)
+                            CommandSet.InputDeviceTable(i).ShortAddress = -1 : CommandSet.InputDeviceTable(i).ProductName = "" : CommandSet.InputDeviceTable(i).ProductFileName = StringTable.GetString(38422)
                             oTargetMID = ((2 * i) + 1)
                             CommandSet.DeviceQueryStatus(oTargetMID)
-                            CommandSet.ChannelLimitTable(i).StatusBits = CommandSet.LastResult
+                            CommandSet.InputDeviceTable(i).StatusBits = CommandSet.LastResult
                             ' A negative type means no reply, so the slot is skipped and counted
                             ' as empty.
-                            If CommandSet.ChannelLimitTable(i).StatusBits >= 0 Then
+                            If CommandSet.InputDeviceTable(i).StatusBits >= 0 Then
                                 If CommissioningModule.ReadDeviceDescriptor(oTargetMID, i, 0) >= 0 Then
-                                    DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38442) & CStr(i), CommandSet.ChannelLimitTable(i).ProductName, CommandSet.ChannelLimitTable(i).ProductFileName)
+                                    DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38442) & CStr(i), CommandSet.InputDeviceTable(i).ProductName, CommandSet.InputDeviceTable(i).ProductFileName)
                                     oInputNumber += 1
-                                    If CommandSet.ChannelLimitTable(i).GroupMask > 0 Then
+                                    If CommandSet.InputDeviceTable(i).GroupMask > 0 Then
                                         For ErrorIndex = 0 To 31
                                             ' EventMask is tested over 32 bits, unlike the 8-bit
                                             ' indicator and error masks.
-                                            If ((CommandSet.ChannelLimitTable(i).GroupMask And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
-                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CStr(i), StringTable.GetString(38450) & CStr(ErrorIndex), CommandSet.ChannelLimitTable(i).ProductName)
+                                            If ((CommandSet.InputDeviceTable(i).GroupMask And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CStr(i), StringTable.GetString(38450) & CStr(ErrorIndex), CommandSet.InputDeviceTable(i).ProductName)
                                             End If
                                             Application.DoEvents()
                                         Next
