@@ -8,7 +8,7 @@ Namespace Device.Protocol
         ''' Shared by every query in this module, and each one overwrites it with its reply before
         ''' logging. It therefore only ever holds the reply of the most recent query of any kind. A
         ''' caller that needs the reply of a particular query should take it from that function's
-        ''' return value, which equals LastResult at the moment of return.
+        ''' return instance, which equals LastResult at the moment of return.
         ''' </summary>
         Public LastResult As Integer
         ''' <summary>
@@ -41,7 +41,7 @@ Namespace Device.Protocol
         ''' Sends the caller's address minus one, but the log line shows the address as passed in.
         ''' For example, address 5 goes out as 4 and is logged as 5. The subtraction is done in
         ''' Integer, so address 0 gives -1, and under the default overflow checking CByte throws
-        ''' OverflowException before anything is sent or logged. The value byte goes through
+        ''' OverflowException before anything is sent or logged. The instance byte goes through
         ''' unchanged.
         ''' </summary>
         Public Sub DirectArcPower(ByVal address As Byte, ByVal value As Byte)
@@ -55,7 +55,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Fixed-code family SwitchOff to ContinuousDown. Each passes 1 as the first argument,
         ''' the caller's address second and the code in its name third, then logs the address
-        ''' between two fragments of its own. The call discards SendCommand's return value.
+        ''' between two fragments of its own. The call discards SendCommand's return instance.
         ''' RecallMaxLevel(163) sends (1, 163, 5), the same call SetDtr0(5) makes, so log
         ''' wording is the only difference between such pairs.
         ''' </summary>
@@ -125,13 +125,13 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Adds 16 to the value before sending, so the byte sent lies in 16 to 255 and never
+        ''' Adds 16 to the instance before sending, so the byte sent lies in 16 to 255 and never
         ''' matches the codes 0 to 12 used by SwitchOff to ContinuousDown. Value 5 is sent as 21.
-        ''' A value above 239 makes CByte throw OverflowException before anything is sent.
+        ''' A instance above 239 makes CByte throw OverflowException before anything is sent.
         ''' </summary>
         Public Sub GoToScene(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(1, address, CByte(value + 16))
-            ' The log recomputes value + 16 as an Integer instead of reusing the sent byte. The
+            ' The log recomputes instance + 16 as an Integer instead of reusing the sent byte. The
             ' two agree whenever the send above did not throw.
             DeviceIO.AppendDebugLog(StringTable.GetString(1544) & address & StringTable.GetString(1606) & (value + 16) & StringTable.GetString(478))
         End Sub
@@ -139,7 +139,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Wide family: same shape as SendCommandN but with 2 as the first DeviceIO argument. The
         ''' codes covered are 32 to 37, 42 to 48, 128 and 129. Because the first argument differs,
-        ''' ResetGear is not the same call as GoToScene with value 16, even though
+        ''' ResetGear is not the same call as GoToScene with instance 16, even though
         ''' both carry the byte 32.
         ''' </summary>
         Public Sub ResetGear(ByVal address As Byte)
@@ -208,12 +208,12 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Offset family with bases 64, 80, 96 and 112. The caller's value is added to the base
-        ''' before sending: value 3 with base 64 goes out as 67. The accepted value ranges are 0 to
+        ''' Offset family with bases 64, 80, 96 and 112. The caller's instance is added to the base
+        ''' before sending: instance 3 with base 64 goes out as 67. The accepted instance ranges are 0 to
         ''' 191, 0 to 175, 0 to 159 and 0 to 143; anything larger throws OverflowException from
         ''' CByte. With values 0 to 15 the four results stay in separate bands (64 to 79, 80 to 95,
         ''' 96 to 111, 112 to 127). Larger values run into the next band: SetScene with
-        ''' value 16 sends 80, the same call as RemoveFromScene with value 0.
+        ''' instance 16 sends 80, the same call as RemoveFromScene with instance 0.
         ''' </summary>
         Public Sub SetScene(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(2, address, CByte(value + 64))
@@ -231,7 +231,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' With value 16 or 17 this sends 128 or 129 with first argument 2, which is exactly what
+        ''' With instance 16 or 17 this sends 128 or 129 with first argument 2, which is exactly what
         ''' SetShortAddress and EnableWriteMemory send for the same address. Only the log
         ''' wording tells the two apart.
         ''' </summary>
@@ -251,7 +251,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Query family: first argument 3, and SendCommand's return value is stored in LastResult,
+        ''' Query family: first argument 3, and SendCommand's return instance is stored in LastResult,
         ''' logged and returned. The log must follow the send because the entry includes the reply.
         ''' The codes covered are 144 to 168, 170, 192 to 197 and 255.
         ''' </summary>
@@ -415,10 +415,10 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' Adds 176 to the value, so only values 0 to 79 are accepted (255 minus 176). Value 4 is
-        ''' sent as 180. A larger value makes CByte throw OverflowException before the query is
+        ''' Adds 176 to the instance, so only values 0 to 79 are accepted (255 minus 176). Value 4 is
+        ''' sent as 180. A larger instance makes CByte throw OverflowException before the query is
         ''' sent, and LastResult then keeps the previous reply. Values 16 to 21 produce 192 to 197
-        ''' and value 79 produces 255. These are exactly the calls QueryGroups0To7 to
+        ''' and instance 79 produces 255. These are exactly the calls QueryGroups0To7 to
         ''' ReadMemoryLocation and QueryExtendedVersionNumber make for the same address.
         ''' </summary>
         Public Function QuerySceneLevel(ByVal address As Byte, ByVal value As Byte) As Integer
@@ -471,7 +471,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' From here to WriteMemoryLocationNoReply there is no address parameter. The fixed number sits in
-        ''' DeviceIO's address position and the caller's value, or 0, in the code position. This is
+        ''' DeviceIO's address position and the caller's instance, or 0, in the code position. This is
         ''' the reverse of the per-address wrappers above, so the same triple can be produced from
         ''' either side. WriteMemoryLocation(144) and QueryStatus(199) both send (3, 199, 144).
         ''' </summary>
@@ -535,7 +535,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' The caller's value fills the third position of a query, and the log shows it before the
+        ''' The caller's instance fills the third position of a query, and the log shows it before the
         ''' reply using the same middle fragment as QuerySceneLevel.
         ''' </summary>
         Public Function VerifyShortAddress(ByVal value As Byte) As Integer
@@ -561,7 +561,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Sends and logs like the other number-first wrappers, then records the value as Mode of
+        ''' Sends and logs like the other number-first wrappers, then records the instance as Mode of
         ''' the ChannelStates entry selected by CurrentSlot. That entry must already hold a
         ''' ChannelState, and CurrentSlot must be 0 to 64. Otherwise the store throws
         ''' NullReferenceException or IndexOutOfRangeException after the command has already gone
@@ -571,7 +571,7 @@ Namespace Device.Protocol
             DeviceIO.SendCommand(1, 197, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(9256) & value & StringTable.GetString(478))
             ' This write comes after SendCommand and AppendDebugLog have both returned, so an
-            ' exception from either leaves the stored Mode at its previous value. Values stored
+            ' exception from either leaves the stored Mode at its previous instance. Values stored
             ' this way always lie in 0 to 255 because the parameter is a Byte.
             ChannelStates(CurrentSlot).Mode = value
         End Sub
@@ -1232,7 +1232,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Query counterpart of the Mode wrappers: the reply of SendExtendedCommand is kept in
         ''' LastResult, logged and returned. Modes 48 to 51 here use first argument 3, while
-        ''' SendPairedExtendedCommand48 to 51 with value 254 would send first argument 2, so those
+        ''' SendPairedExtendedCommand48 to 51 with instance 254 would send first argument 2, so those
         ''' do not coincide.
         ''' </summary>
         Public Function DeviceQueryStatus(ByVal address As Byte) As Integer
@@ -1386,165 +1386,165 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' In the paired extended wrappers the caller's value goes in the third position and the
+        ''' In the paired extended wrappers the caller's instance goes in the third position and the
         ''' fixed code in the fourth. These are the same positions that carry 254 and the mode
-        ''' number in the SendExtendedCommand254 wrappers above. Passing 254 as the value therefore
+        ''' number in the SendExtendedCommand254 wrappers above. Passing 254 as the instance therefore
         ''' reproduces a Mode call whenever the first argument and code match.
         ''' ButtonSetShortTimer(a, 254) equals DeviceIdentify(a), and
         ''' OccupancySetHoldTimer(a, 254) equals DeviceSavePersistentVariables(a).
         ''' QueryPairedExtendedCommand60 to 63 with 254 equal DeviceReadMemoryLocation to 63.
         ''' </summary>
-        Public Sub SetEventPriority(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 97)
-            DeviceIO.AppendDebugLog(StringTable.GetString(26828) & address & StringTable.GetString(26898) & value & StringTable.GetString(26924))
+        Public Sub SetEventPriority(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 97)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26828) & address & StringTable.GetString(26898) & instance & StringTable.GetString(26924))
         End Sub
 
-        Public Sub EnableInstance(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 98)
-            DeviceIO.AppendDebugLog(StringTable.GetString(26978) & address & StringTable.GetString(26898) & value & StringTable.GetString(27042))
+        Public Sub EnableInstance(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 98)
+            DeviceIO.AppendDebugLog(StringTable.GetString(26978) & address & StringTable.GetString(26898) & instance & StringTable.GetString(27042))
         End Sub
 
-        Public Sub DisableInstance(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 99)
-            DeviceIO.AppendDebugLog(StringTable.GetString(27096) & address & StringTable.GetString(26898) & value & StringTable.GetString(27162))
+        Public Sub DisableInstance(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 99)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27096) & address & StringTable.GetString(26898) & instance & StringTable.GetString(27162))
         End Sub
 
-        Public Sub SetPrimaryInstanceGroup(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 100)
-            DeviceIO.AppendDebugLog(StringTable.GetString(27216) & address & StringTable.GetString(26898) & value & StringTable.GetString(27304))
+        Public Sub SetPrimaryInstanceGroup(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 100)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27216) & address & StringTable.GetString(26898) & instance & StringTable.GetString(27304))
         End Sub
 
-        Public Sub SetInstanceGroup1(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 101)
-            DeviceIO.AppendDebugLog(StringTable.GetString(27360) & address & StringTable.GetString(26898) & value & StringTable.GetString(27436))
+        Public Sub SetInstanceGroup1(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 101)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27360) & address & StringTable.GetString(26898) & instance & StringTable.GetString(27436))
         End Sub
 
-        Public Sub SetInstanceGroup2(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 102)
-            DeviceIO.AppendDebugLog(StringTable.GetString(27492) & address & StringTable.GetString(26898) & value & StringTable.GetString(27568))
+        Public Sub SetInstanceGroup2(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 102)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27492) & address & StringTable.GetString(26898) & instance & StringTable.GetString(27568))
         End Sub
 
-        Public Sub SetEventScheme(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 103)
-            DeviceIO.AppendDebugLog(StringTable.GetString(27624) & address & StringTable.GetString(26898) & value & StringTable.GetString(27692))
+        Public Sub SetEventScheme(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 103)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27624) & address & StringTable.GetString(26898) & instance & StringTable.GetString(27692))
         End Sub
 
-        Public Sub SetEventFilter(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 104)
-            DeviceIO.AppendDebugLog(StringTable.GetString(27748) & address & StringTable.GetString(26898) & value & StringTable.GetString(27816))
+        Public Sub SetEventFilter(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 104)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27748) & address & StringTable.GetString(26898) & instance & StringTable.GetString(27816))
         End Sub
 
         ''' <summary>
-        ''' Paired extended queries for codes 128 to 132, 134 and 136 to 146. The value in the third
+        ''' Paired extended queries for codes 128 to 132, 134 and 136 to 146. The instance in the third
         ''' position and the code in the fourth are logged around the shared middle fragment before
         ''' the reply.
         ''' </summary>
-        Public Function QueryInstanceType(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 128)
-            DeviceIO.AppendDebugLog(StringTable.GetString(27872) & address & StringTable.GetString(26898) & value & StringTable.GetString(27946) & LastResult & StringTable.GetString(478))
+        Public Function QueryInstanceType(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 128)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27872) & address & StringTable.GetString(26898) & instance & StringTable.GetString(27946) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryResolution(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 129)
-            DeviceIO.AppendDebugLog(StringTable.GetString(27990) & address & StringTable.GetString(26898) & value & StringTable.GetString(28058) & LastResult & StringTable.GetString(478))
+        Public Function QueryResolution(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 129)
+            DeviceIO.AppendDebugLog(StringTable.GetString(27990) & address & StringTable.GetString(26898) & instance & StringTable.GetString(28058) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryInstanceError(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 130)
-            DeviceIO.AppendDebugLog(StringTable.GetString(28102) & address & StringTable.GetString(26898) & value & StringTable.GetString(28178) & LastResult & StringTable.GetString(478))
+        Public Function QueryInstanceError(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 130)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28102) & address & StringTable.GetString(26898) & instance & StringTable.GetString(28178) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryInstanceStatus(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 131)
-            DeviceIO.AppendDebugLog(StringTable.GetString(28222) & address & StringTable.GetString(26898) & value & StringTable.GetString(28300) & LastResult & StringTable.GetString(478))
+        Public Function QueryInstanceStatus(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 131)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28222) & address & StringTable.GetString(26898) & instance & StringTable.GetString(28300) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryEventPriority(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 132)
-            DeviceIO.AppendDebugLog(StringTable.GetString(28344) & address & StringTable.GetString(26898) & value & StringTable.GetString(28420) & LastResult & StringTable.GetString(478))
+        Public Function QueryEventPriority(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 132)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28344) & address & StringTable.GetString(26898) & instance & StringTable.GetString(28420) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryInstanceEnabled(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 134)
-            DeviceIO.AppendDebugLog(StringTable.GetString(28464) & address & StringTable.GetString(26898) & value & StringTable.GetString(28544) & LastResult & StringTable.GetString(478))
+        Public Function QueryInstanceEnabled(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 134)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28464) & address & StringTable.GetString(26898) & instance & StringTable.GetString(28544) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPrimaryInstanceGroup(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 136)
-            DeviceIO.AppendDebugLog(StringTable.GetString(28588) & address & StringTable.GetString(26898) & value & StringTable.GetString(28680) & LastResult & StringTable.GetString(478))
+        Public Function QueryPrimaryInstanceGroup(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 136)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28588) & address & StringTable.GetString(26898) & instance & StringTable.GetString(28680) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryInstanceGroup1(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 137)
-            DeviceIO.AppendDebugLog(StringTable.GetString(28724) & address & StringTable.GetString(26898) & value & StringTable.GetString(28804) & LastResult & StringTable.GetString(478))
+        Public Function QueryInstanceGroup1(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 137)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28724) & address & StringTable.GetString(26898) & instance & StringTable.GetString(28804) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryInstanceGroup2(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 138)
-            DeviceIO.AppendDebugLog(StringTable.GetString(28848) & address & StringTable.GetString(26898) & value & StringTable.GetString(28928) & LastResult & StringTable.GetString(478))
+        Public Function QueryInstanceGroup2(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 138)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28848) & address & StringTable.GetString(26898) & instance & StringTable.GetString(28928) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryEventScheme(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 139)
-            DeviceIO.AppendDebugLog(StringTable.GetString(28972) & address & StringTable.GetString(26898) & value & StringTable.GetString(29044) & LastResult & StringTable.GetString(478))
+        Public Function QueryEventScheme(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 139)
+            DeviceIO.AppendDebugLog(StringTable.GetString(28972) & address & StringTable.GetString(26898) & instance & StringTable.GetString(29044) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryInputValue(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 140)
-            DeviceIO.AppendDebugLog(StringTable.GetString(29088) & address & StringTable.GetString(26898) & value & StringTable.GetString(29158) & LastResult & StringTable.GetString(478))
+        Public Function QueryInputValue(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 140)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29088) & address & StringTable.GetString(26898) & instance & StringTable.GetString(29158) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryInputValueLatch(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 141)
-            DeviceIO.AppendDebugLog(StringTable.GetString(29202) & address & StringTable.GetString(26898) & value & StringTable.GetString(29284) & LastResult & StringTable.GetString(478))
+        Public Function QueryInputValueLatch(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 141)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29202) & address & StringTable.GetString(26898) & instance & StringTable.GetString(29284) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryFeatureType(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 142)
-            DeviceIO.AppendDebugLog(StringTable.GetString(29328) & address & StringTable.GetString(26898) & value & StringTable.GetString(29400) & LastResult & StringTable.GetString(478))
+        Public Function QueryFeatureType(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 142)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29328) & address & StringTable.GetString(26898) & instance & StringTable.GetString(29400) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryNextFeatureType(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 143)
-            DeviceIO.AppendDebugLog(StringTable.GetString(29444) & address & StringTable.GetString(26898) & value & StringTable.GetString(29526) & LastResult & StringTable.GetString(478))
+        Public Function QueryNextFeatureType(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 143)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29444) & address & StringTable.GetString(26898) & instance & StringTable.GetString(29526) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryEventFilter0To7(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 144)
-            DeviceIO.AppendDebugLog(StringTable.GetString(29570) & address & StringTable.GetString(26898) & value & StringTable.GetString(29650) & LastResult & StringTable.GetString(478))
+        Public Function QueryEventFilter0To7(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 144)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29570) & address & StringTable.GetString(26898) & instance & StringTable.GetString(29650) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryEventFilter8To15(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 145)
-            DeviceIO.AppendDebugLog(StringTable.GetString(29694) & address & StringTable.GetString(26898) & value & StringTable.GetString(29776) & LastResult & StringTable.GetString(478))
+        Public Function QueryEventFilter8To15(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 145)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29694) & address & StringTable.GetString(26898) & instance & StringTable.GetString(29776) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryEventFilter16To23(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 146)
-            DeviceIO.AppendDebugLog(StringTable.GetString(29820) & address & StringTable.GetString(26898) & value & StringTable.GetString(29904) & LastResult & StringTable.GetString(478))
+        Public Function QueryEventFilter16To23(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 146)
+            DeviceIO.AppendDebugLog(StringTable.GetString(29820) & address & StringTable.GetString(26898) & instance & StringTable.GetString(29904) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
         ''' <summary>
         ''' In the 193 group, 193 occupies the address position, a sub-code the third and the
-        ''' caller's value or 0 the fourth. The first argument is set per sub-code and does not
-        ''' follow from whether a value is passed. Reset and Flag4 use 1 while Flag2 and Value1 use
+        ''' caller's instance or 0 the fourth. The first argument is set per sub-code and does not
+        ''' follow from whether a instance is passed. Reset and Flag4 use 1 while Flag2 and Value1 use
         ''' 2. Value5 to Value8, Value33 and Value48 to Value51 use 1, and sub-codes 3, 9, 10 and 32
         ''' are queries with 3.
         ''' </summary>
@@ -1599,7 +1599,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' The caller's value is the fourth argument, logged before the reply. The sub-code 9 in
+        ''' The caller's instance is the fourth argument, logged before the reply. The sub-code 9 in
         ''' the third position is fixed.
         ''' </summary>
         Public Function DeviceVerifyShortAddress(ByVal value As Byte) As Integer
@@ -1646,7 +1646,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' The index goes in the third position and the value in the fourth. Both are logged,
+        ''' The index goes in the third position and the instance in the fourth. Both are logged,
         ''' separated by the fragment that DeviceSetDtr1Dtr0 and 201 also use.
         ''' DeviceDirectWriteMemory goes through SendExtendedCommand, unlike SetDtr2AndStore,
         ''' and does not touch ChannelStates.
@@ -1673,66 +1673,66 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Codes 0 to 3 go in the fourth position with first argument 2. A0 and A1 with value 254
+        ''' Codes 0 to 3 go in the fourth position with first argument 2. A0 and A1 with instance 254
         ''' coincide with DeviceIdentify and Mode1 for the same address.
         ''' </summary>
-        Public Sub ButtonSetShortTimer(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 0)
-            DeviceIO.AppendDebugLog(StringTable.GetString(32196) & address & StringTable.GetString(26898) & value & StringTable.GetString(32266))
+        Public Sub ButtonSetShortTimer(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 0)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32196) & address & StringTable.GetString(26898) & instance & StringTable.GetString(32266))
         End Sub
 
-        Public Sub ButtonSetDoubleTimer(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 1)
-            DeviceIO.AppendDebugLog(StringTable.GetString(32318) & address & StringTable.GetString(26898) & value & StringTable.GetString(32390))
+        Public Sub ButtonSetDoubleTimer(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 1)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32318) & address & StringTable.GetString(26898) & instance & StringTable.GetString(32390))
         End Sub
 
-        Public Sub ButtonSetRepeatTimer(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 2)
-            DeviceIO.AppendDebugLog(StringTable.GetString(32442) & address & StringTable.GetString(26898) & value & StringTable.GetString(32514))
+        Public Sub ButtonSetRepeatTimer(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 2)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32442) & address & StringTable.GetString(26898) & instance & StringTable.GetString(32514))
         End Sub
 
-        Public Sub ButtonSetStuckTimer(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 3)
-            DeviceIO.AppendDebugLog(StringTable.GetString(32566) & address & StringTable.GetString(26898) & value & StringTable.GetString(32636))
+        Public Sub ButtonSetStuckTimer(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 3)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32566) & address & StringTable.GetString(26898) & instance & StringTable.GetString(32636))
         End Sub
 
         ''' <summary>
         ''' Paired extended queries for codes 10 to 15. Each stores its reply in LastResult before
         ''' logging it.
         ''' </summary>
-        Public Function ButtonQueryShortTimer(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 10)
-            DeviceIO.AppendDebugLog(StringTable.GetString(32688) & address & StringTable.GetString(26898) & value & StringTable.GetString(32764) & LastResult & StringTable.GetString(478))
+        Public Function ButtonQueryShortTimer(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 10)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32688) & address & StringTable.GetString(26898) & instance & StringTable.GetString(32764) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function ButtonQueryShortTimerMin(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 11)
-            DeviceIO.AppendDebugLog(StringTable.GetString(32806) & address & StringTable.GetString(26898) & value & StringTable.GetString(32890) & LastResult & StringTable.GetString(478))
+        Public Function ButtonQueryShortTimerMin(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 11)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32806) & address & StringTable.GetString(26898) & instance & StringTable.GetString(32890) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function ButtonQueryDoubleTimer(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 12)
-            DeviceIO.AppendDebugLog(StringTable.GetString(32932) & address & StringTable.GetString(26898) & value & StringTable.GetString(33010) & LastResult & StringTable.GetString(478))
+        Public Function ButtonQueryDoubleTimer(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 12)
+            DeviceIO.AppendDebugLog(StringTable.GetString(32932) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33010) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function ButtonQueryDoubleTimerMin(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 13)
-            DeviceIO.AppendDebugLog(StringTable.GetString(33052) & address & StringTable.GetString(26898) & value & StringTable.GetString(33138) & LastResult & StringTable.GetString(478))
+        Public Function ButtonQueryDoubleTimerMin(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 13)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33052) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33138) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function ButtonQueryRepeatTimer(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 14)
-            DeviceIO.AppendDebugLog(StringTable.GetString(33180) & address & StringTable.GetString(26898) & value & StringTable.GetString(33258) & LastResult & StringTable.GetString(478))
+        Public Function ButtonQueryRepeatTimer(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 14)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33180) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33258) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function ButtonQueryStuckTimer(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 15)
-            DeviceIO.AppendDebugLog(StringTable.GetString(33300) & address & StringTable.GetString(26898) & value & StringTable.GetString(33376) & LastResult & StringTable.GetString(478))
+        Public Function ButtonQueryStuckTimer(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 15)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33300) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33376) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
@@ -1741,83 +1741,83 @@ Namespace Device.Protocol
         ''' argument. Codes 33 to 35, 37 and 38 pass 2, so the first argument cannot be inferred
         ''' from the code.
         ''' </summary>
-        Public Sub OccupancyCatchMovement(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(1, address, value, 32)
-            DeviceIO.AppendDebugLog(StringTable.GetString(33418) & address & StringTable.GetString(26898) & value & StringTable.GetString(33488))
+        Public Sub OccupancyCatchMovement(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(1, address, instance, 32)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33418) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33488))
         End Sub
 
-        Public Sub OccupancySetHoldTimer(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 33)
-            DeviceIO.AppendDebugLog(StringTable.GetString(33518) & address & StringTable.GetString(26898) & value & StringTable.GetString(33588))
+        Public Sub OccupancySetHoldTimer(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 33)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33518) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33588))
         End Sub
 
-        Public Sub OccupancySetReportTimer(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 34)
-            DeviceIO.AppendDebugLog(StringTable.GetString(33642) & address & StringTable.GetString(26898) & value & StringTable.GetString(33716))
+        Public Sub OccupancySetReportTimer(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 34)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33642) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33716))
         End Sub
 
-        Public Sub OccupancySetDeadtimeTimer(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 35)
-            DeviceIO.AppendDebugLog(StringTable.GetString(33770) & address & StringTable.GetString(26898) & value & StringTable.GetString(33848))
+        Public Sub OccupancySetDeadtimeTimer(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 35)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33770) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33848))
         End Sub
 
-        Public Sub OccupancyCancelHoldTimer(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(1, address, value, 36)
-            DeviceIO.AppendDebugLog(StringTable.GetString(33902) & address & StringTable.GetString(26898) & value & StringTable.GetString(33978))
+        Public Sub OccupancyCancelHoldTimer(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(1, address, instance, 36)
+            DeviceIO.AppendDebugLog(StringTable.GetString(33902) & address & StringTable.GetString(26898) & instance & StringTable.GetString(33978))
         End Sub
 
-        Public Sub SendPairedExtendedCommand37(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 37)
-            DeviceIO.AppendDebugLog(StringTable.GetString(34032) & address & StringTable.GetString(26898) & value & StringTable.GetString(34112))
+        Public Sub SendPairedExtendedCommand37(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 37)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34032) & address & StringTable.GetString(26898) & instance & StringTable.GetString(34112))
         End Sub
 
-        Public Sub SetSensitivity(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 38)
-            DeviceIO.AppendDebugLog(StringTable.GetString(34166) & address & StringTable.GetString(26898) & value & StringTable.GetString(34238))
+        Public Sub SetSensitivity(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 38)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34166) & address & StringTable.GetString(26898) & instance & StringTable.GetString(34238))
         End Sub
 
         ''' <summary>
         ''' Paired extended queries for codes 41 to 47, same shape as the 10 to 15 group.
         ''' </summary>
-        Public Function QueryPairedExtendedCommand41(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 41)
-            DeviceIO.AppendDebugLog(StringTable.GetString(34292) & address & StringTable.GetString(26898) & value & StringTable.GetString(34388) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand41(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 41)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34292) & address & StringTable.GetString(26898) & instance & StringTable.GetString(34388) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand42(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 42)
-            DeviceIO.AppendDebugLog(StringTable.GetString(34430) & address & StringTable.GetString(26898) & value & StringTable.GetString(34514) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand42(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 42)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34430) & address & StringTable.GetString(26898) & instance & StringTable.GetString(34514) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QuerySensitivity(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 43)
-            DeviceIO.AppendDebugLog(StringTable.GetString(34556) & address & StringTable.GetString(26898) & value & StringTable.GetString(34632) & LastResult & StringTable.GetString(478))
+        Public Function QuerySensitivity(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 43)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34556) & address & StringTable.GetString(26898) & instance & StringTable.GetString(34632) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand44(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 44)
-            DeviceIO.AppendDebugLog(StringTable.GetString(34674) & address & StringTable.GetString(26898) & value & StringTable.GetString(34756) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand44(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 44)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34674) & address & StringTable.GetString(26898) & instance & StringTable.GetString(34756) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand45(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 45)
-            DeviceIO.AppendDebugLog(StringTable.GetString(34798) & address & StringTable.GetString(26898) & value & StringTable.GetString(34872) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand45(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 45)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34798) & address & StringTable.GetString(26898) & instance & StringTable.GetString(34872) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand46(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 46)
-            DeviceIO.AppendDebugLog(StringTable.GetString(34914) & address & StringTable.GetString(26898) & value & StringTable.GetString(34992) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand46(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 46)
+            DeviceIO.AppendDebugLog(StringTable.GetString(34914) & address & StringTable.GetString(26898) & instance & StringTable.GetString(34992) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand47(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 47)
-            DeviceIO.AppendDebugLog(StringTable.GetString(35034) & address & StringTable.GetString(26898) & value & StringTable.GetString(35104) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand47(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 47)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35034) & address & StringTable.GetString(26898) & instance & StringTable.GetString(35104) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
@@ -1825,51 +1825,51 @@ Namespace Device.Protocol
         ''' Codes 48 to 51 are sent with first argument 2, while the Mode48 to Mode51 wrappers are
         ''' queries with 3, so these never reproduce them.
         ''' </summary>
-        Public Sub SendPairedExtendedCommand48(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 48)
-            DeviceIO.AppendDebugLog(StringTable.GetString(35146) & address & StringTable.GetString(26898) & value & StringTable.GetString(35220))
+        Public Sub SendPairedExtendedCommand48(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 48)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35146) & address & StringTable.GetString(26898) & instance & StringTable.GetString(35220))
         End Sub
 
-        Public Sub SendPairedExtendedCommand49(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 49)
-            DeviceIO.AppendDebugLog(StringTable.GetString(35274) & address & StringTable.GetString(26898) & value & StringTable.GetString(35344))
+        Public Sub SendPairedExtendedCommand49(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 49)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35274) & address & StringTable.GetString(26898) & instance & StringTable.GetString(35344))
         End Sub
 
-        Public Sub SendPairedExtendedCommand50(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 50)
-            DeviceIO.AppendDebugLog(StringTable.GetString(35398) & address & StringTable.GetString(26898) & value & StringTable.GetString(35476))
+        Public Sub SendPairedExtendedCommand50(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 50)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35398) & address & StringTable.GetString(26898) & instance & StringTable.GetString(35476))
         End Sub
 
-        Public Sub SendPairedExtendedCommand51(ByVal address As Byte, ByVal value As Byte)
-            DeviceIO.SendExtendedCommand(2, address, value, 51)
-            DeviceIO.AppendDebugLog(StringTable.GetString(35530) & address & StringTable.GetString(26898) & value & StringTable.GetString(35608))
+        Public Sub SendPairedExtendedCommand51(ByVal address As Byte, ByVal instance As Byte)
+            DeviceIO.SendExtendedCommand(2, address, instance, 51)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35530) & address & StringTable.GetString(26898) & instance & StringTable.GetString(35608))
         End Sub
 
         ''' <summary>
-        ''' Codes 60 to 63 are queries with first argument 3. With value 254 each makes exactly the
+        ''' Codes 60 to 63 are queries with first argument 3. With instance 254 each makes exactly the
         ''' call of DeviceReadMemoryLocation to 63.
         ''' </summary>
-        Public Function QueryPairedExtendedCommand60(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 60)
-            DeviceIO.AppendDebugLog(StringTable.GetString(35662) & address & StringTable.GetString(26898) & value & StringTable.GetString(35744) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand60(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 60)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35662) & address & StringTable.GetString(26898) & instance & StringTable.GetString(35744) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand61(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 61)
-            DeviceIO.AppendDebugLog(StringTable.GetString(35786) & address & StringTable.GetString(26898) & value & StringTable.GetString(35868) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand61(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 61)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35786) & address & StringTable.GetString(26898) & instance & StringTable.GetString(35868) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand62(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 62)
-            DeviceIO.AppendDebugLog(StringTable.GetString(35910) & address & StringTable.GetString(26898) & value & StringTable.GetString(35988) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand62(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 62)
+            DeviceIO.AppendDebugLog(StringTable.GetString(35910) & address & StringTable.GetString(26898) & instance & StringTable.GetString(35988) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
-        Public Function QueryPairedExtendedCommand63(ByVal address As Byte, ByVal value As Byte) As Integer
-            LastResult = DeviceIO.SendExtendedCommand(3, address, value, 63)
-            DeviceIO.AppendDebugLog(StringTable.GetString(36030) & address & StringTable.GetString(26898) & value & StringTable.GetString(36104) & LastResult & StringTable.GetString(478))
+        Public Function QueryPairedExtendedCommand63(ByVal address As Byte, ByVal instance As Byte) As Integer
+            LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 63)
+            DeviceIO.AppendDebugLog(StringTable.GetString(36030) & address & StringTable.GetString(26898) & instance & StringTable.GetString(36104) & LastResult & StringTable.GetString(478))
             Return LastResult
         End Function
 
@@ -1922,7 +1922,7 @@ Namespace Device.Protocol
             ''' </summary>
             Public SceneLevels(16) As Integer
             ''' <summary>
-            ''' Upper bound 256 gives 257 entries, so every Byte value 0 to 255 is a valid index.
+            ''' Upper bound 256 gives 257 entries, so every Byte instance 0 to 255 is a valid index.
             ''' The twelve tables of this size take 12 × 257 × 4 = 12,336 bytes per record, and
             ''' filling all 65 ChannelStates entries allocates about 802,000 bytes for them alone.
             ''' Each instance gets its own arrays.
