@@ -8,9 +8,9 @@ Public Class DebugTests
         Ui.Run(Sub() App.Panels.MainFormHelper.SelectTab(MainForm.App_TabPage_Home))
     End Sub
 
-    Private Shared ReadOnly Property Info As DeviceTester.infoForm
+    Private Shared ReadOnly Property Info As DeviceTester.DebugForm
         Get
-            Return AppModel.ApplicationHost.Forms.infoForm
+            Return AppModel.ApplicationHost.Forms.DebugForm
         End Get
     End Property
 

@@ -37,14 +37,14 @@ Module DeviceIO
         Dim lineCount As Integer
         ' The line count is read before the append, so it is the line index where this message
         ' starts.
-        lineCount = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.GetLineFromCharIndex(AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.TextLength)
-        AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text & StringTable.GetString(37306) & DateTime.Now.ToString(StringTable.GetString(37316)) & StringTable.GetString(37344) & CStr(lineCount) & StringTable.GetString(37352) & message
-        AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.SelectionStart = AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.TextLength
-        AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.ScrollToCaret()
+        lineCount = AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.GetLineFromCharIndex(AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.TextLength)
+        AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text = AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text & StringTable.GetString(37306) & DateTime.Now.ToString(StringTable.GetString(37316)) & StringTable.GetString(37344) & CStr(lineCount) & StringTable.GetString(37352) & message
+        AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.SelectionStart = AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.TextLength
+        AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.ScrollToCaret()
         If PendingCommands = 0 Then Application.DoEvents()
         ' Past 800 lines the whole log is cleared, including the message just written.
         If lineCount > 800 Then
-            AppModel.ApplicationHost.Forms.infoForm.RichTextBoxDebug2.Text = ""
+            AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text = ""
         End If
     End Sub
     Public Sub FindDevicePort()

@@ -1,6 +1,6 @@
 Namespace DeviceTester
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class infoForm
+Partial Class DebugForm
     Inherits System.Windows.Forms.Form
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.

@@ -3,7 +3,7 @@ Imports Device.Protocol
 Imports App.Panels
 
 Namespace DeviceTester
-Public Class infoForm
+Public Class DebugForm
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
 

@@ -45,7 +45,7 @@ Namespace LightingControl
         End Sub
 
         Private Sub ShowDebugWindow(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonDebug2.Click
-            My.Forms.infoForm.Show()
+            My.Forms.DebugForm.Show()
         End Sub
 
     End Class
