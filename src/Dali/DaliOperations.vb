@@ -16,15 +16,15 @@ Namespace Dali
 		''' value returns 0.
 		''' </summary>
 		Public Function CommissionDevices(ByVal subfunction As Byte) As Byte
-			Dim Temp_byte As Byte
+			Dim addressByte As Byte
 			DeviceIO.AppendDebugLog(StringTable.GetString(38594) & subfunction & StringTable.GetString(38634))
-			Dim a102_return_value As Byte = 0
+			Dim addressedCount As Byte = 0
 			' These two commands go out before subfunction is checked, so an unsupported
 			' subfunction that returns 0 below has already sent them.
 			CommandSet.DeviceStartQuiescentMode(255)
 			CommandSet.Terminate()
-			Dim restart As Byte
-			Dim restart_busy As Boolean
+			Dim pass As Byte
+			Dim searchActive As Boolean
 			Dim index As Byte
 			' Subfunction 0 sends the commands with 255 and the 16 offset commands first, then
 			' marks every slot free with qu = -1. Subfunction 255 leaves the slots as they are and
@@ -49,190 +49,190 @@ Namespace Dali
 			Else
 				Return 0
 			End If
-			restart = 0
-			Dim B0_MSB As Byte
-			Dim B1_MID As Byte
-			Dim B2_LSB As Byte
-			Dim sb_bit1 As Byte
-			Dim sb_bit1_OR As Byte
-			Dim sb_bit1_OR_start As Byte
-			Dim Data0_OR As Byte
+			pass = 0
+			Dim searchHigh As Byte
+			Dim searchMiddle As Byte
+			Dim searchLow As Byte
+			Dim middleTrial As Byte
+			Dim lowTrial As Byte
+			Dim topBit As Byte
+			Dim highTrial As Byte
 			Do
 				DeviceIO.WaitMilliseconds(200)
 				' Passes after the first repeat the 165 and 167 pair, because each pass ends with
 				' Terminate.
-				If restart > 0 Then
+				If pass > 0 Then
 					'Restart the search
 					CommandSet.Initialise(255)
 					CommandSet.Randomise()
 				End If
 				DeviceIO.WaitMilliseconds(200)
-				restart_busy = True
+				searchActive = True
 				' At most 64 devices are addressed in one call, matching the 64 ChannelStates
 				' slots. Each round of this loop addresses at most one device.
-				Do While a102_return_value < 64
-					' All three bytes restart at 0 and are sent before the bit steps, so every
+				Do While addressedCount < 64
+					' All three bytes pass at 0 and are sent before the bit steps, so every
 					' round searches the full range again.
-					B0_MSB = 0
-					B1_MID = 0
-					B2_LSB = 0
-					Data0_OR = 0
-					sb_bit1 = 0
-					sb_bit1_OR = 0
-					sb_bit1_OR_start = 128
-					DeviceIO.SendCommand(1, 177, B0_MSB)
-					DeviceIO.SendCommand(1, 179, B1_MID)
-					DeviceIO.SendCommand(1, 181, B2_LSB)
-					Dim ris As Integer = 1
-					' The 25 steps walk the value B0_MSB:B1_MID:B2_LSB from its top bit down.
-					' Steps 0-7 try the bits of B0_MSB (sent with 177), steps 8-15 those of B1_MID
-					' (179) and steps 16-23 those of B2_LSB (181). Step 24 only settles the last
-					' bit. The exponents B2_conta - 8 and B2_conta - 16 restart at bit 7 for each
+					searchHigh = 0
+					searchMiddle = 0
+					searchLow = 0
+					highTrial = 0
+					middleTrial = 0
+					lowTrial = 0
+					topBit = 128
+					DeviceIO.SendCommand(1, 177, searchHigh)
+					DeviceIO.SendCommand(1, 179, searchMiddle)
+					DeviceIO.SendCommand(1, 181, searchLow)
+					Dim reply As Integer = 1
+					' The 25 steps walk the value searchHigh:searchMiddle:searchLow from its top bit down.
+					' Steps 0-7 try the bits of searchHigh (sent with 177), steps 8-15 those of searchMiddle
+					' (179) and steps 16-23 those of searchLow (181). Step 24 only settles the last
+					' bit. The exponents searchStep - 8 and searchStep - 16 pass at bit 7 for each
 					' byte.
-					For B2_conta As Byte = 0 To 24
-						If restart_busy = False Then
+					For searchStep As Byte = 0 To 24
+						If searchActive = False Then
 							Exit Do
 						End If
-						MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38654)) & StringTable.GetString(38300) & a102_return_value)
+						MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38654)) & StringTable.GetString(38300) & addressedCount)
 						' Three passes of 24 steps make 72 steps in all, so the bar reaches 100 at
-						' step 24 of the third pass. Example: restart 1, step 12 gives (24 + 12) *
+						' step 24 of the third pass. Example: pass 1, step 12 gives (24 + 12) *
 						' 100 / 72 = 50.
-						ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((restart * 24 + B2_conta) * 100 / 72)
-						If B2_conta = 24 Then
-							'if ris is positive, I have found a device to handle
-							'else ris is negative and I have stop the send
-							If ris < 0 Then
+						ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((pass * 24 + searchStep) * 100 / 72)
+						If searchStep = 24 Then
+							'if reply is positive, I have found a device to handle
+							'else reply is negative and I have stop the send
+							If reply < 0 Then
 								' The kept bits form the highest value that got no answer, so one
 								' is added to reach the next value up before the final check. A
 								' Byte cannot hold 255 + 1 without an overflow, so in that case
-								' B2_LSB is left as it stood after step 23.
-								If sb_bit1_OR <> 255 Then
-									B2_LSB = sb_bit1_OR + 1
+								' searchLow is left as it stood after step 23.
+								If lowTrial <> 255 Then
+									searchLow = lowTrial + 1
 								End If
-								DeviceIO.SendCommand(1, 181, B2_LSB)
+								DeviceIO.SendCommand(1, 181, searchLow)
 							Else
-								' Here the last trial bit was dropped, so B2_LSB has bit 0 clear
+								' Here the last trial bit was dropped, so searchLow has bit 0 clear
 								' and is at most 254, and adding one cannot overflow. Example:
 								' kept bits 1010 1110 (174) give 175.
-								B2_LSB = B2_LSB + 1
-								DeviceIO.SendCommand(1, 181, B2_LSB)
+								searchLow = searchLow + 1
+								DeviceIO.SendCommand(1, 181, searchLow)
 							End If
-						ElseIf B2_conta < 8 Then
-							' Each bit test is judged one step later, because ris holds the answer
-							' to the value sent in the previous step. A negative ris (no answer)
-							' keeps that bit by copying Data0_OR into B0_MSB first; any other ris
+						ElseIf searchStep < 8 Then
+							' Each bit test is judged one step later, because reply holds the answer
+							' to the value sent in the previous step. A negative reply (no answer)
+							' keeps that bit by copying highTrial into searchHigh first; any other reply
 							' drops it. Example: step 0 sends 128; if that got no answer, step 1
 							' sends 128 Or 64 = 192, otherwise 0 Or 64 = 64.
-							If ris < 0 Then
-								B0_MSB = Data0_OR
-								Data0_OR = B0_MSB Or (sb_bit1_OR_start / (2 ^ B2_conta))
-								DeviceIO.SendCommand(1, 177, Data0_OR)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+							If reply < 0 Then
+								searchHigh = highTrial
+								highTrial = searchHigh Or (topBit / (2 ^ searchStep))
+								DeviceIO.SendCommand(1, 177, highTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							Else
-								Data0_OR = B0_MSB Or (sb_bit1_OR_start / (2 ^ B2_conta))
-								DeviceIO.SendCommand(1, 177, Data0_OR)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+								highTrial = searchHigh Or (topBit / (2 ^ searchStep))
+								DeviceIO.SendCommand(1, 177, highTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							End If
-						ElseIf B2_conta = 8 Then
-							' Step 8 first settles bit 0 of B0_MSB from the step 7 answer. It then
+						ElseIf searchStep = 8 Then
+							' Step 8 first settles bit 0 of searchHigh from the step 7 answer. It then
 							' sends 177 again with the settled byte, because the last value sent
 							' with 177 still carried the trial bit.
-							sb_bit1_OR_start = 128
-							If ris < 0 Then
-								B0_MSB = Data0_OR
-								sb_bit1 = B1_MID Or (sb_bit1_OR_start / (2 ^ (B2_conta - 8)))
-								DeviceIO.SendCommand(1, 177, B0_MSB)
-								DeviceIO.SendCommand(1, 179, sb_bit1)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+							topBit = 128
+							If reply < 0 Then
+								searchHigh = highTrial
+								middleTrial = searchMiddle Or (topBit / (2 ^ (searchStep - 8)))
+								DeviceIO.SendCommand(1, 177, searchHigh)
+								DeviceIO.SendCommand(1, 179, middleTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							Else
-								sb_bit1 = B1_MID Or (sb_bit1_OR_start / (2 ^ (B2_conta - 8)))
-								DeviceIO.SendCommand(1, 177, B0_MSB)
-								DeviceIO.SendCommand(1, 179, sb_bit1)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+								middleTrial = searchMiddle Or (topBit / (2 ^ (searchStep - 8)))
+								DeviceIO.SendCommand(1, 177, searchHigh)
+								DeviceIO.SendCommand(1, 179, middleTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							End If
-						ElseIf B2_conta < 16 And B2_conta > 8 Then
-							If ris < 0 Then
-								B1_MID = sb_bit1
-								sb_bit1 = B1_MID Or (sb_bit1_OR_start / (2 ^ (B2_conta - 8)))
-								DeviceIO.SendCommand(1, 179, sb_bit1)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+						ElseIf searchStep < 16 And searchStep > 8 Then
+							If reply < 0 Then
+								searchMiddle = middleTrial
+								middleTrial = searchMiddle Or (topBit / (2 ^ (searchStep - 8)))
+								DeviceIO.SendCommand(1, 179, middleTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							Else
-								sb_bit1 = B1_MID Or (sb_bit1_OR_start / (2 ^ (B2_conta - 8)))
-								DeviceIO.SendCommand(1, 179, sb_bit1)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+								middleTrial = searchMiddle Or (topBit / (2 ^ (searchStep - 8)))
+								DeviceIO.SendCommand(1, 179, middleTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							End If
-						ElseIf B2_conta = 16 Then
-							' Same hand-over as step 8: the settled B1_MID goes out with 179
-							' before the first trial bit of B2_LSB is sent with 181.
-							sb_bit1_OR_start = 128
-							If ris < 0 Then
-								B1_MID = sb_bit1
-								sb_bit1_OR = B2_LSB Or (sb_bit1_OR_start / (2 ^ (B2_conta - 16)))
-								DeviceIO.SendCommand(1, 179, B1_MID)
-								DeviceIO.SendCommand(1, 181, sb_bit1_OR)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+						ElseIf searchStep = 16 Then
+							' Same hand-over as step 8: the settled searchMiddle goes out with 179
+							' before the first trial bit of searchLow is sent with 181.
+							topBit = 128
+							If reply < 0 Then
+								searchMiddle = middleTrial
+								lowTrial = searchLow Or (topBit / (2 ^ (searchStep - 16)))
+								DeviceIO.SendCommand(1, 179, searchMiddle)
+								DeviceIO.SendCommand(1, 181, lowTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							Else
-								sb_bit1_OR = B2_LSB Or (sb_bit1_OR_start / (2 ^ (B2_conta - 16)))
-								DeviceIO.SendCommand(1, 179, B1_MID)
-								DeviceIO.SendCommand(1, 181, sb_bit1_OR)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+								lowTrial = searchLow Or (topBit / (2 ^ (searchStep - 16)))
+								DeviceIO.SendCommand(1, 179, searchMiddle)
+								DeviceIO.SendCommand(1, 181, lowTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							End If
-						ElseIf B2_conta < 24 And B2_conta > 16 Then
-							If ris < 0 Then
-								B2_LSB = sb_bit1_OR
-								sb_bit1_OR = B2_LSB Or (sb_bit1_OR_start / (2 ^ (B2_conta - 16)))
-								DeviceIO.SendCommand(1, 181, sb_bit1_OR)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+						ElseIf searchStep < 24 And searchStep > 16 Then
+							If reply < 0 Then
+								searchLow = lowTrial
+								lowTrial = searchLow Or (topBit / (2 ^ (searchStep - 16)))
+								DeviceIO.SendCommand(1, 181, lowTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							Else
-								sb_bit1_OR = B2_LSB Or (sb_bit1_OR_start / (2 ^ (B2_conta - 16)))
-								DeviceIO.SendCommand(1, 181, sb_bit1_OR)
-								ris = DeviceIO.SendCommand(3, 169, 0)
+								lowTrial = searchLow Or (topBit / (2 ^ (searchStep - 16)))
+								DeviceIO.SendCommand(1, 181, lowTrial)
+								reply = DeviceIO.SendCommand(3, 169, 0)
 							End If
 						End If
 					Next
-					ris = DeviceIO.SendCommand(3, 169, 0)
+					reply = DeviceIO.SendCommand(3, 169, 0)
 					' An answer of 255 to the check at the final value counts as a device found.
 					' Anything else ends this pass, since nothing is left to address.
-					If ris = 255 Then
+					If reply = 255 Then
 						If subfunction = 0 Then
 							' The address byte is the short address times two plus one. Example:
 							' the third device of this call (count 2) gets 5.
-							Temp_byte = CByte(a102_return_value * 2 + 1)
+							addressByte = CByte(addressedCount * 2 + 1)
 						ElseIf subfunction = 255 Then
 							' Subfunction 255 keeps the slots already in use and takes the first
 							' slot whose qu is negative. The test for 63 comes after the free
 							' test, so a free slot 63 is still taken. The search stops only when
 							' all 64 slots are in use.
-							For index_func255 As Byte = 0 To 63
-								If CommandSet.ChannelStates(index_func255).ShortAddress < 0 Then
-									CommandSet.ChannelStates(index_func255).ShortAddress = index_func255
-									Temp_byte = CByte(index_func255 * 2 + 1)
+							For slot As Byte = 0 To 63
+								If CommandSet.ChannelStates(slot).ShortAddress < 0 Then
+									CommandSet.ChannelStates(slot).ShortAddress = slot
+									addressByte = CByte(slot * 2 + 1)
 									Exit For
 								End If
-								If index_func255 = 63 Then
+								If slot = 63 Then
 									Exit Do
 								End If
 							Next
 						Else
 							Exit Do
 						End If
-						DeviceIO.SendCommand(1, 183, Temp_byte)
-						ris = DeviceIO.SendCommand(3, 185, Temp_byte)
+						DeviceIO.SendCommand(1, 183, addressByte)
+						reply = DeviceIO.SendCommand(3, 185, addressByte)
 						' Only an answer of 255 to the check with 185 counts the device. Otherwise
 						' the count stays the same, so with subfunction 0 the next round offers
 						' the same address again.
-						If ris = 255 Then
+						If reply = 255 Then
 							'write terminate
 							DeviceIO.SendCommand(1, 171, 0)
-							a102_return_value = a102_return_value + 1
-							DeviceIO.AppendDebugLog(StringTable.GetString(38716) & Temp_byte & StringTable.GetString(38752))
-							DeviceIO.SendCommand(1, Temp_byte, 6)
+							addressedCount = addressedCount + 1
+							DeviceIO.AppendDebugLog(StringTable.GetString(38716) & addressByte & StringTable.GetString(38752))
+							DeviceIO.SendCommand(1, addressByte, 6)
 							' The 300 ms waits keep the three commands to the new address apart
 							' before the next search round starts.
 							DeviceIO.WaitMilliseconds(300)
-							DeviceIO.SendCommand(1, Temp_byte, 5)
+							DeviceIO.SendCommand(1, addressByte, 5)
 							DeviceIO.WaitMilliseconds(300)
-							DeviceIO.SendCommand(1, Temp_byte, 6)
+							DeviceIO.SendCommand(1, addressByte, 6)
 						End If
 					Else
 						Exit Do
@@ -241,18 +241,18 @@ Namespace Dali
 				' Every pass ends with this reset, whether it stopped for lack of answers or at 64
 				' devices. Three passes always run.
 				CommandSet.Terminate()
-				restart = restart + 1
-			Loop While restart < 3
+				pass = pass + 1
+			Loop While pass < 3
 			' With no device addressed, only the reset is sent; the mode 30 command and the
 			' closing log lines are skipped.
-			If a102_return_value <= 0 Then
+			If addressedCount <= 0 Then
 				CommandSet.Terminate()
 				Return 0
 			End If
 			CommandSet.DeviceStopQuiescentMode(255)
-			DeviceIO.AppendDebugLog(StringTable.GetString(38772) & a102_return_value & StringTable.GetString(38788))
+			DeviceIO.AppendDebugLog(StringTable.GetString(38772) & addressedCount & StringTable.GetString(38788))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38594) & subfunction & StringTable.GetString(38840))
-			Return a102_return_value
+			Return addressedCount
 		End Function
 
 		''' <summary>
