@@ -57,22 +57,22 @@ Namespace Dali
 		''' 193(1), then read with 242: 7 goes to sr, 0 and 1 to ss, 4 to su, 2 and 3 to st, 5 to sv
 		''' and 6 to sw. Other types keep their old values.
 		''' </summary>
-		Public Sub WriteEmergencySettings(ByVal buses As Byte, ByVal addr As Byte)
+		Public Sub WriteEmergencySettings(ByVal busAddress As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				CommandSet.SetDtr0(7)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryTestTiming(buses)
+				CommandSet.EmergencyQueryTestTiming(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).ProlongTime = CommandSet.LastResult
 				CommandSet.SetDtr0(0)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryTestTiming(buses)
+				CommandSet.EmergencyQueryTestTiming(busAddress)
 				Dim highByte As Integer
 				If CommandSet.LastResult >= 0 Then
 					highByte = CommandSet.LastResult
 					CommandSet.SetDtr0(1)
 					CommandSet.EnableDeviceType(1)
-					CommandSet.EmergencyQueryTestTiming(buses)
+					CommandSet.EmergencyQueryTestTiming(busAddress)
 					If CommandSet.LastResult >= 0 Then
 						' The high byte comes from selector 0 and the low byte from selector 1.
 						' Example: 2 and 88 give 600. If either byte fails, its negative answer is
@@ -86,16 +86,16 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(4)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryTestTiming(buses)
+				CommandSet.EmergencyQueryTestTiming(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).FunctionTestInterval = CommandSet.LastResult
 				CommandSet.SetDtr0(2)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryTestTiming(buses)
+				CommandSet.EmergencyQueryTestTiming(busAddress)
 				If CommandSet.LastResult >= 0 Then
 					highByte = CommandSet.LastResult
 					CommandSet.SetDtr0(3)
 					CommandSet.EnableDeviceType(1)
-					CommandSet.EmergencyQueryTestTiming(buses)
+					CommandSet.EmergencyQueryTestTiming(busAddress)
 					If CommandSet.LastResult >= 0 Then
 						CommandSet.ChannelEmergencyTable(addr).NextDurationTestTime = highByte * 256 + CommandSet.LastResult
 					Else
@@ -106,11 +106,11 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(5)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryTestTiming(buses)
+				CommandSet.EmergencyQueryTestTiming(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).DurationTestInterval = CommandSet.LastResult
 				CommandSet.SetDtr0(6)
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryTestTiming(buses)
+				CommandSet.EmergencyQueryTestTiming(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).TestExecutionTimeout = CommandSet.LastResult
 			End If
 			MainFormHelper.HideWaitCircle()

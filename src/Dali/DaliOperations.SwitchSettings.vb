@@ -54,29 +54,29 @@ Namespace Dali
 		''' <summary>
 		''' Only type 7 is read, and each query is preceded by EnableDeviceType(7).
 		''' </summary>
-		Public Sub ReadSwitchStatus(ByVal buses As Byte, ByVal addr As Byte)
+		Public Sub ReadSwitchStatus(ByVal busAddress As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			If CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SwitchingQueryFeatures(buses)
+				CommandSet.SwitchingQueryFeatures(busAddress)
 				CommandSet.ChannelSwitchingTable(addr).Features = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SwitchingQuerySwitchStatus(buses)
+				CommandSet.SwitchingQuerySwitchStatus(busAddress)
 				CommandSet.ChannelSwitchingTable(addr).SwitchStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SwitchingQueryUpSwitchOnThreshold(buses)
+				CommandSet.SwitchingQueryUpSwitchOnThreshold(busAddress)
 				CommandSet.ChannelSwitchingTable(addr).UpSwitchOnThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SwitchingQueryUpSwitchOffThreshold(buses)
+				CommandSet.SwitchingQueryUpSwitchOffThreshold(busAddress)
 				CommandSet.ChannelSwitchingTable(addr).UpSwitchOffThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SwitchingQueryDownSwitchOnThreshold(buses)
+				CommandSet.SwitchingQueryDownSwitchOnThreshold(busAddress)
 				CommandSet.ChannelSwitchingTable(addr).DownSwitchOnThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SwitchingQueryDownSwitchOffThreshold(buses)
+				CommandSet.SwitchingQueryDownSwitchOffThreshold(busAddress)
 				CommandSet.ChannelSwitchingTable(addr).DownSwitchOffThreshold = CommandSet.LastResult
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SwitchingQueryGearType(buses)
+				CommandSet.SwitchingQueryGearType(busAddress)
 				CommandSet.ChannelSwitchingTable(addr).RouteG = CommandSet.LastResult
 			End If
 			MainFormHelper.HideWaitCircle()

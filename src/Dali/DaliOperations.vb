@@ -19,8 +19,8 @@ Namespace Dali
 			Dim addressByte As Byte
 			DeviceIO.AppendDebugLog(StringTable.GetString(38594) & subfunction & StringTable.GetString(38634))
 			Dim addressedCount As Byte = 0
-			' These two commands go out before subfunction is checked, so an unsupported
-			' subfunction that returns 0 below has already sent them.
+			' These two commands go out before forceRead is checked, so an unsupported
+			' forceRead that returns 0 below has already sent them.
 			CommandSet.DeviceStartQuiescentMode(255)
 			CommandSet.Terminate()
 			Dim pass As Byte
@@ -219,7 +219,7 @@ Namespace Dali
 						DeviceIO.SendCommand(1, 183, addressByte)
 						reply = DeviceIO.SendCommand(3, 185, addressByte)
 						' Only an answer of 255 to the check with 185 counts the device. Otherwise
-						' the count stays the same, so with subfunction 0 the next round offers
+						' the count stays the same, so with forceRead 0 the next round offers
 						' the same address again.
 						If reply = 255 Then
 							'write terminate
@@ -256,13 +256,13 @@ Namespace Dali
 		End Function
 
 		''' <summary>
-		''' With subfunction 1 and a status sub-tab showing, only that tab's block is read and
+		''' With forceRead 1 and a status sub-tab showing, only that tab's block is read and
 		''' shown. Otherwise the whole device view is reloaded.
 		''' </summary>
-		Public Sub RefreshDeviceView(ByVal buses As Byte, ByVal subfunction As Byte)
+		Public Sub RefreshDeviceView(ByVal busAddress As Byte, ByVal forceRead As Byte)
 			Dim f As Integer
 			Dim index As Byte = 0
-			If subfunction = 1 Then
+			If forceRead = 1 Then
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
 					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
 						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
@@ -299,11 +299,11 @@ Namespace Dali
 					End If
 				End If
 			End If
-			' index is still 0 when subfunction is not 1 or no status sub-tab is selected, and
+			' index is still 0 when forceRead is not 1 or no status sub-tab is selected, and
 			' then everything is read again.
 			If index = 0 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
-				ReadDeviceDetails(CommandSet.SelectedAddress, CommandSet.CurrentSlot, subfunction)
+				ReadDeviceDetails(CommandSet.SelectedAddress, CommandSet.CurrentSlot, forceRead)
 				ShowDeviceType(CommandSet.CurrentSlot)
 				ReadDeviceInfo(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowDeviceVersion(CommandSet.CurrentSlot)
@@ -369,9 +369,9 @@ Namespace Dali
 				' level loader. A negative f loads neither, so the level controls keep their
 				' earlier contents.
 				If f = 8 Then
-					LoadDimmingSettings(subfunction)
+					LoadDimmingSettings(forceRead)
 				ElseIf (f >= 0) Then
-					LoadLevelSettings(subfunction, CByte(f))
+					LoadLevelSettings(forceRead, CByte(f))
 				End If
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102A_General
 				MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr102)
@@ -385,11 +385,11 @@ Namespace Dali
 
 		''' <summary>
 		''' Reads status, identity, group flags, device type and two name texts for addr, and
-		''' returns qu: addr when the status query answered, otherwise -1. subfunction forces only
+		''' returns qu: addr when the status query answered, otherwise -1. forceRead forces only
 		''' the group flag read; everything after that follows NeedsRefresh(addr, 0).
 		''' </summary>
-		Public Function ReadDeviceDetails(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte) As Integer
-			CommandSet.QueryStatus(buses)
+		Public Function ReadDeviceDetails(ByVal busAddress As Byte, ByVal addr As Byte, ByVal forceRead As Byte) As Integer
+			CommandSet.QueryStatus(busAddress)
 			CommandSet.ChannelStates(addr).GearStatus = CommandSet.LastResult
 			If CommandSet.ChannelStates(addr).GearStatus < 0 Then
 				CommandSet.ChannelStates(addr).ShortAddress = -1
@@ -401,10 +401,10 @@ Namespace Dali
 			Dim max_index_found As Integer
 			' The identity is read before any NeedsRefresh call, because NeedsRefresh compares
 			' this new rt with the committed ra.
-			Dim idHigh As Integer = CommandSet.QueryRandomAddressH(buses)
+			Dim idHigh As Integer = CommandSet.QueryRandomAddressH(busAddress)
 			Dim idLow As Integer
-			Dim idMid As Integer = CommandSet.QueryRandomAddressM(buses)
-			idLow = CommandSet.QueryRandomAddressL(buses)
+			Dim idMid As Integer = CommandSet.QueryRandomAddressM(busAddress)
+			idLow = CommandSet.QueryRandomAddressL(busAddress)
 			If idHigh < 0 Then
 				idHigh = 0
 			End If
@@ -418,10 +418,10 @@ Namespace Dali
 			' 1193046. Three answers of 255 give &HFFFFFF, which NeedsRefresh always treats as
 			' changed.
 			CommandSet.ChannelStates(addr).RandomAddress = (idHigh << 16) + (idMid << 8) + idLow
-			If NeedsRefresh(addr, subfunction) <> 0 Then
-				CommandSet.QueryGroups0To7(buses)
+			If NeedsRefresh(addr, forceRead) <> 0 Then
+				CommandSet.QueryGroups0To7(busAddress)
 				lowLevel = CommandSet.LastResult
-				CommandSet.QueryGroups8To15(buses)
+				CommandSet.QueryGroups8To15(busAddress)
 				highLevel = CommandSet.LastResult
 				' rv holds 16 flags, one per button in ShowDeviceType, and is -1 if either byte is
 				' missing. Example: high 1 and low 128 give 384, which sets flags 7 and 8.
@@ -432,7 +432,7 @@ Namespace Dali
 				End If
 			End If
 			If NeedsRefresh(addr, 0) <> 0 Then
-				CommandSet.QueryDeviceType(buses)
+				CommandSet.QueryDeviceType(busAddress)
 				' An answer of 0 to 8 is the type itself. 255 means several types follow, read one
 				' at a time with 167. Anything else, no answer included, gives -1.
 				If (CommandSet.LastResult >= 0 And CommandSet.LastResult < 9) Or (CommandSet.LastResult = 255) Then
@@ -443,7 +443,7 @@ Namespace Dali
 					If (CommandSet.LastResult = 255) Then
 						max_index_found = -1
 						For index = 0 To 8
-							CommandSet.QueryNextDeviceType(buses)
+							CommandSet.QueryNextDeviceType(busAddress)
 							' 254 ends the list early; at most nine entries are read.
 							If CommandSet.LastResult = 254 Then
 								Exit For
@@ -477,7 +477,7 @@ Namespace Dali
 				' 12 sent just before. A character equal to cax(38886), or a 0, ends the text. A
 				' negative answer discards what was read so far.
 				For position As Integer = 12 To 23
-					CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ReadMemoryLocation(busAddress)
 					If CommandSet.LastResult > 0 Then
 						If CStr(Chr(CommandSet.LastResult)) = StringTable.GetString(38886) Then
 							Exit For
@@ -497,7 +497,7 @@ Namespace Dali
 				CommandSet.SetDtr0(24)
 				' Same rules as above, for at most 8 characters from position 24, stored in qw.
 				For position As Integer = 24 To 31
-					CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ReadMemoryLocation(busAddress)
 					If CommandSet.LastResult > 0 Then
 						If CStr(Chr(CommandSet.LastResult)) = StringTable.GetString(38886) Then
 							Exit For
@@ -574,68 +574,68 @@ Namespace Dali
 		''' <summary>
 		''' Everything here is read only when NeedsRefresh allows; otherwise the cached values stay.
 		''' </summary>
-		Public Sub ReadDeviceInfo(ByVal buses As Byte, ByVal addr As Byte)
+		Public Sub ReadDeviceInfo(ByVal busAddress As Byte, ByVal addr As Byte)
 			If NeedsRefresh(addr, 0) <> 0 Then
-				CommandSet.QueryVersionNumber(buses)
+				CommandSet.QueryVersionNumber(busAddress)
 				CommandSet.ChannelStates(addr).VersionNumber = CommandSet.LastResult
 				CommandSet.ChannelStates(addr).GtinText = MainFormHelper.ReadValueString(102)
 				CommandSet.SetDtr1(0)
 				CommandSet.SetDtr0(0)
 				For index As UShort = 0 To 2
-					CommandSet.ChannelStates(addr).MemoryBank0(index) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank0(index) = CommandSet.ReadMemoryLocation(busAddress)
 				Next
 				' Each optional block is probed with 193 and 255 first. Only a positive answer
 				' leads to reading its length byte. Otherwise the length is set to -1, so
 				' ShowDeviceVersion hides that tab.
 				CommandSet.EnableDeviceType(49)
-				CommandSet.QueryExtendedVersionNumber(buses)
+				CommandSet.QueryExtendedVersionNumber(busAddress)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SetDtr1(201)
 					CommandSet.SetDtr0(0)
-					CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(busAddress)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank201(0) = -1
 				End If
 				CommandSet.EnableDeviceType(50)
-				CommandSet.QueryExtendedVersionNumber(buses)
+				CommandSet.QueryExtendedVersionNumber(busAddress)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SetDtr1(1)
 					CommandSet.SetDtr0(0)
-					CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(busAddress)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank1(0) = -1
 				End If
 				' The probe with 51 covers three lengths, read with 202, 203 and 204. All three
 				' become -1 together when the probe fails.
 				CommandSet.EnableDeviceType(51)
-				CommandSet.QueryExtendedVersionNumber(buses)
+				CommandSet.QueryExtendedVersionNumber(busAddress)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SetDtr1(202)
 					CommandSet.SetDtr0(0)
-					CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.ReadMemoryLocation(busAddress)
 					CommandSet.SetDtr1(203)
 					CommandSet.SetDtr0(0)
-					CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.ReadMemoryLocation(busAddress)
 					CommandSet.SetDtr1(204)
 					CommandSet.SetDtr0(0)
-					CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.ReadMemoryLocation(busAddress)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank202(0) = -1
 					CommandSet.ChannelStates(addr).MemoryBank203(0) = -1
 					CommandSet.ChannelStates(addr).MemoryBank204(0) = -1
 				End If
 				CommandSet.EnableDeviceType(52)
-				CommandSet.QueryExtendedVersionNumber(buses)
+				CommandSet.QueryExtendedVersionNumber(busAddress)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.SetDtr1(205)
 					CommandSet.SetDtr0(0)
-					CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.ReadMemoryLocation(busAddress)
 					CommandSet.SetDtr1(206)
 					CommandSet.SetDtr0(0)
-					CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.ReadMemoryLocation(busAddress)
 					CommandSet.SetDtr1(207)
 					CommandSet.SetDtr0(0)
-					CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.ReadMemoryLocation(busAddress)
 				Else
 					CommandSet.ChannelStates(addr).MemoryBank205(0) = -1
 					CommandSet.ChannelStates(addr).MemoryBank206(0) = -1
@@ -676,26 +676,26 @@ Namespace Dali
 			End If
 		End Sub
 
-		Public Sub LoadLevelSettings(ByVal subfunction As Byte, ByVal deviceType As Byte)
-			ReadLightSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, subfunction, deviceType)
+		Public Sub LoadLevelSettings(ByVal forceRead As Byte, ByVal deviceType As Byte)
+			ReadLightSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, forceRead, deviceType)
 			ShowLightSettings(CommandSet.CurrentSlot, deviceType)
 		End Sub
 
 		''' <summary>
 		''' rb, and tn for type 6, are read on every call. The other settings are read only when
-		''' NeedsRefresh(addr, subfunction) allows, so passing subfunction 1 forces a full read.
+		''' NeedsRefresh(addr, forceRead) allows, so passing forceRead 1 forces a full read.
 		''' </summary>
-		Public Sub ReadLightSettings(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte, ByVal deviceType As Byte)
+		Public Sub ReadLightSettings(ByVal busAddress As Byte, ByVal addr As Byte, ByVal forceRead As Byte, ByVal deviceType As Byte)
 			Dim index As Byte
 			If deviceType = 6 Then
 				CommandSet.EnableDeviceType(6)
-				CommandSet.LedQueryDimmingCurve(buses)
+				CommandSet.LedQueryDimmingCurve(busAddress)
 				CommandSet.ChannelLevelTable(addr).CurveType = CommandSet.LastResult
 			End If
-			CommandSet.QueryActualLevel(buses)
+			CommandSet.QueryActualLevel(busAddress)
 			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
-			If NeedsRefresh(addr, subfunction) <> 0 Then
-				CommandSet.QueryPhysicalMinimum(buses)
+			If NeedsRefresh(addr, forceRead) <> 0 Then
+				CommandSet.QueryPhysicalMinimum(busAddress)
 				' A positive answer is stored. Otherwise sh keeps its old value, raised to at
 				' least 1.
 				If CommandSet.LastResult > 0 Then
@@ -703,15 +703,15 @@ Namespace Dali
 				ElseIf CommandSet.ChannelStates(addr).PhysicalMinLevel < 1 Then
 					CommandSet.ChannelStates(addr).PhysicalMinLevel = 1
 				End If
-				CommandSet.QueryMaxLevel(buses)
+				CommandSet.QueryMaxLevel(busAddress)
 				CommandSet.ChannelStates(addr).MaxLevel = CommandSet.LastResult
-				CommandSet.QueryMinLevel(buses)
+				CommandSet.QueryMinLevel(busAddress)
 				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
-				CommandSet.QueryPowerOnLevel(buses)
+				CommandSet.QueryPowerOnLevel(busAddress)
 				CommandSet.ChannelStates(addr).PowerOnLevel = CommandSet.LastResult
-				CommandSet.QuerySystemFailureLevel(buses)
+				CommandSet.QuerySystemFailureLevel(busAddress)
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
-				CommandSet.QueryFadeTimeFadeRate(buses)
+				CommandSet.QueryFadeTimeFadeRate(busAddress)
 				' One answer carries two 4-bit fields: the high nibble goes to rp and the low
 				' nibble to ro. Example: 122 (0x7A) gives rp 7 and ro 10.
 				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
@@ -719,7 +719,7 @@ Namespace Dali
 				For index = 0 To 15
 					' Progress runs from 0 to 100 over the 16 reads, as index * 100 / 15.
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
-					CommandSet.QuerySceneLevel(buses, index)
+					CommandSet.QuerySceneLevel(busAddress, index)
 					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 				Next
 			End If
@@ -801,8 +801,8 @@ Namespace Dali
 			End Try
 		End Sub
 
-		Public Sub LoadDimmingSettings(ByVal subfunction As Byte)
-			ReadDimmingSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, subfunction)
+		Public Sub LoadDimmingSettings(ByVal forceRead As Byte)
+			ReadDimmingSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, forceRead)
 			ShowDimmingSettings(CommandSet.CurrentSlot)
 		End Sub
 
@@ -810,18 +810,18 @@ Namespace Dali
 		''' Paired reads of 250 then 152 give a 16-bit value. A missing byte, or a result of 0, is
 		''' stored as -1.
 		''' </summary>
-		Public Sub ReadDimmingSettings(ByVal buses As Byte, ByVal addr As Byte, ByVal subfunction As Byte)
+		Public Sub ReadDimmingSettings(ByVal busAddress As Byte, ByVal addr As Byte, ByVal forceRead As Byte)
 			Dim index As Byte
 			Dim highByte, lowByte As Long
-			CommandSet.QueryActualLevel(buses)
+			CommandSet.QueryActualLevel(busAddress)
 			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
 			' ug is read on every call, selected with 2; the other values are read only when
 			' NeedsRefresh allows.
 			CommandSet.SetDtr0(2)
 			CommandSet.EnableDeviceType(8)
-			CommandSet.ColourQueryColourValue(buses)
+			CommandSet.ColourQueryColourValue(busAddress)
 			highByte = CommandSet.LastResult
-			CommandSet.QueryContentDtr0(buses)
+			CommandSet.QueryContentDtr0(busAddress)
 			lowByte = CommandSet.LastResult
 			' Example: high 1 and low 244 give 500. A 0 and 0 pair counts as no value, so 0 is
 			' never stored.
@@ -830,56 +830,56 @@ Namespace Dali
 			Else
 				CommandSet.ChannelColourTable(addr).ColourTemperature = highByte * 256 + lowByte
 			End If
-			If NeedsRefresh(addr, subfunction) <> 0 Then
-				CommandSet.QueryPhysicalMinimum(buses)
+			If NeedsRefresh(addr, forceRead) <> 0 Then
+				CommandSet.QueryPhysicalMinimum(busAddress)
 				If CommandSet.LastResult > 0 Then
 					CommandSet.ChannelStates(addr).PhysicalMinLevel = CommandSet.LastResult
 				ElseIf CommandSet.ChannelStates(addr).PhysicalMinLevel < 1 Then
 					CommandSet.ChannelStates(addr).PhysicalMinLevel = 1
 				End If
-				CommandSet.QueryMaxLevel(buses)
+				CommandSet.QueryMaxLevel(busAddress)
 				CommandSet.ChannelStates(addr).MaxLevel = CommandSet.LastResult
-				CommandSet.QueryMinLevel(buses)
+				CommandSet.QueryMinLevel(busAddress)
 				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
-				CommandSet.QueryPowerOnLevel(buses)
+				CommandSet.QueryPowerOnLevel(busAddress)
 				CommandSet.ChannelStates(addr).PowerOnLevel = CommandSet.LastResult
 				' This 226 read follows the rk query and is stored in uw. The same read after rl
 				' goes to uy, and after each offset it goes to uu(index). ShowDimmingSettings
 				' pairs them the same way, so keep each read right after its level query.
 				CommandSet.SetDtr0(226)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.ColourQueryColourValue(buses)
+				CommandSet.ColourQueryColourValue(busAddress)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryContentDtr0(buses)
+				CommandSet.QueryContentDtr0(busAddress)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelColourTable(addr).PowerOnTc = -1
 				Else
 					CommandSet.ChannelColourTable(addr).PowerOnTc = CInt(highByte * 256 + lowByte)
 				End If
-				CommandSet.QuerySystemFailureLevel(buses)
+				CommandSet.QuerySystemFailureLevel(busAddress)
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
 				CommandSet.SetDtr0(226)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.ColourQueryColourValue(buses)
+				CommandSet.ColourQueryColourValue(busAddress)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryContentDtr0(buses)
+				CommandSet.QueryContentDtr0(busAddress)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelColourTable(addr).SystemFailureTc = -1
 				Else
 					CommandSet.ChannelColourTable(addr).SystemFailureTc = CInt(highByte * 256 + lowByte)
 				End If
-				CommandSet.QueryFadeTimeFadeRate(buses)
+				CommandSet.QueryFadeTimeFadeRate(busAddress)
 				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
 				CommandSet.ChannelStates(addr).FadeRate = CommandSet.LastResult Mod 16
 				' Selectors 129, 131, 128 and 130 fill ur, us, up and uq. ShowDimmingSettings
 				' turns ur and us into the bounds of the Tc track bar.
 				CommandSet.SetDtr0(129)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.ColourQueryColourValue(buses)
+				CommandSet.ColourQueryColourValue(busAddress)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryContentDtr0(buses)
+				CommandSet.QueryContentDtr0(busAddress)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelColourTable(addr).PhysicalCoolestTc = -1
@@ -888,9 +888,9 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(131)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.ColourQueryColourValue(buses)
+				CommandSet.ColourQueryColourValue(busAddress)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryContentDtr0(buses)
+				CommandSet.QueryContentDtr0(busAddress)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelColourTable(addr).PhysicalWarmestTc = -1
@@ -899,9 +899,9 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(128)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.ColourQueryColourValue(buses)
+				CommandSet.ColourQueryColourValue(busAddress)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryContentDtr0(buses)
+				CommandSet.QueryContentDtr0(busAddress)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelColourTable(addr).CoolestTc = -1
@@ -910,9 +910,9 @@ Namespace Dali
 				End If
 				CommandSet.SetDtr0(130)
 				CommandSet.EnableDeviceType(8)
-				CommandSet.ColourQueryColourValue(buses)
+				CommandSet.ColourQueryColourValue(busAddress)
 				highByte = CommandSet.LastResult
-				CommandSet.QueryContentDtr0(buses)
+				CommandSet.QueryContentDtr0(busAddress)
 				lowByte = CommandSet.LastResult
 				If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 					CommandSet.ChannelColourTable(addr).WarmestTc = -1
@@ -921,13 +921,13 @@ Namespace Dali
 				End If
 				For index = 0 To 15
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
-					CommandSet.QuerySceneLevel(buses, index)
+					CommandSet.QuerySceneLevel(busAddress, index)
 					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 					CommandSet.SetDtr0(226)
 					CommandSet.EnableDeviceType(8)
-					CommandSet.ColourQueryColourValue(buses)
+					CommandSet.ColourQueryColourValue(busAddress)
 					highByte = CommandSet.LastResult
-					CommandSet.QueryContentDtr0(buses)
+					CommandSet.QueryContentDtr0(busAddress)
 					lowByte = CommandSet.LastResult
 					If highByte < 0 Or lowByte < 0 Or (highByte = 0 And lowByte = 0) Then
 						CommandSet.ChannelColourTable(addr).SceneTc(index) = -1
@@ -1078,7 +1078,7 @@ Namespace Dali
 					CommandSet.SetScene(CommandSet.SelectedAddress, a102WAddLevel_index)
 				End If
 			Next
-			' subfunction 1 makes NeedsRefresh return 1, so every setting is read back and the
+			' forceRead 1 makes NeedsRefresh return 1, so every setting is read back and the
 			' view shows what the device kept.
 			LoadLevelSettings(1, deviceType)
 		End Sub
@@ -1162,11 +1162,11 @@ Namespace Dali
 		''' <summary>
 		''' Returns 1 when the stored data for addr must be read again. That happens when ra differs
 		''' from rt, ra was cleared to a negative value, rt is &amp;HFFFFFF, or the caller passes
-		''' subfunction &gt; 0. Only CommitSnapshot sets ra.
+		''' forceRead &gt; 0. Only CommitSnapshot sets ra.
 		''' </summary>
-		Public Function NeedsRefresh(ByVal addr As Byte, ByVal subfunction As Byte) As Byte
+		Public Function NeedsRefresh(ByVal addr As Byte, ByVal forceRead As Byte) As Byte
 			'if the stored identity differs, read all data again
-			If Not (CommandSet.ChannelStates(addr).CommittedRandomAddress = CommandSet.ChannelStates(addr).RandomAddress) Or (CommandSet.ChannelStates(addr).CommittedRandomAddress < 0) Or (CommandSet.ChannelStates(addr).RandomAddress = &HFFFFFF) Or subfunction > 0 Then
+			If Not (CommandSet.ChannelStates(addr).CommittedRandomAddress = CommandSet.ChannelStates(addr).RandomAddress) Or (CommandSet.ChannelStates(addr).CommittedRandomAddress < 0) Or (CommandSet.ChannelStates(addr).RandomAddress = &HFFFFFF) Or forceRead > 0 Then
 				Return 1
 			End If
 			Return 0
@@ -1192,7 +1192,7 @@ Namespace Dali
 
 		''' <summary>
 		''' Same addressing rule as ResetSnapshots. qu = -1 marks a slot as free for
-		''' CommissionDevices with subfunction 255.
+		''' CommissionDevices with forceRead 255.
 		''' </summary>
 		Public Sub ResetDeviceMap(ByVal addr As Byte)
 			If addr < 64 Then
@@ -1213,9 +1213,9 @@ Namespace Dali
 			Return StringTable.GetString(38906)
 		End Function
 
-		Public Sub RefreshCurrentTab(ByVal subfunction As Byte)
-			' Only subfunction 1 to 127 writes anything; 0 and 128 to 255 do nothing.
-			If subfunction >= 1 And subfunction <= 127 Then
+		Public Sub RefreshCurrentTab(ByVal busAddress As Byte)
+			' Only forceRead 1 to 127 writes anything; 0 and 128 to 255 do nothing.
+			If busAddress >= 1 And busAddress <= 127 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
 				Dim active_function_status As Byte = 0
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
@@ -1279,40 +1279,40 @@ Namespace Dali
 		''' ri is read for every type; extra values are read only for type 1 (eight) and type 7
 		''' (one). Each query is preceded by its own EnableDeviceType with the type.
 		''' </summary>
-		Public Sub ReadDeviceStatus(ByVal buses As Byte, ByVal addr As Byte)
-			CommandSet.QueryStatus(buses)
+		Public Sub ReadDeviceStatus(ByVal busAddress As Byte, ByVal addr As Byte)
+			CommandSet.QueryStatus(busAddress)
 			CommandSet.ChannelStates(addr).GearStatus = CommandSet.LastResult
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryEmergencyMode(buses)
+				CommandSet.EmergencyQueryEmergencyMode(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).EmergencyMode = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryEmergencyStatus(buses)
+				CommandSet.EmergencyQueryEmergencyStatus(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).EmergencyStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryFailureStatus(buses)
+				CommandSet.EmergencyQueryFailureStatus(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).FailureStatus = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryBatteryCharge(buses)
+				CommandSet.EmergencyQueryBatteryCharge(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).BatteryCharge = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryDurationTestResult(buses)
+				CommandSet.EmergencyQueryDurationTestResult(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).DurationTestResult = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryLampEmergencyTime(buses)
+				CommandSet.EmergencyQueryLampEmergencyTime(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).LampEmergencyTime = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryLampTotalOperationTime(buses)
+				CommandSet.EmergencyQueryLampTotalOperationTime(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).LampTotalOperationTime = CommandSet.LastResult
 				CommandSet.EnableDeviceType(1)
-				CommandSet.EmergencyQueryRatedDuration(buses)
+				CommandSet.EmergencyQueryRatedDuration(busAddress)
 				CommandSet.ChannelEmergencyTable(addr).RatedDuration = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				CommandSet.EnableDeviceType(7)
-				CommandSet.SwitchingQuerySwitchStatus(buses)
+				CommandSet.SwitchingQuerySwitchStatus(busAddress)
 				CommandSet.ChannelSwitchingTable(addr).SwitchStatus = CommandSet.LastResult
 				MainFormHelper.HideWaitCircle()
 			End If
@@ -1448,11 +1448,11 @@ Namespace Dali
 			End If
 		End Sub
 
-		Public Sub ReadPowerSupplyBlock(ByVal buses As Byte, ByVal addr As Byte)
+		Public Sub ReadPowerSupplyBlock(ByVal busAddress As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SetDtr1(201)
 			CommandSet.SetDtr0(0)
-			CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(buses)
+			CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(busAddress)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank201(0)
 			' sa(0) is the block length. The rest is read only when at least 6 entries follow,
@@ -1460,7 +1460,7 @@ Namespace Dali
 			' holding earlier values.
 			If length >= 6 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank201(cnt) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank201(cnt) = CommandSet.ReadMemoryLocation(busAddress)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
@@ -1486,18 +1486,18 @@ Namespace Dali
 			End If
 		End Sub
 
-		Public Sub ReadLuminaireBlock(ByVal buses As Byte, ByVal addr As Byte)
+		Public Sub ReadLuminaireBlock(ByVal busAddress As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SetDtr1(1)
 			CommandSet.SetDtr0(0)
-			CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(buses)
+			CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(busAddress)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank1(0)
 			' 119 is the last position ShowLuminaireBlock reads without checking rx(0). Later
 			' fields are checked against rx(0) one at a time.
 			If length >= 119 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank1(cnt) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank1(cnt) = CommandSet.ReadMemoryLocation(busAddress)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
@@ -1588,11 +1588,11 @@ Namespace Dali
 			End If
 		End Sub
 
-		Public Sub ReadMeasurementBlock(ByVal buses As Byte, ByVal addr As Byte)
+		Public Sub ReadMeasurementBlock(ByVal busAddress As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SetDtr1(202)
 			CommandSet.SetDtr0(0)
-			CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.ReadMemoryLocation(buses)
+			CommandSet.ChannelStates(addr).MemoryBank202(0) = CommandSet.ReadMemoryLocation(busAddress)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank202(0)
 			' Three parts, read with 202, 203 and 204, each need at least 15 entries, because
@@ -1600,27 +1600,27 @@ Namespace Dali
 			' 60-100.
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank202(cnt) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank202(cnt) = CommandSet.ReadMemoryLocation(busAddress)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length)
 				Next
 			End If
 			CommandSet.SetDtr1(203)
 			CommandSet.SetDtr0(0)
-			CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.ReadMemoryLocation(buses)
+			CommandSet.ChannelStates(addr).MemoryBank203(0) = CommandSet.ReadMemoryLocation(busAddress)
 			length = CommandSet.ChannelStates(addr).MemoryBank203(0)
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank203(cnt) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank203(cnt) = CommandSet.ReadMemoryLocation(busAddress)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SetDtr1(204)
 			CommandSet.SetDtr0(0)
-			CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.ReadMemoryLocation(buses)
+			CommandSet.ChannelStates(addr).MemoryBank204(0) = CommandSet.ReadMemoryLocation(busAddress)
 			length = CommandSet.ChannelStates(addr).MemoryBank204(0)
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank204(cnt) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank204(cnt) = CommandSet.ReadMemoryLocation(busAddress)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
@@ -1720,38 +1720,38 @@ Namespace Dali
 			End Try
 		End Sub
 
-		Public Sub ReadOperatingBlock(ByVal buses As Byte, ByVal addr As Byte)
+		Public Sub ReadOperatingBlock(ByVal busAddress As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			CommandSet.SetDtr1(205)
 			CommandSet.SetDtr0(0)
-			CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.ReadMemoryLocation(buses)
+			CommandSet.ChannelStates(addr).MemoryBank205(0) = CommandSet.ReadMemoryLocation(busAddress)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank205(0)
 			' Minimum lengths 28, 32 and 7 are the last positions ShowOperatingBlock reads from
 			' se, sf and sg.
 			If length >= 28 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank205(cnt) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank205(cnt) = CommandSet.ReadMemoryLocation(busAddress)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 0)
 				Next
 			End If
 			CommandSet.SetDtr1(206)
 			CommandSet.SetDtr0(0)
-			CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.ReadMemoryLocation(buses)
+			CommandSet.ChannelStates(addr).MemoryBank206(0) = CommandSet.ReadMemoryLocation(busAddress)
 			length = CommandSet.ChannelStates(addr).MemoryBank206(0)
 			If length >= 32 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank206(cnt) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank206(cnt) = CommandSet.ReadMemoryLocation(busAddress)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SetDtr1(207)
 			CommandSet.SetDtr0(0)
-			CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.ReadMemoryLocation(buses)
+			CommandSet.ChannelStates(addr).MemoryBank207(0) = CommandSet.ReadMemoryLocation(busAddress)
 			length = CommandSet.ChannelStates(addr).MemoryBank207(0)
 			If length >= 7 Then
 				For cnt = 1 To CUShort(length)
-					CommandSet.ChannelStates(addr).MemoryBank207(cnt) = CommandSet.ReadMemoryLocation(buses)
+					CommandSet.ChannelStates(addr).MemoryBank207(cnt) = CommandSet.ReadMemoryLocation(busAddress)
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
