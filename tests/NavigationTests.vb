@@ -9,7 +9,7 @@ Public Class NavigationTests
         Ui.Run(Sub() App.Panels.MainFormHelper.SelectTab(MainForm.App_TabPage_Home))
     End Sub
 
-    ' The state the tree route sets (SyncModule.HandleCommand, mode 1) before it opens a page.
+    ' The state the tree route sets (SyncModule.SelectDeviceNode, mode 1) before it opens a page.
     Private Shared Sub Route(ByVal slot As Integer, ByVal flag As Integer, ByVal kind As Integer)
         CommandSet.CurrentSlot = slot : CommandSet.SelectedAddress = flag : CommandSet.SelectedNodeKind = kind
     End Sub
@@ -104,7 +104,7 @@ Public Class NavigationTests
                End Sub)
     End Sub
 
-    ' HandleCommand's identify branch is behind a hidden prefix: its two commands, with the route's state.
+    ' SelectDeviceNode's identify branch is behind a hidden prefix: its two commands, with the route's state.
     <Fact>
     Public Sub IdentifyRecallsEveryGearToMinimumAndTheSelectedToMaximum()
         Bus.Fresh()

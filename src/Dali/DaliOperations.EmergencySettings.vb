@@ -46,7 +46,7 @@ Namespace Dali
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreTestExecutionTimeout(CommandSet.SelectedAddress)
 				End If
-				WriteEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
+				ReadEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowEmergencySettings(CommandSet.CurrentSlot)
 			Catch ex As Exception
 			End Try
@@ -57,7 +57,7 @@ Namespace Dali
 		''' 193(1), then read with 242: 7 goes to sr, 0 and 1 to ss, 4 to su, 2 and 3 to st, 5 to sv
 		''' and 6 to sw. Other types keep their old values.
 		''' </summary>
-		Public Sub WriteEmergencySettings(ByVal busAddress As Byte, ByVal addr As Byte)
+		Public Sub ReadEmergencySettings(ByVal busAddress As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				CommandSet.SetDtr0(7)

@@ -287,8 +287,8 @@ Namespace Dali
 							index = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
 							' For the emergency tab this call only queries the stored timer
-							' values; WriteEmergencySettings sends no writes.
-							WriteEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
+							' values; ReadEmergencySettings sends no writes.
+							ReadEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowEmergencySettings(CommandSet.CurrentSlot)
 							index = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
@@ -467,7 +467,7 @@ Namespace Dali
 				Else
 					CommandSet.ChannelStates(addr).DeviceType = -1
 				End If
-				' RefreshCurrentTab uses SelectedDeviceType to choose the dimming writer (8) or the level
+				' SaveCurrentTab uses SelectedDeviceType to choose the dimming writer (8) or the level
 				' writer, so SelectedDeviceType must take the sj set above.
 				CommandSet.SelectedDeviceType = CommandSet.ChannelStates(addr).DeviceType
 				Dim Temp_String_To_Write As String = ""
@@ -1213,7 +1213,7 @@ Namespace Dali
 			Return StringTable.GetString(38906)
 		End Function
 
-		Public Sub RefreshCurrentTab(ByVal busAddress As Byte)
+		Public Sub SaveCurrentTab(ByVal busAddress As Byte)
 			' Only forceRead 1 to 127 writes anything; 0 and 128 to 255 do nothing.
 			If busAddress >= 1 And busAddress <= 127 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))

@@ -702,7 +702,7 @@ Module CommissioningModule
     End Sub
 
     'Save Addr103 settings according product
-    Public Sub RunSelectedDeviceCommand(ByVal dg_low As Byte)
+    Public Sub SaveSelectedDeviceSettings(ByVal dg_low As Byte)
         ' Saves only for addresses 1–127, and only while SelectedNodeKind is 103. Otherwise nothing is
         ' shown or written.
         If dg_low > 0 And dg_low < &H80 Then

@@ -513,7 +513,7 @@ Partial Public Class DeviceConfigForm
             DaliOperations.ReadOperatingBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowOperatingBlock(CommandSet.CurrentSlot)
         ElseIf e.TabPage Is TabControlT102A_EM Then
-            DaliOperations.WriteEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
+            DaliOperations.ReadEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
             DaliOperations.ShowEmergencySettings(CommandSet.CurrentSlot)
         ElseIf e.TabPage Is TabControlT102A_Relais Then
             DaliOperations.ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)

@@ -37,11 +37,11 @@ Namespace LightingControl
         End Sub
 
         Private Sub SelectTreeNode(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles App_TreeView_Device.NodeMouseClick
-            Sync.Workflows.SyncModule.HandleCommand(e.Node.Name, 1)
+            Sync.Workflows.SyncModule.SelectDeviceNode(e.Node.Name, 1)
         End Sub
 
         Private Sub SaveDevice(ByVal sender As Object, ByVal e As EventArgs) Handles App_Button_TitleSave.Click
-            Sync.Workflows.SyncModule.RouteByte(Device.Protocol.CommandSet.SelectedAddress)
+            Sync.Workflows.SyncModule.SaveCurrentDevice(Device.Protocol.CommandSet.SelectedAddress)
         End Sub
 
         Private Sub ShowDebugWindow(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonDebug2.Click

@@ -211,7 +211,7 @@ Namespace Sync.Workflows
             End Try
         End Sub
 
-        Public Sub HandleCommand(ByVal command As String, ByVal mode As Byte) '驅動面板物件啷STR
+        Public Sub SelectDeviceNode(ByVal command As String, ByVal mode As Byte) '驅動面板物件啷STR
             ' Commands are ignored while the tab control is disabled.
             If My.Forms.MainForm.TabControlForm.Enabled = True Then
                 Application.DoEvents()
@@ -242,7 +242,7 @@ Namespace Sync.Workflows
                         CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
                         ' This uses the same address form as the sync loop, so slot 3 gives 7.
                         CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 1
-                        ' SelectedNodeKind records which handler RouteByte should use for later bytes: 102
+                        ' SelectedNodeKind records which handler SaveCurrentDevice should use for later bytes: 102
                         ' for lamp views and 103 for input devices.
                         CommandSet.SelectedNodeKind = 102
                         DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.SelectedAddress)
@@ -310,13 +310,13 @@ Namespace Sync.Workflows
             End If
         End Sub
 
-        Public Sub RouteByte(ByVal value As Byte) '驅動單一面板
+        Public Sub SaveCurrentDevice(ByVal value As Byte) '驅動單一面板
             ' Values other than 102 and 103, including the 101 set for the first command kind,
             ' drop the byte.
             If CommandSet.SelectedNodeKind = 102 Then
-                DaliOperations.RefreshCurrentTab(value)
+                DaliOperations.SaveCurrentTab(value)
             ElseIf CommandSet.SelectedNodeKind = 103 Then
-                CommissioningModule.RunSelectedDeviceCommand(value)
+                CommissioningModule.SaveSelectedDeviceSettings(value)
             End If
         End Sub
     End Module
