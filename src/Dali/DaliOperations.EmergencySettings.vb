@@ -12,37 +12,37 @@ Namespace Dali
 		''' </summary>
 		Public Sub WriteEmergencyTimers()
 			Try
-				Dim UnitEmergency_Value As Byte
+				Dim timerValue As Byte
 				If ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text <> "" Then
-					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text))
-					CommandSet.SetDtr0(UnitEmergency_Value)
+					timerValue = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text))
+					CommandSet.SetDtr0(timerValue)
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreProlongTime(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text <> "" Then
-					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text))
+					timerValue = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text))
 					' Raised to at least 1. ShowEmergencySettings shows values below 1 as an empty
 					' box, and an empty box writes nothing.
-					If UnitEmergency_Value < 1 Then
-						UnitEmergency_Value = 1
+					If timerValue < 1 Then
+						timerValue = 1
 					End If
-					CommandSet.SetDtr0(UnitEmergency_Value)
+					CommandSet.SetDtr0(timerValue)
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreFunctionTestInterval(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text <> "" Then
-					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text))
+					timerValue = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text))
 					' Capped at 97, the same cap ShowEmergencySettings applies.
-					If UnitEmergency_Value > 97 Then
-						UnitEmergency_Value = 97
+					If timerValue > 97 Then
+						timerValue = 97
 					End If
-					CommandSet.SetDtr0(UnitEmergency_Value)
+					CommandSet.SetDtr0(timerValue)
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreDurationTestInterval(CommandSet.SelectedAddress)
 				End If
 				If ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text <> "" Then
-					UnitEmergency_Value = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text))
-					CommandSet.SetDtr0(UnitEmergency_Value)
+					timerValue = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text))
+					CommandSet.SetDtr0(timerValue)
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreTestExecutionTimeout(CommandSet.SelectedAddress)
 				End If

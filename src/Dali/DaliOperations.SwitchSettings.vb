@@ -83,14 +83,14 @@ Namespace Dali
 		End Sub
 
 		Public Sub ShowSwitchStatus(ByVal addr As Byte)
-			Dim UnitMin_Tresh As Integer = CommandSet.ChannelSwitchingTable(addr).UpSwitchOnThreshold
+			Dim level As Integer = CommandSet.ChannelSwitchingTable(addr).UpSwitchOnThreshold
 			' Levels 1 and 3 treat 0 like 255 and untick the box, while levels 2 and 4 accept 0.
 			' Any value of 255 or negative unticks, matching the 255 that WriteSwitchSettings
 			' sends for an unticked box. TrackBar.Value throws outside its range, and this method
 			' has no Try.
-			If UnitMin_Tresh > 0 And UnitMin_Tresh < 255 Then
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Value = UnitMin_Tresh
-				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
+			If level > 0 And level < 255 Then
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Value = level
+				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Text = MainFormHelper.FormatValue(0, CByte(level))
 				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = True
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = True
 				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = True
@@ -99,10 +99,10 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelSwitchingTable(addr).DownSwitchOffThreshold
-			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value = UnitMin_Tresh
-				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
+			level = CommandSet.ChannelSwitchingTable(addr).DownSwitchOffThreshold
+			If level >= 0 And level < 255 Then
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value = level
+				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Text = MainFormHelper.FormatValue(0, CByte(level))
 				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = True
 				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = True
@@ -111,10 +111,10 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelSwitchingTable(addr).UpSwitchOffThreshold
-			If UnitMin_Tresh > 0 And UnitMin_Tresh < 255 Then
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value = UnitMin_Tresh
-				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
+			level = CommandSet.ChannelSwitchingTable(addr).UpSwitchOffThreshold
+			If level > 0 And level < 255 Then
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value = level
+				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Text = MainFormHelper.FormatValue(0, CByte(level))
 				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = True
 				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = True
@@ -123,10 +123,10 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = False
 				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = False
 			End If
-			UnitMin_Tresh = CommandSet.ChannelSwitchingTable(addr).DownSwitchOnThreshold
-			If UnitMin_Tresh >= 0 And UnitMin_Tresh < 255 Then
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value = UnitMin_Tresh
-				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Text = MainFormHelper.FormatValue(0, CByte(UnitMin_Tresh))
+			level = CommandSet.ChannelSwitchingTable(addr).DownSwitchOnThreshold
+			If level >= 0 And level < 255 Then
+				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value = level
+				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Text = MainFormHelper.FormatValue(0, CByte(level))
 				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True
 				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Enabled = True
 				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Enabled = True

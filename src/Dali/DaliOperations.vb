@@ -260,7 +260,7 @@ Namespace Dali
 		''' shown. Otherwise the whole device view is reloaded.
 		''' </summary>
 		Public Sub RefreshDeviceView(ByVal busAddress As Byte, ByVal forceRead As Byte)
-			Dim f As Integer
+			Dim deviceType As Integer
 			Dim index As Byte = 0
 			If forceRead = 1 Then
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
@@ -317,28 +317,28 @@ Namespace Dali
 				Else
 					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption)
 				End If
-				' f is the device type that ReadDeviceDetails leaves at -1 or 0 to 8. It picks the
+				' deviceType is the device type that ReadDeviceDetails leaves at -1 or 0 to 8. It picks the
 				' tabs below and which settings loader runs.
-				f = CommandSet.ChannelStates(CommandSet.CurrentSlot).DeviceType
+				deviceType = CommandSet.ChannelStates(CommandSet.CurrentSlot).DeviceType
 				' Types 0 to 8 use the common page; any other value, -1 included, goes to the NC
 				' page.
-				If (f >= 0 And f < 9) Then
+				If (deviceType >= 0 And deviceType < 9) Then
 					ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102_A
 				Else
 					ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102_NC
 				End If
-				If f = 8 Then
+				If deviceType = 8 Then
 					ApplicationHost.Forms.MainForm.TabControlT102AGeneral.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AGeneral_T8
 				Else
 					ApplicationHost.Forms.MainForm.TabControlT102AGeneral.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AGeneral_T6
 				End If
-				If f = 1 Then
+				If deviceType = 1 Then
 					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T1
-				ElseIf f = 6 Then
+				ElseIf deviceType = 6 Then
 					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T6
-				ElseIf f = 7 Then
+				ElseIf deviceType = 7 Then
 					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T7
-				ElseIf f = 8 Then
+				ElseIf deviceType = 8 Then
 					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T8
 				Else
 					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_Tx
@@ -346,32 +346,32 @@ Namespace Dali
 				' The emergency tab exists only for type 1 and the switch tab only for type 7.
 				' Contains stops a page being added twice, and removing a page that is not there
 				' does nothing.
-				If f = 1 Then
+				If deviceType = 1 Then
 					If Not ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_EM) Then
 						ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
 					End If
 				Else
 					ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
 				End If
-				If f = 7 Then
+				If deviceType = 7 Then
 					If Not ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_Relais) Then
 						ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
 					End If
 				Else
 					ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
 				End If
-				If f = 6 Then
+				If deviceType = 6 Then
 					ApplicationHost.Forms.MainForm.T102_Panel_Log_Linear.Visible = True
 				Else
 					ApplicationHost.Forms.MainForm.T102_Panel_Log_Linear.Visible = False
 				End If
 				' Type 8 has its own dimming loader; every other known type, 0 included, uses the
-				' level loader. A negative f loads neither, so the level controls keep their
+				' level loader. A negative deviceType loads neither, so the level controls keep their
 				' earlier contents.
-				If f = 8 Then
+				If deviceType = 8 Then
 					LoadDimmingSettings(forceRead)
-				ElseIf (f >= 0) Then
-					LoadLevelSettings(forceRead, CByte(f))
+				ElseIf (deviceType >= 0) Then
+					LoadLevelSettings(forceRead, CByte(deviceType))
 				End If
 				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102A_General
 				MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr102)
@@ -396,9 +396,9 @@ Namespace Dali
 			Else
 				CommandSet.ChannelStates(addr).ShortAddress = addr
 			End If
-			Dim lowLevel, highLevel As Long
+			Dim groupsLow, groupsHigh As Long
 			Dim index As Byte
-			Dim max_index_found As Integer
+			Dim highestType As Integer
 			' The identity is read before any NeedsRefresh call, because NeedsRefresh compares
 			' this new rt with the committed ra.
 			Dim idHigh As Integer = CommandSet.QueryRandomAddressH(busAddress)
@@ -420,13 +420,13 @@ Namespace Dali
 			CommandSet.ChannelStates(addr).RandomAddress = (idHigh << 16) + (idMid << 8) + idLow
 			If NeedsRefresh(addr, forceRead) <> 0 Then
 				CommandSet.QueryGroups0To7(busAddress)
-				lowLevel = CommandSet.LastResult
+				groupsLow = CommandSet.LastResult
 				CommandSet.QueryGroups8To15(busAddress)
-				highLevel = CommandSet.LastResult
+				groupsHigh = CommandSet.LastResult
 				' rv holds 16 flags, one per button in ShowDeviceType, and is -1 if either byte is
 				' missing. Example: high 1 and low 128 give 384, which sets flags 7 and 8.
-				If lowLevel >= 0 And highLevel >= 0 Then
-					CommandSet.ChannelStates(addr).GroupMask = CInt((highLevel << 8) + lowLevel)
+				If groupsLow >= 0 And groupsHigh >= 0 Then
+					CommandSet.ChannelStates(addr).GroupMask = CInt((groupsHigh << 8) + groupsLow)
 				Else
 					CommandSet.ChannelStates(addr).GroupMask = -1
 				End If
@@ -441,7 +441,7 @@ Namespace Dali
 						CommandSet.ChannelStates(addr).DeviceTypes(index) = -1
 					Next
 					If (CommandSet.LastResult = 255) Then
-						max_index_found = -1
+						highestType = -1
 						For index = 0 To 8
 							CommandSet.QueryNextDeviceType(busAddress)
 							' 254 ends the list early; at most nine entries are read.
@@ -451,13 +451,13 @@ Namespace Dali
 							' The highest entry below 9 becomes sj and also overwrites sk(0).
 							' Example: a list of 1 and 6 gives sj 6. Entries of 9 or more are kept
 							' in sk but never chosen.
-							If (max_index_found < CommandSet.LastResult And CommandSet.LastResult < 9) Then max_index_found = CommandSet.LastResult
+							If (highestType < CommandSet.LastResult And CommandSet.LastResult < 9) Then highestType = CommandSet.LastResult
 							CommandSet.ChannelStates(addr).DeviceTypes(index) = CommandSet.LastResult
 						Next
-						If max_index_found >= 0 And max_index_found < 9 Then
-							CommandSet.ChannelStates(addr).DeviceType = max_index_found
-							CommandSet.ChannelStates(addr).DeviceTypes(0) = max_index_found
-							CommandSet.ChannelStates(addr).StatusText = StringTable.GetString(38330) & CStr(max_index_found + 1) & StringTable.GetString(38340)
+						If highestType >= 0 And highestType < 9 Then
+							CommandSet.ChannelStates(addr).DeviceType = highestType
+							CommandSet.ChannelStates(addr).DeviceTypes(0) = highestType
+							CommandSet.ChannelStates(addr).StatusText = StringTable.GetString(38330) & CStr(highestType + 1) & StringTable.GetString(38340)
 						Else
 							CommandSet.ChannelStates(addr).DeviceType = -1
 						End If
@@ -470,7 +470,7 @@ Namespace Dali
 				' SaveCurrentTab uses SelectedDeviceType to choose the dimming writer (8) or the level
 				' writer, so SelectedDeviceType must take the sj set above.
 				CommandSet.SelectedDeviceType = CommandSet.ChannelStates(addr).DeviceType
-				Dim Temp_String_To_Write As String = ""
+				Dim text As String = ""
 				CommandSet.SetDtr1(2)
 				CommandSet.SetDtr0(12)
 				' The loop variable only limits the count to 12 reads; the start position is the
@@ -482,17 +482,17 @@ Namespace Dali
 						If CStr(Chr(CommandSet.LastResult)) = StringTable.GetString(38886) Then
 							Exit For
 						End If
-						Temp_String_To_Write = Temp_String_To_Write & Chr(CommandSet.LastResult)
+						text = text & Chr(CommandSet.LastResult)
 					ElseIf CommandSet.LastResult >= 0 Then
 						Exit For
 					Else
-						Temp_String_To_Write = ""
+						text = ""
 						Exit For
 					End If
 					Application.DoEvents()
 				Next
-				CommandSet.ChannelStates(addr).Caption = Temp_String_To_Write
-				Temp_String_To_Write = ""
+				CommandSet.ChannelStates(addr).Caption = text
+				text = ""
 				CommandSet.SetDtr1(2)
 				CommandSet.SetDtr0(24)
 				' Same rules as above, for at most 8 characters from position 24, stored in qw.
@@ -502,16 +502,16 @@ Namespace Dali
 						If CStr(Chr(CommandSet.LastResult)) = StringTable.GetString(38886) Then
 							Exit For
 						End If
-						Temp_String_To_Write = Temp_String_To_Write & Chr(CommandSet.LastResult)
+						text = text & Chr(CommandSet.LastResult)
 					ElseIf CommandSet.LastResult >= 0 Then
 						Exit For
 					Else
-						Temp_String_To_Write = ""
+						text = ""
 						Exit For
 					End If
 					Application.DoEvents()
 				Next
-				CommandSet.ChannelStates(addr).TypeName = Temp_String_To_Write
+				CommandSet.ChannelStates(addr).TypeName = text
 				' For a valid type, the device texts are replaced by the group label and a type
 				' text ending in sj + 1 (type 6 gives 7), unless qw contains cax(38892). Without a
 				' valid type, both get fixed texts.
@@ -1068,14 +1068,14 @@ Namespace Dali
 			CommandSet.SetFadeTime(CommandSet.SelectedAddress)
 			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeRate(CommandSet.SelectedAddress)
-			For a102WAddLevel_index As Byte = 0 To 15
-				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(a102WAddLevel_index * 100 / 15)
+			For scene As Byte = 0 To 15
+				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(scene * 100 / 15)
 				' An offset value of 255 uses command 80 instead of storing 255 with 64.
-				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)) = 255 Then
-					CommandSet.RemoveFromScene(CommandSet.SelectedAddress, a102WAddLevel_index)
+				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(scene).Text, StringTable.GetString(36644)) = 255 Then
+					CommandSet.RemoveFromScene(CommandSet.SelectedAddress, scene)
 				Else
-					CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(a102WAddLevel_index).Text, StringTable.GetString(36644)))
-					CommandSet.SetScene(CommandSet.SelectedAddress, a102WAddLevel_index)
+					CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(scene).Text, StringTable.GetString(36644)))
+					CommandSet.SetScene(CommandSet.SelectedAddress, scene)
 				End If
 			Next
 			' forceRead 1 makes NeedsRefresh return 1, so every setting is read back and the
@@ -1217,11 +1217,11 @@ Namespace Dali
 			' Only forceRead 1 to 127 writes anything; 0 and 128 to 255 do nothing.
 			If busAddress >= 1 And busAddress <= 127 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
-				Dim active_function_status As Byte = 0
+				Dim tabHandled As Byte = 0
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
 					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
 						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
-							active_function_status = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
 							' Sends the checkbox state as 1 or 0 with WriteMemoryLocation, then ticks
 							' the box only if the last answer was 1. Any other answer, including
@@ -1241,25 +1241,25 @@ Namespace Dali
 							Else
 								ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
 							End If
-							active_function_status = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
 							' These tabs hold read-only data. They are marked as handled so the
 							' level writers below do not run.
-							active_function_status = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
-							active_function_status = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
-							active_function_status = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
 							WriteEmergencyTimers()
-							active_function_status = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
 							WriteSwitchSettings()
-							active_function_status = 1
+							tabHandled = 1
 						End If
 					End If
 				End If
-				If active_function_status = 0 Then
+				If tabHandled = 0 Then
 					' Outside the handled tabs, settings are written only when SelectedNodeKind is 102.
 					' SelectedDeviceType from ReadDeviceDetails picks the dimming writer (8) or the level
 					' writer.
