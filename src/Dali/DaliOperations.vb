@@ -261,47 +261,47 @@ Namespace Dali
 		''' </summary>
 		Public Sub RefreshDeviceView(ByVal busAddress As Byte, ByVal forceRead As Byte)
 			Dim deviceType As Integer
-			Dim index As Byte = 0
+			Dim tabHandled As Byte = 0
 			If forceRead = 1 Then
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
 					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
 						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
 							ReadDeviceStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowStatusFlags(CommandSet.CurrentSlot)
-							index = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
 							ReadPowerSupplyBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowPowerSupplyBlock(CommandSet.CurrentSlot)
-							index = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
 							ReadLuminaireBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowLuminaireBlock(CommandSet.CurrentSlot)
-							index = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
 							ReadMeasurementBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowMeasurementBlock(CommandSet.CurrentSlot)
-							index = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
 							ReadOperatingBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowOperatingBlock(CommandSet.CurrentSlot)
-							index = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
 							' For the emergency tab this call only queries the stored timer
 							' values; ReadEmergencySettings sends no writes.
 							ReadEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowEmergencySettings(CommandSet.CurrentSlot)
-							index = 1
+							tabHandled = 1
 						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
 							ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowSwitchStatus(CommandSet.CurrentSlot)
-							index = 1
+							tabHandled = 1
 						End If
 					End If
 				End If
 			End If
 			' index is still 0 when forceRead is not 1 or no status sub-tab is selected, and
 			' then everything is read again.
-			If index = 0 Then
+			If tabHandled = 0 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 				ReadDeviceDetails(CommandSet.SelectedAddress, CommandSet.CurrentSlot, forceRead)
 				ShowDeviceType(CommandSet.CurrentSlot)
