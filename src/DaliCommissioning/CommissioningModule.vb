@@ -14,18 +14,18 @@ Imports SwitchUi
 Namespace DaliCommissioning
 Module CommissioningModule
     'Search Control Gear
-    Public Function CommissionDevices(ByVal adx_low As Byte) As Byte
+    Public Function CommissionDevices(ByVal subfunction As Byte) As Byte
         Dim newAddr As Byte
 
-        Call DeviceIO.AppendDebugLog(StringTable.GetString(39260) & adx_low & StringTable.GetString(38634))
+        Call DeviceIO.AppendDebugLog(StringTable.GetString(39260) & subfunction & StringTable.GetString(38634))
 
-        Dim cg_count As Byte = 0
+        Dim addressedCount As Byte = 0
         Call CommandSet.DeviceStartQuiescentMode(&HFF)
         Call CommandSet.DeviceTerminate()
         ' 255 starts from a full initialisation and clears all 64 recorded short addresses. 127
         ' searches again and keeps them. Any other value returns 0 after only the two commands
         ' above.
-        If adx_low = 255 Then
+        If subfunction = 255 Then
             Call CommandSet.DeviceSetDtr0(&HFF)
             Call CommandSet.DeviceSetShortAddress(&HFF)
             Call CommandSet.DeviceSetDtr1(&HFF)
@@ -37,11 +37,11 @@ Module CommissioningModule
             Call CommandSet.DeviceInitialise(&HFF)
             Call CommandSet.DeviceRandomise()
 
-            For dg_low = 0 To 63
+            For slot = 0 To 63
                 ' -1 marks a slot as free for a later 127 search.
-                CommandSet.InputDeviceTable(dg_low).ShortAddress = -1              'Init short address
+                CommandSet.InputDeviceTable(slot).ShortAddress = -1              'Init short address
             Next
-        ElseIf adx_low = 127 Then
+        ElseIf subfunction = 127 Then
             Call CommandSet.DeviceInitialise(&H7F)
             Call CommandSet.DeviceRandomise()
         Else
@@ -50,11 +50,11 @@ Module CommissioningModule
 
         ' Three passes. Every pass after the first repeats the 127 initialisation, two 200 ms
         ' waits precede each search, and each pass ends with a reset.
-        For i = 0 To 2
+        For pass = 0 To 2
 
             Call DeviceIO.WaitMilliseconds(200)
 
-            If i > 0 Then
+            If pass > 0 Then
                 Call CommandSet.DeviceInitialise(&H7F)
                 Call CommandSet.DeviceRandomise()
             End If
@@ -62,141 +62,141 @@ Module CommissioningModule
 
 
             Dim searchActive = True
-            Dim dg_low As Byte
-            ' cg_count is not reset between passes, so the three passes together stop after 64
+            Dim slot As Byte
+            ' addressedCount is not reset between passes, so the three passes together stop after 64
             ' addressed gear. That matches the 64 table slots.
-            While cg_count < 64
+            While addressedCount < 64
 
-                Dim rr, rd, rh, rm, rr1, rs1, rt As Byte
-                rr = 0
-                rd = 0
-                rh = 0
-                rm = 0
-                rr1 = 0
-                rs1 = 0
-                ' rt is only ever 128. The shift comes from dividing by 2 raised to the step
+                Dim searchHigh, middleTrial, searchLow, highTrial, lowTrial, searchMiddle, topBit As Byte
+                searchHigh = 0
+                middleTrial = 0
+                searchLow = 0
+                highTrial = 0
+                lowTrial = 0
+                searchMiddle = 0
+                ' topBit is only ever 128. The shift comes from dividing by 2 raised to the step
                 ' within the byte. All search values restart at 0 for every device.
-                rt = 128
+                topBit = 128
 
-                Call CommandSet.DeviceSearchAddrH(rr)
-                Call CommandSet.DeviceSearchAddrM(rs1)
-                Call CommandSet.DeviceSearchAddrL(rh)
+                Call CommandSet.DeviceSearchAddrH(searchHigh)
+                Call CommandSet.DeviceSearchAddrM(searchMiddle)
+                Call CommandSet.DeviceSearchAddrL(searchLow)
                 ' Starts non-negative, so step 0 of each device can never keep a bit left over
                 ' from the previous device.
                 Dim reply As Integer = 1
 
                 'Search the long address of the control gear
-                For dg_high = 0 To 24
+                For searchStep = 0 To 24
 
                     If searchActive = False Then
                         Exit While
                     End If
 
                     'Wait label
-                    Call MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(39308)) & StringTable.GetString(38300) & cg_count)
+                    Call MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(39308)) & StringTable.GetString(38300) & addressedCount)
 
                     ' Progress spans all three passes, with 72 steps mapped to 0–100. Pass 1, step
                     ' 12 gives 36 * 100 / 72 = 50; pass 2, step 24 gives exactly 100.
-                    ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (i * 24 + dg_high) * 100 / 72
+                    ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (pass * 24 + searchStep) * 100 / 72
 
                     ' Step 24 turns the largest search value that got no answer into the smallest
-                    ' one that does. If the last trial (rh Or 1) answered, rh + 1 equals that
-                    ' trial. If it did not, the answer lies one above it: rr1 = &H3F gives rh =
+                    ' one that does. If the last trial (searchLow Or 1) answered, searchLow + 1 equals that
+                    ' trial. If it did not, the answer lies one above it: lowTrial = &H3F gives searchLow =
                     ' &H40. Only the low byte is adjusted.
-                    If dg_high = 24 Then
+                    If searchStep = 24 Then
                         If reply >= 0 Then
-                            rh = rh + 1
+                            searchLow = searchLow + 1
                         ElseIf reply < 0 Then
-                            ' rr1 + 1 would be 256, which overflows the Byte and raises an
+                            ' lowTrial + 1 would be 256, which overflows the Byte and raises an
                             ' OverflowException under VB's default overflow checking. In that case
-                            ' rh is left unchanged.
-                            If rr1 <> 255 Then
-                                rh = rr1 + 1
+                            ' searchLow is left unchanged.
+                            If lowTrial <> 255 Then
+                                searchLow = lowTrial + 1
                             End If
                         End If
-                        Call CommandSet.DeviceSearchAddrL(rh)
+                        Call CommandSet.DeviceSearchAddrL(searchLow)
                         Exit For
-                    ElseIf dg_high < 8 Then
+                    ElseIf searchStep < 8 Then
                         If reply < 0 Then
                             ' A negative result for the previous trial keeps that trial's bit, so
                             ' the kept value becomes the trial before the next bit is tried. A
-                            ' non-negative result leaves rr as it is, which drops the bit.
-                            rr = rm                                                              'Save rm
+                            ' non-negative result leaves searchHigh as it is, which drops the bit.
+                            searchHigh = highTrial                                                              'Save highTrial
                             ' Tries the next bit of the high byte on top of the bits already kept
-                            ' in rr. 128 / 2^dg_high equals 128 >> dg_high, so dg_high = 3 gives
-                            ' 16, and rr = &H40 then yields rm = &H50. The quotient is always an
+                            ' in searchHigh. 128 / 2^searchStep equals 128 >> searchStep, so searchStep = 3 gives
+                            ' 16, and searchHigh = &H40 then yields highTrial = &H50. The quotient is always an
                             ' exact power of two, so the Or stays integral.
-                            rm = rr Or rt / (2 ^ (dg_high))                                      'rm=rr|(rt>>dg_high)
-                            Call CommandSet.DeviceSearchAddrH(rm)                       'searchAddrH(rm)
+                            highTrial = searchHigh Or topBit / (2 ^ (searchStep))                                      'highTrial=searchHigh|(topBit>>searchStep)
+                            Call CommandSet.DeviceSearchAddrH(highTrial)                       'searchAddrH(highTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
-                            rm = rr Or rt / (2 ^ (dg_high))                                      'rm=rr|(rt>>dg_high)
-                            Call CommandSet.DeviceSearchAddrH(rm)                       'searchAddrH(rm)
+                            highTrial = searchHigh Or topBit / (2 ^ (searchStep))                                      'highTrial=searchHigh|(topBit>>searchStep)
+                            Call CommandSet.DeviceSearchAddrH(highTrial)                       'searchAddrH(highTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
-                    ElseIf dg_high = 8 Then
-                        rt = 128
+                    ElseIf searchStep = 8 Then
+                        topBit = 128
                         If reply < 0 Then
-                            rr = rm                                                              'Save rm
+                            searchHigh = highTrial                                                              'Save highTrial
                             ' Step 8 closes the high byte. It keeps or drops that byte's last bit
-                            ' (value 1), then tries bit 7 of the middle byte. It re-sends rr so
+                            ' (value 1), then tries bit 7 of the middle byte. It re-sends searchHigh so
                             ' the gear compares against the kept high byte and not against the
-                            ' last trial rm.
-                            rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
-                            Call CommandSet.DeviceSearchAddrH(rr)                       'searchAddrH(rr)
-                            Call CommandSet.DeviceSearchAddrM(rd)                       'searchAddrM(rd)
+                            ' last trial highTrial.
+                            middleTrial = searchMiddle Or topBit / (2 ^ (searchStep - 8))                                 'middleTrial=searchMiddle|(topBit>>(searchStep-8))
+                            Call CommandSet.DeviceSearchAddrH(searchHigh)                       'searchAddrH(searchHigh)
+                            Call CommandSet.DeviceSearchAddrM(middleTrial)                       'searchAddrM(middleTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
-                            rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
-                            Call CommandSet.DeviceSearchAddrH(rr)                       'searchAddrH(rr)
-                            Call CommandSet.DeviceSearchAddrM(rd)                       'searchAddrM(rd)
+                            middleTrial = searchMiddle Or topBit / (2 ^ (searchStep - 8))                                 'middleTrial=searchMiddle|(topBit>>(searchStep-8))
+                            Call CommandSet.DeviceSearchAddrH(searchHigh)                       'searchAddrH(searchHigh)
+                            Call CommandSet.DeviceSearchAddrM(middleTrial)                       'searchAddrM(middleTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
-                    ElseIf dg_high > 8 And dg_high < 16 Then
+                    ElseIf searchStep > 8 And searchStep < 16 Then
                         If reply < 0 Then
-                            rs1 = rd                                                             'Save rs1
-                            rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
-                            Call CommandSet.DeviceSearchAddrM(rd)                       'searchAddrM(rd)
+                            searchMiddle = middleTrial                                                             'Save searchMiddle
+                            middleTrial = searchMiddle Or topBit / (2 ^ (searchStep - 8))                                 'middleTrial=searchMiddle|(topBit>>(searchStep-8))
+                            Call CommandSet.DeviceSearchAddrM(middleTrial)                       'searchAddrM(middleTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
-                            rd = rs1 Or rt / (2 ^ (dg_high - 8))                                 'rd=rs1|(rt>>(dg_high-8))
-                            Call CommandSet.DeviceSearchAddrM(rd)                       'searchAddrM(rd)
+                            middleTrial = searchMiddle Or topBit / (2 ^ (searchStep - 8))                                 'middleTrial=searchMiddle|(topBit>>(searchStep-8))
+                            Call CommandSet.DeviceSearchAddrM(middleTrial)                       'searchAddrM(middleTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
-                    ElseIf dg_high = 16 Then
-                        rt = 128
+                    ElseIf searchStep = 16 Then
+                        topBit = 128
                         If reply < 0 Then
-                            rs1 = rd                                                             'Save rs1
-                            ' Step 16 closes the middle byte in the same way: rs1 is re-sent as
+                            searchMiddle = middleTrial                                                             'Save searchMiddle
+                            ' Step 16 closes the middle byte in the same way: searchMiddle is re-sent as
                             ' the kept value, then the top bit of the low byte is tried.
-                            rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
-                            Call CommandSet.DeviceSearchAddrM(rs1)                      'searchAddrM(rs1)
-                            Call CommandSet.DeviceSearchAddrL(rr1)                      'searchAddrL(rr1)
+                            lowTrial = searchLow Or topBit / (2 ^ (searchStep - 16))                                'lowTrial=searchLow|(topBit>>(searchStep-16))
+                            Call CommandSet.DeviceSearchAddrM(searchMiddle)                      'searchAddrM(searchMiddle)
+                            Call CommandSet.DeviceSearchAddrL(lowTrial)                      'searchAddrL(lowTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
-                            rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
-                            Call CommandSet.DeviceSearchAddrM(rs1)                      'searchAddrM(rs1)
-                            Call CommandSet.DeviceSearchAddrL(rr1)                      'searchAddrL(rr1)
+                            lowTrial = searchLow Or topBit / (2 ^ (searchStep - 16))                                'lowTrial=searchLow|(topBit>>(searchStep-16))
+                            Call CommandSet.DeviceSearchAddrM(searchMiddle)                      'searchAddrM(searchMiddle)
+                            Call CommandSet.DeviceSearchAddrL(lowTrial)                      'searchAddrL(lowTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
-                    ElseIf dg_high > 16 And dg_high < 24 Then
+                    ElseIf searchStep > 16 And searchStep < 24 Then
                         If reply < 0 Then
-                            rh = rr1                                                             'Save rh
-                            rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
-                            Call CommandSet.DeviceSearchAddrL(rr1)                      'searchAddrL(rr1)
+                            searchLow = lowTrial                                                             'Save searchLow
+                            lowTrial = searchLow Or topBit / (2 ^ (searchStep - 16))                                'lowTrial=searchLow|(topBit>>(searchStep-16))
+                            Call CommandSet.DeviceSearchAddrL(lowTrial)                      'searchAddrL(lowTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         ElseIf reply >= 0 Then
-                            rr1 = rh Or rt / (2 ^ (dg_high - 16))                                'rr1=rh|(rt>>(dg_high-16))
-                            Call CommandSet.DeviceSearchAddrL(rr1)                      'searchAddrL(rr1)
+                            lowTrial = searchLow Or topBit / (2 ^ (searchStep - 16))                                'lowTrial=searchLow|(topBit>>(searchStep-16))
+                            Call CommandSet.DeviceSearchAddrL(lowTrial)                      'searchAddrL(lowTrial)
                             Call CommandSet.DeviceCompare()                         'Setup Command
                             reply = CommandSet.LastResult
                         End If
@@ -212,23 +212,23 @@ Module CommissioningModule
                 ' Only 255 counts as a match. Any other result, including no answer, ends this
                 ' pass.
                 If reply = 255 Then
-                    If adx_low = 255 Then
+                    If subfunction = 255 Then
                         ' On the 255 path the table was cleared, so addresses are handed out from
                         ' 0 in order of discovery. This path does not write the address into the
                         ' table.
-                        newAddr = cg_count
-                    ElseIf adx_low = 127 Then
+                        newAddr = addressedCount
+                    ElseIf subfunction = 127 Then
                         'Next free short address
-                        For dg_low = 0 To 63
+                        For slot = 0 To 63
                             ' On the 127 path, addresses already recorded in the table are
                             ' skipped. The first free slot is claimed before the write and stays
                             ' claimed even if verification fails. When all 64 slots are taken, the
                             ' pass ends.
-                            If CommandSet.InputDeviceTable(dg_low).ShortAddress < 0 Then
-                                CommandSet.InputDeviceTable(dg_low).ShortAddress = dg_low
-                                newAddr = dg_low
+                            If CommandSet.InputDeviceTable(slot).ShortAddress < 0 Then
+                                CommandSet.InputDeviceTable(slot).ShortAddress = slot
+                                newAddr = slot
                                 Exit For
-                            ElseIf dg_low = 63 Then
+                            ElseIf slot = 63 Then
                                 Exit While
                             End If
                         Next
@@ -242,7 +242,7 @@ Module CommissioningModule
                     ' Flag4 is sent and the gear counted only after a verified write.
                     If reply = 255 Then
                         Call CommandSet.DeviceWithdraw()
-                        cg_count = cg_count + 1
+                        addressedCount = addressedCount + 1
                     End If
 
                     Call System.Windows.Forms.Application.DoEvents()
@@ -257,14 +257,14 @@ Module CommissioningModule
 
         Next
 
-        ' A result of 0 means either nothing was addressed or adx_low was unsupported. Mode30 is
+        ' A result of 0 means either nothing was addressed or subfunction was unsupported. Mode30 is
         ' sent only after at least one gear got an address.
-        If cg_count <= 0 Then Call CommandSet.DeviceTerminate() : Return Nothing
+        If addressedCount <= 0 Then Call CommandSet.DeviceTerminate() : Return Nothing
 
         Call CommandSet.DeviceStopQuiescentMode(&HFF)
-        Call DeviceIO.AppendDebugLog(StringTable.GetString(38772) & cg_count & StringTable.GetString(39374))
-        Call DeviceIO.AppendDebugLog(StringTable.GetString(39260) & adx_low & StringTable.GetString(38840))
-        Return cg_count
+        Call DeviceIO.AppendDebugLog(StringTable.GetString(38772) & addressedCount & StringTable.GetString(39374))
+        Call DeviceIO.AppendDebugLog(StringTable.GetString(39260) & subfunction & StringTable.GetString(38840))
+        Return addressedCount
     End Function
 
     Public Sub ReadDeviceInfo()
