@@ -406,124 +406,124 @@ Module CommissioningModule
     End Sub
 
     'Query Control Gear
-    Public Sub LoadSingleRegister(ByVal adx As Byte, ByVal dg As Byte)
-        ' Accepts addresses 0–127 and 255; anything else leaves the table untouched. dg is not
+    Public Sub LoadSingleRegister(ByVal busAddress As Byte, ByVal slot As Byte)
+        ' Accepts addresses 0–127 and 255; anything else leaves the table untouched. slot is not
         ' range-checked here.
-        If adx < 128 Or adx = 255 Then
+        If busAddress < 128 Or busAddress = 255 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
             ' Stores the result as read, including a negative value from a failed query.
-            CommandSet.InputDeviceTable(dg).OptionFlags = CommandSet.LastResult
+            CommandSet.InputDeviceTable(slot).OptionFlags = CommandSet.LastResult
         End If
     End Sub
 
-    Public Sub SaveSingleRegister(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
-        If adx < 128 Or adx = 255 Then
+    Public Sub SaveSingleRegister(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte)
+        If busAddress < 128 Or busAddress = 255 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
-            Call CommandSet.DeviceWriteMemoryLocation(fa)
+            Call CommandSet.DeviceWriteMemoryLocation(entry)
             ' Only a non-negative reply replaces the cached value, so a failed write keeps the
             ' last known one.
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).OptionFlags = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).OptionFlags = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Sub LoadBlockOneSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
-        ' &H4 + fa with fa < 32 covers offsets &H04–&H23, ending just below block two at &H24.
-        If (adx < 128 Or adx = 255) And fa < 32 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+    Public Sub LoadBlockOneSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte)
+        ' &H4 + entry with entry < 32 covers offsets &H04–&H23, ending just below block two at &H24.
+        If (busAddress < 128 Or busAddress = 255) And entry < 32 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockOneValues(entry) = CommandSet.LastResult
         End If
     End Sub
 
-    Public Sub SaveBlockOneSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 32 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockOneSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 32 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockOneValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Function LoadBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
-        ' Covers &H24–&H37 for fa < 20; block three starts at &H38.
-        If (adx < 128 Or adx = 255) And fa < 20 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
-            Return CommandSet.InputDeviceTable(dg).BlockTwoValues(fa)
+    Public Function LoadBlockTwoEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+        ' Covers &H24–&H37 for entry < 20; block three starts at &H38.
+        If (busAddress < 128 Or busAddress = 255) And entry < 20 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockTwoValues(entry) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(slot).BlockTwoValues(entry)
         End If
     End Function
 
-    Public Sub SaveBlockTwoEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 20 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockTwoEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 20 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockTwoValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Function LoadBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
+    Public Function LoadBlockThreeEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H38–&H4F; block four starts at &H50.
-        If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
-            Return CommandSet.InputDeviceTable(dg).BlockThreeValues(fa)
+        If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockThreeValues(entry) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(slot).BlockThreeValues(entry)
         End If
     End Function
 
-    Public Sub SaveBlockThreeEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockThreeEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockThreeValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Function LoadBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
+    Public Function LoadBlockFourEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H50–&H67; block five starts at &H68.
-        If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockFourValues(fa) = CommandSet.LastResult
-            Return CommandSet.InputDeviceTable(dg).BlockFourValues(fa)
+        If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockFourValues(entry) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(slot).BlockFourValues(entry)
         End If
     End Function
 
-    Public Sub SaveBlockFourEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockFourEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockFourValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Function LoadBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
+    Public Function LoadBlockFiveEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H68–&H7F, the last of the five blocks in this layout.
-        If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
-            Return CommandSet.InputDeviceTable(dg).BlockFiveValues(fa)
+        If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockFiveValues(entry) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(slot).BlockFiveValues(entry)
         End If
     End Function
 
-    Public Sub SaveBlockFiveEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 24 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockFiveEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockFiveValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -531,120 +531,120 @@ Module CommissioningModule
     ''' <summary>
     ''' Sends the same sequence as LoadSingleRegister.
     ''' </summary>
-    Public Sub LoadStatusRegister(ByVal adx As Byte, ByVal dg As Byte)           'DALI-2 213
-        If adx < 128 Or adx = 255 Then
+    Public Sub LoadStatusRegister(ByVal busAddress As Byte, ByVal slot As Byte)           'DALI-2 213
+        If busAddress < 128 Or busAddress = 255 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).OptionFlags = CommandSet.LastResult
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).OptionFlags = CommandSet.LastResult
         End If
     End Sub
 
-    Public Sub SaveStatusRegister(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
-        If adx < 128 Or adx = 255 Then
+    Public Sub SaveStatusRegister(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte)
+        If busAddress < 128 Or busAddress = 255 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, 3)
-            Call CommandSet.DeviceWriteMemoryLocation(fa)
+            Call CommandSet.DeviceWriteMemoryLocation(entry)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).OptionFlags = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).OptionFlags = CommandSet.LastResult
             End If
         End If
     End Sub
 
     'DT8
-    Public Function LoadBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
+    Public Function LoadBlockOneEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Uses the same offsets as LoadBlockOneSlot, &H04–&H23.
-        If (adx < 128 Or adx = 255) And fa < 32 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockOneValues(fa) = CommandSet.LastResult
-            Return CommandSet.InputDeviceTable(dg).BlockOneValues(fa)
+        If (busAddress < 128 Or busAddress = 255) And entry < 32 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockOneValues(entry) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(slot).BlockOneValues(entry)
         End If
     End Function
 
-    Public Sub SaveBlockOneEntry(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 32 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockOneEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 32 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockOneValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockOneValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Function LoadBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
+    Public Function LoadBlockTwoSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' This layout has 48 entries per block: &H24–&H53, with block three starting at &H54.
-        If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
-            Return CommandSet.InputDeviceTable(dg).BlockTwoValues(fa)
+        If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockTwoValues(entry) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(slot).BlockTwoValues(entry)
         End If
     End Function
 
-    Public Sub SaveBlockTwoSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockTwoSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockTwoValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockTwoValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Function LoadBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
+    Public Function LoadBlockThreeSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H54–&H83; block four starts at &H84.
-        If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
-            Return CommandSet.InputDeviceTable(dg).BlockThreeValues(fa)
+        If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockThreeValues(entry) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(slot).BlockThreeValues(entry)
         End If
     End Function
 
-    Public Sub SaveBlockThreeSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockThreeSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockThreeValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockThreeValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Function LoadBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte) As Byte
+    Public Function LoadBlockFourSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H84–&HB3; block five starts at &HB4.
-        If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockFourValues(fa) = CommandSet.LastResult
-            Return CommandSet.InputDeviceTable(dg).BlockFourValues(fa)
+        If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockFourValues(entry) = CommandSet.LastResult
+            Return CommandSet.InputDeviceTable(slot).BlockFourValues(entry)
         End If
     End Function
 
-    Public Sub SaveBlockFourSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockFourSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockFourValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockFourValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Sub LoadBlockFiveSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte)
-        ' Covers &HB4–&HE3 for fa < 48.
-        If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + fa)
-            Call CommandSet.DeviceReadMemoryLocation(adx)
-            CommandSet.InputDeviceTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+    Public Sub LoadBlockFiveSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte)
+        ' Covers &HB4–&HE3 for entry < 48.
+        If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + entry)
+            Call CommandSet.DeviceReadMemoryLocation(busAddress)
+            CommandSet.InputDeviceTable(slot).BlockFiveValues(entry) = CommandSet.LastResult
         End If
     End Sub
 
-    Public Sub SaveBlockFiveSlot(ByVal adx As Byte, ByVal dg As Byte, ByVal fa As Byte, ByVal db As Byte)
-        If (adx < 128 Or adx = 255) And fa < 48 Then
-            Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + fa)
-            Call CommandSet.DeviceWriteMemoryLocation(db)
+    Public Sub SaveBlockFiveSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+        If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
+            Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + entry)
+            Call CommandSet.DeviceWriteMemoryLocation(value)
             If CommandSet.LastResult >= 0 Then
-                CommandSet.InputDeviceTable(dg).BlockFiveValues(fa) = CommandSet.LastResult
+                CommandSet.InputDeviceTable(slot).BlockFiveValues(entry) = CommandSet.LastResult
             End If
         End If
     End Sub
@@ -975,17 +975,17 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub ShowDeviceType(ByVal dg As Byte)
-        If CommandSet.InputDeviceTable(dg).InstanceTypes(0) < 0 Then
+    Public Sub ShowDeviceType(ByVal slot As Byte)
+        If CommandSet.InputDeviceTable(slot).InstanceTypes(0) < 0 Then
             ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.InputDeviceTable(dg).InstanceTypes(0)
+            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.InputDeviceTable(slot).InstanceTypes(0)
         End If
 
-        If CommandSet.InputDeviceTable(dg).ProductName = "" Then
+        If CommandSet.InputDeviceTable(slot).ProductName = "" Then
             ApplicationHost.Forms.MainForm.T103_Label_Product.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.InputDeviceTable(dg).ProductName
+            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.InputDeviceTable(slot).ProductName
         End If
 
         ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Clear()
@@ -994,7 +994,7 @@ Module CommissioningModule
         ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.SelectedIndex = 0
 
         'Display Control Gear available status
-        If CommandSet.InputDeviceTable(dg).GroupMask < 0 Then
+        If CommandSet.InputDeviceTable(slot).GroupMask < 0 Then
             ' A negative mask means it could not be read, so every button shows as unavailable.
             For dadx = 0 To 31
                 MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
@@ -1004,7 +1004,7 @@ Module CommissioningModule
             For dadx = 0 To 31
                 ' Tests bit dadx. With a mask of 5, buttons 0 and 2 turn SkyBlue and the rest
                 ' Gainsboro.
-                If ((CommandSet.InputDeviceTable(dg).GroupMask And (2 ^ dadx)) / (2 ^ dadx)) = 1 Then
+                If ((CommandSet.InputDeviceTable(slot).GroupMask And (2 ^ dadx)) / (2 ^ dadx)) = 1 Then
                     MainFormHelper.Tab103Buttons(dadx).BackColor = Color.SkyBlue
                 Else
                     MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
@@ -1014,29 +1014,29 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub ShowDeviceVersionLabels(ByVal dg As Byte)
+    Public Sub ShowDeviceVersionLabels(ByVal slot As Byte)
         'Device information
-        If (CommandSet.InputDeviceTable(dg).VersionNumber < 0) Then
+        If (CommandSet.InputDeviceTable(slot).VersionNumber < 0) Then
             ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = StringTable.GetString(36178)
         Else
             ' Splits the version into v \ 4 and v Mod 4, so 9 shows as 2 and 1 around the
             ' separator.
-            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.InputDeviceTable(dg).VersionNumber \ 4 & StringTable.GetString(38948) & CommandSet.InputDeviceTable(dg).VersionNumber Mod 4
+            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.InputDeviceTable(slot).VersionNumber \ 4 & StringTable.GetString(38948) & CommandSet.InputDeviceTable(slot).VersionNumber Mod 4
         End If
 
-        ApplicationHost.Forms.MainForm.T103_Label_Gtin.Text = CommandSet.InputDeviceTable(dg).GtinText
+        ApplicationHost.Forms.MainForm.T103_Label_Gtin.Text = CommandSet.InputDeviceTable(slot).GtinText
 
 
-        If CommandSet.InputDeviceTable(dg).ManufacturerName = "" Then
+        If CommandSet.InputDeviceTable(slot).ManufacturerName = "" Then
             ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = CommandSet.InputDeviceTable(dg).ManufacturerName
+            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = CommandSet.InputDeviceTable(slot).ManufacturerName
         End If
 
-        If CommandSet.InputDeviceTable(dg).ArticleNumber = "" Then
+        If CommandSet.InputDeviceTable(slot).ArticleNumber = "" Then
             ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = CommandSet.InputDeviceTable(dg).ArticleNumber
+            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = CommandSet.InputDeviceTable(slot).ArticleNumber
         End If
     End Sub
 
@@ -1052,10 +1052,10 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub InvalidateCache(ByVal dg As Byte)
-        ' Any dg of &H40 or more invalidates all 64 slots.
-        If dg < &H40 Then
-            CommandSet.InputDeviceTable(dg).CommittedRandomAddress = -1
+    Public Sub InvalidateCache(ByVal slot As Byte)
+        ' Any slot of &H40 or more invalidates all 64 slots.
+        If slot < &H40 Then
+            CommandSet.InputDeviceTable(slot).CommittedRandomAddress = -1
         Else
             For i = 0 To 63
                 CommandSet.InputDeviceTable(i).CommittedRandomAddress = -1
@@ -1064,14 +1064,14 @@ Module CommissioningModule
 
     End Sub
 
-    Public Sub MarkCacheCurrent(ByVal dg As Byte)
-        CommandSet.InputDeviceTable(dg).CommittedRandomAddress = CommandSet.InputDeviceTable(dg).RandomAddress
+    Public Sub MarkCacheCurrent(ByVal slot As Byte)
+        CommandSet.InputDeviceTable(slot).CommittedRandomAddress = CommandSet.InputDeviceTable(slot).RandomAddress
     End Sub
 
-    Public Sub ClearDeviceIndexes(ByVal dg As Byte)
-        ' Any dg of &H40 or more clears all 64 slots.
-        If dg < &H40 Then
-            CommandSet.InputDeviceTable(dg).ShortAddress = -1
+    Public Sub ClearDeviceIndexes(ByVal slot As Byte)
+        ' Any slot of &H40 or more clears all 64 slots.
+        If slot < &H40 Then
+            CommandSet.InputDeviceTable(slot).ShortAddress = -1
         Else
             For i = 0 To 63
                 CommandSet.InputDeviceTable(i).ShortAddress = -1
