@@ -649,11 +649,11 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub ShowSelectedDeviceDetails(ByVal adx As Byte, ByVal dg As Byte)
+    Public Sub ShowSelectedDeviceDetails(ByVal busAddress As Byte, ByVal forceRead As Byte)
         Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 
         'Query device data
-        Call ReadDeviceDescriptor(CommandSet.SelectedAddress, CommandSet.CurrentSlot, dg)
+        Call ReadDeviceDescriptor(CommandSet.SelectedAddress, CommandSet.CurrentSlot, forceRead)
         Call ShowDeviceType(CommandSet.CurrentSlot)
         Call ReadDeviceIdentity(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
         Call ShowDeviceVersionLabels(CommandSet.CurrentSlot)
@@ -666,27 +666,27 @@ Module CommissioningModule
 
         'Query Addr103 according product
         If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39948) Then
-            RotaryPanelView.LoadRotaryPage(dg)
+            RotaryPanelView.LoadRotaryPage(forceRead)
         ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 6) = StringTable.GetString(39958) Then
-            RotSwitchPanel.LoadRotSwitch(dg)
+            RotSwitchPanel.LoadRotSwitch(forceRead)
         ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39974) Then
-            SwitchPageLoader.LoadSwitchTab(dg)
+            SwitchPageLoader.LoadSwitchTab(forceRead)
         ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(39990) Then
-            SwitchPageLoader.LoadSwitchTab(dg)
+            SwitchPageLoader.LoadSwitchTab(forceRead)
         ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40008) Then
-            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(40020), dg)
+            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(40020), forceRead)
         ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40048) Then
-            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(40020), dg)
+            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(40020), forceRead)
         ElseIf Left(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, 4) = StringTable.GetString(40060) Then
-            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), dg)
+            SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), forceRead)
         ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40072) Then
-            PirPageModule.LoadPirPage(dg)
+            PirPageModule.LoadPirPage(forceRead)
         ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40082) Then
-            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40096), dg)
+            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40096), forceRead)
         ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40126) Then
-            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(37936), dg)
+            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(37936), forceRead)
         ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40142) Then
-            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40158), dg)
+            PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40158), forceRead)
         Else
             ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_T3x
             Call MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr103)
@@ -702,10 +702,10 @@ Module CommissioningModule
     End Sub
 
     'Save Addr103 settings according product
-    Public Sub SaveSelectedDeviceSettings(ByVal dg_low As Byte)
+    Public Sub SaveSelectedDeviceSettings(ByVal busAddress As Byte)
         ' Saves only for addresses 1–127, and only while SelectedNodeKind is 103. Otherwise nothing is
         ' shown or written.
-        If dg_low > 0 And dg_low < &H80 Then
+        If busAddress > 0 And busAddress < &H80 Then
             Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
 
             If CommandSet.SelectedNodeKind = 103 Then
@@ -741,90 +741,90 @@ Module CommissioningModule
     End Sub
 
     'Device descriptor
-    Public Function ReadDeviceDescriptor(ByVal er1 As Byte, ByVal eq1 As Byte, ByVal dg As Byte) As Integer
-        Call CommandSet.DeviceQueryStatus(er1)
-        CommandSet.InputDeviceTable(eq1).StatusBits = CommandSet.LastResult
+    Public Function ReadDeviceDescriptor(ByVal busAddress As Byte, ByVal slot As Byte, ByVal forceRead As Byte) As Integer
+        Call CommandSet.DeviceQueryStatus(busAddress)
+        CommandSet.InputDeviceTable(slot).StatusBits = CommandSet.LastResult
         ' A failed device type query marks the slot as having no gear. Otherwise the slot index
         ' itself is recorded as the short address.
-        If CommandSet.InputDeviceTable(eq1).StatusBits < 0 Then
-            CommandSet.InputDeviceTable(eq1).ShortAddress = -1                      'Reset Short Address
+        If CommandSet.InputDeviceTable(slot).StatusBits < 0 Then
+            CommandSet.InputDeviceTable(slot).ShortAddress = -1                      'Reset Short Address
         Else
-            CommandSet.InputDeviceTable(eq1).ShortAddress = eq1                     'Save ShortAddr
+            CommandSet.InputDeviceTable(slot).ShortAddress = slot                     'Save ShortAddr
         End If
 
-        Dim tc_count_h, tc_count_m, tc_count_l As Integer
+        Dim reserveHigh, reserveMiddle, reserveLow As Integer
 
-        tc_count_h = CommandSet.DeviceQueryRandomAddressH(er1)
-        tc_count_m = CommandSet.DeviceQueryRandomAddressM(er1)
-        tc_count_l = CommandSet.DeviceQueryRandomAddressL(er1)
+        reserveHigh = CommandSet.DeviceQueryRandomAddressH(busAddress)
+        reserveMiddle = CommandSet.DeviceQueryRandomAddressM(busAddress)
+        reserveLow = CommandSet.DeviceQueryRandomAddressL(busAddress)
 
-        If tc_count_h < 0 Then tc_count_h = 0
-        If tc_count_m < 0 Then tc_count_m = 0
-        If tc_count_l < 0 Then tc_count_l = 0
+        If reserveHigh < 0 Then reserveHigh = 0
+        If reserveMiddle < 0 Then reserveMiddle = 0
+        If reserveLow < 0 Then reserveLow = 0
 
         ' Builds a 24-bit count from three bytes: 1, 2 and 3 give 65536 + 512 + 3 = 66051. Failed
         ' bytes count as 0, so &HFFFFFF only arises from three 255 replies.
-        CommandSet.InputDeviceTable(eq1).RandomAddress = (tc_count_h << 16) + (tc_count_m << 8) + tc_count_l             'Save reserve count
+        CommandSet.InputDeviceTable(slot).RandomAddress = (reserveHigh << 16) + (reserveMiddle << 8) + reserveLow             'Save reserve count
 
         'Availability mask
-        If IsRefreshNeeded(eq1, dg) Then
-            ' Long because m << 24 exceeds the Integer range once m is 128 or more.
-            Dim ra1, d, h, m As Long
-            Call CommandSet.DeviceQueryGroups0To7(er1)                        'Send Command
-            ra1 = CommandSet.LastResult
+        If IsRefreshNeeded(slot, forceRead) Then
+            ' Long because maskByte3 << 24 exceeds the Integer range once maskByte3 is 128 or more.
+            Dim maskByte0, maskByte1, maskByte2, maskByte3 As Long
+            Call CommandSet.DeviceQueryGroups0To7(busAddress)                        'Send Command
+            maskByte0 = CommandSet.LastResult
 
-            Call CommandSet.DeviceQueryGroups8To15(er1)                        'Send Command
-            d = CommandSet.LastResult
+            Call CommandSet.DeviceQueryGroups8To15(busAddress)                        'Send Command
+            maskByte1 = CommandSet.LastResult
 
-            Call CommandSet.DeviceQueryGroups16To23(er1)                        'Send Command
-            h = CommandSet.LastResult
+            Call CommandSet.DeviceQueryGroups16To23(busAddress)                        'Send Command
+            maskByte2 = CommandSet.LastResult
 
-            Call CommandSet.DeviceQueryGroups24To31(er1)                        'Send Command
-            m = CommandSet.LastResult
+            Call CommandSet.DeviceQueryGroups24To31(busAddress)                        'Send Command
+            maskByte3 = CommandSet.LastResult
 
-            If ra1 >= 0 And d >= 0 And h >= 0 And m >= 0 Then
-                ' ra1 is the lowest byte and m the highest; bit n drives button n in
+            If maskByte0 >= 0 And maskByte1 >= 0 And maskByte2 >= 0 And maskByte3 >= 0 Then
+                ' maskByte0 is the lowest byte and maskByte3 the highest; bit n drives button n in
                 ' ShowDeviceType. If any byte fails, -1 is stored, which shows as all unavailable.
-                CommandSet.InputDeviceTable(eq1).GroupMask = (m << 24) + (h << 16) + (d << 8) + ra1
+                CommandSet.InputDeviceTable(slot).GroupMask = (maskByte3 << 24) + (maskByte2 << 16) + (maskByte1 << 8) + maskByte0
             Else
-                CommandSet.InputDeviceTable(eq1).GroupMask = -1
+                CommandSet.InputDeviceTable(slot).GroupMask = -1
             End If
         End If
 
         'Product data
-        If IsRefreshNeeded(eq1, 0) Then
+        If IsRefreshNeeded(slot, 0) Then
 
             'GTIN
-            Call CommandSet.DeviceQueryNumberOfInstances(er1)                       'QueryStringLength
+            Call CommandSet.DeviceQueryNumberOfInstances(busAddress)                       'QueryStringLength
             ' Zero or a failed query gives length 0, and the character loop is skipped.
             If CommandSet.LastResult > 0 Then
-                CommandSet.InputDeviceTable(eq1).InstanceCount = CommandSet.LastResult          'GTIN-Length
+                CommandSet.InputDeviceTable(slot).InstanceCount = CommandSet.LastResult          'GTIN-Length
             Else
-                CommandSet.InputDeviceTable(eq1).InstanceCount = 0
+                CommandSet.InputDeviceTable(slot).InstanceCount = 0
             End If
 
-            If CommandSet.InputDeviceTable(eq1).InstanceCount > 0 Then
-                For imin = 0 To CommandSet.InputDeviceTable(eq1).InstanceCount - 1
-                    Call CommandSet.QueryInstanceType(er1, imin)                  'QueryStringCharacter
-                    CommandSet.InputDeviceTable(eq1).InstanceTypes(imin) = CommandSet.LastResult
+            If CommandSet.InputDeviceTable(slot).InstanceCount > 0 Then
+                For instance = 0 To CommandSet.InputDeviceTable(slot).InstanceCount - 1
+                    Call CommandSet.QueryInstanceType(busAddress, instance)                  'QueryStringCharacter
+                    CommandSet.InputDeviceTable(slot).InstanceTypes(instance) = CommandSet.LastResult
                     ' Always ends equal to the first entry read.
-                    CommandSet.SelectedDeviceType = CommandSet.InputDeviceTable(eq1).InstanceTypes(0)
+                    CommandSet.SelectedDeviceType = CommandSet.InputDeviceTable(slot).InstanceTypes(0)
                 Next
 
             End If
 
             'Query Product
-            Dim atr As String = ""
+            Dim text As String = ""
             Call CommandSet.DeviceSetDtr1Dtr0(&H2, &H17)
-            For min = &H17 To &H22                                                       '23-34
-                Call CommandSet.DeviceReadMemoryLocation(er1)                        'Send Command
+            For position = &H17 To &H22                                                       '23-34
+                Call CommandSet.DeviceReadMemoryLocation(busAddress)                        'Send Command
                 ' A byte equal to the terminator text, or a 0, ends the name and keeps what was
                 ' read. A failed read discards the whole name.
                 If CommandSet.LastResult > 0 Then
                     If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
-                    atr = atr + Chr(CommandSet.LastResult)
+                    text = text + Chr(CommandSet.LastResult)
                 ElseIf CommandSet.LastResult < 0 Then
-                    atr = ""
+                    text = ""
                     Exit For
                 Else
                     Exit For
@@ -834,19 +834,19 @@ Module CommissioningModule
             Next
 
             'Save Product
-            CommandSet.InputDeviceTable(eq1).ProductName = atr
-            atr = ""
+            CommandSet.InputDeviceTable(slot).ProductName = text
+            text = ""
 
             'Query Product Type
             Call CommandSet.DeviceSetDtr1Dtr0(&H2, &H23)
             ' Product type is at most eight characters.
-            For min = &H23 To &H2A                                                       '35-42
-                Call CommandSet.DeviceReadMemoryLocation(er1)                        'Send Command
+            For position = &H23 To &H2A                                                       '35-42
+                Call CommandSet.DeviceReadMemoryLocation(busAddress)                        'Send Command
                 If CommandSet.LastResult > 0 Then
                     If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
-                    atr = atr + Chr(CommandSet.LastResult)
+                    text = text + Chr(CommandSet.LastResult)
                 ElseIf CommandSet.LastResult < 0 Then
-                    atr = ""
+                    text = ""
                     Exit For
                 Else
                     Exit For
@@ -856,28 +856,28 @@ Module CommissioningModule
             Next
 
             'Save Product Type
-            CommandSet.InputDeviceTable(eq1).ProductType = atr
+            CommandSet.InputDeviceTable(slot).ProductType = text
 
             ' When the marker is present, only the text before it names the files, so product
             ' names that differ only after the marker share one file.
-            If CommandSet.InputDeviceTable(eq1).ProductName.Contains(StringTable.GetString(36644)) Then
-                CommandSet.InputDeviceTable(eq1).ProductFileName = MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(eq1).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38340)
-                CommandSet.InputDeviceTable(eq1).ProductImageFile = MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(eq1).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38936)
+            If CommandSet.InputDeviceTable(slot).ProductName.Contains(StringTable.GetString(36644)) Then
+                CommandSet.InputDeviceTable(slot).ProductFileName = MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(slot).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38340)
+                CommandSet.InputDeviceTable(slot).ProductImageFile = MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(slot).ProductName, StringTable.GetString(36644)) & StringTable.GetString(38936)
             Else
-                CommandSet.InputDeviceTable(eq1).ProductFileName = CommandSet.InputDeviceTable(eq1).ProductName & StringTable.GetString(38340)
-                CommandSet.InputDeviceTable(eq1).ProductImageFile = CommandSet.InputDeviceTable(eq1).ProductName & StringTable.GetString(38936)
+                CommandSet.InputDeviceTable(slot).ProductFileName = CommandSet.InputDeviceTable(slot).ProductName & StringTable.GetString(38340)
+                CommandSet.InputDeviceTable(slot).ProductImageFile = CommandSet.InputDeviceTable(slot).ProductName & StringTable.GetString(38936)
             End If
-            Call DeviceIO.AppendDebugLog(StringTable.GetString(40208) & eq1 & StringTable.GetString(40222) & CommandSet.InputDeviceTable(eq1).ProductFileName)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(40208) & slot & StringTable.GetString(40222) & CommandSet.InputDeviceTable(slot).ProductFileName)
         End If
 
-        Return CommandSet.InputDeviceTable(eq1).ShortAddress
+        Return CommandSet.InputDeviceTable(slot).ShortAddress
     End Function
 
     'Device identity
-    Public Sub ReadDeviceIdentity(ByVal dtrindex As Byte, ByVal addr As Byte)
+    Public Sub ReadDeviceIdentity(ByVal busAddress As Byte, ByVal addr As Byte)
         If IsRefreshNeeded(addr, 0) Then
             'Query version
-            Call CommandSet.DeviceQueryVersionNumber(dtrindex)
+            Call CommandSet.DeviceQueryVersionNumber(busAddress)
             CommandSet.InputDeviceTable(addr).VersionNumber = CommandSet.LastResult
 
             CommandSet.InputDeviceTable(addr).GtinText = MainFormHelper.ReadValueString(&H67)
@@ -890,7 +890,7 @@ Module CommissioningModule
             If ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Visible = True Then
                 Call CommandSet.DeviceSetDtr1Dtr0(2, 7)
                 For dadx = 7 To 18
-                    Call CommandSet.DeviceReadMemoryLocation(dtrindex)
+                    Call CommandSet.DeviceReadMemoryLocation(busAddress)
                     If CommandSet.LastResult > 0 Then
                         If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
                         gtinstr = gtinstr + Chr(CommandSet.LastResult)
@@ -913,7 +913,7 @@ Module CommissioningModule
             If ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Visible = True Then
                 Call CommandSet.DeviceSetDtr1Dtr0(2, 19)
                 For dadx = 19 To 22
-                    Call CommandSet.DeviceReadMemoryLocation(dtrindex)
+                    Call CommandSet.DeviceReadMemoryLocation(busAddress)
                     If CommandSet.LastResult >= 0 Then
                         gtinstr = gtinstr + Hex(CommandSet.LastResult \ 16)
                         gtinstr = gtinstr + Hex(CommandSet.LastResult Mod 16)
@@ -928,48 +928,48 @@ Module CommissioningModule
             CommandSet.InputDeviceTable(addr).ArticleNumber = gtinstr
 
             'Query DT
-            Call CommandSet.DeviceQueryStatus(dtrindex)
+            Call CommandSet.DeviceQueryStatus(busAddress)
             CommandSet.InputDeviceTable(addr).StatusBits = CommandSet.LastResult
 
         End If
     End Sub
 
-    Public Sub ReadExtendedSetting(ByVal dtrindex As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal el As Byte)
+    Public Sub ReadExtendedSetting(ByVal busAddress As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal forceRead As Byte)
         'Query Name
-        If IsRefreshNeeded(addr, el) Then
-            Call CommandSet.QueryResolution(dtrindex, name)
+        If IsRefreshNeeded(addr, forceRead) Then
+            Call CommandSet.QueryResolution(busAddress, name)
             CommandSet.InputDeviceTable(addr).ExtendedSettings(name) = CommandSet.LastResult
         End If
     End Sub
 
-    Public Sub ReadGroupAssignments(ByVal dtrindex As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal el As Byte)
+    Public Sub ReadGroupAssignments(ByVal busAddress As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal forceRead As Byte)
         'Query settings
-        If IsRefreshNeeded(addr, el) Then
+        If IsRefreshNeeded(addr, forceRead) Then
             ' Read only when the DeviceTypes entry at index name is 1. Otherwise the buffer values
             ' are left as they were.
             If CommandSet.InputDeviceTable(addr).InstanceTypes(name) = 1 Then
-                Call CommandSet.ButtonQueryShortTimerMin(dtrindex, name)
+                Call CommandSet.ButtonQueryShortTimerMin(busAddress, name)
                 CommandSet.ChannelBufferTable(addr).Setting11(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryDoubleTimerMin(dtrindex, name)
+                Call CommandSet.ButtonQueryDoubleTimerMin(busAddress, name)
                 CommandSet.ChannelBufferTable(addr).Setting13(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryShortTimer(dtrindex, name)
+                Call CommandSet.ButtonQueryShortTimer(busAddress, name)
                 CommandSet.ChannelBufferTable(addr).Setting10(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryDoubleTimer(dtrindex, name)
+                Call CommandSet.ButtonQueryDoubleTimer(busAddress, name)
                 CommandSet.ChannelBufferTable(addr).Setting12(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryRepeatTimer(dtrindex, name)
+                Call CommandSet.ButtonQueryRepeatTimer(busAddress, name)
                 CommandSet.ChannelBufferTable(addr).Setting14(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryStuckTimer(dtrindex, name)
+                Call CommandSet.ButtonQueryStuckTimer(busAddress, name)
                 CommandSet.ChannelBufferTable(addr).Setting15(name) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Sub ReadDeviceFlags(ByVal dtrindex As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal el As Byte)
+    Public Sub ReadDeviceFlags(ByVal busAddress As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal forceRead As Byte)
         'Query flags
-        If IsRefreshNeeded(addr, el) Then
+        If IsRefreshNeeded(addr, forceRead) Then
             ' Read only when the DeviceTypes entry at index name is 3.
             If CommandSet.InputDeviceTable(addr).InstanceTypes(name) = 3 Then
-                Call CommandSet.QuerySensitivity(dtrindex, name)
+                Call CommandSet.QuerySensitivity(busAddress, name)
                 CommandSet.ChannelFilterTable(addr).SensitivityValues(name) = CommandSet.LastResult
             End If
         End If
@@ -996,18 +996,18 @@ Module CommissioningModule
         'Display Control Gear available status
         If CommandSet.InputDeviceTable(slot).GroupMask < 0 Then
             ' A negative mask means it could not be read, so every button shows as unavailable.
-            For dadx = 0 To 31
-                MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
+            For index = 0 To 31
+                MainFormHelper.Tab103Buttons(index).BackColor = Color.Gainsboro
                 System.Windows.Forms.Application.DoEvents()
             Next
         Else
-            For dadx = 0 To 31
-                ' Tests bit dadx. With a mask of 5, buttons 0 and 2 turn SkyBlue and the rest
+            For index = 0 To 31
+                ' Tests bit index. With a mask of 5, buttons 0 and 2 turn SkyBlue and the rest
                 ' Gainsboro.
-                If ((CommandSet.InputDeviceTable(slot).GroupMask And (2 ^ dadx)) / (2 ^ dadx)) = 1 Then
-                    MainFormHelper.Tab103Buttons(dadx).BackColor = Color.SkyBlue
+                If ((CommandSet.InputDeviceTable(slot).GroupMask And (2 ^ index)) / (2 ^ index)) = 1 Then
+                    MainFormHelper.Tab103Buttons(index).BackColor = Color.SkyBlue
                 Else
-                    MainFormHelper.Tab103Buttons(dadx).BackColor = Color.Gainsboro
+                    MainFormHelper.Tab103Buttons(index).BackColor = Color.Gainsboro
                 End If
                 System.Windows.Forms.Application.DoEvents()
             Next
@@ -1040,12 +1040,12 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Function IsRefreshNeeded(ByVal addr As Byte, ByVal el As Byte) As Byte
+    Public Function IsRefreshNeeded(ByVal addr As Byte, ByVal forceRead As Byte) As Byte
         ' Returns 1 when the slot must be read from the bus. That is the case when the cache was
         ' invalidated (-1), when the reserve count changed since MarkCacheCurrent, when the count
-        ' is &HFFFFFF, or when the caller forces it with el > 0. The Byte result is used as a
+        ' is &HFFFFFF, or when the caller forces it with forceRead > 0. The Byte result is used as a
         ' Boolean.
-        If (CommandSet.InputDeviceTable(addr).CommittedRandomAddress <> CommandSet.InputDeviceTable(addr).RandomAddress) Or (CommandSet.InputDeviceTable(addr).CommittedRandomAddress < 0) Or (CommandSet.InputDeviceTable(addr).RandomAddress = &HFFFFFF) Or (el > 0) Then
+        If (CommandSet.InputDeviceTable(addr).CommittedRandomAddress <> CommandSet.InputDeviceTable(addr).RandomAddress) Or (CommandSet.InputDeviceTable(addr).CommittedRandomAddress < 0) Or (CommandSet.InputDeviceTable(addr).RandomAddress = &HFFFFFF) Or (forceRead > 0) Then
             Return 1
         Else
             Return 0
