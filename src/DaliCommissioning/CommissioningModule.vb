@@ -271,16 +271,16 @@ Module CommissioningModule
         Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 
         'Read Manufacturer
-        Dim gtinstr As String = ""
-        For dadx = 7 To 18
-            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
-            Call DeviceIO.AppendDebugLog(StringTable.GetString(39428) & dadx & StringTable.GetString(39492) & CommandSet.LastResult)
+        Dim text As String = ""
+        For position = 7 To 18
+            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, position)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(39428) & position & StringTable.GetString(39492) & CommandSet.LastResult)
             ' A 0 ends the manufacturer string and keeps what came before. A negative result
             ' discards it, so the unknown text is shown.
             If CommandSet.LastResult > 0 Then
-                gtinstr = gtinstr + Chr(CommandSet.LastResult)
+                text = text + Chr(CommandSet.LastResult)
             ElseIf CommandSet.LastResult < 0 Then
-                gtinstr = ""
+                text = ""
                 Exit For
             Else
                 Exit For
@@ -288,45 +288,45 @@ Module CommissioningModule
 
             System.Windows.Forms.Application.DoEvents()
         Next
-        If gtinstr = "" Then
+        If text = "" Then
             ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = gtinstr
+            ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = text
         End If
 
         'Read Article number (bytes)
-        gtinstr = ""
-        For dadx = 19 To 22
-            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
-            Call DeviceIO.AppendDebugLog(StringTable.GetString(39506) & dadx & StringTable.GetString(39492) & CommandSet.LastResult)
+        text = ""
+        For position = 19 To 22
+            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, position)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(39506) & position & StringTable.GetString(39492) & CommandSet.LastResult)
             ' Unlike the text fields, 0 is a valid byte here and does not end the number.
             If CommandSet.LastResult >= 0 Then
                 ' Each byte becomes two hex digits, so &H0A gives "0A" where Hex alone gives "A".
                 ' Four bytes give eight digits.
-                gtinstr = gtinstr + Hex(CommandSet.LastResult \ 16)
-                gtinstr = gtinstr + Hex(CommandSet.LastResult Mod 16)
+                text = text + Hex(CommandSet.LastResult \ 16)
+                text = text + Hex(CommandSet.LastResult Mod 16)
             ElseIf CommandSet.LastResult < 0 Then
-                gtinstr = ""
+                text = ""
                 Exit For
             End If
 
             System.Windows.Forms.Application.DoEvents()
         Next
-        If gtinstr = "" Then
+        If text = "" Then
             ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = gtinstr
+            ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = text
         End If
 
         'Read Product ASCII
-        gtinstr = ""
-        For dadx = 23 To 34
-            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
-            Call DeviceIO.AppendDebugLog(StringTable.GetString(39574) & dadx & StringTable.GetString(39492) & CommandSet.LastResult)
+        text = ""
+        For position = 23 To 34
+            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, position)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(39574) & position & StringTable.GetString(39492) & CommandSet.LastResult)
             If CommandSet.LastResult > 0 Then
-                gtinstr = gtinstr + Chr(CommandSet.LastResult)
+                text = text + Chr(CommandSet.LastResult)
             ElseIf CommandSet.LastResult < 0 Then
-                gtinstr = ""
+                text = ""
                 Exit For
             Else
                 Exit For
@@ -334,39 +334,39 @@ Module CommissioningModule
 
             System.Windows.Forms.Application.DoEvents()
         Next
-        If gtinstr = "" Then
+        If text = "" Then
             ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = StringTable.GetString(36178)
             ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, StringTable.GetString(39628))
 
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = gtinstr
+            ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = text
             ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, StringTable.GetString(39646))
         End If
 
         'Read Firmware Version
-        gtinstr = ""
-        For dadx = 0 To 1
-            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, dadx)
-            Call DeviceIO.AppendDebugLog(StringTable.GetString(39664) & dadx & StringTable.GetString(39492) & CommandSet.LastResult)
+        text = ""
+        For position = 0 To 1
+            CommandSet.LastResult = DeviceIO.SendCommand(4, &HC, position)
+            Call DeviceIO.AppendDebugLog(StringTable.GetString(39664) & position & StringTable.GetString(39492) & CommandSet.LastResult)
             ' Two numbers joined by the separator, where 0 is a valid part. A failure at either
             ' index clears the whole version.
             If CommandSet.LastResult >= 0 Then
-                If dadx = 0 Then
-                    gtinstr = CommandSet.LastResult
+                If position = 0 Then
+                    text = CommandSet.LastResult
                 Else
-                    gtinstr = gtinstr & StringTable.GetString(38948) & CommandSet.LastResult
+                    text = text & StringTable.GetString(38948) & CommandSet.LastResult
                 End If
             ElseIf CommandSet.LastResult < 0 Then
-                gtinstr = ""
+                text = ""
                 Exit For
             End If
 
             System.Windows.Forms.Application.DoEvents()
         Next
-        If gtinstr = "" Then
+        If text = "" Then
             ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = gtinstr
+            ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = text
         End If
 
 
@@ -884,18 +884,18 @@ Module CommissioningModule
 
 
             'Manufacturer (ASCII)
-            Dim gtinstr As String = ""
+            Dim text As String = ""
             ' Read only while its label is visible. Otherwise ManufacturerName stays empty and is
             ' shown as unknown.
             If ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Visible = True Then
                 Call CommandSet.DeviceSetDtr1Dtr0(2, 7)
-                For dadx = 7 To 18
+                For position = 7 To 18
                     Call CommandSet.DeviceReadMemoryLocation(busAddress)
                     If CommandSet.LastResult > 0 Then
                         If Chr(CommandSet.LastResult) = StringTable.GetString(38886) Then Exit For
-                        gtinstr = gtinstr + Chr(CommandSet.LastResult)
+                        text = text + Chr(CommandSet.LastResult)
                     ElseIf CommandSet.LastResult < 0 Then
-                        gtinstr = ""
+                        text = ""
                         Exit For
                     Else
                         Exit For
@@ -904,28 +904,28 @@ Module CommissioningModule
                     System.Windows.Forms.Application.DoEvents()
                 Next
             End If
-            CommandSet.InputDeviceTable(addr).ManufacturerName = gtinstr
+            CommandSet.InputDeviceTable(addr).ManufacturerName = text
 
 
             'Query Article Number
-            gtinstr = ""
+            text = ""
             ' Read only while its label is visible. Otherwise ArticleNumber stays empty.
             If ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Visible = True Then
                 Call CommandSet.DeviceSetDtr1Dtr0(2, 19)
-                For dadx = 19 To 22
+                For position = 19 To 22
                     Call CommandSet.DeviceReadMemoryLocation(busAddress)
                     If CommandSet.LastResult >= 0 Then
-                        gtinstr = gtinstr + Hex(CommandSet.LastResult \ 16)
-                        gtinstr = gtinstr + Hex(CommandSet.LastResult Mod 16)
+                        text = text + Hex(CommandSet.LastResult \ 16)
+                        text = text + Hex(CommandSet.LastResult Mod 16)
                     ElseIf CommandSet.LastResult < 0 Then
-                        gtinstr = ""
+                        text = ""
                         Exit For
                     End If
 
                     System.Windows.Forms.Application.DoEvents()
                 Next
             End If
-            CommandSet.InputDeviceTable(addr).ArticleNumber = gtinstr
+            CommandSet.InputDeviceTable(addr).ArticleNumber = text
 
             'Query DT
             Call CommandSet.DeviceQueryStatus(busAddress)
@@ -934,43 +934,43 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub ReadExtendedSetting(ByVal busAddress As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal forceRead As Byte)
+    Public Sub ReadExtendedSetting(ByVal busAddress As Byte, ByVal addr As Byte, ByVal instance As Byte, ByVal forceRead As Byte)
         'Query Name
         If IsRefreshNeeded(addr, forceRead) Then
-            Call CommandSet.QueryResolution(busAddress, name)
-            CommandSet.InputDeviceTable(addr).ExtendedSettings(name) = CommandSet.LastResult
+            Call CommandSet.QueryResolution(busAddress, instance)
+            CommandSet.InputDeviceTable(addr).ExtendedSettings(instance) = CommandSet.LastResult
         End If
     End Sub
 
-    Public Sub ReadGroupAssignments(ByVal busAddress As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal forceRead As Byte)
+    Public Sub ReadGroupAssignments(ByVal busAddress As Byte, ByVal addr As Byte, ByVal instance As Byte, ByVal forceRead As Byte)
         'Query settings
         If IsRefreshNeeded(addr, forceRead) Then
             ' Read only when the DeviceTypes entry at index name is 1. Otherwise the buffer values
             ' are left as they were.
-            If CommandSet.InputDeviceTable(addr).InstanceTypes(name) = 1 Then
-                Call CommandSet.ButtonQueryShortTimerMin(busAddress, name)
-                CommandSet.ChannelBufferTable(addr).Setting11(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryDoubleTimerMin(busAddress, name)
-                CommandSet.ChannelBufferTable(addr).Setting13(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryShortTimer(busAddress, name)
-                CommandSet.ChannelBufferTable(addr).Setting10(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryDoubleTimer(busAddress, name)
-                CommandSet.ChannelBufferTable(addr).Setting12(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryRepeatTimer(busAddress, name)
-                CommandSet.ChannelBufferTable(addr).Setting14(name) = CommandSet.LastResult
-                Call CommandSet.ButtonQueryStuckTimer(busAddress, name)
-                CommandSet.ChannelBufferTable(addr).Setting15(name) = CommandSet.LastResult
+            If CommandSet.InputDeviceTable(addr).InstanceTypes(instance) = 1 Then
+                Call CommandSet.ButtonQueryShortTimerMin(busAddress, instance)
+                CommandSet.ChannelBufferTable(addr).Setting11(instance) = CommandSet.LastResult
+                Call CommandSet.ButtonQueryDoubleTimerMin(busAddress, instance)
+                CommandSet.ChannelBufferTable(addr).Setting13(instance) = CommandSet.LastResult
+                Call CommandSet.ButtonQueryShortTimer(busAddress, instance)
+                CommandSet.ChannelBufferTable(addr).Setting10(instance) = CommandSet.LastResult
+                Call CommandSet.ButtonQueryDoubleTimer(busAddress, instance)
+                CommandSet.ChannelBufferTable(addr).Setting12(instance) = CommandSet.LastResult
+                Call CommandSet.ButtonQueryRepeatTimer(busAddress, instance)
+                CommandSet.ChannelBufferTable(addr).Setting14(instance) = CommandSet.LastResult
+                Call CommandSet.ButtonQueryStuckTimer(busAddress, instance)
+                CommandSet.ChannelBufferTable(addr).Setting15(instance) = CommandSet.LastResult
             End If
         End If
     End Sub
 
-    Public Sub ReadDeviceFlags(ByVal busAddress As Byte, ByVal addr As Byte, ByVal name As Byte, ByVal forceRead As Byte)
+    Public Sub ReadDeviceFlags(ByVal busAddress As Byte, ByVal addr As Byte, ByVal instance As Byte, ByVal forceRead As Byte)
         'Query flags
         If IsRefreshNeeded(addr, forceRead) Then
             ' Read only when the DeviceTypes entry at index name is 3.
-            If CommandSet.InputDeviceTable(addr).InstanceTypes(name) = 3 Then
-                Call CommandSet.QuerySensitivity(busAddress, name)
-                CommandSet.ChannelFilterTable(addr).SensitivityValues(name) = CommandSet.LastResult
+            If CommandSet.InputDeviceTable(addr).InstanceTypes(instance) = 3 Then
+                Call CommandSet.QuerySensitivity(busAddress, instance)
+                CommandSet.ChannelFilterTable(addr).SensitivityValues(instance) = CommandSet.LastResult
             End If
         End If
     End Sub
