@@ -24,106 +24,106 @@ Namespace Sync.Workflows
                 DeviceTreeHelper.ClearDeviceNodes()
 
                 '讀回故障指示器
-                Dim oDataOutNumber As Integer = 0
-                Dim i, oPanels, oTimes, oReadFlag, oTargetMID, IndicateIndex, ErrorIndex As Byte, ngIndicateIndex, ErrorMode As Integer
+                Dim lampCount As Integer = 0
+                Dim slot, pass, lastPass, readSlot, busAddress, typeIndex, bit As Byte, highestType, groupBits As Integer
 
                 DaliOperations.ResetDeviceMap(&HFF)
                 DaliOperations.ResetSnapshots(&HFF)
 
-                oTimes = &H1
+                lastPass = &H1
                 ' The first pass reads all 64 slots. The second pass re-reads only slots whose
                 ' Address is still negative after the first pass.
-                For oPanels = 0 To oTimes
-                    For i = 0 To 63
+                For pass = 0 To lastPass
+                    For slot = 0 To 63
                         ' The Cancel button turning red is the cancel signal. Exit For leaves only
                         ' the slot loop, so the next pass starts and exits at once.
                         If My.Forms.MainForm.WaitCircle_Button_Cancel.ForeColor = Color.Red Then Exit For
-                        If oPanels > 0 Then
-                            If CommandSet.ChannelStates(i).ShortAddress < 0 Then oReadFlag = 1 Else oReadFlag = 0
+                        If pass > 0 Then
+                            If CommandSet.ChannelStates(slot).ShortAddress < 0 Then readSlot = 1 Else readSlot = 0
                         Else
-                            oReadFlag = 1
+                            readSlot = 1
                         End If
 
-                        If oReadFlag > 0 Then
-                            MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38250)) + StringTable.GetString(38300) + CStr(oDataOutNumber))
+                        If readSlot > 0 Then
+                            MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38250)) + StringTable.GetString(38300) + CStr(lampCount))
 
                             Application.DoEvents()
 
-                            ' Lamps fill the bar from 0 to 30, 15 per pass. For example, i = 32 on
+                            ' Lamps fill the bar from 0 to 30, 15 per pass. For example, slot = 32 on
                             ' the first pass gives 32 * 15 / 63 = 7.6, which is stored as 8.
-                            My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((i) * 15 / 63) + (oPanels * 15)
+                            My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((slot) * 15 / 63) + (pass * 15)
 
                             ' These reset values are set before the query, so a slot that gives no
                             ' reply keeps a negative Address and is retried on the second pass.
-                            CommandSet.ChannelStates(i).ShortAddress = -1 : CommandSet.ChannelStates(i).Caption = "" : CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38310)
+                            CommandSet.ChannelStates(slot).ShortAddress = -1 : CommandSet.ChannelStates(slot).Caption = "" : CommandSet.ChannelStates(slot).StatusText = StringTable.GetString(38310)
 
                             ' The bus address is twice the slot plus one, so slot 5 is queried at
                             ' 11 and slot 63 at 127.
-                            oTargetMID = ((2 * i) + 1)
-                            CommandSet.QueryDeviceType(oTargetMID)
+                            busAddress = ((2 * slot) + 1)
+                            CommandSet.QueryDeviceType(busAddress)
                             ' Results 0 to 8 are a single group index and &HFF means automatic.
                             ' Any other result skips the device, so it gets no tree node.
                             If (CommandSet.LastResult >= 0 And CommandSet.LastResult < &H9) Or CommandSet.LastResult = &HFF Then '如果沒有錯誤
-                                For IndicateIndex = 0 To 8
-                                    CommandSet.ChannelStates(i).DeviceTypes(IndicateIndex) = -1
+                                For typeIndex = 0 To 8
+                                    CommandSet.ChannelStates(slot).DeviceTypes(typeIndex) = -1
                                 Next
 
                                 If CommandSet.LastResult = &HFF Then '使用自動 
 
-                                    ngIndicateIndex = -1
+                                    highestType = -1
 
                                     ' Each of the nine queries fills one DeviceTypes entry. &HFE
-                                    ' stops the loop early, and ngIndicateIndex keeps the largest
+                                    ' stops the loop early, and highestType keeps the largest
                                     ' result below 9.
-                                    For IndicateIndex = 0 To 8
-                                        CommandSet.QueryNextDeviceType(oTargetMID)
+                                    For typeIndex = 0 To 8
+                                        CommandSet.QueryNextDeviceType(busAddress)
                                         If CommandSet.LastResult = &HFE Then '停止使用感應器 (因為執行過程中，被改變))
                                             Exit For
-                                        ElseIf ngIndicateIndex < CommandSet.LastResult And CommandSet.LastResult < &H9 Then
-                                            ngIndicateIndex = CommandSet.LastResult
+                                        ElseIf highestType < CommandSet.LastResult And CommandSet.LastResult < &H9 Then
+                                            highestType = CommandSet.LastResult
                                         End If
-                                        CommandSet.ChannelStates(i).DeviceTypes(IndicateIndex) = CommandSet.LastResult
+                                        CommandSet.ChannelStates(slot).DeviceTypes(typeIndex) = CommandSet.LastResult
                                     Next
 
-                                    If ngIndicateIndex >= 0 And ngIndicateIndex < &H9 Then
-                                        CommandSet.ChannelStates(i).DeviceType = ngIndicateIndex
+                                    If highestType >= 0 And highestType < &H9 Then
+                                        CommandSet.ChannelStates(slot).DeviceType = highestType
                                         ' The shown number is one-based, so index 0 is displayed
                                         ' as 1.
-                                        CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38330) + CStr(ngIndicateIndex + 1) + StringTable.GetString(38340)
+                                        CommandSet.ChannelStates(slot).StatusText = StringTable.GetString(38330) + CStr(highestType + 1) + StringTable.GetString(38340)
                                     Else
-                                        CommandSet.ChannelStates(i).DeviceType = -1
+                                        CommandSet.ChannelStates(slot).DeviceType = -1
                                     End If
                                 Else '使用單一
-                                    CommandSet.ChannelStates(i).DeviceType = CommandSet.LastResult
-                                    CommandSet.ChannelStates(i).DeviceTypes(0) = CommandSet.LastResult
+                                    CommandSet.ChannelStates(slot).DeviceType = CommandSet.LastResult
+                                    CommandSet.ChannelStates(slot).DeviceTypes(0) = CommandSet.LastResult
 
-                                    If CommandSet.LastResult < &H9 Then CommandSet.ChannelStates(i).StatusText = StringTable.GetString(38330) + CStr(CommandSet.LastResult + 1) + StringTable.GetString(38340)
+                                    If CommandSet.LastResult < &H9 Then CommandSet.ChannelStates(slot).StatusText = StringTable.GetString(38330) + CStr(CommandSet.LastResult + 1) + StringTable.GetString(38340)
                                 End If
 
-                                If DaliOperations.ReadDeviceDetails(oTargetMID, i, 0) >= 0 Then
+                                If DaliOperations.ReadDeviceDetails(busAddress, slot, 0) >= 0 Then
                                     ' Devices whose TypeName contains this text are labelled with
                                     ' their group name, and the others with their DisplayName.
-                                    If CommandSet.ChannelStates(i).TypeName.Contains(StringTable.GetString(38330)) Then
-                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), DaliOperations.GetGroupName(CommandSet.ChannelStates(i).DeviceType), CommandSet.ChannelStates(i).StatusText)
+                                    If CommandSet.ChannelStates(slot).TypeName.Contains(StringTable.GetString(38330)) Then
+                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(slot), DaliOperations.GetGroupName(CommandSet.ChannelStates(slot).DeviceType), CommandSet.ChannelStates(slot).StatusText)
                                     Else
-                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(i), CommandSet.ChannelStates(i).Caption, CommandSet.ChannelStates(i).StatusText)
+                                        DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(slot), CommandSet.ChannelStates(slot).Caption, CommandSet.ChannelStates(slot).StatusText)
                                     End If
 
-                                    oDataOutNumber += 1
+                                    lampCount += 1
 
                                     '***********************
                                     'Indicate
                                     '***********************
-                                    CommandSet.QueryGroups0To7(oTargetMID)
-                                    ErrorMode = CommandSet.LastResult
+                                    CommandSet.QueryGroups0To7(busAddress)
+                                    groupBits = CommandSet.LastResult
                                     ' Zero or a negative result adds no child nodes.
-                                    If ErrorMode > 0 Then
-                                        For ErrorIndex = 0 To 7
-                                            ' Dividing the masked value by 2^ErrorIndex gives 1
-                                            ' only when that bit is set. For example, ErrorMode 5
+                                    If groupBits > 0 Then
+                                        For bit = 0 To 7
+                                            ' Dividing the masked value by 2^bit gives 1
+                                            ' only when that bit is set. For example, groupBits 5
                                             ' adds nodes for bits 0 and 2.
-                                            If ((ErrorMode And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
-                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(i), StringTable.GetString(38360) & CStr(ErrorIndex), CommandSet.ChannelStates(i).Caption)
+                                            If ((groupBits And (CLng(2 ^ bit))) / (2 ^ bit)) = 1 Then
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(slot), StringTable.GetString(38360) & CStr(bit), CommandSet.ChannelStates(slot).Caption)
                                             End If
                                             Application.DoEvents()
                                         Next
@@ -131,15 +131,15 @@ Namespace Sync.Workflows
                                     '***********************
                                     'Error
                                     '***********************
-                                    CommandSet.QueryGroups8To15(oTargetMID)
-                                    ErrorMode = CommandSet.LastResult
-                                    If ErrorMode > 0 Then
-                                        For ErrorIndex = 0 To 7
-                                            If ((ErrorMode And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
+                                    CommandSet.QueryGroups8To15(busAddress)
+                                    groupBits = CommandSet.LastResult
+                                    If groupBits > 0 Then
+                                        For bit = 0 To 7
+                                            If ((groupBits And (CLng(2 ^ bit))) / (2 ^ bit)) = 1 Then
                                                 ' Error bits are numbered from 8, so indicator nodes
                                                 ' use suffixes 0 to 7 and error nodes use 8 to 15
                                                 ' under the same device.
-                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(i), StringTable.GetString(38360) & CStr(ErrorIndex + 8), CommandSet.ChannelStates(i).Caption)
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CStr(slot), StringTable.GetString(38360) & CStr(bit + 8), CommandSet.ChannelStates(slot).Caption)
                                             End If
                                             Application.DoEvents()
                                         Next
@@ -157,41 +157,41 @@ Namespace Sync.Workflows
 
                 CommissioningModule.ClearDeviceIndexes(&HFF)
                 CommissioningModule.InvalidateCache(&HFF)
-                Dim oInputNumber As Integer = 0
+                Dim inputCount As Integer = 0
 
-                oTimes = &H1
-                For oPanels = 0 To oTimes
-                    For i = 0 To 63
+                lastPass = &H1
+                For pass = 0 To lastPass
+                    For slot = 0 To 63
                         If My.Forms.MainForm.WaitCircle_Button_Cancel.ForeColor = Color.Red Then Exit For
-                        If oPanels > 0 Then
-                            If CommandSet.InputDeviceTable(i).ShortAddress < 0 Then oReadFlag = 1 Else oReadFlag = 0
+                        If pass > 0 Then
+                            If CommandSet.InputDeviceTable(slot).ShortAddress < 0 Then readSlot = 1 Else readSlot = 0
                         Else
-                            oReadFlag = 1
+                            readSlot = 1
                         End If
 
-                        If oReadFlag > 0 Then
-                            MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38368)) + StringTable.GetString(38300) + CStr(oInputNumber))
+                        If readSlot > 0 Then
+                            MainFormHelper.SetWaitInfo(UiTextLocalizer.TranslateText(StringTable.GetString(38368)) + StringTable.GetString(38300) + CStr(inputCount))
 
                             ' Input devices use the 55 to 85 range of the bar, after the lamp
                             ' range.
-                            My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((i) * 15 / 63) + (oPanels * 15) + 55
+                            My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((slot) * 15 / 63) + (pass * 15) + 55
 
-                            CommandSet.InputDeviceTable(i).ShortAddress = -1 : CommandSet.InputDeviceTable(i).ProductName = "" : CommandSet.InputDeviceTable(i).ProductFileName = StringTable.GetString(38422)
-                            oTargetMID = ((2 * i) + 1)
-                            CommandSet.DeviceQueryStatus(oTargetMID)
-                            CommandSet.InputDeviceTable(i).StatusBits = CommandSet.LastResult
+                            CommandSet.InputDeviceTable(slot).ShortAddress = -1 : CommandSet.InputDeviceTable(slot).ProductName = "" : CommandSet.InputDeviceTable(slot).ProductFileName = StringTable.GetString(38422)
+                            busAddress = ((2 * slot) + 1)
+                            CommandSet.DeviceQueryStatus(busAddress)
+                            CommandSet.InputDeviceTable(slot).StatusBits = CommandSet.LastResult
                             ' A negative type means no reply, so the slot is skipped and counted
                             ' as empty.
-                            If CommandSet.InputDeviceTable(i).StatusBits >= 0 Then
-                                If CommissioningModule.ReadDeviceDescriptor(oTargetMID, i, 0) >= 0 Then
-                                    DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38442) & CStr(i), CommandSet.InputDeviceTable(i).ProductName, CommandSet.InputDeviceTable(i).ProductFileName)
-                                    oInputNumber += 1
-                                    If CommandSet.InputDeviceTable(i).GroupMask > 0 Then
-                                        For ErrorIndex = 0 To 31
+                            If CommandSet.InputDeviceTable(slot).StatusBits >= 0 Then
+                                If CommissioningModule.ReadDeviceDescriptor(busAddress, slot, 0) >= 0 Then
+                                    DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38442) & CStr(slot), CommandSet.InputDeviceTable(slot).ProductName, CommandSet.InputDeviceTable(slot).ProductFileName)
+                                    inputCount += 1
+                                    If CommandSet.InputDeviceTable(slot).GroupMask > 0 Then
+                                        For bit = 0 To 31
                                             ' EventMask is tested over 32 bits, unlike the 8-bit
                                             ' indicator and error masks.
-                                            If ((CommandSet.InputDeviceTable(i).GroupMask And (CLng(2 ^ ErrorIndex))) / (2 ^ ErrorIndex)) = 1 Then
-                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CStr(i), StringTable.GetString(38450) & CStr(ErrorIndex), CommandSet.InputDeviceTable(i).ProductName)
+                                            If ((CommandSet.InputDeviceTable(slot).GroupMask And (CLng(2 ^ bit))) / (2 ^ bit)) = 1 Then
+                                                DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CStr(slot), StringTable.GetString(38450) & CStr(bit), CommandSet.InputDeviceTable(slot).ProductName)
                                             End If
                                             Application.DoEvents()
                                         Next
