@@ -211,13 +211,13 @@ Namespace Sync.Workflows
             End Try
         End Sub
 
-        Public Sub SelectDeviceNode(ByVal command As String, ByVal mode As Byte) '驅動面板物件啷STR
+        Public Sub SelectDeviceNode(ByVal nodeName As String, ByVal mode As Byte) '驅動面板物件啷STR
             ' Commands are ignored while the tab control is disabled.
             If My.Forms.MainForm.TabControlForm.Enabled = True Then
                 Application.DoEvents()
                 ' The first two characters choose the device kind. Mid(command, 3, 3) reads up to
                 ' three digits of slot number, and Val gives 0 when no digits follow.
-                If Left(command, 2) = StringTable.GetString(38504) Then
+                If Left(nodeName, 2) = StringTable.GetString(38504) Then
                     If mode = 1 Then                                                                        '本機選動
                         ' A mode 1 selection of this kind sets slot 255.
                         CommandSet.CurrentSlot = 255
@@ -231,15 +231,15 @@ Namespace Sync.Workflows
                     Else
                         CommissioningModule.ReadDeviceInfo()
                     End If
-                ElseIf Left(command, 2) = StringTable.GetString(38352) Then                                                          '單一裝置
+                ElseIf Left(nodeName, 2) = StringTable.GetString(38352) Then                                                          '單一裝置
                     ' A mode 0 value reported by a device is handled only when it matches the slot
                     ' the user last selected.
                     If mode = 0 Then '接收來自裝置的數值
                         ' The empty Then branch continues only on a match; otherwise the sub
                         ' exits.
-                        If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
+                        If CommandSet.CurrentSlot = Val(Mid(nodeName, 3, 3)) Then Else Exit Sub
                     ElseIf mode = 1 Then
-                        CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
+                        CommandSet.CurrentSlot = Val(Mid(nodeName, 3, 3))
                         ' This uses the same address form as the sync loop, so slot 3 gives 7.
                         CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 1
                         ' SelectedNodeKind records which handler SaveCurrentDevice should use for later bytes: 102
@@ -254,11 +254,11 @@ Namespace Sync.Workflows
                     Else
                         DaliOperations.RefreshDeviceView(CommandSet.SelectedAddress, &H0)
                     End If
-                ElseIf Left(command, 2) = StringTable.GetString(38360) Then                                                          '單一裝置
+                ElseIf Left(nodeName, 2) = StringTable.GetString(38360) Then                                                          '單一裝置
                     If mode = 0 Then '接收來自裝置的數值
-                        If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
+                        If CommandSet.CurrentSlot = Val(Mid(nodeName, 3, 3)) Then Else Exit Sub
                     ElseIf mode = 1 Then
-                        CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
+                        CommandSet.CurrentSlot = Val(Mid(nodeName, 3, 3))
                         ' This adds 128 on top of the single-device form, so slot 3 gives 135 here
                         ' instead of 7.
                         CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 129
@@ -272,11 +272,11 @@ Namespace Sync.Workflows
                     Else
                         MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Group102)
                     End If
-                ElseIf Left(command, 2) = StringTable.GetString(38442) Then                                                          '單一裝置
+                ElseIf Left(nodeName, 2) = StringTable.GetString(38442) Then                                                          '單一裝置
                     If mode = 0 Then '接收來自裝置的數值
-                        If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
+                        If CommandSet.CurrentSlot = Val(Mid(nodeName, 3, 3)) Then Else Exit Sub
                     ElseIf mode = 1 Then
-                        CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
+                        CommandSet.CurrentSlot = Val(Mid(nodeName, 3, 3))
                         CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 1
                         CommandSet.SelectedNodeKind = 103
                         DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.SelectedAddress)
@@ -290,11 +290,11 @@ Namespace Sync.Workflows
                     Else
                         CommissioningModule.ShowSelectedDeviceDetails(CommandSet.SelectedAddress, &H0)
                     End If
-                ElseIf Left(command, 2) = StringTable.GetString(38450) Then                                                          '單一裝置
+                ElseIf Left(nodeName, 2) = StringTable.GetString(38450) Then                                                          '單一裝置
                     If mode = 0 Then '接收來自裝置的數值
-                        If CommandSet.CurrentSlot = Val(Mid(command, 3, 3)) Then Else Exit Sub
+                        If CommandSet.CurrentSlot = Val(Mid(nodeName, 3, 3)) Then Else Exit Sub
                     ElseIf mode = 1 Then
-                        CommandSet.CurrentSlot = Val(Mid(command, 3, 3))
+                        CommandSet.CurrentSlot = Val(Mid(nodeName, 3, 3))
                         CommandSet.SelectedAddress = CommandSet.CurrentSlot * 2 + 129
                         CommandSet.SelectedNodeKind = 103
                         DeviceIO.AppendDebugLog(StringTable.GetString(38512) & CommandSet.CurrentSlot & StringTable.GetString(38550) & CommandSet.SelectedAddress)
@@ -310,13 +310,13 @@ Namespace Sync.Workflows
             End If
         End Sub
 
-        Public Sub SaveCurrentDevice(ByVal value As Byte) '驅動單一面板
+        Public Sub SaveCurrentDevice(ByVal busAddress As Byte) '驅動單一面板
             ' Values other than 102 and 103, including the 101 set for the first command kind,
             ' drop the byte.
             If CommandSet.SelectedNodeKind = 102 Then
-                DaliOperations.SaveCurrentTab(value)
+                DaliOperations.SaveCurrentTab(busAddress)
             ElseIf CommandSet.SelectedNodeKind = 103 Then
-                CommissioningModule.SaveSelectedDeviceSettings(value)
+                CommissioningModule.SaveSelectedDeviceSettings(busAddress)
             End If
         End Sub
     End Module
