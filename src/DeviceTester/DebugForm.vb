@@ -11,41 +11,41 @@ Public Class DebugForm
     End Sub
 
     Private Sub Button_read_bank_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_read_bank.Click
-        Dim ffds As Byte
-        Dim temp As Byte
+        Dim lastLine As Byte
+        Dim lastRow As Byte
 
         ' Bank n maps to the odd value 2n+1, so bank 3 gives 7 and an empty box gives 1. A bank
         ' above 127 overflows the Byte and throws, and this handler has no Try.
-        Dim par As Byte = Val(TextBox_read_bank.Text) * 2 + 1
+        Dim address As Byte = Val(TextBox_read_bank.Text) * 2 + 1
 
         '0xc7
         DeviceIO.SendExtendedCommand(1, 199, 0, 2)
 
         ' The first read, after the select with 0 and 2, gives the upper bound of the outer loop.
-        CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, par, 254, 60)
-        temp = CByte(CommandSet.LastResult)
+        CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 60)
+        lastRow = CByte(CommandSet.LastResult)
 
         Dim i As Byte
 
         ' Bounds are inclusive, so a result of 4 scans i = 0 to 4.
-        For i = 0 To temp
+        For i = 0 To lastRow
             DeviceIO.SendExtendedCommand(1, 199, i, 0)
 
-            CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, par, 254, 60)
+            CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 60)
 
             ' An i whose reply is zero is skipped and adds no blank line to the log.
             If (CommandSet.LastResult > 0) Then
 
-                ffds = CByte(CommandSet.LastResult)
-                Dim w As Byte
+                lastLine = CByte(CommandSet.LastResult)
+                Dim line As Byte
 
-                ' The reply after selecting w = 0 is the last w to dump, inclusive.
-                For w = 0 To ffds
-                    DeviceIO.SendExtendedCommand(1, 199, i, w)
+                ' The reply after selecting line = 0 is the last line to dump, inclusive.
+                For line = 0 To lastLine
+                    DeviceIO.SendExtendedCommand(1, 199, i, line)
 
-                    CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, par, 254, 60)
+                    CommandSet.LastResult = DeviceIO.SendExtendedCommand(3, address, 254, 60)
 
-                    DeviceIO.AppendDebugLog("j= " & CStr(i) & " linea= " & CStr(w) & " data= " & CStr(CommandSet.LastResult))
+                    DeviceIO.AppendDebugLog("j= " & CStr(i) & " linea= " & CStr(line) & " data= " & CStr(CommandSet.LastResult))
 
                 Next
 
@@ -101,12 +101,12 @@ Public Class DebugForm
 
 
         Try
-            Dim bk As Byte = Val(TextBox1.Text) * 2 + 1
-            Dim c As Byte = Val(TextBox2.Text)
-            Dim d As Byte = Val(TextBox3.Text)
-            Dim dat As Byte = Val(TextBox4.Text)
+            Dim address As Byte = Val(TextBox1.Text) * 2 + 1
+            Dim command As Byte = Val(TextBox2.Text)
+            Dim data As Byte = Val(TextBox3.Text)
+            Dim secondCommand As Byte = Val(TextBox4.Text)
 
-            MainFormHelper.SendChannelLevel(bk)
+            MainFormHelper.SendChannelLevel(address)
 
             Dim i As Byte = 0
 
@@ -114,7 +114,7 @@ Public Class DebugForm
             ' counter never overflows.
             Do
                 CommandSet.DeviceSetDtr1Dtr0(3, i)
-                CommandSet.DeviceReadMemoryLocation(bk)
+                CommandSet.DeviceReadMemoryLocation(address)
 
                 i = i + 1
             Loop While i <= 127
@@ -134,19 +134,19 @@ Public Class DebugForm
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
 
         Try
-            Dim bk As Byte = Val(TextBox1.Text) * 2 + 1
-            Dim c As Byte = Val(TextBox2.Text)
-            Dim d As Byte = Val(TextBox3.Text)
-            Dim dat As Byte = Val(TextBox4.Text)
+            Dim address As Byte = Val(TextBox1.Text) * 2 + 1
+            Dim command As Byte = Val(TextBox2.Text)
+            Dim data As Byte = Val(TextBox3.Text)
+            Dim secondCommand As Byte = Val(TextBox4.Text)
 
             ' Only banks 0 to 63 pass this check. Banks 64 to 127 do nothing, and banks above 127
             ' throw, which the Catch ignores.
-            If bk < 128 Then
-                MainFormHelper.SendChannelLevel(bk)
+            If address < 128 Then
+                MainFormHelper.SendChannelLevel(address)
 
-                CommandSet.DeviceSetDtr1Dtr0(c, d)
+                CommandSet.DeviceSetDtr1Dtr0(command, data)
 
-                CommandSet.DeviceReadMemoryLocation(bk)
+                CommandSet.DeviceReadMemoryLocation(address)
 
                 TextBox5.Text = CommandSet.LastResult
                 MainFormHelper.ResetOutputs()
@@ -159,18 +159,18 @@ Public Class DebugForm
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
         Try
-            Dim bk As Byte = Val(TextBox1.Text) * 2 + 1
-            Dim c As Byte = Val(TextBox2.Text)
-            Dim d As Byte = Val(TextBox3.Text)
-            Dim dat As Byte = Val(TextBox4.Text)
+            Dim address As Byte = Val(TextBox1.Text) * 2 + 1
+            Dim command As Byte = Val(TextBox2.Text)
+            Dim data As Byte = Val(TextBox3.Text)
+            Dim secondCommand As Byte = Val(TextBox4.Text)
 
-            If bk < 128 Then
-                MainFormHelper.SendChannelLevel(bk)
+            If address < 128 Then
+                MainFormHelper.SendChannelLevel(address)
 
-                CommandSet.DeviceSetDtr1Dtr0(c, d)
+                CommandSet.DeviceSetDtr1Dtr0(command, data)
 
                 ' The value comes from the second Cmd box, and the reply shows in the Byte box.
-                CommandSet.DeviceWriteMemoryLocation(dat)
+                CommandSet.DeviceWriteMemoryLocation(secondCommand)
                 TextBox5.Text = CommandSet.LastResult
                 MainFormHelper.ResetOutputs()
             End If
