@@ -158,7 +158,7 @@ Public Class InputDeviceTests
                    AddressButtons()
                    Open(3)
                    CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
-                   CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, 3, 1, &HA) ' long press: colour mode
+                   CommissioningModule.SaveCompactBlockThree(CommandSet.SelectedAddress, 3, 1, &HA) ' long press: colour mode
                    SwitchPageLoader.LoadSwitchTab(1)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_ComboBox_CommLong1.Items.Cast(Of String)())
                End Sub)
@@ -171,7 +171,7 @@ Public Class InputDeviceTests
                    AddressButtons()
                    Open(3)
                    CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
-                   CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, 3, 1, &HA)
+                   CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, 3, 1, &HA)
                    SwitchBPageLoader.WriteSwitchBSlot(CommandSet.SelectedAddress, 3, 0, 1)
                    SwitchBPageLoader.RefreshSwitchBComboBoxes(3, 0)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_B_ComboBox_CommLong1.Items.Cast(Of String)())
@@ -233,7 +233,7 @@ Public Class InputDeviceTests
         Ui.Run(Sub()
                    Open(2)
                    CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
-                   CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, 2, 9, &HA) ' source 2, long press
+                   CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, 2, 9, &HA) ' source 2, long press
                    RotSwitchPanel.ProgramSlot(CommandSet.SelectedAddress, 2, 2, 1)
                    RotSwitchPanel.RefreshFields(2, 2)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.RotSwitch_ComboBox_CommLong1.Items.Cast(Of String)())

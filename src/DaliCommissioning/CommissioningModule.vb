@@ -429,7 +429,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockOneSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte)
+    Public Sub LoadCompactBlockOne(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte)
         ' &H4 + entry with entry < 32 covers offsets &H04–&H23, ending just below block two at &H24.
         If (busAddress < 128 Or busAddress = 255) And entry < 32 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + entry)
@@ -438,7 +438,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub SaveBlockOneSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveCompactBlockOne(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 32 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -448,7 +448,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Function LoadBlockTwoEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+    Public Function LoadCompactBlockTwo(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H24–&H37 for entry < 20; block three starts at &H38.
         If (busAddress < 128 Or busAddress = 255) And entry < 20 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + entry)
@@ -458,7 +458,7 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub SaveBlockTwoEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveCompactBlockTwo(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 20 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -468,7 +468,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Function LoadBlockThreeEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+    Public Function LoadCompactBlockThree(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H38–&H4F; block four starts at &H50.
         If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + entry)
@@ -478,7 +478,7 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub SaveBlockThreeEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveCompactBlockThree(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H38 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -488,7 +488,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Function LoadBlockFourEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+    Public Function LoadCompactBlockFour(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H50–&H67; block five starts at &H68.
         If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + entry)
@@ -498,7 +498,7 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub SaveBlockFourEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveCompactBlockFour(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H50 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -508,7 +508,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Function LoadBlockFiveEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+    Public Function LoadCompactBlockFive(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H68–&H7F, the last of the five blocks in this layout.
         If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + entry)
@@ -518,7 +518,7 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub SaveBlockFiveEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveCompactBlockFive(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 24 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H68 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -550,8 +550,8 @@ Module CommissioningModule
     End Sub
 
     'DT8
-    Public Function LoadBlockOneEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
-        ' Uses the same offsets as LoadBlockOneSlot, &H04–&H23.
+    Public Function LoadWideBlockOne(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+        ' Uses the same offsets as LoadCompactBlockOne, &H04–&H23.
         If (busAddress < 128 Or busAddress = 255) And entry < 32 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + entry)
             Call CommandSet.DeviceReadMemoryLocation(busAddress)
@@ -560,7 +560,7 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub SaveBlockOneEntry(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveWideBlockOne(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 32 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H4 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -570,7 +570,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Function LoadBlockTwoSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+    Public Function LoadWideBlockTwo(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' This layout has 48 entries per block: &H24–&H53, with block three starting at &H54.
         If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + entry)
@@ -580,7 +580,7 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub SaveBlockTwoSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveWideBlockTwo(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H24 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -590,7 +590,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Function LoadBlockThreeSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+    Public Function LoadWideBlockThree(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H54–&H83; block four starts at &H84.
         If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + entry)
@@ -600,7 +600,7 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub SaveBlockThreeSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveWideBlockThree(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H54 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -610,7 +610,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Function LoadBlockFourSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
+    Public Function LoadWideBlockFour(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte) As Byte
         ' Covers &H84–&HB3; block five starts at &HB4.
         If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + entry)
@@ -620,7 +620,7 @@ Module CommissioningModule
         End If
     End Function
 
-    Public Sub SaveBlockFourSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveWideBlockFour(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &H84 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)
@@ -630,7 +630,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub LoadBlockFiveSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte)
+    Public Sub LoadWideBlockFive(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte)
         ' Covers &HB4–&HE3 for entry < 48.
         If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + entry)
@@ -639,7 +639,7 @@ Module CommissioningModule
         End If
     End Sub
 
-    Public Sub SaveBlockFiveSlot(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
+    Public Sub SaveWideBlockFive(ByVal busAddress As Byte, ByVal slot As Byte, ByVal entry As Byte, ByVal value As Byte)
         If (busAddress < 128 Or busAddress = 255) And entry < 48 Then
             Call CommandSet.DeviceSetDtr1Dtr0(3, &HB4 + entry)
             Call CommandSet.DeviceWriteMemoryLocation(value)

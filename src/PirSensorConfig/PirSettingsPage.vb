@@ -77,28 +77,28 @@ Module PirSettingsPage
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
             ' These indices match the BlockOneValues entries shown on the form: 0 to 4 and 8. Index 7 is not
             ' displayed.
-            CommissioningModule.LoadBlockOneEntry(channel, device, 0)
-            CommissioningModule.LoadBlockOneEntry(channel, device, 1)
-            CommissioningModule.LoadBlockOneEntry(channel, device, 2)
-            CommissioningModule.LoadBlockOneEntry(channel, device, 3)
-            CommissioningModule.LoadBlockOneEntry(channel, device, 4)
-            CommissioningModule.LoadBlockOneEntry(channel, device, 7)
-            CommissioningModule.LoadBlockOneEntry(channel, device, 8)
+            CommissioningModule.LoadWideBlockOne(channel, device, 0)
+            CommissioningModule.LoadWideBlockOne(channel, device, 1)
+            CommissioningModule.LoadWideBlockOne(channel, device, 2)
+            CommissioningModule.LoadWideBlockOne(channel, device, 3)
+            CommissioningModule.LoadWideBlockOne(channel, device, 4)
+            CommissioningModule.LoadWideBlockOne(channel, device, 7)
+            CommissioningModule.LoadWideBlockOne(channel, device, 8)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
             ' Slots are group * 4 + n. CByte limits group to 63, and group 0 uses slots 0..3.
-            CommissioningModule.LoadBlockTwoSlot(channel, device, CByte(group * 4 + 0))
-            CommissioningModule.LoadBlockTwoSlot(channel, device, CByte(group * 4 + 1))
-            CommissioningModule.LoadBlockTwoSlot(channel, device, CByte(group * 4 + 2))
-            CommissioningModule.LoadBlockTwoSlot(channel, device, CByte(group * 4 + 3))
+            CommissioningModule.LoadWideBlockTwo(channel, device, CByte(group * 4 + 0))
+            CommissioningModule.LoadWideBlockTwo(channel, device, CByte(group * 4 + 1))
+            CommissioningModule.LoadWideBlockTwo(channel, device, CByte(group * 4 + 2))
+            CommissioningModule.LoadWideBlockTwo(channel, device, CByte(group * 4 + 3))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
             ' Only three slots are handled here and by LoadBlockFourSlot, while LoadBlockTwoSlot handles all four.
-            CommissioningModule.LoadBlockThreeSlot(channel, device, CByte(group * 4 + 0))
-            CommissioningModule.LoadBlockThreeSlot(channel, device, CByte(group * 4 + 1))
-            CommissioningModule.LoadBlockThreeSlot(channel, device, CByte(group * 4 + 2))
+            CommissioningModule.LoadWideBlockThree(channel, device, CByte(group * 4 + 0))
+            CommissioningModule.LoadWideBlockThree(channel, device, CByte(group * 4 + 1))
+            CommissioningModule.LoadWideBlockThree(channel, device, CByte(group * 4 + 2))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
-            CommissioningModule.LoadBlockFourSlot(channel, device, CByte(group * 4 + 0))
-            CommissioningModule.LoadBlockFourSlot(channel, device, CByte(group * 4 + 1))
-            CommissioningModule.LoadBlockFourSlot(channel, device, CByte(group * 4 + 2))
+            CommissioningModule.LoadWideBlockFour(channel, device, CByte(group * 4 + 0))
+            CommissioningModule.LoadWideBlockFour(channel, device, CByte(group * 4 + 1))
+            CommissioningModule.LoadWideBlockFour(channel, device, CByte(group * 4 + 2))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
         End If
     End Sub
@@ -289,16 +289,16 @@ Module PirSettingsPage
         value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(38988), "")) / 1)
         part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(39000), "")) / 10)
         ' The sum must fit in a byte or CByte throws. Any sum of 255 reads back as never off.
-        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, CByte(value * 6 + part))
+        CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, CByte(value * 6 + part))
         If My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked Then
-            CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, 255)
+            CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, 255)
         Else
             value = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(38988), "")) / 1)
             part = CInt(Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(39000), "")) / 10)
-            CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, CByte(value * 6 + part))
+            CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, CByte(value * 6 + part))
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
-        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, CByte(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, CByte(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
         ' Values outside 0 to 65535 are clamped before the split into low and high bytes, matching
         ' BlockOneValues(3) and BlockOneValues(4).
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_LihtControl.Text) / 1)
@@ -307,8 +307,8 @@ Module PirSettingsPage
         ElseIf value < 0 Then
             value = 0
         End If
-        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, CByte(value Mod 256))
-        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, CByte(value \ 256))
+        CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, CByte(value Mod 256))
+        CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, CByte(value \ 256))
         ' Sensitivity is sent only when feature 39128 made the combo visible.
         If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible Then
             If My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Contains(StringTable.GetString(36638)) Then
@@ -320,26 +320,26 @@ Module PirSettingsPage
             CommandSet.SetSensitivity(CommandSet.SelectedAddress, 0)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 2), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 3), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 2), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 3), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 35
         ' Text containing cie(39170) stores mode 0, and anything else stores 6. The level itself
         ' is written separately by SaveBlockFourSlot.
         If My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text.Contains(StringTable.GetString(39170)) Then
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), &H0)
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), &H0)
         Else
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), &H6)
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), &H6)
         End If
         If My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text.Contains(StringTable.GetString(39170)) Then
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), &H0)
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), &H0)
         Else
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), &H6)
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), &H6)
         End If
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
-        CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 1), MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         CommandSet.DeviceSavePersistentVariables(CommandSet.SelectedAddress)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 45
         TimingHelper.zr(100)
@@ -385,9 +385,9 @@ Module PirSettingsPage
     Public Sub WritePirInputBlock(ByVal channel As Byte, ByVal device As Byte, ByVal group As Byte, ByVal readMode As Byte)
         If CommissioningModule.IsRefreshNeeded(device, readMode) <> 0 Then
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
-            CommissioningModule.LoadBlockOneEntry(channel, device, 9)
-            CommissioningModule.LoadBlockOneEntry(channel, device, 10)
-            CommissioningModule.LoadBlockOneEntry(channel, device, 11)
+            CommissioningModule.LoadWideBlockOne(channel, device, 9)
+            CommissioningModule.LoadWideBlockOne(channel, device, 10)
+            CommissioningModule.LoadWideBlockOne(channel, device, 11)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
         End If
     End Sub
@@ -455,7 +455,7 @@ Module PirSettingsPage
         ElseIf My.Forms.MainForm.Pir_RadioButton_NoMovement.Checked Then
             value = value + 32
         End If
-        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 9, CByte(value))
+        CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 9, CByte(value))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 65
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime1.Text))
         ' Each activation time is stored in one byte, so entries outside 0 to 255 are clamped.
@@ -464,14 +464,14 @@ Module PirSettingsPage
         ElseIf value < 0 Then
             value = 0
         End If
-        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 10, CByte(value))
+        CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 10, CByte(value))
         value = CInt(Val(My.Forms.MainForm.Pir_TextBox_ActivationTime0.Text))
         If value > 255 Then
             value = 255
         ElseIf value < 0 Then
             value = 0
         End If
-        CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 11, CByte(value))
+        CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 11, CByte(value))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
         TimingHelper.zr(100)
         MainFormHelper.ResetOutputs()

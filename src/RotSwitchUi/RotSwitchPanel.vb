@@ -205,49 +205,49 @@ Module RotSwitchPanel
                 If (source < 2) Then
 
                     ' Both master sources read block one entries 0 to 7. These are the same
-                    ' indices SaveToDevice writes with SaveBlockOneSlot.
-                    CommissioningModule.LoadBlockOneEntry(channel, slot, 0)
-                    CommissioningModule.LoadBlockOneEntry(channel, slot, 1)
-                    CommissioningModule.LoadBlockOneEntry(channel, slot, 2)
-                    CommissioningModule.LoadBlockOneEntry(channel, slot, 3)
-                    CommissioningModule.LoadBlockOneEntry(channel, slot, 4)
-                    CommissioningModule.LoadBlockOneEntry(channel, slot, 5)
-                    CommissioningModule.LoadBlockOneEntry(channel, slot, 6)
-                    CommissioningModule.LoadBlockOneEntry(channel, slot, 7)
+                    ' indices SaveToDevice writes with SaveCompactBlockOne.
+                    CommissioningModule.LoadWideBlockOne(channel, slot, 0)
+                    CommissioningModule.LoadWideBlockOne(channel, slot, 1)
+                    CommissioningModule.LoadWideBlockOne(channel, slot, 2)
+                    CommissioningModule.LoadWideBlockOne(channel, slot, 3)
+                    CommissioningModule.LoadWideBlockOne(channel, slot, 4)
+                    CommissioningModule.LoadWideBlockOne(channel, slot, 5)
+                    CommissioningModule.LoadWideBlockOne(channel, slot, 6)
+                    CommissioningModule.LoadWideBlockOne(channel, slot, 7)
 
                     ' Only two destination entries are read here, source * 4 and source * 4 + 1.
                     ' That is 0 and 1 for source 0, and 4 and 5 for source 1.
-                    CommissioningModule.LoadBlockTwoSlot(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 0)
 
-                    CommissioningModule.LoadBlockTwoSlot(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 1)
 
 
                 ElseIf (source < 12) Then
 
                     'Display the GUI for the long addr field selection
 
-                    CommissioningModule.LoadBlockTwoSlot(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 0)
 
                     ' Sources 2 to 11 use entries source * 4 to source * 4 + 3. For example,
                     ' source 2 reads 8 to 11 and source 9 reads 36 to 39. A source of 12 or more
                     ' reads only the status register.
-                    CommissioningModule.LoadBlockTwoSlot(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 1)
 
-                    CommissioningModule.LoadBlockTwoSlot(channel, slot, source * 4 + 2)
+                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 2)
 
-                    CommissioningModule.LoadBlockTwoSlot(channel, slot, source * 4 + 3)
+                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 3)
 
-                    CommissioningModule.LoadBlockThreeSlot(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockThree(channel, slot, source * 4 + 0)
 
-                    CommissioningModule.LoadBlockThreeSlot(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockThree(channel, slot, source * 4 + 1)
 
-                    CommissioningModule.LoadBlockFourSlot(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockFour(channel, slot, source * 4 + 0)
 
-                    CommissioningModule.LoadBlockFourSlot(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockFour(channel, slot, source * 4 + 1)
 
-                    CommissioningModule.LoadBlockFiveSlot(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockFive(channel, slot, source * 4 + 0)
 
-                    CommissioningModule.LoadBlockFiveSlot(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockFive(channel, slot, source * 4 + 1)
 
                 End If
 
@@ -568,58 +568,58 @@ Module RotSwitchPanel
 
                 ' Each value is written only when its combo text holds the unit text RefreshFields
                 ' appends. For example, 6500 is written as 65.
-                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text) / 100)
             End If
 
             'Write the coolest
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text) / 100)
             End If
 
             'Write the warmest
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text) / 100)
             End If
 
             'Write the Sync Fading time
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text) / 100)
             End If
 
             'Write the Level step
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text) / 1)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text) / 1)
             End If
 
             'Write the Minimun Level
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text) / 1)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text) / 1)
             End If
 
             'Write the Sync tc
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text) / 100)
             End If
 
             'Write the Sync Level
             If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text) / 1)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text) / 1)
             End If
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
 
             'Set the directed addr 1 and 2 registers
-            CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr1.Text))
+            CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr1.Text))
             ' These are entries 0 and 1 offset by FirstSourceIndex * 4. With FirstSourceIndex left at 0 by
             ' LoadRotSwitch they are entries 0 and 1.
-            CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
+            CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
 
             CommandSet.DeviceSavePersistentVariables(CommandSet.SelectedAddress)
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
@@ -644,25 +644,25 @@ Module RotSwitchPanel
 
             ' These are entries SelectedSourceIndex * 4 + 0 to + 3. SelectedSourceIndex 2, the first tab, gives 8
             ' to 11, the same range ProgramSlot reads for source 2.
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
 
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
             '' Short Address and Long Address Mask
 
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text))
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text))
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
             '' Long Address Status
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2.Text))
+            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2.Text))
             ' Block four combines each status combo with its second combo into one code.
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2.Text))
+            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2.Text))
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 

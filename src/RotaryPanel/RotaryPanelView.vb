@@ -66,16 +66,16 @@ Module RotaryPanelView
         End If
 
         CommissioningModule.LoadSingleRegister(bus, slot)
-        CommissioningModule.LoadBlockOneSlot(bus, slot, 0)
-        CommissioningModule.LoadBlockOneSlot(bus, slot, 1)
-        CommissioningModule.LoadBlockOneSlot(bus, slot, 2)
-        CommissioningModule.LoadBlockOneSlot(bus, slot, 3)
-        CommissioningModule.LoadBlockOneSlot(bus, slot, 4)
-        CommissioningModule.LoadBlockOneSlot(bus, slot, 5)
-        CommissioningModule.LoadBlockOneSlot(bus, slot, 6)
-        CommissioningModule.LoadBlockOneSlot(bus, slot, 7)
-        CommissioningModule.LoadBlockTwoEntry(bus, slot, page * 4 + 0)
-        CommissioningModule.LoadBlockTwoEntry(bus, slot, page * 4 + 1)
+        CommissioningModule.LoadCompactBlockOne(bus, slot, 0)
+        CommissioningModule.LoadCompactBlockOne(bus, slot, 1)
+        CommissioningModule.LoadCompactBlockOne(bus, slot, 2)
+        CommissioningModule.LoadCompactBlockOne(bus, slot, 3)
+        CommissioningModule.LoadCompactBlockOne(bus, slot, 4)
+        CommissioningModule.LoadCompactBlockOne(bus, slot, 5)
+        CommissioningModule.LoadCompactBlockOne(bus, slot, 6)
+        CommissioningModule.LoadCompactBlockOne(bus, slot, 7)
+        CommissioningModule.LoadCompactBlockTwo(bus, slot, page * 4 + 0)
+        CommissioningModule.LoadCompactBlockTwo(bus, slot, page * 4 + 1)
 
     End Sub
 
@@ -241,43 +241,43 @@ Module RotaryPanelView
         ' never sent. Val reads the number and / 100 undoes the display scale. Example: 2700 gives
         ' 27.
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text) / 100)
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text) / 100)
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text) / 100)
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text) / 100)
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text) / 1)
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text) / 1)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text) / 1)
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text) / 1)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text) / 100)
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text) / 100)
         End If
 
         If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveBlockOneSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text) / 1)
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text) / 1)
         End If
 
 
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' The entry indices match the ones RefreshRotaryControls reads for page SelectedSourceIndex.
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
 
         CommandSet.DeviceSavePersistentVariables(CommandSet.SelectedAddress)
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90

@@ -139,23 +139,23 @@ Module SwitchBPageLoader
             If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
                 ' Block one is indexed by the channel itself rather than by a group of four. It
                 ' holds the toggle word that SaveSwitchBSettings writes.
-                CommissioningModule.LoadBlockOneEntry(tType, tTg, tOrderNum)
+                CommissioningModule.LoadWideBlockOne(tType, tTg, tOrderNum)
 
                 ' Blocks two to four read all four offsets of group tOrderNum * 4.
-                CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 0)
-                CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 1)
-                CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 2)
-                CommissioningModule.LoadBlockTwoSlot(tType, tTg, (tOrderNum * 4) + 3)
+                CommissioningModule.LoadWideBlockTwo(tType, tTg, (tOrderNum * 4) + 0)
+                CommissioningModule.LoadWideBlockTwo(tType, tTg, (tOrderNum * 4) + 1)
+                CommissioningModule.LoadWideBlockTwo(tType, tTg, (tOrderNum * 4) + 2)
+                CommissioningModule.LoadWideBlockTwo(tType, tTg, (tOrderNum * 4) + 3)
 
-                CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 0)
-                CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 1)
-                CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 2)
-                CommissioningModule.LoadBlockThreeSlot(tType, tTg, (tOrderNum * 4) + 3)
+                CommissioningModule.LoadWideBlockThree(tType, tTg, (tOrderNum * 4) + 0)
+                CommissioningModule.LoadWideBlockThree(tType, tTg, (tOrderNum * 4) + 1)
+                CommissioningModule.LoadWideBlockThree(tType, tTg, (tOrderNum * 4) + 2)
+                CommissioningModule.LoadWideBlockThree(tType, tTg, (tOrderNum * 4) + 3)
 
-                CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 0)
-                CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 1)
-                CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 2)
-                CommissioningModule.LoadBlockFourSlot(tType, tTg, (tOrderNum * 4) + 3)
+                CommissioningModule.LoadWideBlockFour(tType, tTg, (tOrderNum * 4) + 0)
+                CommissioningModule.LoadWideBlockFour(tType, tTg, (tOrderNum * 4) + 1)
+                CommissioningModule.LoadWideBlockFour(tType, tTg, (tOrderNum * 4) + 2)
+                CommissioningModule.LoadWideBlockFour(tType, tTg, (tOrderNum * 4) + 3)
             End If
         Catch ex As Exception
             DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
@@ -303,10 +303,10 @@ Module SwitchBPageLoader
 
             ' Destinations go to offsets 0 to 3 and are parsed with code 102, the same code used
             ' to display them.
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr1.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr2.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr3.Text))
-            CommissioningModule.SaveBlockTwoSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr4.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr1.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr2.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr3.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr4.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
 
             Dim tTemp As Integer
@@ -321,26 +321,26 @@ Module SwitchBPageLoader
             Else
                 tTemp += 0
             End If
-            ' The toggle word is written at the channel index itself, matching LoadBlockOneEntry.
-            CommissioningModule.SaveBlockOneEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, tTemp)
+            ' The toggle word is written at the channel index itself, matching LoadWideBlockOne.
+            CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, tTemp)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
             ' Offsets 0 to 3 take Short1, Long1, Short3 and Long3 in turn. This mirrors the
             ' alternating layout read in RefreshSwitchBComboBoxes.
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text))
-            CommissioningModule.SaveBlockThreeSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text))
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text))
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text))
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text))
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
             ' Each value combines the command text with the text of its value box.
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0,
+            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort1.Text, My.Forms.MainForm.Switch_B_ComboBox_CommShort2.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1,
+            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong1.Text, My.Forms.MainForm.Switch_B_ComboBox_CommLong2.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2,
+            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommShort3.Text, My.Forms.MainForm.Switch_B_ComboBox_CommShort4.Text))
-            CommissioningModule.SaveBlockFourSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3,
+            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3,
                                   MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_B_ComboBox_CommLong3.Text, My.Forms.MainForm.Switch_B_ComboBox_CommLong4.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 

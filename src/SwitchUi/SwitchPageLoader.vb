@@ -69,20 +69,20 @@ Module SwitchPageLoader
         ' Nothing is read unless IsRefreshNeeded returns nonzero for this slot and tTtg.
         If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
             ' Group tOrderNum starts at entry tOrderNum * 4, so group 2 reads entries 8 to 11.
-            CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 0)
-            CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 1)
-            CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 2)
-            CommissioningModule.LoadBlockTwoEntry(tType, tTg, (tOrderNum * 4) + 3)
+            CommissioningModule.LoadCompactBlockTwo(tType, tTg, (tOrderNum * 4) + 0)
+            CommissioningModule.LoadCompactBlockTwo(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadCompactBlockTwo(tType, tTg, (tOrderNum * 4) + 2)
+            CommissioningModule.LoadCompactBlockTwo(tType, tTg, (tOrderNum * 4) + 3)
 
             ' Blocks three to five read only offsets 0 and 1, the short and the long command.
-            CommissioningModule.LoadBlockThreeEntry(tType, tTg, (tOrderNum * 4) + 0)
-            CommissioningModule.LoadBlockThreeEntry(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadCompactBlockThree(tType, tTg, (tOrderNum * 4) + 0)
+            CommissioningModule.LoadCompactBlockThree(tType, tTg, (tOrderNum * 4) + 1)
 
-            CommissioningModule.LoadBlockFourEntry(tType, tTg, (tOrderNum * 4) + 0)
-            CommissioningModule.LoadBlockFourEntry(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadCompactBlockFour(tType, tTg, (tOrderNum * 4) + 0)
+            CommissioningModule.LoadCompactBlockFour(tType, tTg, (tOrderNum * 4) + 1)
 
-            CommissioningModule.LoadBlockFiveEntry(tType, tTg, (tOrderNum * 4) + 0)
-            CommissioningModule.LoadBlockFiveEntry(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadCompactBlockFive(tType, tTg, (tOrderNum * 4) + 0)
+            CommissioningModule.LoadCompactBlockFive(tType, tTg, (tOrderNum * 4) + 1)
         End If
     End Sub
     '---------------------------------------------------------------------------------
@@ -196,21 +196,21 @@ Module SwitchPageLoader
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
         ' Offsets follow the read layout, with destinations at 0 to 3 of the group.
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr2.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr3.Text))
-        CommissioningModule.SaveBlockTwoEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr4.Text))
+        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 2, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr3.Text))
+        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_ComboBox_DesAddr4.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
         ' Block three takes the mode code from the command text alone. Block four below combines
         ' the command and value texts.
-        CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text))
-        CommissioningModule.SaveBlockThreeEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text))
+        CommissioningModule.SaveCompactBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text))
+        CommissioningModule.SaveCompactBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1, MainFormHelper.GetModeCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
-        CommissioningModule.SaveBlockFourEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0,
+        CommissioningModule.SaveCompactBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 0,
                               MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_ComboBox_CommShort1.Text, My.Forms.MainForm.Switch_ComboBox_CommShort2.Text))
-        CommissioningModule.SaveBlockFourEntry(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1,
+        CommissioningModule.SaveCompactBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 1,
                               MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.Switch_ComboBox_CommLong1.Text, My.Forms.MainForm.Switch_ComboBox_CommLong2.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 

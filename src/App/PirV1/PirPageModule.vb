@@ -56,27 +56,27 @@ Module PirPageModule
 
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
-            DaliCommissioning.CommissioningModule.LoadBlockOneSlot(deviceAddress, slot, 0)
-            DaliCommissioning.CommissioningModule.LoadBlockOneSlot(deviceAddress, slot, 1)
-            DaliCommissioning.CommissioningModule.LoadBlockOneSlot(deviceAddress, slot, 2)
-            DaliCommissioning.CommissioningModule.LoadBlockOneSlot(deviceAddress, slot, 3)
-            DaliCommissioning.CommissioningModule.LoadBlockOneSlot(deviceAddress, slot, 7)
+            DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 0)
+            DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 1)
+            DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 2)
+            DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 3)
+            DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 7)
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
 
-            DaliCommissioning.CommissioningModule.LoadBlockTwoEntry(deviceAddress, slot, CByte(groupIndex * 4 + 0))
-            DaliCommissioning.CommissioningModule.LoadBlockTwoEntry(deviceAddress, slot, CByte(groupIndex * 4 + 1))
-            DaliCommissioning.CommissioningModule.LoadBlockTwoEntry(deviceAddress, slot, CByte(groupIndex * 4 + 2))
-            DaliCommissioning.CommissioningModule.LoadBlockTwoEntry(deviceAddress, slot, CByte(groupIndex * 4 + 3))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 0))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 1))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 2))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 3))
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
 
-            DaliCommissioning.CommissioningModule.LoadBlockThreeEntry(deviceAddress, slot, CByte(groupIndex * 4 + 0))
-            DaliCommissioning.CommissioningModule.LoadBlockThreeEntry(deviceAddress, slot, CByte(groupIndex * 4 + 1))
-            DaliCommissioning.CommissioningModule.LoadBlockThreeEntry(deviceAddress, slot, CByte(groupIndex * 4 + 2))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 0))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 1))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 2))
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-            DaliCommissioning.CommissioningModule.LoadBlockFourEntry(deviceAddress, slot, CByte(groupIndex * 4 + 0))
-            DaliCommissioning.CommissioningModule.LoadBlockFourEntry(deviceAddress, slot, CByte(groupIndex * 4 + 1))
-            DaliCommissioning.CommissioningModule.LoadBlockFourEntry(deviceAddress, slot, CByte(groupIndex * 4 + 2))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 0))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 1))
+            DaliCommissioning.CommissioningModule.LoadCompactBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 2))
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
         End If
     End Sub
@@ -257,43 +257,43 @@ Module PirPageModule
         ' divided by 10. For example, 3 min 50 s becomes 3*6+5 = 23. A total above 255 steps (past
         ' 42 min 30 s), or a negative entry, makes CByte throw OverflowException before anything
         ' is sent.
-        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
 
         If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True) Then
-            DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
+            DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
         Else
             value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
             seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
             ' This uses the same encoding as run-on time. A delay of exactly 42 min 30 s encodes
             ' to 255, which DisplayPirConfig reads back as never off. An empty minute or second
             ' box gives Val 0, so it contributes nothing to the stored delay.
-            DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
+            DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
         End If
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
-        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
-        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_LihtControl.Text.Replace(StringTable.GetString(37924), "")) / 1))
-        DaliCommissioning.CommissioningModule.SaveBlockOneSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 7, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(37876), "")) / 1))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_LihtControl.Text.Replace(StringTable.GetString(37924), "")) / 1))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 7, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(37876), "")) / 1))
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
         ' Entries SelectedSourceIndex*4+0 to +3 must match the group that DisplayPirConfig showed. Code
         ' 102 must be the same code DescribeValue used, so the displayed text parses back to the
         ' stored address.
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' Entries +0 and +1 of block three are always written with the fixed value 6, whatever was
         ' read. Entry +2 is loaded but never written here.
-        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), 6)
-        DaliCommissioning.CommissioningModule.SaveBlockThreeEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), 6)
+        DaliCommissioning.CommissioningModule.SaveCompactBlockThree(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), 6)
+        DaliCommissioning.CommissioningModule.SaveCompactBlockThree(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), 6)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockFourEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         ' This is sent after all block writes. The 100 ms wait below follows it, before outputs
         ' are reset and the settings are read back.
         Device.Protocol.CommandSet.DeviceSavePersistentVariables(Device.Protocol.CommandSet.SelectedAddress)

@@ -71,31 +71,31 @@ Module PirPageModuleV2
 
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
-            DaliCommissioning.CommissioningModule.LoadBlockOneEntry(deviceAddress, slot, 0)
-            DaliCommissioning.CommissioningModule.LoadBlockOneEntry(deviceAddress, slot, 1)
-            DaliCommissioning.CommissioningModule.LoadBlockOneEntry(deviceAddress, slot, 2)
-            DaliCommissioning.CommissioningModule.LoadBlockOneEntry(deviceAddress, slot, 3)
-            DaliCommissioning.CommissioningModule.LoadBlockOneEntry(deviceAddress, slot, 4)
-            DaliCommissioning.CommissioningModule.LoadBlockOneEntry(deviceAddress, slot, 7)
+            DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 0)
+            DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 1)
+            DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 2)
+            DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 3)
+            DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 4)
+            DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 7)
             ' Entry 8 is the shift applied to the light-level reading. Entries 3 and 4 together
             ' form the light threshold.
-            DaliCommissioning.CommissioningModule.LoadBlockOneEntry(deviceAddress, slot, 8)
+            DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 8)
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
 
-            DaliCommissioning.CommissioningModule.LoadBlockTwoSlot(deviceAddress, slot, CByte(groupIndex * 4 + 0))
-            DaliCommissioning.CommissioningModule.LoadBlockTwoSlot(deviceAddress, slot, CByte(groupIndex * 4 + 1))
-            DaliCommissioning.CommissioningModule.LoadBlockTwoSlot(deviceAddress, slot, CByte(groupIndex * 4 + 2))
-            DaliCommissioning.CommissioningModule.LoadBlockTwoSlot(deviceAddress, slot, CByte(groupIndex * 4 + 3))
+            DaliCommissioning.CommissioningModule.LoadWideBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 0))
+            DaliCommissioning.CommissioningModule.LoadWideBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 1))
+            DaliCommissioning.CommissioningModule.LoadWideBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 2))
+            DaliCommissioning.CommissioningModule.LoadWideBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 3))
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
 
-            DaliCommissioning.CommissioningModule.LoadBlockThreeSlot(deviceAddress, slot, CByte(groupIndex * 4 + 0))
-            DaliCommissioning.CommissioningModule.LoadBlockThreeSlot(deviceAddress, slot, CByte(groupIndex * 4 + 1))
-            DaliCommissioning.CommissioningModule.LoadBlockThreeSlot(deviceAddress, slot, CByte(groupIndex * 4 + 2))
+            DaliCommissioning.CommissioningModule.LoadWideBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 0))
+            DaliCommissioning.CommissioningModule.LoadWideBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 1))
+            DaliCommissioning.CommissioningModule.LoadWideBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 2))
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-            DaliCommissioning.CommissioningModule.LoadBlockFourSlot(deviceAddress, slot, CByte(groupIndex * 4 + 0))
-            DaliCommissioning.CommissioningModule.LoadBlockFourSlot(deviceAddress, slot, CByte(groupIndex * 4 + 1))
-            DaliCommissioning.CommissioningModule.LoadBlockFourSlot(deviceAddress, slot, CByte(groupIndex * 4 + 2))
+            DaliCommissioning.CommissioningModule.LoadWideBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 0))
+            DaliCommissioning.CommissioningModule.LoadWideBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 1))
+            DaliCommissioning.CommissioningModule.LoadWideBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 2))
             AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
         End If
     End Sub
@@ -301,20 +301,20 @@ Module PirPageModuleV2
         seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
         ' This uses the same encoding the display reverses, minutes*6 plus seconds/10, so 3 min 50
         ' s becomes 23. Totals above 255 or below 0 make CByte throw before the write.
-        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
+        DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
 
         If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True) Then
-            DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
+            DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
         Else
             value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
             seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
             ' A delay of 42 min 30 s encodes to 255, which reads back as never off.
-            DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
+            DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
         End If
 
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
-        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
 
         ' Negative text makes CUInt throw OverflowException, and non-numeric text gives Val 0.
         ' Values above 65535 are capped so both bytes fit. For example, 300 is written as 44 in
@@ -323,8 +323,8 @@ Module PirPageModuleV2
         If (value > 65535) Then
             value = 65535
         End If
-        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(value Mod 256))
-        DaliCommissioning.CommissioningModule.SaveBlockOneEntry(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 4, CByte(value \ 256))
+        DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(value Mod 256))
+        DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 4, CByte(value \ 256))
 
         ' Sensitivity is sent only while its box is visible, which is when the model contains
         ' 37962. It does not go through block one. The value is sent first, then command 38 for
@@ -344,20 +344,20 @@ Module PirPageModuleV2
 
         ' SelectedSourceIndex must be the group that is being shown. Code 102 must match the code
         ' DescribeValue used for display.
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockTwoSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' The fixed value 6 is written to entries +0 and +1 of block three, regardless of what was
         ' read.
-        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), 6)
-        DaliCommissioning.CommissioningModule.SaveBlockThreeSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), 6)
+        DaliCommissioning.CommissioningModule.SaveWideBlockThree(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), 6)
+        DaliCommissioning.CommissioningModule.SaveWideBlockThree(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), 6)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DaliCommissioning.CommissioningModule.SaveBlockFourSlot(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         Device.Protocol.CommandSet.DeviceSavePersistentVariables(Device.Protocol.CommandSet.SelectedAddress)
         AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
