@@ -36,7 +36,7 @@ Public Class InstallationTests
         Ui.Run(Sub()
                    Scan(DialogResult.OK)
                    ' the controller page, as the tree's root node opens it
-                   DaliCommissioning.CommissioningModule.ReadDeviceInfo()
+                   DaliCommissioning.CommissioningModule.ReadControllerInfo()
                    MainForm.Ctrl_RadioButton_AddressNew.Checked = True
                    MainForm.Ctrl_CheckBox_AddressT102.Checked = True
                    MainForm.Ctrl_CheckBox_AddressT103.Checked = True
@@ -56,7 +56,7 @@ Public Class InstallationTests
     Public Sub AddressingAllReaddressesEveryGearAndInputDeviceFromZero()
         Bus.Fresh()
         Ui.Run(Sub()
-                   DaliCommissioning.CommissioningModule.ReadDeviceInfo()
+                   DaliCommissioning.CommissioningModule.ReadControllerInfo()
                    MainForm.Ctrl_RadioButton_AddressAll.Checked = True
                    MainForm.Ctrl_CheckBox_AddressT102.Checked = True
                    MainForm.Ctrl_CheckBox_AddressT103.Checked = True

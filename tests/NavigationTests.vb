@@ -40,7 +40,7 @@ Public Class NavigationTests
         Bus.Fresh()
         Ui.Run(Sub()
                    Route(255, 255, 101)
-                   DaliCommissioning.CommissioningModule.ReadDeviceInfo()
+                   DaliCommissioning.CommissioningModule.ReadControllerInfo()
                    Assert.Same(MainForm.App_TabPage_Controller, MainForm.TabControlForm.SelectedTab)
                    Assert.Equal("ACME Light", MainForm.Ctrl_Label_Manufacturer.Text)
                    Assert.Equal("00520017", MainForm.Ctrl_Label_ArticleNumber.Text)

@@ -267,7 +267,7 @@ Module CommissioningModule
         Return addressedCount
     End Function
 
-    Public Sub ReadDeviceInfo()
+    Public Sub ReadControllerInfo()
         Call MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
 
         'Read Manufacturer

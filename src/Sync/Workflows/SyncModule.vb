@@ -229,7 +229,7 @@ Namespace Sync.Workflows
                     If My.Forms.MainForm.App_CheckBox_TitleLocalize.Checked = True Then
 
                     Else
-                        CommissioningModule.ReadDeviceInfo()
+                        CommissioningModule.ReadControllerInfo()
                     End If
                 ElseIf Left(nodeName, 2) = StringTable.GetString(38352) Then                                                          '單一裝置
                     ' A mode 0 value reported by a device is handled only when it matches the slot
