@@ -81,11 +81,11 @@ Partial Public Class DeviceConfigForm
         MainFormHelper.HideWaitCircle()
     End Sub
 
-    Private Sub SetModeFh(sender As Object, e As EventArgs) Handles G102_Button_T102Up.Click
+    Private Sub SendUpToGroup(sender As Object, e As EventArgs) Handles G102_Button_T102Up.Click
         CommandSet.Up(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SetModeFi(sender As Object, e As EventArgs) Handles G102_Button_T102Down.Click
+    Private Sub SendDownToGroup(sender As Object, e As EventArgs) Handles G102_Button_T102Down.Click
         CommandSet.Down(CommandSet.SelectedAddress)
     End Sub
 
