@@ -23,11 +23,11 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub UpdateLevelLabel2(ByVal e As Object, ByVal o As System.EventArgs) Handles Ctrl_TrackBar_T102Level.Scroll
+    Private Sub UpdateAddressLevelLabel(ByVal e As Object, ByVal o As System.EventArgs) Handles Ctrl_TrackBar_T102Level.Scroll
         Ctrl_Label_T102Level.Text = MainFormHelper.FormatValue(0, Ctrl_TrackBar_T102Level.Value)
     End Sub
 
-    Private Sub ApplyAddressAndScene(ByVal e As Object, ByVal o As System.EventArgs) Handles Ctrl_Button_T102Recall.Click
+    Private Sub RecallAddressScene(ByVal e As Object, ByVal o As System.EventArgs) Handles Ctrl_Button_T102Recall.Click
         Try
             Dim iT102Addr, iT102Scene As Byte
             Dim sT102Value As String
@@ -46,7 +46,7 @@ Partial Public Class DeviceConfigForm
         End Try
     End Sub
 
-    Private Sub SendChannelLimits(ByVal e As Object, ByVal o As System.EventArgs) Handles Ctrl_Button_T102Save.Click
+    Private Sub SaveAddressParameters(ByVal e As Object, ByVal o As System.EventArgs) Handles Ctrl_Button_T102Save.Click
         Dim iT102Addr As Byte
         Dim sT102Value As String
 

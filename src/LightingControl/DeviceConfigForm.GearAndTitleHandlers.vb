@@ -612,10 +612,10 @@ Partial Public Class DeviceConfigForm
 
     ''' <summary>
     ''' The address box must be non-empty and must not contain the StringTable marker, or nothing is
-    ''' sent. The handlers down to SetT102MinimumLevel share this guard and differ only in the
+    ''' sent. The handlers down to SetAddressLevelOff share this guard and differ only in the
     ''' command and value sent.
     ''' </summary>
-    Private Sub RecallT102Address(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SendUpToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Up.Click
         Dim str0 As String
         Dim i0 As Byte
@@ -626,7 +626,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub StoreT102Address(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SendDownToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Down.Click
         Dim str0 As String
         Dim i0 As Byte
@@ -637,7 +637,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub ToggleT102Address(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SendStepUpToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102StepUp.Click
         Dim str0 As String
         Dim i0 As Byte
@@ -648,7 +648,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub SetT102AddressLevel(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SendStepDownToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102StepDown.Click
         Dim str0 As String
         Dim i0 As Byte
@@ -659,7 +659,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub SelectT102Address(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SendOnAndStepUpToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102OnAndStepUp.Click
         Dim str0 As String
         Dim i0 As Byte
@@ -670,7 +670,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub ClearT102Address(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SendStepDownAndOffToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102StepDownAndOff.Click
         Dim str0 As String
         Dim i0 As Byte
@@ -684,7 +684,7 @@ Partial Public Class DeviceConfigForm
     ''' <summary>
     ''' Sends 254 through DirectArcPower, the same value the T207 maximum button sends.
     ''' </summary>
-    Private Sub TurnOffT102(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SetAddressLevelMax(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Max.Click
         Dim str0 As String
         Dim i0 As Byte
@@ -698,7 +698,7 @@ Partial Public Class DeviceConfigForm
     ''' <summary>
     ''' Sends 1, as the T207 minimum button does.
     ''' </summary>
-    Private Sub SetT102FullLevel(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SetAddressLevelMin(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Min.Click
         Dim str0 As String
         Dim i0 As Byte
@@ -712,7 +712,7 @@ Partial Public Class DeviceConfigForm
     ''' <summary>
     ''' Sends 0, as the T207 off button does.
     ''' </summary>
-    Private Sub SetT102MinimumLevel(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub SetAddressLevelOff(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Off.Click
         Dim str0 As String
 

@@ -37,11 +37,11 @@ Partial Public Class DeviceConfigForm
         TempComboBox.SelectedIndex = TempLevelIndex
     End Sub
 
-    Private Sub NotifyT102Refresh(sender As Object, e As EventArgs) Handles Ctrl_ComboBox_T102Addr.Enter
+    Private Sub FillControllerGearAddresses(sender As Object, e As EventArgs) Handles Ctrl_ComboBox_T102Addr.Enter
         MainFormHelper.FillComboBoxExtended(102, sender)
     End Sub
 
-    Private Sub ApplyT102Settings(sender As Object, e As EventArgs) Handles G102_Button_T102Save.Click
+    Private Sub SaveGroupParameters(sender As Object, e As EventArgs) Handles G102_Button_T102Save.Click
         Dim TempLevel As Byte
 
         MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
@@ -89,57 +89,57 @@ Partial Public Class DeviceConfigForm
         CommandSet.Down(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SetModeFj(sender As Object, e As EventArgs) Handles G102_Button_T102StepUp.Click
+    Private Sub SendStepUpToGroup(sender As Object, e As EventArgs) Handles G102_Button_T102StepUp.Click
         CommandSet.StepUp(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SetModeFk(sender As Object, e As EventArgs) Handles G102_Button_T102StepDown.Click
+    Private Sub SendStepDownToGroup(sender As Object, e As EventArgs) Handles G102_Button_T102StepDown.Click
         CommandSet.StepDown(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SetModeFo(sender As Object, e As EventArgs) Handles G102_Button_T102OnAndStepUp.Click
+    Private Sub SendOnAndStepUpToGroup(sender As Object, e As EventArgs) Handles G102_Button_T102OnAndStepUp.Click
         CommandSet.OnAndStepUp(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SetModeFn(sender As Object, e As EventArgs) Handles G102_Button_T102StepDownAndOff.Click
+    Private Sub SendStepDownAndOffToGroup(sender As Object, e As EventArgs) Handles G102_Button_T102StepDownAndOff.Click
         CommandSet.StepDownAndOff(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SetLevelFull(sender As Object, e As EventArgs) Handles G102_Button_T102Max.Click
+    Private Sub SetGroupLevelMax(sender As Object, e As EventArgs) Handles G102_Button_T102Max.Click
         ' &HFE is 254, the highest value these buttons send; Min sends 1 and Off sends 0.
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, &HFE)
     End Sub
 
-    Private Sub SetLevelOne(sender As Object, e As EventArgs) Handles G102_Button_T102Min.Click
+    Private Sub SetGroupLevelMin(sender As Object, e As EventArgs) Handles G102_Button_T102Min.Click
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, 1)
     End Sub
 
-    Private Sub SetLevelOff2(sender As Object, e As EventArgs) Handles G102_Button_T102Off.Click
+    Private Sub SetGroupLevelOff(sender As Object, e As EventArgs) Handles G102_Button_T102Off.Click
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, 0)
     End Sub
 
-    Private Sub SetLevelFromTrackBar2(sender As Object, e As EventArgs) Handles G102_Button_T102Send.Click
+    Private Sub ApplyLevelToGroup(sender As Object, e As EventArgs) Handles G102_Button_T102Send.Click
         ' Sends the track bar's current value whether or not the label was updated.
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, G102_TrackBar_T102Level.Value)
     End Sub
 
-    Private Sub ApplySceneFromCombo(sender As Object, e As EventArgs) Handles G102_Button_T102Recall.Click
+    Private Sub RecallGroupScene(sender As Object, e As EventArgs) Handles G102_Button_T102Recall.Click
         Dim TempScene As Byte
 
         ' Takes the two characters from position 8, so the scene number is read correctly only
-        ' while the prefix used in PopulateSceneItems fills exactly seven characters. Val stops at
+        ' while the prefix used in FillGroupSceneNumbers fills exactly seven characters. Val stops at
         ' the end of the digits, so "3" and "12" both work. An empty box gives scene 0.
         TempScene = Val(Mid(G102_ComboBox_T102Scene.Text, 8, 2))
         CommandSet.GoToScene(CommandSet.SelectedAddress, TempScene)
     End Sub
 
-    Private Sub UpdateLevelLabel3(sender As Object, e As EventArgs) Handles G102_TrackBar_T102Level.Scroll
+    Private Sub UpdateGroupLevelLabel(sender As Object, e As EventArgs) Handles G102_TrackBar_T102Level.Scroll
         ' Scroll fires only on user movement, so setting Value in code leaves this label
         ' unchanged.
         G102_Label_T102Level.Text = MainFormHelper.FormatValue(0, G102_TrackBar_T102Level.Value)
     End Sub
 
-    Private Sub PopulateSceneItems(sender As Object, e As EventArgs) Handles G102_ComboBox_T102Scene.Enter
+    Private Sub FillGroupSceneNumbers(sender As Object, e As EventArgs) Handles G102_ComboBox_T102Scene.Enter
         Dim TempText As String
         Dim TempSceneText As String
         Dim TempIndex As Integer
@@ -436,7 +436,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub ApplyT102Address(sender As Object, e As EventArgs) Handles Ctrl_Button_T102FactorySetting.Click
+    Private Sub ResetGearToFactorySettings(sender As Object, e As EventArgs) Handles Ctrl_Button_T102FactorySetting.Click
         Dim TempDevAddr As String = Ctrl_ComboBox_T102Addr.Text
         Dim UID As Byte
         If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.GetString(36306)) Then
@@ -465,11 +465,11 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub NotifyT103Refresh(sender As Object, e As EventArgs) Handles Ctrl_ComboBox_T103Addr.Enter
+    Private Sub FillControllerDeviceAddresses(sender As Object, e As EventArgs) Handles Ctrl_ComboBox_T103Addr.Enter
         MainFormHelper.FillComboBoxExtended(103, sender)
     End Sub
 
-    Private Sub ApplyT103Address(sender As Object, e As EventArgs) Handles Ctrl_Button_T103FactorySetting.Click
+    Private Sub ResetDeviceToFactorySettings(sender As Object, e As EventArgs) Handles Ctrl_Button_T103FactorySetting.Click
         Dim TempDevAddr As String = Ctrl_ComboBox_T103Addr.Text
         Dim UID As Byte
         If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.GetString(36306)) Then
