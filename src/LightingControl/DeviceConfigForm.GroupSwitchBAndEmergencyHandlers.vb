@@ -391,11 +391,11 @@ Partial Public Class DeviceConfigForm
         WaitCircle_Button_Cancel.ForeColor = Color.Red
     End Sub
 
-    Private Sub NoOpHandlerA(sender As Object, e As EventArgs) Handles Switch_B_CheckBox_ToggleAB.Click
+    Private Sub OnToggleABClick(sender As Object, e As EventArgs) Handles Switch_B_CheckBox_ToggleAB.Click
 
     End Sub
 
-    Private Sub NoOpHandlerB(sender As Object, e As EventArgs) Handles Switch_B_CheckBox_ToggleCD.Click
+    Private Sub OnToggleCDClick(sender As Object, e As EventArgs) Handles Switch_B_CheckBox_ToggleCD.Click
 
     End Sub
 
@@ -417,7 +417,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub AcceptDigitsOnly(sender As Object, e As KeyPressEventArgs) Handles Pir_TextBox_LihtControl.KeyPress
+    Private Sub AcceptLightControlDigitsOnly(sender As Object, e As KeyPressEventArgs) Handles Pir_TextBox_LihtControl.KeyPress
         ' Control characters pass so Backspace still works. Pasted text does not go through this
         ' filter, so the TextChanged handler clamps the value.
         If Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) Then
@@ -425,7 +425,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub ResetLihtRange(sender As Object, e As EventArgs) Handles Pir_TextBox_LihtControl.TextChanged
+    Private Sub ClampLightControlValue(sender As Object, e As EventArgs) Handles Pir_TextBox_LihtControl.TextChanged
         ' 0 to 65535 is the full unsigned 16-bit range.
         ValueFormatter.ClampTextToRange(Pir_TextBox_LihtControl, 0, 65535)
     End Sub
@@ -494,7 +494,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub ShowT102TabData(sender As Object, e As TabControlEventArgs) Handles A102A_GroupBox_Status.Selected
+    Private Sub ReadSelectedGearTab(sender As Object, e As TabControlEventArgs) Handles A102A_GroupBox_Status.Selected
         ' Each tab reads its block for SelectedAddress into CurrentSlot before showing it, so the
         ' display reflects the read just made.
         If e.TabPage Is TabControlT102A_Status Then
@@ -528,64 +528,64 @@ Partial Public Class DeviceConfigForm
         ContextMenuStrip_Language.Show(CType(CallByName(sender, StringTable.GetString(98236), CallType.Get, New System.Drawing.Point(0, CInt(CallByName(sender, StringTable.GetString(98266), CallType.Get)))), System.Drawing.Point))
     End Sub
 
-    Private Sub OpenManualPage1(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub ApplyFirstLanguage(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
         ' Applies a UI language; no page is opened.
         UiTextLocalizer.ApplyLanguageToUi(StringTable.GetString(95864))
     End Sub
 
-    Private Sub OpenManualPage2(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub ApplySecondLanguage(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
         UiTextLocalizer.ApplyLanguageToUi(StringTable.GetString(98492))
     End Sub
 
-    Private Sub SendCommandIy(sender As Object, e As EventArgs) Handles T202_Button_ResetLampBurningHours.Click
+    Private Sub ResetLampBurningHours(sender As Object, e As EventArgs) Handles T202_Button_ResetLampBurningHours.Click
         ' Each emergency button sends EnableDeviceType(1) just before its channel command; keep the
         ' two together and in this order.
         CommandSet.EnableDeviceType(1)
         CommandSet.EmergencyResetLampTime(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SendCommandIt(sender As Object, e As EventArgs) Handles T202_Button_FunctionStart.Click
+    Private Sub StartFunctionTest(sender As Object, e As EventArgs) Handles T202_Button_FunctionStart.Click
         CommandSet.EnableDeviceType(1)
         CommandSet.EmergencyStartFunctionTest(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SendCommandIv(sender As Object, e As EventArgs) Handles T202_Button_FunctionStop.Click
+    Private Sub StopFunctionTest(sender As Object, e As EventArgs) Handles T202_Button_FunctionStop.Click
         CommandSet.EnableDeviceType(1)
         CommandSet.EmergencyStopTest(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SendCommandIu(sender As Object, e As EventArgs) Handles T202_Button_DurationStart.Click
+    Private Sub StartDurationTest(sender As Object, e As EventArgs) Handles T202_Button_DurationStart.Click
         CommandSet.EnableDeviceType(1)
         CommandSet.EmergencyStartDurationTest(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SendCommandIvAlt(sender As Object, e As EventArgs) Handles T202_Button_DurationStop.Click
+    Private Sub StopDurationTest(sender As Object, e As EventArgs) Handles T202_Button_DurationStop.Click
         CommandSet.EnableDeviceType(1)
         ' Sends the same command 229 as the function-stop button.
         CommandSet.EmergencyStopTest(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SendCommandIq(sender As Object, e As EventArgs) Handles T202_Button_GotoInhibitMode.Click
+    Private Sub GotoInhibitMode(sender As Object, e As EventArgs) Handles T202_Button_GotoInhibitMode.Click
         CommandSet.EnableDeviceType(1)
         CommandSet.EmergencyInhibit(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SendCommandIp(sender As Object, e As EventArgs) Handles T202_Button_GotoRestMode.Click
+    Private Sub GotoRestMode(sender As Object, e As EventArgs) Handles T202_Button_GotoRestMode.Click
         CommandSet.EnableDeviceType(1)
         CommandSet.EmergencyRest(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SendCommandIr(sender As Object, e As EventArgs) Handles T202_Button_TerminateInhibitRestMode.Click
+    Private Sub TerminateInhibitRestMode(sender As Object, e As EventArgs) Handles T202_Button_TerminateInhibitRestMode.Click
         CommandSet.EnableDeviceType(1)
         CommandSet.EmergencyReLightResetInhibit(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub SendCommandJg(sender As Object, e As EventArgs) Handles T202_Button_Identify.Click
+    Private Sub StartIdentification(sender As Object, e As EventArgs) Handles T202_Button_Identify.Click
         CommandSet.EnableDeviceType(1)
         CommandSet.EmergencyStartIdentification(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub AcceptDigitsOnlyB(sender As Object, e As KeyPressEventArgs) Handles T202_TextBox_ProlongTime.KeyPress, T202_TextBox_TestDelayTime.KeyPress, T202_TextBox_FunctionInterval.KeyPress,
+    Private Sub AcceptEmergencyDigitsOnly(sender As Object, e As KeyPressEventArgs) Handles T202_TextBox_ProlongTime.KeyPress, T202_TextBox_TestDelayTime.KeyPress, T202_TextBox_FunctionInterval.KeyPress,
                                                                               T202_TextBox_EmergencyMaxLevel.KeyPress, T202_TextBox_EmergencyMinLevel.KeyPress, T202_TextBox_EmergencyLevel.KeyPress, T202_TextBox_DurationInterval.KeyPress
         ' Applies to every T202 numeric box; the ranges are enforced by each box's own TextChanged
         ' handler.
