@@ -128,7 +128,7 @@ Partial Public Class DeviceConfigForm
         CommandSet.ColourActivate(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub PopulateCodeList(ByVal e As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub FillColourTemperatureList(ByVal e As Object, ByVal o As System.EventArgs) Handles _
                 T209_ComboBox_WarmLed.Enter, T209_ComboBox_Scene30.Enter, T209_ComboBox_Warmest.Enter, _
                 T209_ComboBox_Scene31.Enter, T209_ComboBox_Scene24.Enter, T209_ComboBox_Scene23.Enter, _
                 T209_ComboBox_Scene22.Enter, T209_ComboBox_Scene21.Enter, T209_ComboBox_Scene20.Enter, _
@@ -182,11 +182,11 @@ Partial Public Class DeviceConfigForm
         SwitchPageLoader.ResetLayout()
     End Sub
 
-    Private Sub SendCommandFromSender(ByVal e As Object, ByVal o As System.EventArgs) Handles T103_ComboBox_ShortAddr.Enter
+    Private Sub FillDeviceShortAddresses(ByVal e As Object, ByVal o As System.EventArgs) Handles T103_ComboBox_ShortAddr.Enter
         MainFormHelper.FillComboBox(103, e)
     End Sub
 
-    Private Sub UpdateBitmaskButtons(ByVal e As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub ToggleDeviceGroupMembership(ByVal e As Object, ByVal o As System.EventArgs) Handles _
        T103_Button_Group0.Click, T103_Button_Group1.Click, T103_Button_Group2.Click, T103_Button_Group3.Click, _
     T103_Button_Group4.Click, T103_Button_Group5.Click, T103_Button_Group6.Click, T103_Button_Group7.Click, _
     T103_Button_Group8.Click, T103_Button_Group9.Click, T103_Button_Group10.Click, T103_Button_Group11.Click, _
@@ -286,7 +286,7 @@ Partial Public Class DeviceConfigForm
         Next
     End Sub
 
-    Private Sub UpdateFlagCheckBox(ByVal e As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub ApplyAppCtrlEnable(ByVal e As Object, ByVal o As System.EventArgs) Handles _
      Switch_CheckBox_AppCtrlEnable.Click, Switch_B_CheckBox_AppCtrlEnable.Click, RotSwitch_CheckBox_AppCtrlEnable.Click, _
      Pir_CheckBox_AppCtrlEnable.Click, Rot_CheckBox_AppCtrlEnable.Click, T3x_CheckBox_AppCtrlEnable.Click
 
@@ -314,7 +314,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub UpdateFullCheckBox(ByVal e As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub ApplyPowerCycleEnable(ByVal e As Object, ByVal o As System.EventArgs) Handles _
         Switch_CheckBox_PowerCycEnable.Click, Switch_B_CheckBox_PowerCycEnable.Click, RotSwitch_CheckBox_PowerCycEnable.Click, _
     Pir_CheckBox_PowerCycEnable.Click, Rot_CheckBox_PowerCycEnable.Click, T3x_CheckBox_PowerCycEnable.Click
 
@@ -344,7 +344,7 @@ Partial Public Class DeviceConfigForm
         DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CommandSet.SelectedSourceIndex)
     End Sub
 
-    Private Sub SelectAddressChanged(ByVal e As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub FillSwitchDestinationAddresses(ByVal e As Object, ByVal o As System.EventArgs) Handles _
         Switch_ComboBox_DesAddr1.Enter, Switch_ComboBox_DesAddr2.Enter, Switch_ComboBox_DesAddr3.Enter, _
         Switch_ComboBox_DesAddr4.Enter
 
@@ -352,11 +352,11 @@ Partial Public Class DeviceConfigForm
     End Sub
 
 
-    Private Sub FillSceneCombo(ByVal e As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommShort1.Enter, RotSwitch_ComboBox_CommShort1.Enter
+    Private Sub FillShortPressCommands(ByVal e As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommShort1.Enter, RotSwitch_ComboBox_CommShort1.Enter
         PopulateModeItems(StringTable.GetString(53866), CType(e, ComboBox))
     End Sub
 
-    Private Sub FillCommShortItems(ByVal e As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommShort2.Enter, RotSwitch_ComboBox_CommShort2.Enter
+    Private Sub FillShortPressValues(ByVal e As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommShort2.Enter, RotSwitch_ComboBox_CommShort2.Enter
         Dim i As Integer
         Dim sOrgValue As String
         Dim ThisComboBox As ComboBox = CType(e, ComboBox)
@@ -397,7 +397,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub FillSecondCommCombo(ByVal e As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommLong1.Enter, RotSwitch_ComboBox_CommLong1.Enter
+    Private Sub FillLongPressCommands(ByVal e As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommLong1.Enter, RotSwitch_ComboBox_CommLong1.Enter
         PopulateModeItems(StringTable.GetString(50884), CType(e, ComboBox))
     End Sub
 
@@ -455,7 +455,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub TurnOffAllLights(ByVal e As Object, ByVal o As System.EventArgs) Handles ButtonDebug1.Click
+    Private Sub QueryAllGearPresent(ByVal e As Object, ByVal o As System.EventArgs) Handles ButtonDebug1.Click
         CommandSet.QueryControlGearPresent(255)
     End Sub
 
@@ -463,7 +463,7 @@ Partial Public Class DeviceConfigForm
         RichTextBoxDebug.Text = ""
     End Sub
 
-    Private Sub ReloadAddressState(ByVal e As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub FillRotDestinationAddresses(ByVal e As Object, ByVal o As System.EventArgs) Handles _
        Rot_ComboBox_DesAddr1.Enter, Rot_ComboBox_DesAddr2.Enter, Rot_ComboBox_DesAddr3.Enter, Rot_ComboBox_DesAddr4.Enter
         MainFormHelper.FillComboBoxExtended(102, e)
     End Sub
@@ -592,11 +592,11 @@ Partial Public Class DeviceConfigForm
     Private Sub HandleNoOp(ByVal e As Object, ByVal o As System.EventArgs) Handles T209_ComboBox_SystemFailureLevel.SelectedIndexChanged
 
     End Sub
-    Private Sub ResetAddressState(ByVal e As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_DesAddr1.Enter, Pir_ComboBox_DesAddr2.Enter, Pir_ComboBox_DesAddr3.Enter, Pir_ComboBox_DesAddr4.Enter
+    Private Sub FillPirDestinationAddresses(ByVal e As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_DesAddr1.Enter, Pir_ComboBox_DesAddr2.Enter, Pir_ComboBox_DesAddr3.Enter, Pir_ComboBox_DesAddr4.Enter
         MainFormHelper.FillComboBoxExtended(102, e)
     End Sub
 
-    Private Sub FillSpecialItemList(ByVal e As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_Fadetime.Enter
+    Private Sub FillPirFadeTimeList(ByVal e As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_Fadetime.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
@@ -665,7 +665,7 @@ Partial Public Class DeviceConfigForm
         ThisComboBox.SelectedIndex = iIndexOfOrgValue
     End Sub
 
-    Private Sub FillAddressList(ByVal e As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_AbsenceLevel.Enter, Pir_ComboBox_PresenceLevel.Enter
+    Private Sub FillPirLevelList(ByVal e As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_AbsenceLevel.Enter, Pir_ComboBox_PresenceLevel.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String

@@ -159,7 +159,7 @@ Partial Public Class DeviceConfigForm
         G102_ComboBox_T102Scene.SelectedIndex = TempSceneIndex
     End Sub
 
-    Private Sub SwitchAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103SwitchBApp.Selected
+    Private Sub SwitchBAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103SwitchBApp.Selected
         ' SelectedSourceIndex is shared with the rotary-switch tabs, which add 2 to their index; this tab
         ' writes its own index unchanged.
         CommandSet.SelectedSourceIndex = TabControlT103SwitchBApp.SelectedIndex
@@ -167,7 +167,7 @@ Partial Public Class DeviceConfigForm
         DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CStr(CommandSet.SelectedSourceIndex))
     End Sub
 
-    Private Sub NotifyT102Reload(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_DesAddr4.Enter, Switch_B_ComboBox_DesAddr3.Enter,
+    Private Sub FillSwitchBDestinationAddresses(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_DesAddr4.Enter, Switch_B_ComboBox_DesAddr3.Enter,
                                                                        Switch_B_ComboBox_DesAddr2.Enter, Switch_B_ComboBox_DesAddr1.Enter
         MainFormHelper.FillComboBoxExtended(102, sender)
     End Sub
@@ -330,13 +330,13 @@ Partial Public Class DeviceConfigForm
         PopulateModeItems(StringTable.GetString(53866), sender)
     End Sub
 
-    Private Sub PopulateCommShort1Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort2.Enter
+    Private Sub PopulateCommShort2Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort2.Enter
         ' This box's items depend on the current choice in CommShort1 and are rebuilt each time
         ' the box is entered.
         PopulateSecondaryItems(Switch_B_ComboBox_CommShort1, sender)
     End Sub
 
-    Private Sub PopulateCommShort3Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort4.Enter
+    Private Sub PopulateCommShort4Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommShort4.Enter
         PopulateSecondaryItems(Switch_B_ComboBox_CommShort3, sender)
     End Sub
 
@@ -352,11 +352,11 @@ Partial Public Class DeviceConfigForm
         PopulateModeItems(StringTable.GetString(50884), sender)
     End Sub
 
-    Private Sub PopulateCommLong1Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong2.Enter
+    Private Sub PopulateCommLong2Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong2.Enter
         PopulateSecondaryItems(Switch_B_ComboBox_CommLong1, sender)
     End Sub
 
-    Private Sub PopulateCommLong3Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong4.Enter
+    Private Sub PopulateCommLong4Items(sender As Object, e As EventArgs) Handles Switch_B_ComboBox_CommLong4.Enter
         PopulateSecondaryItems(Switch_B_ComboBox_CommLong3, sender)
     End Sub
 
@@ -368,7 +368,7 @@ Partial Public Class DeviceConfigForm
         UpdateVisibility(StringTable.GetString(50884), sender, Switch_B_ComboBox_CommLong4)
     End Sub
 
-    Private Sub SwitchRotAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103RotSwitchApp.Selected
+    Private Sub RotSwitchAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103RotSwitchApp.Selected
         ' Rotary-switch indices are shifted by 2 in the shared SelectedSourceIndex, so the first rotary
         ' tab gives 2.
         CommandSet.SelectedSourceIndex = TabControlT103RotSwitchApp.SelectedIndex + 2
@@ -376,7 +376,7 @@ Partial Public Class DeviceConfigForm
         DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CStr(CommandSet.SelectedSourceIndex))
     End Sub
 
-    Private Sub NotifyT102Sync(sender As Object, e As EventArgs) Handles RotSwitch_ComboBox_DesAddr8.Enter, RotSwitch_ComboBox_DesAddr7.Enter, RotSwitch_ComboBox_DesAddr6.Enter, RotSwitch_ComboBox_DesAddr5.Enter,
+    Private Sub FillRotSwitchDestinationAddresses(sender As Object, e As EventArgs) Handles RotSwitch_ComboBox_DesAddr8.Enter, RotSwitch_ComboBox_DesAddr7.Enter, RotSwitch_ComboBox_DesAddr6.Enter, RotSwitch_ComboBox_DesAddr5.Enter,
                                                                      RotSwitch_ComboBox_DesAddr4.Enter, RotSwitch_ComboBox_DesAddr3.Enter, RotSwitch_ComboBox_DesAddr2.Enter, RotSwitch_ComboBox_DesAddr1.Enter
         MainFormHelper.FillComboBoxExtended(102, sender)
     End Sub
