@@ -17,7 +17,7 @@ Partial Public Class DeviceConfigForm
     ''' Rebuilds the 256 level entries each time one of these boxes gains focus, so the text follows
     ''' the current slot's curve type. The previous choice is kept by matching its text.
     ''' </summary>
-    Private Sub FillTableAddresses(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub FillLevelList(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_ComboBox_Maxlevel.Enter, T207_ComboBox_SystemFailureLevel.Enter, T207_ComboBox_MinLevel.Enter, T207_ComboBox_PowerOnLevel.Enter, T207_ComboBox_Scene0.Enter, _
         T207_ComboBox_Scene1.Enter, T207_ComboBox_Scene2.Enter, T207_ComboBox_Scene3.Enter, T207_ComboBox_Scene4.Enter, T207_ComboBox_Scene5.Enter, T207_ComboBox_Scene6.Enter, _
         T207_ComboBox_Scene7.Enter, T207_ComboBox_Scene8.Enter, T207_ComboBox_Scene9.Enter, T207_ComboBox_Scene10.Enter, T207_ComboBox_Scene11.Enter, _
@@ -60,9 +60,9 @@ Partial Public Class DeviceConfigForm
 
     ''' <summary>
     ''' Fills 16 entries, codes 0 to 15, from BuildCodeText and keeps the previous choice the same
-    ''' way as FillTableAddresses.
+    ''' way as FillLevelList.
     ''' </summary>
-    Private Sub FillChannelNumbers(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub FillFadeTimeList(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_ComboBox_FadeTime.Enter, Ctrl_ComboBox_T102FadeTime.Enter, T209_ComboBox_FadeTime.Enter, G102_ComboBox_T102FadeTime.Enter
         Dim curText As String
         Dim curInt As Integer
@@ -85,10 +85,10 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     ''' <summary>
-    ''' Same as FillChannelNumbers but uses BuildCodeTextInverse. An unmatched text again falls back
+    ''' Same as FillFadeTimeList but uses BuildCodeTextInverse. An unmatched text again falls back
     ''' to index 0.
     ''' </summary>
-    Private Sub FillGroupNumbers(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub FillFadeRateList(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_ComboBox_FadeRate.Enter, Ctrl_ComboBox_T102FadeRate.Enter, T209_ComboBox_FadeRate.Enter, G102_ComboBox_T102FadeRate.Enter
         Dim curText As String
         Dim curInt As Integer
@@ -114,7 +114,7 @@ Partial Public Class DeviceConfigForm
     ''' expects the bit to clear. Gainsboro takes the AddToGroup path, which expects it to
     ''' set.
     ''' </summary>
-    Private Sub ToggleChannelButtons(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub ToggleGearGroupMembership(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T102_Button_Group0.Click, T102_Button_Group1.Click, T102_Button_Group2.Click, T102_Button_Group3.Click, T102_Button_Group4.Click, T102_Button_Group5.Click, _
         T102_Button_Group6.Click, T102_Button_Group7.Click, T102_Button_Group8.Click, T102_Button_Group9.Click, T102_Button_Group10.Click, _
         T102_Button_Group11.Click, T102_Button_Group12.Click, T102_Button_Group13.Click, T102_Button_Group14.Click, T102_Button_Group15.Click
@@ -164,7 +164,7 @@ Partial Public Class DeviceConfigForm
     ''' <summary>
     ''' Full sync runs only after the user confirms with OK. Any other dialog result does nothing.
     ''' </summary>
-    Private Sub ConfirmSaveSettings(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub ConfirmAndRunFullSync(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_TitleScan.Click
         Dim i As DialogResult
         i = MessageDialog.ShowConfirmDialog(UiTextLocalizer.TranslateText(StringTable.GetString(97820)), UiTextLocalizer.TranslateText(StringTable.GetString(97842)), UiTextLocalizer.TranslateText(StringTable.GetString(98142)), UiTextLocalizer.TranslateText(StringTable.GetString(98154)), Me)
@@ -332,7 +332,7 @@ Partial Public Class DeviceConfigForm
     ''' Recalls the scene whose number is the button text before its last separator. Val gives 0 for
     ''' text with no leading digits, so such a button sends scene 0. Numbers 16 to 255 are not sent.
     ''' </summary>
-    Private Sub SetPresetLevel(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub RecallSceneFromButton(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_Button_Scene0.Click, T207_Button_Scene1.Click, T207_Button_Scene2.Click, T207_Button_Scene3.Click, T207_Button_Scene4.Click, _
         T207_Button_Scene5.Click, T207_Button_Scene6.Click, T207_Button_Scene7.Click, T207_Button_Scene8.Click, T207_Button_Scene9.Click, _
         T207_Button_Scene10.Click, T207_Button_Scene11.Click, T207_Button_Scene12.Click, T207_Button_Scene13.Click, _
@@ -417,7 +417,7 @@ Partial Public Class DeviceConfigForm
     ''' LedSelectDimmingCurve, then queries with LedQueryDimmingCurve. Level settings reload
     ''' only on a reply of 0 or more.
     ''' </summary>
-    Private Sub ApplyLinearSettings(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub ApplyDimmingCurve(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T207_RadioButton_Linear.Click, T207_RadioButton_Log.Click
         MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
         If T207_RadioButton_Linear.Checked Then
@@ -442,7 +442,7 @@ Partial Public Class DeviceConfigForm
     ''' Re-reads the selected device only for addresses 1 to 127, through the module that matches
     ''' its SelectedNodeKind type.
     ''' </summary>
-    Private Sub IdentifyDevice(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub ReadSelectedDevice(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_TitleRead.Click
         If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
             If CommandSet.SelectedNodeKind = 102 Then
@@ -453,7 +453,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub ShowContextMenuAtControl(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub ShowTreeMenuAtButton(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_Collapse.Click
         Dim pt As Point
         ' Both member names come from StringTable and are resolved at run time by CallByName. A
@@ -517,7 +517,7 @@ Partial Public Class DeviceConfigForm
     ''' then removes the matching tree nodes and re-reads the device. Any exception is logged, and
     ''' a failure partway leaves the tree as far as it got.
     ''' </summary>
-    Private Sub RemoveDeviceFromNetwork(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub ResetSelectedDevice(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_TitleReset.Click
         Try
             Dim i As DialogResult
@@ -549,7 +549,7 @@ Partial Public Class DeviceConfigForm
     ''' Runs commissioning for each checked device type after confirmation. For New, the 102 module
     ''' gets 255 and the 103 module gets 127. For All, they get 0 and 255.
     ''' </summary>
-    Private Sub ClearAddressSelection(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    Private Sub CommissionCheckedTypes(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_Address.Click
         Dim i As DialogResult
         Dim i0 As Byte
