@@ -10,7 +10,7 @@ Namespace LightingControl
 Partial Public Class DeviceConfigForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub ApplyLevelToAddress(ByVal sender As Object, ByVal o As System.EventArgs) Handles Ctrl_Button_T102Send.Click
+    Private Sub ApplyLevelToAddress(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ctrl_Button_T102Send.Click
         Dim iT102Addr As Byte
         Dim sT102Value As String
 
@@ -23,11 +23,11 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub UpdateAddressLevelLabel(ByVal sender As Object, ByVal o As System.EventArgs) Handles Ctrl_TrackBar_T102Level.Scroll
+    Private Sub UpdateAddressLevelLabel(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ctrl_TrackBar_T102Level.Scroll
         Ctrl_Label_T102Level.Text = MainFormHelper.FormatValue(0, Ctrl_TrackBar_T102Level.Value)
     End Sub
 
-    Private Sub RecallAddressScene(ByVal sender As Object, ByVal o As System.EventArgs) Handles Ctrl_Button_T102Recall.Click
+    Private Sub RecallAddressScene(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ctrl_Button_T102Recall.Click
         Try
             Dim iT102Addr, iT102Scene As Byte
             Dim sT102Value As String
@@ -46,7 +46,7 @@ Partial Public Class DeviceConfigForm
         End Try
     End Sub
 
-    Private Sub SaveAddressParameters(ByVal sender As Object, ByVal o As System.EventArgs) Handles Ctrl_Button_T102Save.Click
+    Private Sub SaveAddressParameters(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ctrl_Button_T102Save.Click
         Dim iT102Addr As Byte
         Dim sT102Value As String
 
@@ -91,7 +91,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub SetLevelToMaximum(ByVal sender As Object, ByVal o As System.EventArgs) Handles T209_Button_Max.Click
+    Private Sub SetLevelToMaximum(ByVal sender As Object, ByVal e As System.EventArgs) Handles T209_Button_Max.Click
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, 254)
         ' The label and track bar show the slot's cached maximum rather than the 254 sent. Setting
         ' a TrackBar value outside its Minimum..Maximum throws, so the cached limits must stay
@@ -100,18 +100,18 @@ Partial Public Class DeviceConfigForm
         T209_TrackBar_Level.Value = CommandSet.ChannelStates(CommandSet.CurrentSlot).MaxLevel
     End Sub
 
-    Private Sub SetLevelToMinimum(ByVal sender As Object, ByVal o As System.EventArgs) Handles T209_Button_Min.Click
+    Private Sub SetLevelToMinimum(ByVal sender As Object, ByVal e As System.EventArgs) Handles T209_Button_Min.Click
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, 1)
         T209_Label_Level.Text = MainFormHelper.FormatValue(0, CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel) 'refresh the lable as SC4will set the level as its)(>0xFE)
         T209_TrackBar_Level.Value = CommandSet.ChannelStates(CommandSet.CurrentSlot).MinLevel
     End Sub
-    Private Sub SetLevelToOff(ByVal sender As Object, ByVal o As System.EventArgs) Handles T209_Button_Off.Click
+    Private Sub SetLevelToOff(ByVal sender As Object, ByVal e As System.EventArgs) Handles T209_Button_Off.Click
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, 0)
         T209_Label_Level.Text = MainFormHelper.FormatValue(0, 0)    'refresh the lable as SC4will set the level as its 0)
         T209_TrackBar_Level.Value = 0
     End Sub
 
-    Private Sub SendColorTemperature(ByVal sender As Object, ByVal o As System.EventArgs) Handles T209_Button_Send.Click
+    Private Sub SendColorTemperature(ByVal sender As Object, ByVal e As System.EventArgs) Handles T209_Button_Send.Click
         Dim iT209Level As Integer
 
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, T209_TrackBar_Level.Value)
@@ -128,7 +128,7 @@ Partial Public Class DeviceConfigForm
         CommandSet.ColourActivate(CommandSet.SelectedAddress)
     End Sub
 
-    Private Sub FillColourTemperatureList(ByVal sender As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub FillColourTemperatureList(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
                 T209_ComboBox_WarmLed.Enter, T209_ComboBox_Scene30.Enter, T209_ComboBox_Warmest.Enter, _
                 T209_ComboBox_Scene31.Enter, T209_ComboBox_Scene24.Enter, T209_ComboBox_Scene23.Enter, _
                 T209_ComboBox_Scene22.Enter, T209_ComboBox_Scene21.Enter, T209_ComboBox_Scene20.Enter, _
@@ -168,25 +168,25 @@ Partial Public Class DeviceConfigForm
         ThisComboBox.SelectedIndex = iIndexOfOrgColor
     End Sub
 
-    Private Sub UpdateLevelLabelFromTrackBar(ByVal sender As Object, ByVal o As System.EventArgs) Handles T209_TrackBar_Level.Scroll
+    Private Sub UpdateLevelLabelFromTrackBar(ByVal sender As Object, ByVal e As System.EventArgs) Handles T209_TrackBar_Level.Scroll
         T209_Label_Level.Text = MainFormHelper.FormatValue(0, T209_TrackBar_Level.Value)
     End Sub
-    Private Sub UpdateTcLabel(ByVal sender As Object, ByVal o As System.EventArgs) Handles T209_TrackBar_Tc.Scroll
+    Private Sub UpdateTcLabel(ByVal sender As Object, ByVal e As System.EventArgs) Handles T209_TrackBar_Tc.Scroll
         T209_Label_Tc.Text = T209_TrackBar_Tc.Value
     End Sub
 
     ''' <summary>
     ''' T103事件
     ''' </summary>
-    Private Sub OnTabSelectedRefresh(ByVal sender As Object, ByVal o As System.Windows.Forms.TabControlEventArgs) Handles TabControlT103Switch.Selected
+    Private Sub OnTabSelectedRefresh(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles TabControlT103Switch.Selected
         SwitchPageLoader.ResetLayout()
     End Sub
 
-    Private Sub FillDeviceShortAddresses(ByVal sender As Object, ByVal o As System.EventArgs) Handles T103_ComboBox_ShortAddr.Enter
+    Private Sub FillDeviceShortAddresses(ByVal sender As Object, ByVal e As System.EventArgs) Handles T103_ComboBox_ShortAddr.Enter
         MainFormHelper.FillComboBox(103, sender)
     End Sub
 
-    Private Sub ToggleDeviceGroupMembership(ByVal sender As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub ToggleDeviceGroupMembership(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
        T103_Button_Group0.Click, T103_Button_Group1.Click, T103_Button_Group2.Click, T103_Button_Group3.Click, _
     T103_Button_Group4.Click, T103_Button_Group5.Click, T103_Button_Group6.Click, T103_Button_Group7.Click, _
     T103_Button_Group8.Click, T103_Button_Group9.Click, T103_Button_Group10.Click, T103_Button_Group11.Click, _
@@ -286,7 +286,7 @@ Partial Public Class DeviceConfigForm
         Next
     End Sub
 
-    Private Sub ApplyAppCtrlEnable(ByVal sender As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub ApplyAppCtrlEnable(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
      Switch_CheckBox_AppCtrlEnable.Click, Switch_B_CheckBox_AppCtrlEnable.Click, RotSwitch_CheckBox_AppCtrlEnable.Click, _
      Pir_CheckBox_AppCtrlEnable.Click, Rot_CheckBox_AppCtrlEnable.Click, T3x_CheckBox_AppCtrlEnable.Click
 
@@ -314,7 +314,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub ApplyPowerCycleEnable(ByVal sender As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub ApplyPowerCycleEnable(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         Switch_CheckBox_PowerCycEnable.Click, Switch_B_CheckBox_PowerCycEnable.Click, RotSwitch_CheckBox_PowerCycEnable.Click, _
     Pir_CheckBox_PowerCycEnable.Click, Rot_CheckBox_PowerCycEnable.Click, T3x_CheckBox_PowerCycEnable.Click
 
@@ -336,7 +336,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub SwitchAppTab(ByVal sender As Object, ByVal o As System.Windows.Forms.TabControlEventArgs) Handles TabControlT103SwitchApp.Selected
+    Private Sub SwitchAppTab(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles TabControlT103SwitchApp.Selected
         SwitchPageLoader.ResetLayout()
         ' The tab index becomes SelectedSourceIndex before the combo boxes are refreshed for it.
         CommandSet.SelectedSourceIndex = TabControlT103SwitchApp.SelectedIndex
@@ -344,7 +344,7 @@ Partial Public Class DeviceConfigForm
         DeviceIO.AppendDebugLog(StringTable.GetString(98436) & CommandSet.SelectedSourceIndex)
     End Sub
 
-    Private Sub FillSwitchDestinationAddresses(ByVal sender As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub FillSwitchDestinationAddresses(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         Switch_ComboBox_DesAddr1.Enter, Switch_ComboBox_DesAddr2.Enter, Switch_ComboBox_DesAddr3.Enter, _
         Switch_ComboBox_DesAddr4.Enter
 
@@ -352,11 +352,11 @@ Partial Public Class DeviceConfigForm
     End Sub
 
 
-    Private Sub FillShortPressCommands(ByVal sender As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommShort1.Enter, RotSwitch_ComboBox_CommShort1.Enter
+    Private Sub FillShortPressCommands(ByVal sender As Object, ByVal e As System.EventArgs) Handles Switch_ComboBox_CommShort1.Enter, RotSwitch_ComboBox_CommShort1.Enter
         PopulateModeItems(StringTable.GetString(53866), CType(sender, ComboBox))
     End Sub
 
-    Private Sub FillShortPressValues(ByVal sender As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommShort2.Enter, RotSwitch_ComboBox_CommShort2.Enter
+    Private Sub FillShortPressValues(ByVal sender As Object, ByVal e As System.EventArgs) Handles Switch_ComboBox_CommShort2.Enter, RotSwitch_ComboBox_CommShort2.Enter
         Dim i As Integer
         Dim sOrgValue As String
         Dim ThisComboBox As ComboBox = CType(sender, ComboBox)
@@ -397,11 +397,11 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub FillLongPressCommands(ByVal sender As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommLong1.Enter, RotSwitch_ComboBox_CommLong1.Enter
+    Private Sub FillLongPressCommands(ByVal sender As Object, ByVal e As System.EventArgs) Handles Switch_ComboBox_CommLong1.Enter, RotSwitch_ComboBox_CommLong1.Enter
         PopulateModeItems(StringTable.GetString(50884), CType(sender, ComboBox))
     End Sub
 
-    Private Sub ToggleCommShort2Visibility(ByVal sender As Object, ByVal o As System.EventArgs) Handles Switch_ComboBox_CommShort1.TextChanged
+    Private Sub ToggleCommShort2Visibility(ByVal sender As Object, ByVal e As System.EventArgs) Handles Switch_ComboBox_CommShort1.TextChanged
         Dim ThisComboBox As ComboBox
 
         ThisComboBox = CType(sender, ComboBox)
@@ -418,7 +418,7 @@ Partial Public Class DeviceConfigForm
     ''' <summary>
     ''' 本地化配置
     ''' </summary>
-    Private Sub LocalizeSelectedItem(ByVal sender As Object, ByVal o As System.EventArgs) Handles Localize_Button_Goto.Click
+    Private Sub LocalizeSelectedItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles Localize_Button_Goto.Click
 
         Dim sTemp, sType As String
         Dim iIndexByte, iAddr As Integer
@@ -455,20 +455,20 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub QueryAllGearPresent(ByVal sender As Object, ByVal o As System.EventArgs) Handles ButtonDebug1.Click
+    Private Sub QueryAllGearPresent(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonDebug1.Click
         CommandSet.QueryControlGearPresent(255)
     End Sub
 
-    Private Sub ClearDebugLog(ByVal sender As Object, ByVal o As System.EventArgs) Handles Button1.Click
+    Private Sub ClearDebugLog(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         RichTextBoxDebug.Text = ""
     End Sub
 
-    Private Sub FillRotDestinationAddresses(ByVal sender As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub FillRotDestinationAddresses(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
        Rot_ComboBox_DesAddr1.Enter, Rot_ComboBox_DesAddr2.Enter, Rot_ComboBox_DesAddr3.Enter, Rot_ComboBox_DesAddr4.Enter
         MainFormHelper.FillComboBoxExtended(102, sender)
     End Sub
 
-    Private Sub FillHundredsList(ByVal sender As Object, ByVal o As System.EventArgs) Handles Rot_ComboBox_TcStep.Enter, RotSwitch_ComboBox_TcStep.Enter
+    Private Sub FillHundredsList(ByVal sender As Object, ByVal e As System.EventArgs) Handles Rot_ComboBox_TcStep.Enter, RotSwitch_ComboBox_TcStep.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
@@ -491,7 +491,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
 
-    Private Sub FillTwentyToNinetyList(ByVal sender As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub FillTwentyToNinetyList(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
      Rot_ComboBox_Warmest.Enter, Rot_ComboBox_Coolest.Enter, Rot_ComboBox_SyncTc.Enter, _
      RotSwitch_ComboBox_Warmest.Enter, RotSwitch_ComboBox_Coolest.Enter, RotSwitch_ComboBox_SyncTc.Enter
 
@@ -517,7 +517,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
 
-    Private Sub FillOneToTenList(ByVal sender As Object, ByVal o As System.EventArgs) Handles Rot_ComboBox_LevelStep.Enter, RotSwitch_ComboBox_LevelStep.Enter
+    Private Sub FillOneToTenList(ByVal sender As Object, ByVal e As System.EventArgs) Handles Rot_ComboBox_LevelStep.Enter, RotSwitch_ComboBox_LevelStep.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
@@ -540,7 +540,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
 
-    Private Sub FillZeroToHundredList(ByVal sender As Object, ByVal o As System.EventArgs) Handles _
+    Private Sub FillZeroToHundredList(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
      Rot_ComboBox_MinLevel.Enter, Rot_ComboBox_SyncLevel.Enter, RotSwitch_ComboBox_MinLevel.Enter, RotSwitch_ComboBox_SyncLevel.Enter
 
         Dim i As Integer
@@ -565,7 +565,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
 
-    Private Sub FillSevenHundredsList(ByVal sender As Object, ByVal o As System.EventArgs) Handles Rot_ComboBox_SyncFadetime.Enter, RotSwitch_ComboBox_SyncFadetime.Enter
+    Private Sub FillSevenHundredsList(ByVal sender As Object, ByVal e As System.EventArgs) Handles Rot_ComboBox_SyncFadetime.Enter, RotSwitch_ComboBox_SyncFadetime.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
@@ -589,14 +589,14 @@ Partial Public Class DeviceConfigForm
     End Sub
 
 
-    Private Sub HandleNoOp(ByVal sender As Object, ByVal o As System.EventArgs) Handles T209_ComboBox_SystemFailureLevel.SelectedIndexChanged
+    Private Sub HandleNoOp(ByVal sender As Object, ByVal e As System.EventArgs) Handles T209_ComboBox_SystemFailureLevel.SelectedIndexChanged
 
     End Sub
-    Private Sub FillPirDestinationAddresses(ByVal sender As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_DesAddr1.Enter, Pir_ComboBox_DesAddr2.Enter, Pir_ComboBox_DesAddr3.Enter, Pir_ComboBox_DesAddr4.Enter
+    Private Sub FillPirDestinationAddresses(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pir_ComboBox_DesAddr1.Enter, Pir_ComboBox_DesAddr2.Enter, Pir_ComboBox_DesAddr3.Enter, Pir_ComboBox_DesAddr4.Enter
         MainFormHelper.FillComboBoxExtended(102, sender)
     End Sub
 
-    Private Sub FillPirFadeTimeList(ByVal sender As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_Fadetime.Enter
+    Private Sub FillPirFadeTimeList(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pir_ComboBox_Fadetime.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
@@ -622,7 +622,7 @@ Partial Public Class DeviceConfigForm
         ThisComboBox.SelectedIndex = iIndexOfOrgValue
     End Sub
 
-    Private Sub FillZeroToFortyOne(ByVal sender As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_RunOnTime_Min.Enter, Pir_ComboBox_DelayOffTime_Min.Enter
+    Private Sub FillZeroToFortyOne(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pir_ComboBox_RunOnTime_Min.Enter, Pir_ComboBox_DelayOffTime_Min.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
@@ -644,7 +644,7 @@ Partial Public Class DeviceConfigForm
         ThisComboBox.SelectedIndex = iIndexOfOrgValue
     End Sub
 
-    Private Sub FillTensList(ByVal sender As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_RunOnTime_Sec.Enter, Pir_ComboBox_DelayOffTime_Sec.Enter
+    Private Sub FillTensList(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pir_ComboBox_RunOnTime_Sec.Enter, Pir_ComboBox_DelayOffTime_Sec.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
@@ -665,7 +665,7 @@ Partial Public Class DeviceConfigForm
         ThisComboBox.SelectedIndex = iIndexOfOrgValue
     End Sub
 
-    Private Sub FillPirLevelList(ByVal sender As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_AbsenceLevel.Enter, Pir_ComboBox_PresenceLevel.Enter
+    Private Sub FillPirLevelList(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pir_ComboBox_AbsenceLevel.Enter, Pir_ComboBox_PresenceLevel.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
@@ -688,7 +688,7 @@ Partial Public Class DeviceConfigForm
         ThisComboBox.SelectedIndex = iIndexOfOrgValue
     End Sub
 
-    Private Sub UpdatePirLightLevel(ByVal sender As Object, ByVal o As System.EventArgs) Handles Pir_Button_RefreshLightLevel.Click
+    Private Sub UpdatePirLightLevel(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pir_Button_RefreshLightLevel.Click
         Dim iNewLightLevel As Integer
         Dim i As Byte
         Dim iPirDim As Integer
@@ -721,7 +721,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub FillPercentListWithOff(ByVal sender As Object, ByVal o As System.EventArgs) Handles Pir_ComboBox_Sensitivity.Enter
+    Private Sub FillPercentListWithOff(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pir_ComboBox_Sensitivity.Enter
         Dim i As Integer
         Dim sValue As String
         Dim sOrgValue As String
