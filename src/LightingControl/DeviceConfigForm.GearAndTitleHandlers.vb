@@ -109,7 +109,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     ''' <summary>
-    ''' Toggles the current slot's membership in group i, where i is the clicked button's position
+    ''' Toggles the current slot's membership in group answer, where answer is the clicked button's position
     ''' in Tab102Buttons. Any colour other than Gainsboro takes the RemoveFromGroup path, which
     ''' expects the bit to clear. Gainsboro takes the AddToGroup path, which expects it to
     ''' set.
@@ -119,24 +119,24 @@ Partial Public Class DeviceConfigForm
         T102_Button_Group6.Click, T102_Button_Group7.Click, T102_Button_Group8.Click, T102_Button_Group9.Click, T102_Button_Group10.Click, _
         T102_Button_Group11.Click, T102_Button_Group12.Click, T102_Button_Group13.Click, T102_Button_Group14.Click, T102_Button_Group15.Click
         Dim i As Byte
-        Dim no0 As Byte
+        Dim groupBit As Byte
         For i = 0 To 15
             If sender.Equals(MainFormHelper.Tab102Buttons(i)) Then
                 If MainFormHelper.Tab102Buttons(i).BackColor <> Color.Gainsboro Then
                     CommandSet.RemoveFromGroup(CommandSet.SelectedAddress, i)
-                    ' Groups 0 to 7 are read back with QueryGroups0To7 using bit i, and groups 8
-                    ' to 15 with QueryGroups8To15 using bit i - 8. For example, i = 10 uses
+                    ' Groups 0 to 7 are read back with QueryGroups0To7 using bit answer, and groups 8
+                    ' to 15 with QueryGroups8To15 using bit answer - 8. For example, answer = 10 uses
                     ' QueryGroups8To15 and mask 2^(10-8) = 4.
                     If i < 8 Then
                         CommandSet.QueryGroups0To7(CommandSet.SelectedAddress)
-                        no0 = CommandSet.LastResult And Math.Pow(2, i)
+                        groupBit = CommandSet.LastResult And Math.Pow(2, i)
                     Else
                         CommandSet.QueryGroups8To15(CommandSet.SelectedAddress)
-                        no0 = CommandSet.LastResult And Math.Pow(2, i - 8)
+                        groupBit = CommandSet.LastResult And Math.Pow(2, i - 8)
                     End If
                     ' The tree, the button colour and GroupMask change only when the read-back bit
                     ' confirms the command. Otherwise all three keep their old state.
-                    If no0 = 0 Then
+                    If groupBit = 0 Then
                         DeviceTreeHelper.RemoveMatchingNodes(StringTable.GetString(38352) & CommandSet.CurrentSlot, StringTable.GetString(38360) & i)
                         MainFormHelper.Tab102Buttons(i).BackColor = Color.Gainsboro
                         CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask And Not Math.Pow(2, i)
@@ -145,13 +145,13 @@ Partial Public Class DeviceConfigForm
                     CommandSet.AddToGroup(CommandSet.SelectedAddress, i)
                     If i < 8 Then
                         CommandSet.QueryGroups0To7(CommandSet.SelectedAddress)
-                        no0 = CommandSet.LastResult And Math.Pow(2, i)
+                        groupBit = CommandSet.LastResult And Math.Pow(2, i)
                     Else
                         CommandSet.QueryGroups8To15(CommandSet.SelectedAddress)
-                        no0 = CommandSet.LastResult And Math.Pow(2, i - 8)
+                        groupBit = CommandSet.LastResult And Math.Pow(2, i - 8)
                     End If
-                    ' A nonzero no0 means bit i is set in the reply.
-                    If no0 <> 0 And CommandSet.LastResult >= 0 Then
+                    ' A nonzero groupBit means bit answer is set in the reply.
+                    If groupBit <> 0 And CommandSet.LastResult >= 0 Then
                         DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CommandSet.CurrentSlot, StringTable.GetString(38360) & i, CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption)
                         MainFormHelper.Tab102Buttons(i).BackColor = Color.SkyBlue
                         CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask = CommandSet.ChannelStates(CommandSet.CurrentSlot).GroupMask Or Math.Pow(2, i)
@@ -166,9 +166,9 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub ConfirmAndRunFullSync(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_TitleScan.Click
-        Dim i As DialogResult
-        i = MessageDialog.ShowConfirmDialog(UiTextLocalizer.TranslateText(StringTable.GetString(97820)), UiTextLocalizer.TranslateText(StringTable.GetString(97842)), UiTextLocalizer.TranslateText(StringTable.GetString(98142)), UiTextLocalizer.TranslateText(StringTable.GetString(98154)), Me)
-        If i = DialogResult.OK Then
+        Dim answer As DialogResult
+        answer = MessageDialog.ShowConfirmDialog(UiTextLocalizer.TranslateText(StringTable.GetString(97820)), UiTextLocalizer.TranslateText(StringTable.GetString(97842)), UiTextLocalizer.TranslateText(StringTable.GetString(98142)), UiTextLocalizer.TranslateText(StringTable.GetString(98154)), Me)
+        If answer = DialogResult.OK Then
             SyncModule.RunFullSync()
         End If
     End Sub
@@ -179,56 +179,56 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub AssignShortAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T102_Button_SetShortAddr.Click, T103_Button_SetShortAddr.Click
-        Dim i0 As Byte
+        Dim oldSlot As Byte
         Dim shortaddr As Byte
-        Dim addr As Byte
-        Dim frameid As Byte
-        Dim cmborg As String
-        Dim cmb0 As String
+        Dim newAddress As Byte
+        Dim oldAddress As Byte
+        Dim addressSuffix As String
+        Dim addressCode As String
         If CommandSet.SelectedNodeKind = 102 Then
             If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                 ' Only the text from the last separator onward is compared. A mismatch shows the
                 ' error box and sends nothing.
-                cmborg = T102_ComboBox_ShortAddr.Text.Substring(T102_ComboBox_ShortAddr.Text.LastIndexOf(StringTable.GetString(40408)))
-                cmb0 = MainFormHelper.ExtractCode(102, T102_ComboBox_ShortAddr.Text)
-                If cmborg = StringTable.GetString(36218) Then
-                    shortaddr = Val(cmb0)
-                    ' addr is always odd. A shortaddr of 5 gives 11, and 63 gives 127. The result
+                addressSuffix = T102_ComboBox_ShortAddr.Text.Substring(T102_ComboBox_ShortAddr.Text.LastIndexOf(StringTable.GetString(40408)))
+                addressCode = MainFormHelper.ExtractCode(102, T102_ComboBox_ShortAddr.Text)
+                If addressSuffix = StringTable.GetString(36218) Then
+                    shortaddr = Val(addressCode)
+                    ' newAddress is always odd. A shortaddr of 5 gives 11, and 63 gives 127. The result
                     ' fits a Byte only for shortaddr up to 127.
-                    addr = shortaddr * 2 + 1
+                    newAddress = shortaddr * 2 + 1
                     ' The old slot and address are saved before the bus calls. Both are needed
                     ' afterwards, either to copy the record or to restore the selection.
-                    i0 = CommandSet.CurrentSlot
-                    frameid = CommandSet.SelectedAddress
+                    oldSlot = CommandSet.CurrentSlot
+                    oldAddress = CommandSet.SelectedAddress
                     ' The new value is sent first, then command 128 goes to the old address, and
                     ' then the device is queried at the new address. A reply of 255 counts as
                     ' confirmation.
-                    CommandSet.SetDtr0(addr)
-                    CommandSet.SetShortAddress(frameid)
-                    CommandSet.QueryControlGearPresent(addr)
+                    CommandSet.SetDtr0(newAddress)
+                    CommandSet.SetShortAddress(oldAddress)
+                    CommandSet.QueryControlGearPresent(newAddress)
                     If CommandSet.LastResult = 255 Then
                         ' On confirmation the record is copied to the new slot, and the old slot
                         ' is marked free with ShortAddress -1 and empty texts. Tree node keys,
                         ' CurrentSlot and SelectedAddress then move to the new address.
                         CommandSet.ChannelStates(shortaddr).ShortAddress = shortaddr
-                        CommandSet.ChannelStates(shortaddr).TypeName = CommandSet.ChannelStates(i0).TypeName
-                        CommandSet.ChannelStates(shortaddr).Caption = CommandSet.ChannelStates(i0).Caption
-                        CommandSet.ChannelStates(shortaddr).StatusText = CommandSet.ChannelStates(i0).StatusText
-                        CommandSet.ChannelStates(i0).ShortAddress = -1
-                        CommandSet.ChannelStates(i0).TypeName = ""
-                        CommandSet.ChannelStates(i0).Caption = ""
-                        CommandSet.ChannelStates(i0).StatusText = ""
+                        CommandSet.ChannelStates(shortaddr).TypeName = CommandSet.ChannelStates(oldSlot).TypeName
+                        CommandSet.ChannelStates(shortaddr).Caption = CommandSet.ChannelStates(oldSlot).Caption
+                        CommandSet.ChannelStates(shortaddr).StatusText = CommandSet.ChannelStates(oldSlot).StatusText
+                        CommandSet.ChannelStates(oldSlot).ShortAddress = -1
+                        CommandSet.ChannelStates(oldSlot).TypeName = ""
+                        CommandSet.ChannelStates(oldSlot).Caption = ""
+                        CommandSet.ChannelStates(oldSlot).StatusText = ""
                         T102_ComboBox_ShortAddr.Items.Clear()
                         T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, shortaddr))
                         T102_ComboBox_ShortAddr.SelectedIndex = 0
-                        DeviceTreeHelper.RenameNodes(StringTable.GetString(38352) & i0, StringTable.GetString(38352) & shortaddr)
+                        DeviceTreeHelper.RenameNodes(StringTable.GetString(38352) & oldSlot, StringTable.GetString(38352) & shortaddr)
                         CommandSet.CurrentSlot = shortaddr
-                        CommandSet.SelectedAddress = addr
+                        CommandSet.SelectedAddress = newAddress
                     Else
                         ' On failure the saved slot and address are put back, and the box again
                         ' lists only the old device.
-                        CommandSet.CurrentSlot = i0
-                        CommandSet.SelectedAddress = frameid
+                        CommandSet.CurrentSlot = oldSlot
+                        CommandSet.SelectedAddress = oldAddress
                         T102_ComboBox_ShortAddr.Items.Clear()
                         T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))
                         T102_ComboBox_ShortAddr.SelectedIndex = 0
@@ -239,38 +239,38 @@ Partial Public Class DeviceConfigForm
             End If
         ElseIf CommandSet.SelectedNodeKind = 103 Then
             If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
-                cmborg = T103_ComboBox_ShortAddr.Text.Substring(T103_ComboBox_ShortAddr.Text.LastIndexOf(StringTable.GetString(98230)))
-                cmb0 = MainFormHelper.ExtractCode(103, T103_ComboBox_ShortAddr.Text)
+                addressSuffix = T103_ComboBox_ShortAddr.Text.Substring(T103_ComboBox_ShortAddr.Text.LastIndexOf(StringTable.GetString(98230)))
+                addressCode = MainFormHelper.ExtractCode(103, T103_ComboBox_ShortAddr.Text)
                 ' Same sequence as the 102 branch, with two differences: shortaddr itself, not
-                ' addr, is sent first, and any reply of 0 or more counts as confirmation.
-                If cmborg = StringTable.GetString(36226) Then
-                    shortaddr = Val(cmb0)
-                    addr = shortaddr * 2 + 1
-                    i0 = CommandSet.CurrentSlot
-                    frameid = CommandSet.SelectedAddress
+                ' newAddress, is sent first, and any reply of 0 or more counts as confirmation.
+                If addressSuffix = StringTable.GetString(36226) Then
+                    shortaddr = Val(addressCode)
+                    newAddress = shortaddr * 2 + 1
+                    oldSlot = CommandSet.CurrentSlot
+                    oldAddress = CommandSet.SelectedAddress
                     CommandSet.DeviceSetDtr0(shortaddr)
-                    CommandSet.DeviceSetShortAddress(frameid)
-                    CommandSet.DeviceQueryStatus(addr)
+                    CommandSet.DeviceSetShortAddress(oldAddress)
+                    CommandSet.DeviceQueryStatus(newAddress)
                     If CommandSet.LastResult >= 0 Then
                         CommandSet.InputDeviceTable(shortaddr).ShortAddress = shortaddr
-                        CommandSet.InputDeviceTable(shortaddr).ProductType = CommandSet.InputDeviceTable(i0).ProductType
-                        CommandSet.InputDeviceTable(shortaddr).ProductName = CommandSet.InputDeviceTable(i0).ProductName
-                        CommandSet.InputDeviceTable(shortaddr).ProductFileName = CommandSet.InputDeviceTable(i0).ProductFileName
-                        CommandSet.InputDeviceTable(i0).ShortAddress = -1
-                        CommandSet.InputDeviceTable(i0).ProductType = ""
-                        CommandSet.InputDeviceTable(i0).ProductName = ""
-                        CommandSet.InputDeviceTable(i0).ProductFileName = ""
+                        CommandSet.InputDeviceTable(shortaddr).ProductType = CommandSet.InputDeviceTable(oldSlot).ProductType
+                        CommandSet.InputDeviceTable(shortaddr).ProductName = CommandSet.InputDeviceTable(oldSlot).ProductName
+                        CommandSet.InputDeviceTable(shortaddr).ProductFileName = CommandSet.InputDeviceTable(oldSlot).ProductFileName
+                        CommandSet.InputDeviceTable(oldSlot).ShortAddress = -1
+                        CommandSet.InputDeviceTable(oldSlot).ProductType = ""
+                        CommandSet.InputDeviceTable(oldSlot).ProductName = ""
+                        CommandSet.InputDeviceTable(oldSlot).ProductFileName = ""
                         T103_ComboBox_ShortAddr.Items.Clear()
                         T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, shortaddr))
                         T103_ComboBox_ShortAddr.SelectedIndex = 0
                         ' Uses the 103 node key prefix, a different StringTable entry from the 102
                         ' prefix.
-                        DeviceTreeHelper.RenameNodes(StringTable.GetString(38442) & i0, StringTable.GetString(38442) & shortaddr)
+                        DeviceTreeHelper.RenameNodes(StringTable.GetString(38442) & oldSlot, StringTable.GetString(38442) & shortaddr)
                         CommandSet.CurrentSlot = shortaddr
-                        CommandSet.SelectedAddress = addr
+                        CommandSet.SelectedAddress = newAddress
                     Else
-                        CommandSet.CurrentSlot = i0
-                        CommandSet.SelectedAddress = frameid
+                        CommandSet.CurrentSlot = oldSlot
+                        CommandSet.SelectedAddress = oldAddress
                         T103_ComboBox_ShortAddr.Items.Clear()
                         T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))
                         T103_ComboBox_ShortAddr.SelectedIndex = 0
@@ -288,40 +288,40 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub RemoveShortAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         T102_Button_DelShortAddr.Click, T103_Button_DelShortAddr.Click
-        Dim frameid As Byte
-        Dim i1 As Byte
+        Dim oldAddress As Byte
+        Dim slot As Byte
         If CommandSet.SelectedNodeKind = 102 Then
             If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
-                i1 = CommandSet.CurrentSlot
-                frameid = CommandSet.SelectedAddress
+                slot = CommandSet.CurrentSlot
+                oldAddress = CommandSet.SelectedAddress
                 CommandSet.SetDtr0(255)
                 CommandSet.SetShortAddress(CommandSet.SelectedAddress)
                 CommandSet.QueryControlGearPresent(CommandSet.SelectedAddress)
                 ' Here success is a negative LastResult from the old address. Only then are the
                 ' record and its tree node cleared and the Home tab shown.
                 If CommandSet.LastResult < 0 Then
-                    CommandSet.ChannelStates(i1).ShortAddress = -1
-                    CommandSet.ChannelStates(i1).TypeName = ""
-                    CommandSet.ChannelStates(i1).Caption = ""
-                    CommandSet.ChannelStates(i1).StatusText = ""
-                    DeviceTreeHelper.RemoveNodeByKey(StringTable.GetString(38352) & i1)
+                    CommandSet.ChannelStates(slot).ShortAddress = -1
+                    CommandSet.ChannelStates(slot).TypeName = ""
+                    CommandSet.ChannelStates(slot).Caption = ""
+                    CommandSet.ChannelStates(slot).StatusText = ""
+                    DeviceTreeHelper.RemoveNodeByKey(StringTable.GetString(38352) & slot)
                     MainFormHelper.SelectTab(App_TabPage_Home)
                 End If
             End If
         ElseIf CommandSet.SelectedNodeKind = 103 Then
             If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
-                i1 = CommandSet.CurrentSlot
-                frameid = CommandSet.SelectedAddress
+                slot = CommandSet.CurrentSlot
+                oldAddress = CommandSet.SelectedAddress
                 CommandSet.DeviceSetDtr0(255)
                 CommandSet.DeviceSetShortAddress(CommandSet.SelectedAddress)
                 CommandSet.DeviceQueryStatus(CommandSet.SelectedAddress)
                 ' Same rule for 103 devices, using InputDeviceTable and the 103 node prefix.
                 If CommandSet.LastResult < 0 Then
-                    CommandSet.InputDeviceTable(i1).ShortAddress = -1
-                    CommandSet.InputDeviceTable(i1).ProductType = ""
-                    CommandSet.InputDeviceTable(i1).ProductName = ""
-                    CommandSet.InputDeviceTable(i1).ProductFileName = ""
-                    DeviceTreeHelper.RemoveNodeByKey(StringTable.GetString(38442) & i1)
+                    CommandSet.InputDeviceTable(slot).ShortAddress = -1
+                    CommandSet.InputDeviceTable(slot).ProductType = ""
+                    CommandSet.InputDeviceTable(slot).ProductName = ""
+                    CommandSet.InputDeviceTable(slot).ProductFileName = ""
+                    DeviceTreeHelper.RemoveNodeByKey(StringTable.GetString(38442) & slot)
                     MainFormHelper.SelectTab(App_TabPage_Home)
                 End If
             End If
@@ -341,14 +341,14 @@ Partial Public Class DeviceConfigForm
         T209_Button_Scene5.Click, T209_Button_Scene6.Click, T209_Button_Scene7.Click, T209_Button_Scene8.Click, T209_Button_Scene9.Click, _
         T209_Button_Scene10.Click, T209_Button_Scene11.Click, T209_Button_Scene12.Click, T209_Button_Scene13.Click, _
         T209_Button_Scene14.Click, T209_Button_Scene15.Click
-        Dim i0 As Byte
+        Dim scene As Byte
         Dim btn As Button
-        Dim cmb0 As String
+        Dim sceneText As String
         btn = sender
-        cmb0 = btn.Text.Remove(btn.Text.LastIndexOf(StringTable.GetString(36644)))
-        i0 = Val(cmb0)
-        If i0 < 16 Then
-            CommandSet.GoToScene(CommandSet.SelectedAddress, i0)
+        sceneText = btn.Text.Remove(btn.Text.LastIndexOf(StringTable.GetString(36644)))
+        scene = Val(sceneText)
+        If scene < 16 Then
+            CommandSet.GoToScene(CommandSet.SelectedAddress, scene)
         End If
     End Sub
 
@@ -455,11 +455,11 @@ Partial Public Class DeviceConfigForm
 
     Private Sub ShowTreeMenuAtButton(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_Collapse.Click
-        Dim pt As Point
+        Dim menuLocation As Point
         ' Both member names come from StringTable and are resolved at run time by CallByName. A
         ' wrong entry therefore fails only when the button is clicked.
-        pt = CallByName(sender, StringTable.GetString(98236), CallType.Method, New Point(0, CInt(CallByName(sender, StringTable.GetString(98266), CallType.Get))))
-        ContextMenuStrip1.Show(pt)
+        menuLocation = CallByName(sender, StringTable.GetString(98236), CallType.Method, New Point(0, CInt(CallByName(sender, StringTable.GetString(98266), CallType.Get))))
+        ContextMenuStrip1.Show(menuLocation)
     End Sub
 
     ''' <summary>
@@ -468,10 +468,10 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub CollapseAllNodes(ByVal sender As Object, ByVal e As EventArgs) Handles _
         ToolStripMenuItem_Collapse.Click
-        Dim nd As TreeNode
-        For Each nd In DeviceTreeHelper.GetAllNodes()
-            If Strings.Left(nd.Name, 2) = StringTable.GetString(38360) Or Strings.Left(nd.Name, 2) = StringTable.GetString(38450) Then
-                nd.Collapse()
+        Dim node As TreeNode
+        For Each node In DeviceTreeHelper.GetAllNodes()
+            If Strings.Left(node.Name, 2) = StringTable.GetString(38360) Or Strings.Left(node.Name, 2) = StringTable.GetString(38450) Then
+                node.Collapse()
             End If
             ' DoEvents runs once per node, so other UI events, including another click here, can
             ' run before the loop ends.
@@ -484,10 +484,10 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub ExpandAllNodes(ByVal sender As Object, ByVal e As EventArgs) Handles _
         ToolStripMenuItem_Expand.Click
-        Dim nd As TreeNode
-        For Each nd In DeviceTreeHelper.GetAllNodes()
-            If Strings.Left(nd.Name, 2) = StringTable.GetString(38360) Or Strings.Left(nd.Name, 2) = StringTable.GetString(38450) Then
-                nd.Expand()
+        Dim node As TreeNode
+        For Each node In DeviceTreeHelper.GetAllNodes()
+            If Strings.Left(node.Name, 2) = StringTable.GetString(38360) Or Strings.Left(node.Name, 2) = StringTable.GetString(38450) Then
+                node.Expand()
             End If
             Application.DoEvents()
         Next
@@ -503,10 +503,10 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub ExpandAllGroups(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_Expand.Click
-        Dim nd As TreeNode
-        For Each nd In DeviceTreeHelper.GetAllNodes()
-            If Strings.Left(nd.Name, 2) = StringTable.GetString(38360) Or Strings.Left(nd.Name, 2) = StringTable.GetString(38450) Then
-                nd.Expand()
+        Dim node As TreeNode
+        For Each node In DeviceTreeHelper.GetAllNodes()
+            If Strings.Left(node.Name, 2) = StringTable.GetString(38360) Or Strings.Left(node.Name, 2) = StringTable.GetString(38450) Then
+                node.Expand()
             End If
             Application.DoEvents()
         Next
@@ -520,9 +520,9 @@ Partial Public Class DeviceConfigForm
     Private Sub ResetSelectedDevice(ByVal sender As Object, ByVal e As EventArgs) Handles _
         App_Button_TitleReset.Click
         Try
-            Dim i As DialogResult
-            i = MessageDialog.ShowConfirmDialog(UiTextLocalizer.TranslateText(StringTable.GetString(97820)), UiTextLocalizer.TranslateText(StringTable.GetString(98282)), UiTextLocalizer.TranslateText(StringTable.GetString(98142)), UiTextLocalizer.TranslateText(StringTable.GetString(98154)), Me)
-            If i = DialogResult.OK Then
+            Dim answer As DialogResult
+            answer = MessageDialog.ShowConfirmDialog(UiTextLocalizer.TranslateText(StringTable.GetString(97820)), UiTextLocalizer.TranslateText(StringTable.GetString(98282)), UiTextLocalizer.TranslateText(StringTable.GetString(98142)), UiTextLocalizer.TranslateText(StringTable.GetString(98154)), Me)
+            If answer = DialogResult.OK Then
                 If CommandSet.SelectedAddress >= 1 And CommandSet.SelectedAddress <= 127 Then
                     If CommandSet.SelectedNodeKind = 102 Then
                         CommandSet.ResetGear(CommandSet.SelectedAddress)
@@ -551,31 +551,31 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub CommissionCheckedTypes(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_Address.Click
-        Dim i As DialogResult
-        Dim i0 As Byte
-        Dim i1 As Byte
-        i = MessageDialog.ShowConfirmDialog(UiTextLocalizer.TranslateText(StringTable.GetString(97820)), UiTextLocalizer.TranslateText(StringTable.GetString(97842)), UiTextLocalizer.TranslateText(StringTable.GetString(98142)), UiTextLocalizer.TranslateText(StringTable.GetString(98154)), Me)
-        If i = DialogResult.OK Then
+        Dim answer As DialogResult
+        Dim gearCount As Byte
+        Dim deviceCount As Byte
+        answer = MessageDialog.ShowConfirmDialog(UiTextLocalizer.TranslateText(StringTable.GetString(97820)), UiTextLocalizer.TranslateText(StringTable.GetString(97842)), UiTextLocalizer.TranslateText(StringTable.GetString(98142)), UiTextLocalizer.TranslateText(StringTable.GetString(98154)), Me)
+        If answer = DialogResult.OK Then
             MainFormHelper.ShowWaitCircle(False, "")
             Try
                 If Ctrl_RadioButton_AddressNew.Checked Then
                     If Ctrl_CheckBox_AddressT102.Checked Then
-                        i0 = DaliOperations.CommissionDevices(255)
+                        gearCount = DaliOperations.CommissionDevices(255)
                     End If
                     If Ctrl_CheckBox_AddressT103.Checked Then
-                        i1 = CommissioningModule.CommissionDevices(127)
+                        deviceCount = CommissioningModule.CommissionDevices(127)
                     End If
                 ElseIf Ctrl_RadioButton_AddressAll.Checked Then
                     If Ctrl_CheckBox_AddressT102.Checked Then
-                        i0 = DaliOperations.CommissionDevices(0)
+                        gearCount = DaliOperations.CommissionDevices(0)
                     End If
                     If Ctrl_CheckBox_AddressT103.Checked Then
-                        i1 = CommissioningModule.CommissionDevices(255)
+                        deviceCount = CommissioningModule.CommissionDevices(255)
                     End If
                 End If
                 ' An unchecked type leaves its result at 0, so full sync runs only when at least
                 ' one pass returns nonzero.
-                If i0 + i1 > 0 Then
+                If gearCount + deviceCount > 0 Then
                     SyncModule.RunFullSync()
                 End If
             Catch ex As Exception
@@ -617,67 +617,67 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub SendUpToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Up.Click
-        Dim str0 As String
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.Up(i0)
+        Dim addressText As String
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.Up(address)
         End If
     End Sub
 
     Private Sub SendDownToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Down.Click
-        Dim str0 As String
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.Down(i0)
+        Dim addressText As String
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.Down(address)
         End If
     End Sub
 
     Private Sub SendStepUpToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102StepUp.Click
-        Dim str0 As String
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.StepUp(i0)
+        Dim addressText As String
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.StepUp(address)
         End If
     End Sub
 
     Private Sub SendStepDownToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102StepDown.Click
-        Dim str0 As String
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.StepDown(i0)
+        Dim addressText As String
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.StepDown(address)
         End If
     End Sub
 
     Private Sub SendOnAndStepUpToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102OnAndStepUp.Click
-        Dim str0 As String
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.OnAndStepUp(i0)
+        Dim addressText As String
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.OnAndStepUp(address)
         End If
     End Sub
 
     Private Sub SendStepDownAndOffToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102StepDownAndOff.Click
-        Dim str0 As String
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.StepDownAndOff(i0)
+        Dim addressText As String
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.StepDownAndOff(address)
         End If
     End Sub
 
@@ -686,12 +686,12 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub SetAddressLevelMax(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Max.Click
-        Dim str0 As String
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.DirectArcPower(i0, 254)
+        Dim addressText As String
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.DirectArcPower(address, 254)
         End If
     End Sub
 
@@ -700,12 +700,12 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub SetAddressLevelMin(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Min.Click
-        Dim str0 As String
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.DirectArcPower(i0, 1)
+        Dim addressText As String
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.DirectArcPower(address, 1)
         End If
     End Sub
 
@@ -714,13 +714,13 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub SetAddressLevelOff(ByVal sender As Object, ByVal e As EventArgs) Handles _
         Ctrl_Button_T102Off.Click
-        Dim str0 As String
+        Dim addressText As String
 
-        Dim i0 As Byte
-        str0 = Ctrl_ComboBox_T102Addr.Text
-        If str0 <> "" And str0.Contains(StringTable.GetString(36306)) = False Then
-            i0 = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
-            CommandSet.DirectArcPower(i0, 0)
+        Dim address As Byte
+        addressText = Ctrl_ComboBox_T102Addr.Text
+        If addressText <> "" And addressText.Contains(StringTable.GetString(36306)) = False Then
+            address = MainFormHelper.ParseCodeByte(102, Ctrl_ComboBox_T102Addr.Text)
+            CommandSet.DirectArcPower(address, 0)
         End If
     End Sub
 
