@@ -17,24 +17,24 @@ Partial Public Class DeviceConfigForm
     ''' text matches what was shown before.
     ''' </summary>
     Private Sub PopulateLevelItems(sender As Object, e As EventArgs) Handles Pir_ComboBox_LihtControl.Enter
-        Dim TempComboBox As ComboBox = CType(sender, ComboBox)
-        Dim TempText As String
-        Dim TempLevelText As String
-        Dim TempIndex As Integer
-        Dim TempLevelIndex As Integer
+        Dim box As ComboBox = CType(sender, ComboBox)
+        Dim previousText As String
+        Dim levelText As String
+        Dim level As Integer
+        Dim selectedIndex As Integer
 
-        TempText = TempComboBox.Text
-        TempComboBox.Items.Clear()
-        For TempIndex = 0 To 255 Step 1
-            TempLevelText = StringTable.GetString(36658) & CStr(TempIndex) & StringTable.GetString(37924)
-            TempComboBox.Items.Add(TempLevelText)
-            If TempLevelText = TempText Then
-                TempLevelIndex = TempIndex
+        previousText = box.Text
+        box.Items.Clear()
+        For level = 0 To 255 Step 1
+            levelText = StringTable.GetString(36658) & CStr(level) & StringTable.GetString(37924)
+            box.Items.Add(levelText)
+            If levelText = previousText Then
+                selectedIndex = level
             End If
         Next
-        ' With no exact match, such as typed or empty text, TempLevelIndex stays 0 and the first
+        ' With no exact match, such as typed or empty text, selectedIndex stays 0 and the first
         ' item replaces the text.
-        TempComboBox.SelectedIndex = TempLevelIndex
+        box.SelectedIndex = selectedIndex
     End Sub
 
     Private Sub FillControllerGearAddresses(sender As Object, e As EventArgs) Handles Ctrl_ComboBox_T102Addr.Enter
@@ -42,40 +42,40 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SaveGroupParameters(sender As Object, e As EventArgs) Handles G102_Button_T102Save.Click
-        Dim TempLevel As Byte
+        Dim groupAddress As Byte
 
         MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
-        TempLevel = CommandSet.SelectedAddress
+        groupAddress = CommandSet.SelectedAddress
         ' Only a SelectedAddress from 129 to 159 sends anything. Outside that range the wait circle
         ' still opens and closes, but nothing goes on the bus.
-        If TempLevel >= 129 And TempLevel <= 159 Then
+        If groupAddress >= 129 And groupAddress <= 159 Then
             WaitCircle_ProgressBar.Value = 100
             If G102_ComboBox_T102MaxLevel.Text <> "" Then
                 ' Each setting goes out as a pair: the parsed value first, then the command for
-                ' TempLevel. Keep each pair together and in this order. An empty combo skips its
+                ' groupAddress. Keep each pair together and in this order. An empty combo skips its
                 ' pair, so that setting is not sent.
                 CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MaxLevel.Text, StringTable.GetString(36644)))
-                CommandSet.SetMaxLevel(TempLevel)
+                CommandSet.SetMaxLevel(groupAddress)
             End If
             If G102_ComboBox_T102MinLevel.Text <> "" Then
                 CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102MinLevel.Text, StringTable.GetString(36644)))
-                CommandSet.SetMinLevel(TempLevel)
+                CommandSet.SetMinLevel(groupAddress)
             End If
             If G102_ComboBox_T102PowerOnlevel.Text <> "" Then
                 CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102PowerOnlevel.Text, StringTable.GetString(36644)))
-                CommandSet.SetPowerOnLevel(TempLevel)
+                CommandSet.SetPowerOnLevel(groupAddress)
             End If
             If G102_ComboBox_T102SystemFailureLevel.Text <> "" Then
                 CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102SystemFailureLevel.Text, StringTable.GetString(36644)))
-                CommandSet.SetSystemFailureLevel(TempLevel)
+                CommandSet.SetSystemFailureLevel(groupAddress)
             End If
             If G102_ComboBox_T102FadeTime.Text <> "" Then
                 CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeTime.Text, StringTable.GetString(36644)))
-                CommandSet.SetFadeTime(TempLevel)
+                CommandSet.SetFadeTime(groupAddress)
             End If
             If G102_ComboBox_T102FadeRate.Text <> "" Then
                 CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(G102_ComboBox_T102FadeRate.Text, StringTable.GetString(36644)))
-                CommandSet.SetFadeRate(TempLevel)
+                CommandSet.SetFadeRate(groupAddress)
             End If
         End If
         MainFormHelper.HideWaitCircle()
@@ -124,13 +124,13 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub RecallGroupScene(sender As Object, e As EventArgs) Handles G102_Button_T102Recall.Click
-        Dim TempScene As Byte
+        Dim scene As Byte
 
         ' Takes the two characters from position 8, so the scene number is read correctly only
         ' while the prefix used in FillGroupSceneNumbers fills exactly seven characters. Val stops at
         ' the end of the digits, so "3" and "12" both work. An empty box gives scene 0.
-        TempScene = Val(Mid(G102_ComboBox_T102Scene.Text, 8, 2))
-        CommandSet.GoToScene(CommandSet.SelectedAddress, TempScene)
+        scene = Val(Mid(G102_ComboBox_T102Scene.Text, 8, 2))
+        CommandSet.GoToScene(CommandSet.SelectedAddress, scene)
     End Sub
 
     Private Sub UpdateGroupLevelLabel(sender As Object, e As EventArgs) Handles G102_TrackBar_T102Level.Scroll
@@ -140,23 +140,23 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub FillGroupSceneNumbers(sender As Object, e As EventArgs) Handles G102_ComboBox_T102Scene.Enter
-        Dim TempText As String
-        Dim TempSceneText As String
-        Dim TempIndex As Integer
-        Dim TempSceneIndex As Integer
+        Dim previousText As String
+        Dim sceneText As String
+        Dim scene As Integer
+        Dim selectedIndex As Integer
 
-        TempText = G102_ComboBox_T102Scene.Text
+        previousText = G102_ComboBox_T102Scene.Text
         G102_ComboBox_T102Scene.Items.Clear()
         ' 16 scenes, numbered 0 to 15.
-        For TempIndex = 0 To 15 Step 1
-            TempSceneText = StringTable.GetString(98418) & CStr(TempIndex)
-            G102_ComboBox_T102Scene.Items.Add(TempSceneText)
-            If TempSceneText = TempText Then
-                TempSceneIndex = TempIndex
+        For scene = 0 To 15 Step 1
+            sceneText = StringTable.GetString(98418) & CStr(scene)
+            G102_ComboBox_T102Scene.Items.Add(sceneText)
+            If sceneText = previousText Then
+                selectedIndex = scene
             End If
         Next
         ' With no match, scene 0 is selected.
-        G102_ComboBox_T102Scene.SelectedIndex = TempSceneIndex
+        G102_ComboBox_T102Scene.SelectedIndex = selectedIndex
     End Sub
 
     Private Sub SwitchBAppTabChanged(sender As Object, e As TabControlEventArgs) Handles TabControlT103SwitchBApp.Selected
@@ -172,155 +172,155 @@ Partial Public Class DeviceConfigForm
         MainFormHelper.FillComboBoxExtended(102, sender)
     End Sub
 
-    Private Sub PopulateModeItems(ByVal Type As String, ByVal ComboBox As ComboBox)
-        Dim TempText As String = ""
-        Dim TempText1 As String
-        Dim TempIndex1 As Integer
-        Dim TempIndex2 As Integer
+    Private Sub PopulateModeItems(ByVal commandKind As String, ByVal commandBox As ComboBox)
+        Dim itemText As String = ""
+        Dim previousText As String
+        Dim index As Integer
+        Dim selectedIndex As Integer
 
-        TempText1 = ComboBox.Text
-        ComboBox.Items.Clear()
+        previousText = commandBox.Text
+        commandBox.Items.Clear()
 
-        If Type.Equals(StringTable.GetString(50884)) Then
+        If commandKind.Equals(StringTable.GetString(50884)) Then
             ' The position in this chain is the item index that SelectedIndex uses, so entries
             ' must keep this order. Items 11 to 26 carry the suffixes 0 to 15.
-            For TempIndex1 = 0 To 27 Step 1
-                If TempIndex1 = 0 Then
-                    TempText = StringTable.GetString(36306)
-                ElseIf TempIndex1 = 1 Then
-                    TempText = StringTable.GetString(36402)
-                ElseIf TempIndex1 = 2 Then
-                    TempText = StringTable.GetString(36414)
-                ElseIf TempIndex1 = 3 Then
-                    TempText = StringTable.GetString(36424)
-                ElseIf TempIndex1 = 4 Then
-                    TempText = StringTable.GetString(36438)
-                ElseIf TempIndex1 = 5 Then
-                    TempText = StringTable.GetString(36458)
-                ElseIf TempIndex1 = 6 Then
-                    TempText = StringTable.GetString(36482)
-                ElseIf TempIndex1 = 7 Then
-                    TempText = StringTable.GetString(36520)
-                ElseIf TempIndex1 = 8 Then
-                    TempText = StringTable.GetString(36558)
-                ElseIf TempIndex1 = 9 Then
-                    TempText = StringTable.GetString(36598)
-                ElseIf TempIndex1 = 10 Then
-                    TempText = StringTable.GetString(36350)
-                ElseIf TempIndex1 >= 11 And TempIndex1 <= 26 Then
-                    TempText = StringTable.GetString(36320) & CStr(TempIndex1 - 11)
-                ElseIf TempIndex1 = 27 Then
-                    TempText = StringTable.GetString(36292)
+            For index = 0 To 27 Step 1
+                If index = 0 Then
+                    itemText = StringTable.GetString(36306)
+                ElseIf index = 1 Then
+                    itemText = StringTable.GetString(36402)
+                ElseIf index = 2 Then
+                    itemText = StringTable.GetString(36414)
+                ElseIf index = 3 Then
+                    itemText = StringTable.GetString(36424)
+                ElseIf index = 4 Then
+                    itemText = StringTable.GetString(36438)
+                ElseIf index = 5 Then
+                    itemText = StringTable.GetString(36458)
+                ElseIf index = 6 Then
+                    itemText = StringTable.GetString(36482)
+                ElseIf index = 7 Then
+                    itemText = StringTable.GetString(36520)
+                ElseIf index = 8 Then
+                    itemText = StringTable.GetString(36558)
+                ElseIf index = 9 Then
+                    itemText = StringTable.GetString(36598)
+                ElseIf index = 10 Then
+                    itemText = StringTable.GetString(36350)
+                ElseIf index >= 11 And index <= 26 Then
+                    itemText = StringTable.GetString(36320) & CStr(index - 11)
+                ElseIf index = 27 Then
+                    itemText = StringTable.GetString(36292)
                 End If
-                ComboBox.Items.Add(TempText)
-                If TempText = TempText1 Then
-                    TempIndex2 = TempIndex1
+                commandBox.Items.Add(itemText)
+                If itemText = previousText Then
+                    selectedIndex = index
                 End If
             Next
-            ComboBox.SelectedIndex = TempIndex2
-        ElseIf Type.Equals(StringTable.GetString(53866)) Then
+            commandBox.SelectedIndex = selectedIndex
+        ElseIf commandKind.Equals(StringTable.GetString(53866)) Then
             ' Holds the same 28 entries as the branch above plus one more at index 28. The texts
             ' at 27 and 28 are the two that PopulateSecondaryItems checks for.
-            For TempIndex1 = 0 To 28 Step 1
-                If TempIndex1 = 0 Then
-                    TempText = StringTable.GetString(36306)
-                ElseIf TempIndex1 = 1 Then
-                    TempText = StringTable.GetString(36402)
-                ElseIf TempIndex1 = 2 Then
-                    TempText = StringTable.GetString(36414)
-                ElseIf TempIndex1 = 3 Then
-                    TempText = StringTable.GetString(36424)
-                ElseIf TempIndex1 = 4 Then
-                    TempText = StringTable.GetString(36438)
-                ElseIf TempIndex1 = 5 Then
-                    TempText = StringTable.GetString(36458)
-                ElseIf TempIndex1 = 6 Then
-                    TempText = StringTable.GetString(36482)
-                ElseIf TempIndex1 = 7 Then
-                    TempText = StringTable.GetString(36520)
-                ElseIf TempIndex1 = 8 Then
-                    TempText = StringTable.GetString(36558)
-                ElseIf TempIndex1 = 9 Then
-                    TempText = StringTable.GetString(36598)
-                ElseIf TempIndex1 = 10 Then
-                    TempText = StringTable.GetString(36350)
-                ElseIf TempIndex1 >= 11 And TempIndex1 <= 26 Then
-                    TempText = StringTable.GetString(36320) & CStr(TempIndex1 - 11)
-                ElseIf TempIndex1 = 27 Then
-                    TempText = StringTable.GetString(36292)
-                ElseIf TempIndex1 = 28 Then
-                    TempText = StringTable.GetString(36282)
+            For index = 0 To 28 Step 1
+                If index = 0 Then
+                    itemText = StringTable.GetString(36306)
+                ElseIf index = 1 Then
+                    itemText = StringTable.GetString(36402)
+                ElseIf index = 2 Then
+                    itemText = StringTable.GetString(36414)
+                ElseIf index = 3 Then
+                    itemText = StringTable.GetString(36424)
+                ElseIf index = 4 Then
+                    itemText = StringTable.GetString(36438)
+                ElseIf index = 5 Then
+                    itemText = StringTable.GetString(36458)
+                ElseIf index = 6 Then
+                    itemText = StringTable.GetString(36482)
+                ElseIf index = 7 Then
+                    itemText = StringTable.GetString(36520)
+                ElseIf index = 8 Then
+                    itemText = StringTable.GetString(36558)
+                ElseIf index = 9 Then
+                    itemText = StringTable.GetString(36598)
+                ElseIf index = 10 Then
+                    itemText = StringTable.GetString(36350)
+                ElseIf index >= 11 And index <= 26 Then
+                    itemText = StringTable.GetString(36320) & CStr(index - 11)
+                ElseIf index = 27 Then
+                    itemText = StringTable.GetString(36292)
+                ElseIf index = 28 Then
+                    itemText = StringTable.GetString(36282)
                 End If
-                ComboBox.Items.Add(TempText)
-                If TempText = TempText1 Then
-                    TempIndex2 = TempIndex1
+                commandBox.Items.Add(itemText)
+                If itemText = previousText Then
+                    selectedIndex = index
                 End If
             Next
-            ComboBox.SelectedIndex = TempIndex2
+            commandBox.SelectedIndex = selectedIndex
         Else
-            ' Any other Type leaves a single item and selects it.
-            TempText = StringTable.GetString(36306)
-            ComboBox.Items.Add(TempText)
-            ComboBox.SelectedIndex = 0
+            ' Any other commandKind leaves a single item and selects it.
+            itemText = StringTable.GetString(36306)
+            commandBox.Items.Add(itemText)
+            commandBox.SelectedIndex = 0
         End If
     End Sub
 
-    Private Sub PopulateSecondaryItems(ByVal ComboBox1 As ComboBox, ByVal ComboBox2 As ComboBox)
-        Dim TempText1, TempText2 As String
-        Dim TempIndex1, TempIndex2 As Integer
+    Private Sub PopulateSecondaryItems(ByVal kindBox As ComboBox, ByVal valueBox As ComboBox)
+        Dim previousText, itemText As String
+        Dim index, selectedIndex As Integer
 
-        ' Only the two texts matched here refill ComboBox2; for any other selection its items stay
+        ' Only the two texts matched here refill valueBox; for any other selection its items stay
         ' as they were.
-        If ComboBox1.Text = StringTable.GetString(36292) Then
-            TempText1 = ComboBox2.Text
-            ComboBox2.Items.Clear()
+        If kindBox.Text = StringTable.GetString(36292) Then
+            previousText = valueBox.Text
+            valueBox.Items.Clear()
             ' 255 entries, levels 0 to 254.
-            For TempIndex1 = 0 To 254 Step 1
-                TempText2 = MainFormHelper.BuildLevelText(TempIndex1)
-                ComboBox2.Items.Add(TempText2)
-                If TempText2 = TempText1 Then
-                    TempIndex2 = TempIndex1
+            For index = 0 To 254 Step 1
+                itemText = MainFormHelper.BuildLevelText(index)
+                valueBox.Items.Add(itemText)
+                If itemText = previousText Then
+                    selectedIndex = index
                 End If
             Next
-            ComboBox2.SelectedIndex = TempIndex2
-        ElseIf ComboBox1.Text = StringTable.GetString(36282) Then
-            TempText1 = ComboBox2.Text
-            ComboBox2.Items.Clear()
-            For TempIndex1 = 0 To 70 Step 1
+            valueBox.SelectedIndex = selectedIndex
+        ElseIf kindBox.Text = StringTable.GetString(36282) Then
+            previousText = valueBox.Text
+            valueBox.Items.Clear()
+            For index = 0 To 70 Step 1
                 ' Item i is (i + 20) * 100, so the 71 entries run 2000, 2100 … 9000, and index 0
                 ' is 2000.
-                TempText2 = StringTable.GetString(36658) & CStr((TempIndex1 + 20) * 100) & StringTable.GetString(36632)
-                ComboBox2.Items.Add(TempText2)
-                If TempText2 = TempText1 Then
-                    TempIndex2 = TempIndex1
+                itemText = StringTable.GetString(36658) & CStr((index + 20) * 100) & StringTable.GetString(36632)
+                valueBox.Items.Add(itemText)
+                If itemText = previousText Then
+                    selectedIndex = index
                 End If
             Next
-            ComboBox2.SelectedIndex = TempIndex2
+            valueBox.SelectedIndex = selectedIndex
         End If
     End Sub
 
-    Private Sub UpdateVisibility(ByVal Type As String, ByVal ComboBox1 As ComboBox, ByVal ComboBox2 As ComboBox)
-        ' Long-press boxes pass 50884 and show ComboBox2 for one text only. Short-press boxes pass
-        ' 53866 and also show it for a second text. Type is matched with Contains here and with
+    Private Sub UpdateVisibility(ByVal commandKind As String, ByVal kindBox As ComboBox, ByVal valueBox As ComboBox)
+        ' Long-press boxes pass 50884 and show valueBox for one text only. Short-press boxes pass
+        ' 53866 and also show it for a second text. commandKind is matched with Contains here and with
         ' Equals in PopulateModeItems.
-        If Type.Contains(StringTable.GetString(50884)) Then
-            If ComboBox1.Text.Contains(StringTable.GetString(36664)) Then
-                ComboBox2.Visible = True
-            ElseIf ComboBox1.Text.Contains(StringTable.GetString(36650)) Then
-                ComboBox2.Visible = False
+        If commandKind.Contains(StringTable.GetString(50884)) Then
+            If kindBox.Text.Contains(StringTable.GetString(36664)) Then
+                valueBox.Visible = True
+            ElseIf kindBox.Text.Contains(StringTable.GetString(36650)) Then
+                valueBox.Visible = False
             Else
-                ComboBox2.Visible = False
+                valueBox.Visible = False
             End If
-        ElseIf Type.Contains(StringTable.GetString(53866)) Then
-            If ComboBox1.Text.Contains(StringTable.GetString(36664)) Then
-                ComboBox2.Visible = True
-            ElseIf ComboBox1.Text.Contains(StringTable.GetString(36650)) Then
-                ComboBox2.Visible = True
+        ElseIf commandKind.Contains(StringTable.GetString(53866)) Then
+            If kindBox.Text.Contains(StringTable.GetString(36664)) Then
+                valueBox.Visible = True
+            ElseIf kindBox.Text.Contains(StringTable.GetString(36650)) Then
+                valueBox.Visible = True
             Else
-                ComboBox2.Visible = False
+                valueBox.Visible = False
             End If
         Else
-            ComboBox2.Visible = False
+            valueBox.Visible = False
         End If
     End Sub
 
@@ -437,28 +437,28 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub ResetGearToFactorySettings(sender As Object, e As EventArgs) Handles Ctrl_Button_T102FactorySetting.Click
-        Dim TempDevAddr As String = Ctrl_ComboBox_T102Addr.Text
-        Dim UID As Byte
-        If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.GetString(36306)) Then
+        Dim addressText As String = Ctrl_ComboBox_T102Addr.Text
+        Dim address As Byte
+        If addressText <> "" And Not addressText.Contains(StringTable.GetString(36306)) Then
             If Ctrl_CheckBox_ResetNvmT102.Checked Or Ctrl_CheckBox_DelectAddrT102.Checked Then
                 ' The wait circle opens only when a box is ticked, but HideWaitCircle at the end
                 ' runs either way.
                 MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
             End If
-            ' A UID of 0 sends nothing.
-            UID = MainFormHelper.ParseCodeByte(102, TempDevAddr)
-            If UID > 0 And UID <= 255 Then
+            ' A address of 0 sends nothing.
+            address = MainFormHelper.ParseCodeByte(102, addressText)
+            If address > 0 And address <= 255 Then
                 WaitCircle_ProgressBar.Value = 100
                 If Ctrl_CheckBox_ResetNvmT102.Checked Then
-                    CommandSet.ResetGear(UID)
+                    CommandSet.ResetGear(address)
                     ' LogAndWait(700) keeps a pause between the NVM reset and any later command,
                     ' such as the address delete below.
                     DeviceIO.LogAndWait(700)
                 End If
                 If Ctrl_CheckBox_DelectAddrT102.Checked Then
-                    ' 255 is sent as the value just before the command for UID; keep this order.
+                    ' 255 is sent as the value just before the command for address; keep this order.
                     CommandSet.SetDtr0(255)
-                    CommandSet.SetShortAddress(UID)
+                    CommandSet.SetShortAddress(address)
                 End If
             End If
             MainFormHelper.HideWaitCircle()
@@ -470,24 +470,24 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub ResetDeviceToFactorySettings(sender As Object, e As EventArgs) Handles Ctrl_Button_T103FactorySetting.Click
-        Dim TempDevAddr As String = Ctrl_ComboBox_T103Addr.Text
-        Dim UID As Byte
-        If TempDevAddr <> "" And Not TempDevAddr.Contains(StringTable.GetString(36306)) Then
+        Dim addressText As String = Ctrl_ComboBox_T103Addr.Text
+        Dim address As Byte
+        If addressText <> "" And Not addressText.Contains(StringTable.GetString(36306)) Then
             If Ctrl_CheckBox_ResetNvmT103.Checked Or Ctrl_CheckBox_DelectAddrT103.Checked Then
                 MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
             End If
-            UID = MainFormHelper.ParseCodeByte(103, TempDevAddr)
-            If UID > 0 And UID <= 255 Then
+            address = MainFormHelper.ParseCodeByte(103, addressText)
+            If address > 0 And address <= 255 Then
                 WaitCircle_ProgressBar.Value = 100
                 If Ctrl_CheckBox_ResetNvmT103.Checked Then
                     ' Same sequence as the T102 reset, using the extended command set.
-                    CommandSet.DeviceReset(UID)
+                    CommandSet.DeviceReset(address)
                     DeviceIO.LogAndWait(700)
                 End If
                 If Ctrl_CheckBox_DelectAddrT103.Checked Then
-                    ' 255 goes out before the address command for UID, as in the T102 path.
+                    ' 255 goes out before the address command for address, as in the T102 path.
                     CommandSet.DeviceSetDtr0(255)
-                    CommandSet.DeviceSetShortAddress(UID)
+                    CommandSet.DeviceSetShortAddress(address)
                 End If
             End If
             MainFormHelper.HideWaitCircle()
