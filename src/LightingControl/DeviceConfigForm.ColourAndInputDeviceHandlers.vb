@@ -112,17 +112,17 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     Private Sub SendColorTemperature(ByVal sender As Object, ByVal e As System.EventArgs) Handles T209_Button_Send.Click
-        Dim iT209Level As Integer
+        Dim mirek As Integer
 
         CommandSet.DirectArcPower(CommandSet.SelectedAddress, T209_TrackBar_Level.Value)
         ' For example, Tc 4000 gives 250, sent as high byte 0 then low byte 250. Tc 2700 gives
         ' 370, so high 1 and low 114. The track bar must never reach 0, or the integer division
         ' throws.
-        iT209Level = 1000000 \ T209_TrackBar_Tc.Value
+        mirek = 1000000 \ T209_TrackBar_Tc.Value
         ' The high byte, the low byte, then command 193 with 8 go out in this fixed order, and the
         ' two reads follow the write.
-        CommandSet.SetDtr1(iT209Level \ 256)
-        CommandSet.SetDtr0(iT209Level Mod 256)
+        CommandSet.SetDtr1(mirek \ 256)
+        CommandSet.SetDtr0(mirek Mod 256)
         CommandSet.EnableDeviceType(8)
         CommandSet.ColourSetTemporaryColourTemperature(CommandSet.SelectedAddress)
         CommandSet.ColourActivate(CommandSet.SelectedAddress)
@@ -198,7 +198,7 @@ Partial Public Class DeviceConfigForm
 
 
         Dim i As Byte
-        Dim j As Long
+        Dim groupBits As Long
 
         For i = 0 To 31
 
@@ -212,37 +212,37 @@ Partial Public Class DeviceConfigForm
                         ' Groups 0 to 15 and 16 to 31 each use a 16-bit mask, sent high byte then
                         ' low byte, and the command that follows picks the half. Group 10 gives
                         ' 1024, so high 4 and low 0.
-                        j = 2 ^ i
-                        CommandSet.DeviceSetDtr2(CByte(j \ 256))
-                        CommandSet.DeviceSetDtr1(CByte(j Mod 256))  '16位的寻址指令,G0-G15
+                        groupBits = 2 ^ i
+                        CommandSet.DeviceSetDtr2(CByte(groupBits \ 256))
+                        CommandSet.DeviceSetDtr1(CByte(groupBits Mod 256))  '16位的寻址指令,G0-G15
                         CommandSet.DeviceRemoveFromGroups0To15(CommandSet.SelectedAddress)
                     Else
                         ' Group 20 gives 2^4 = 16, so high 0 and low 16, followed by the command
                         ' for the upper half.
-                        j = 2 ^ (i - 16) '16位的寻址指令,G16-G31
-                        CommandSet.DeviceSetDtr2(CByte(j \ 256))
-                        CommandSet.DeviceSetDtr1(CByte(j Mod 256))
+                        groupBits = 2 ^ (i - 16) '16位的寻址指令,G16-G31
+                        CommandSet.DeviceSetDtr2(CByte(groupBits \ 256))
+                        CommandSet.DeviceSetDtr1(CByte(groupBits Mod 256))
                         CommandSet.DeviceRemoveFromGroups16To31(CommandSet.SelectedAddress)
                     End If
                     ' Membership is read back one byte of eight groups at a time, so the bit index
                     ' is counted within that byte: group 13 is bit 5 of the second byte.
                     If i < 8 Then
                         CommandSet.DeviceQueryGroups0To7(CommandSet.SelectedAddress)  '读取组的状态
-                        j = CommandSet.LastResult And 2 ^ i
+                        groupBits = CommandSet.LastResult And 2 ^ i
                     ElseIf i < 16 Then
                         CommandSet.DeviceQueryGroups8To15(CommandSet.SelectedAddress)
-                        j = CommandSet.LastResult And 2 ^ (i - 8)
+                        groupBits = CommandSet.LastResult And 2 ^ (i - 8)
                     ElseIf i < 24 Then
                         CommandSet.DeviceQueryGroups16To23(CommandSet.SelectedAddress)
-                        j = CommandSet.LastResult And 2 ^ (i - 16)
+                        groupBits = CommandSet.LastResult And 2 ^ (i - 16)
                     Else
                         CommandSet.DeviceQueryGroups24To31(CommandSet.SelectedAddress)
-                        j = CommandSet.LastResult And 2 ^ (i - 24)
+                        groupBits = CommandSet.LastResult And 2 ^ (i - 24)
                     End If
                     ' The button, device tree node and GroupMask change only when the read-back
                     ' shows the bit cleared. If the fitting still reports membership, the display
                     ' stays as it was.
-                    If j = 0 Then
+                    If groupBits = 0 Then
                         DeviceTreeHelper.RemoveMatchingNodes(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i)
                         MainFormHelper.Tab103Buttons(i).BackColor = Color.Gainsboro
                         ' GroupMask holds one bit per group; removing group 3 clears value 8.
@@ -251,31 +251,31 @@ Partial Public Class DeviceConfigForm
                 Else
 
                     If i < 16 Then
-                        j = 2 ^ i
-                        CommandSet.DeviceSetDtr2(CByte(j \ 256))
-                        CommandSet.DeviceSetDtr1(CByte(j Mod 256)) '16位的寻址指令,G0-G15
+                        groupBits = 2 ^ i
+                        CommandSet.DeviceSetDtr2(CByte(groupBits \ 256))
+                        CommandSet.DeviceSetDtr1(CByte(groupBits Mod 256)) '16位的寻址指令,G0-G15
                         CommandSet.DeviceAddToGroups0To15(CommandSet.SelectedAddress)
                     Else
-                        j = 2 ^ (i - 16) '16位的寻址指令,G16-G31
-                        CommandSet.DeviceSetDtr2(CByte(j \ 256))
-                        CommandSet.DeviceSetDtr1(CByte(j Mod 256))
+                        groupBits = 2 ^ (i - 16) '16位的寻址指令,G16-G31
+                        CommandSet.DeviceSetDtr2(CByte(groupBits \ 256))
+                        CommandSet.DeviceSetDtr1(CByte(groupBits Mod 256))
                         CommandSet.DeviceAddToGroups16To31(CommandSet.SelectedAddress)
                     End If
                     If i < 8 Then
                         CommandSet.DeviceQueryGroups0To7(CommandSet.SelectedAddress)  '读取组的状态
-                        j = CommandSet.LastResult And 2 ^ i
+                        groupBits = CommandSet.LastResult And 2 ^ i
                     ElseIf i < 16 Then
                         CommandSet.DeviceQueryGroups8To15(CommandSet.SelectedAddress)
-                        j = CommandSet.LastResult And 2 ^ (i - 8)
+                        groupBits = CommandSet.LastResult And 2 ^ (i - 8)
                     ElseIf i < 24 Then
                         CommandSet.DeviceQueryGroups16To23(CommandSet.SelectedAddress)
-                        j = CommandSet.LastResult And 2 ^ (i - 16)
+                        groupBits = CommandSet.LastResult And 2 ^ (i - 16)
                     Else
                         CommandSet.DeviceQueryGroups24To31(CommandSet.SelectedAddress)
-                        j = CommandSet.LastResult And 2 ^ (i - 24)
+                        groupBits = CommandSet.LastResult And 2 ^ (i - 24)
                     End If
                     ' Likewise, an add is shown only once the read-back bit is set.
-                    If j <> 0 And CommandSet.LastResult >= 0 Then
+                    If groupBits <> 0 And CommandSet.LastResult >= 0 Then
                         DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CommandSet.CurrentSlot, StringTable.GetString(38450) & i, CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName)
                         MainFormHelper.Tab103Buttons(i).BackColor = Color.SkyBlue
                         CommandSet.InputDeviceTable(CommandSet.CurrentSlot).GroupMask = CommandSet.InputDeviceTable(CommandSet.CurrentSlot).GroupMask Or 2 ^ i
@@ -420,18 +420,18 @@ Partial Public Class DeviceConfigForm
     ''' </summary>
     Private Sub LocalizeSelectedItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles Localize_Button_Goto.Click
 
-        Dim sTemp, sType As String
-        Dim iIndexByte, iAddr As Integer
+        Dim addressText, sType As String
+        Dim markerPosition, iAddr As Integer
 
         ' InStr returns a 1-based position, or 0 when the marker is absent; then the type and
         ' address are read from the start of the text. The character after the marker is the type,
         ' and the next two are the address.
-        iIndexByte = InStr(Localize_ListBox.Text, StringTable.GetString(98486))
-        sType = Mid(Localize_ListBox.Text, iIndexByte + 1, 1)
-        sTemp = Mid(Localize_ListBox.Text, iIndexByte + 2, 2)
+        markerPosition = InStr(Localize_ListBox.Text, StringTable.GetString(98486))
+        sType = Mid(Localize_ListBox.Text, markerPosition + 1, 1)
+        addressText = Mid(Localize_ListBox.Text, markerPosition + 2, 2)
         If sType = StringTable.GetString(90528) Then
             ' Val of non-numeric text gives 0, which selects address 0.
-            iAddr = Val(sTemp)
+            iAddr = Val(addressText)
         Else
             ' 255 fails the check below, so an item of any other type does nothing.
             iAddr = 255
@@ -691,7 +691,7 @@ Partial Public Class DeviceConfigForm
     Private Sub UpdatePirLightLevel(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pir_Button_RefreshLightLevel.Click
         Dim iNewLightLevel As Integer
         Dim i As Byte
-        Dim iPirDim As Integer
+        Dim levelShift As Integer
 
         ' The count check also keeps the loop limit from becoming -1, which the Byte counter
         ' cannot hold.
@@ -700,9 +700,9 @@ Partial Public Class DeviceConfigForm
                 ' Only the first instance of type 4 is read, because Exit For ends the search
                 ' there.
                 If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).InstanceTypes(i) = 4 Then
-                    iPirDim = CommandSet.InputDeviceTable(CommandSet.CurrentSlot).BlockOneValues(8)
+                    levelShift = CommandSet.InputDeviceTable(CommandSet.CurrentSlot).BlockOneValues(8)
                     ' The shift is limited to 0..12.
-                    If iPirDim < 0 Then iPirDim = 0 Else If iPirDim > 12 Then iPirDim = 12
+                    If levelShift < 0 Then levelShift = 0 Else If levelShift > 12 Then levelShift = 12
                     CommandSet.QueryInputValue(CommandSet.SelectedAddress, i)
                     ' A negative result counts as no reading and leaves only the prefix text.
                     If CommandSet.LastResult >= 0 Then
@@ -711,7 +711,7 @@ Partial Public Class DeviceConfigForm
                         ' The two bytes join high then low and are shifted right: 3 and 32 give
                         ' 800, which a shift of 2 shows as 200.
                         If CommandSet.LastResult >= 0 Then iNewLightLevel = iNewLightLevel * 256 + CommandSet.LastResult
-                        Pir_Label_LightLevel.Text = StringTable.GetString(36658) & (iNewLightLevel >> iPirDim)
+                        Pir_Label_LightLevel.Text = StringTable.GetString(36658) & (iNewLightLevel >> levelShift)
                     Else
                         Pir_Label_LightLevel.Text = StringTable.GetString(36658)
                     End If

@@ -12,15 +12,15 @@ Namespace LightingControl
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
-        Protected Overrides Sub Dispose(e As Boolean)
+        Protected Overrides Sub Dispose(disposing As Boolean)
             Try
                 ' Components are disposed only on explicit disposal, never from the finalizer.
-                If e AndAlso _components IsNot Nothing Then
+                If disposing AndAlso _components IsNot Nothing Then
                     _components.Dispose()
                 End If
             Finally
                 ' In Finally so the base form is released even if disposing components throws.
-                MyBase.Dispose(e)
+                MyBase.Dispose(disposing)
             End Try
         End Sub
 
