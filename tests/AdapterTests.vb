@@ -7,7 +7,7 @@ Public Class AdapterTests
         Bus.Fresh()
         Ui.Run(Sub()
                    Assert.Equal("/dev/ttyUSB0", DeviceIO.LastPortName)
-                   Assert.True(MainForm.SerialPort8742.IsOpen)
+                   Assert.True(MainForm.AdapterPort.IsOpen)
                End Sub)
         Assert.Contains("c4 16b 0A 17 -> 84", Bus.Frames())
     End Sub

@@ -30,12 +30,12 @@ Public Class DeviceIOTests
     Public Sub AClosedPortIsReopenedBeforeASendAndAfterAFailedRead()
         Bus.Fresh()
         Ui.Run(Sub()
-                   MainForm.SerialPort8742.Close()
+                   MainForm.AdapterPort.Close()
                    Assert.Equal(254, CommandSet.QueryMaxLevel(1))
-                   Assert.True(MainForm.SerialPort8742.IsOpen)
-                   MainForm.SerialPort8742.Close()
+                   Assert.True(MainForm.AdapterPort.IsOpen)
+                   MainForm.AdapterPort.Close()
                    Assert.Equal(-1, DeviceIO.ReadWord())
-                   Assert.True(MainForm.SerialPort8742.IsOpen)
+                   Assert.True(MainForm.AdapterPort.IsOpen)
                    ' The resent frame is the query's, not the reopening probe's.
                    DeviceIO.WaitMilliseconds(100)
                    Assert.Equal(254, DeviceIO.ReadWord())
@@ -69,7 +69,7 @@ Public Class DeviceIOTests
         Try
             Ui.Run(Sub()
                        DeviceIO.FindDevicePort()
-                       Assert.False(MainForm.SerialPort8742.IsOpen)
+                       Assert.False(MainForm.AdapterPort.IsOpen)
                    End Sub)
         Finally
             Bus.Pause(False)

@@ -19,7 +19,7 @@ Public Class InputDeviceTests
     ' A bank-3 byte of the selected device, read as the pages read it (after dropping any reply
     ' that came too late for the program, which would shift every later answer by one).
     Private Shared Function Bank3(ByVal offset As Byte) As Integer
-        MainForm.SerialPort8742.DiscardInBuffer()
+        MainForm.AdapterPort.DiscardInBuffer()
         CommandSet.DeviceSetDtr1Dtr0(3, offset)
         Return CommandSet.DeviceReadMemoryLocation(CommandSet.SelectedAddress)
     End Function

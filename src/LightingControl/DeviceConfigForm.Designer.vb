@@ -56,7 +56,7 @@ Partial Class DeviceConfigForm
     Friend WithEvents ButtonDebug1 As System.Windows.Forms.Button
     Friend WithEvents ButtonDebug2 As System.Windows.Forms.Button
     Friend WithEvents LabelDebug2 As System.Windows.Forms.Label
-    Friend WithEvents SerialPort8742 As System.IO.Ports.SerialPort
+    Friend WithEvents AdapterPort As System.IO.Ports.SerialPort
     Friend WithEvents TabControlT103Pir_Inputs As System.Windows.Forms.TabPage
     Friend WithEvents Pir_CheckBox_EnableOverrideInput As System.Windows.Forms.CheckBox
     Friend WithEvents Pir_CheckBox_InvertedInput As System.Windows.Forms.CheckBox
@@ -972,7 +972,7 @@ Partial Class DeviceConfigForm
         Me.ToolStripMenuItem1 = New ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New ToolStripMenuItem()
         Me.ImageListType = New ImageList(Me._components)
-        Me.SerialPort8742 = New System.IO.Ports.SerialPort(Me._components)
+        Me.AdapterPort = New System.IO.Ports.SerialPort(Me._components)
         Me.APP_PanelTitle.SuspendLayout()
         Me.PanelWaitCircle.SuspendLayout()
         Me.TabControlForm.SuspendLayout()
