@@ -48,7 +48,7 @@ Public Class DeviceTitleTests
         Bus.Fresh()
         Ui.Run(Sub()
                    Open(102, 0)
-                   MainForm.A102A_GroupBox_Status.SelectedTab = MainForm.TabControlT102A_B250
+                   MainForm.TabControlT102A.SelectedTab = MainForm.TabControlT102A_B250
                    MainForm.CheckBox_B250_EnablePS.Checked = True
                    MainForm.App_Button_TitleSave.PerformClick()
                    Assert.True(MainForm.CheckBox_B250_EnablePS.Checked)

@@ -23,7 +23,7 @@ Public Class GearPageTests
     End Function
 
     Private Shared Sub ShowTab(ByVal page As TabPage)
-        MainForm.A102A_GroupBox_Status.SelectedTab = page
+        MainForm.TabControlT102A.SelectedTab = page
     End Sub
 
     <Fact>
@@ -201,7 +201,7 @@ Public Class GearPageTests
                    Open(1)
                    Dim f = MainForm
                    ' The relay holds no 2xx memory banks, so their tabs are gone.
-                   Assert.DoesNotContain(f.A102A_GroupBox_Status.TabPages.Cast(Of TabPage)(), Function(p) p.Name.StartsWith("TabControlT102A_B"))
+                   Assert.DoesNotContain(f.TabControlT102A.TabPages.Cast(Of TabPage)(), Function(p) p.Name.StartsWith("TabControlT102A_B"))
                    ShowTab(f.TabControlT102A_Relais)
                    Assert.True(f.T208_CheckBox_DimUpSwitchOn.Checked)
                    Assert.Equal(1, f.T208_TrackBar_Level_1.Value)

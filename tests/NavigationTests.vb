@@ -64,7 +64,7 @@ Public Class NavigationTests
                    Assert.Equal(254, MainForm.T207_TrackBar_Level.Value)
                    Assert.Equal(Color.SkyBlue, MainForm.T102_Button_Group1.BackColor)
                    Assert.Equal(Color.Gainsboro, MainForm.T102_Button_Group2.BackColor)
-                   Assert.True(MainForm.A102A_GroupBox_Status.TabPages.Contains(MainForm.TabControlT102A_B253))
+                   Assert.True(MainForm.TabControlT102A.TabPages.Contains(MainForm.TabControlT102A_B253))
                    Assert.True(MainForm.App_Button_TitleSave.Visible)
                End Sub)
     End Sub

@@ -265,33 +265,33 @@ Namespace Dali
 			If forceRead = 1 Then
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
 					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
-						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
+						If ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
 							ReadDeviceStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowStatusFlags(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
 							ReadPowerSupplyBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowPowerSupplyBlock(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
 							ReadLuminaireBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowLuminaireBlock(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
 							ReadMeasurementBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowMeasurementBlock(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
 							ReadOperatingBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowOperatingBlock(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
 							' For the emergency tab this call only queries the stored timer
 							' values; ReadEmergencySettings sends no writes.
 							ReadEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowEmergencySettings(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
 							ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowSwitchStatus(CommandSet.CurrentSlot)
 							tabHandled = 1
@@ -347,18 +347,18 @@ Namespace Dali
 				' Contains stops a page being added twice, and removing a page that is not there
 				' does nothing.
 				If deviceType = 1 Then
-					If Not ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_EM) Then
-						ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
+					If Not ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_EM) Then
+						ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
 					End If
 				Else
-					ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
+					ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
 				End If
 				If deviceType = 7 Then
-					If Not ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_Relais) Then
-						ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
+					If Not ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_Relais) Then
+						ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
 					End If
 				Else
-					ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
+					ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
 				End If
 				If deviceType = 6 Then
 					ApplicationHost.Forms.MainForm.T102_Panel_Log_Linear.Visible = True
@@ -373,7 +373,7 @@ Namespace Dali
 				ElseIf (deviceType >= 0) Then
 					LoadLevelSettings(forceRead, CByte(deviceType))
 				End If
-				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102A_General
+				ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102A_General
 				MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr102)
 				' CommitSnapshot must come after all the reads above. They call NeedsRefresh, and
 				' once ra equals rt, later views skip the re-read until the identity changes or
@@ -655,24 +655,24 @@ Namespace Dali
 			ApplicationHost.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).GtinText
 			' All four block tabs are removed first, so the adds below never create a duplicate
 			' page.
-			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
-			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
-			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
-			ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
+			ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
+			ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
+			ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
+			ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
 			' These thresholds match the minimum lengths in ReadPowerSupplyBlock (6),
 			' ReadLuminaireBlock (119), ReadMeasurementBlock (15) and ReadOperatingBlock (28, 32,
 			' 7). Keep them equal, or a tab can open on a block its reader refused to read.
 			If CommandSet.ChannelStates(addr).MemoryBank201(0) >= 6 Then
-				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
+				ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 119 Then
-				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
+				ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank202(0) >= 15 And CommandSet.ChannelStates(addr).MemoryBank203(0) >= 15 And CommandSet.ChannelStates(addr).MemoryBank204(0) >= 15 Then
-				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
+				ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank205(0) >= 28 And CommandSet.ChannelStates(addr).MemoryBank206(0) >= 32 And CommandSet.ChannelStates(addr).MemoryBank207(0) >= 7 Then
-				ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
+				ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
 			End If
 		End Sub
 
@@ -1220,9 +1220,9 @@ Namespace Dali
 				Dim tabHandled As Byte = 0
 				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
 					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
-						If ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
+						If ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
 							' Sends the checkbox state as 1 or 0 with WriteMemoryLocation, then ticks
 							' the box only if the last answer was 1. Any other answer, including
 							' none, unticks it.
@@ -1242,18 +1242,18 @@ Namespace Dali
 								ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
 							End If
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
 							' These tabs hold read-only data. They are marked as handled so the
 							' level writers below do not run.
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
 							WriteEmergencyTimers()
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.A102A_GroupBox_Status.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
+						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
 							WriteSwitchSettings()
 							tabHandled = 1
 						End If

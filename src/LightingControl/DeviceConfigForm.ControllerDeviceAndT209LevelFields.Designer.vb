@@ -24,7 +24,7 @@ Partial Class DeviceConfigForm
     Friend WithEvents Ctrl_ComboBox_T102Scene As System.Windows.Forms.ComboBox
     Friend WithEvents Ctrl_Button_T102Recall As System.Windows.Forms.Button
     Friend WithEvents Ctrl_Button_T102Save As System.Windows.Forms.Button
-    Friend WithEvents A102A_GroupBox_Status As System.Windows.Forms.TabControl
+    Friend WithEvents TabControlT102A As System.Windows.Forms.TabControl
     Friend WithEvents TabControlT102A_General As System.Windows.Forms.TabPage
     Friend WithEvents A102A_T8_GroupBox_Level As System.Windows.Forms.GroupBox
     Friend WithEvents Label21 As System.Windows.Forms.Label

@@ -226,7 +226,7 @@ Partial Class DeviceConfigForm
         Me.PictureBoxT102 = New PictureBox()
         Me.TabControlT102_NC = New TabPage()
         Me.TabControlT102_A = New TabPage()
-        Me.A102A_GroupBox_Status = New TabControl()
+        Me.TabControlT102A = New TabControl()
         Me.TabControlT102A_General = New TabPage()
         Me.TabControlT102A_Status = New TabPage()
         Me.TabControlT102A_B250 = New TabPage()
@@ -1002,7 +1002,7 @@ Partial Class DeviceConfigForm
         Me.A102_GroupBox_Info.SuspendLayout()
         Me.A102_GroupBox_Groups.SuspendLayout()
         Me.TabControlT102_A.SuspendLayout()
-        Me.A102A_GroupBox_Status.SuspendLayout()
+        Me.TabControlT102A.SuspendLayout()
         Me.TabControlT102A_General.SuspendLayout()
         Me.TabControlT102A_Status.SuspendLayout()
         Me.TabControlT102A_B250.SuspendLayout()
@@ -1224,7 +1224,7 @@ Partial Class DeviceConfigForm
         Me.A102_GroupBox_Info.ResumeLayout(False)
         Me.A102_GroupBox_Groups.ResumeLayout(False)
         Me.TabControlT102_A.ResumeLayout(False)
-        Me.A102A_GroupBox_Status.ResumeLayout(False)
+        Me.TabControlT102A.ResumeLayout(False)
         Me.TabControlT102A_General.ResumeLayout(False)
         Me.TabControlT102A_Status.ResumeLayout(False)
         Me.TabControlT102A_B250.ResumeLayout(False)
@@ -1953,19 +1953,19 @@ Partial Class DeviceConfigForm
         Me.PictureBoxT102.Size = New Size(136, 116)
         Me.TabControlT102_NC.Name = "TabControlT102_NC"
         Me.TabControlT102_NC.Text = "NC"
-        Me.TabControlT102_A.Controls.Add(Me.A102A_GroupBox_Status)
+        Me.TabControlT102_A.Controls.Add(Me.TabControlT102A)
         Me.TabControlT102_A.Name = "TabControlT102_A"
         Me.TabControlT102_A.Text = "A"
-        Me.A102A_GroupBox_Status.Controls.Add(Me.TabControlT102A_General)
-        Me.A102A_GroupBox_Status.Controls.Add(Me.TabControlT102A_Status)
-        Me.A102A_GroupBox_Status.Controls.Add(Me.TabControlT102A_B250)
-        Me.A102A_GroupBox_Status.Controls.Add(Me.TabControlT102A_B251)
-        Me.A102A_GroupBox_Status.Controls.Add(Me.TabControlT102A_B252)
-        Me.A102A_GroupBox_Status.Controls.Add(Me.TabControlT102A_B253)
-        Me.A102A_GroupBox_Status.Controls.Add(Me.TabControlT102A_EM)
-        Me.A102A_GroupBox_Status.Controls.Add(Me.TabControlT102A_Relais)
-        Me.A102A_GroupBox_Status.Dock = DockStyle.Fill
-        Me.A102A_GroupBox_Status.Name = "A102A_GroupBox_Status"
+        Me.TabControlT102A.Controls.Add(Me.TabControlT102A_General)
+        Me.TabControlT102A.Controls.Add(Me.TabControlT102A_Status)
+        Me.TabControlT102A.Controls.Add(Me.TabControlT102A_B250)
+        Me.TabControlT102A.Controls.Add(Me.TabControlT102A_B251)
+        Me.TabControlT102A.Controls.Add(Me.TabControlT102A_B252)
+        Me.TabControlT102A.Controls.Add(Me.TabControlT102A_B253)
+        Me.TabControlT102A.Controls.Add(Me.TabControlT102A_EM)
+        Me.TabControlT102A.Controls.Add(Me.TabControlT102A_Relais)
+        Me.TabControlT102A.Dock = DockStyle.Fill
+        Me.TabControlT102A.Name = "TabControlT102A"
         Me.TabControlT102A_General.Controls.Add(Me.TabControlT102AGeneral)
         Me.TabControlT102A_General.Name = "TabControlT102A_General"
         Me.TabControlT102A_Status.Controls.Add(Me.A102A_GroupBox_Status_Status)

@@ -494,7 +494,7 @@ Partial Public Class DeviceConfigForm
         End If
     End Sub
 
-    Private Sub ReadSelectedGearTab(sender As Object, e As TabControlEventArgs) Handles A102A_GroupBox_Status.Selected
+    Private Sub ReadSelectedGearTab(sender As Object, e As TabControlEventArgs) Handles TabControlT102A.Selected
         ' Each tab reads its block for SelectedAddress into CurrentSlot before showing it, so the
         ' display reflects the read just made.
         If e.TabPage Is TabControlT102A_Status Then
