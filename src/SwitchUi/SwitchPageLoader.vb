@@ -19,7 +19,7 @@ Module SwitchPageLoader
     '---------------------------------------------------------------------------------
 
     '---------------------------------------------------------------------------------
-    Sub LoadSwitchTab(ByVal tTg As Byte)
+    Sub LoadSwitchTab(ByVal refreshMode As Byte)
         ' Any exception ends the load, leaving the controls as far as they got, and is logged.
         Try
             My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_Switch
@@ -48,10 +48,10 @@ Module SwitchPageLoader
                 My.Forms.MainForm.Switch_CheckBox_PowerCycEnable.Checked = False
             End If
 
-            For t As Byte = 0 To 3
+            For group As Byte = 0 To 3
                 ' Progress steps through 25, 50, 75 and 100 for the four groups.
-                My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((t + 1) * 100) / 4
-                WriteSwitchSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, t, tTg)
+                My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((group + 1) * 100) / 4
+                WriteSwitchSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, group, refreshMode)
             Next
 
             'Refresh AppTab
@@ -107,7 +107,7 @@ Module SwitchPageLoader
             Else
                 CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr4
             End If
-            ' tTg selects the group, so tTg = 1 reads destinations 4 to 7.
+            ' refreshMode selects the group, so refreshMode = 1 reads destinations 4 to 7.
             tTempData = CommandSet.InputDeviceTable(tType).BlockTwoValues(tTg * 4 + t)
             CmbBox.Items.Clear()
             ' Code 102 must match the code ParseCodeByte uses on save, so the shown text parses
