@@ -51,7 +51,7 @@ Module SwitchPageLoader
             For group As Byte = 0 To 3
                 ' Progress steps through 25, 50, 75 and 100 for the four groups.
                 My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((group + 1) * 100) / 4
-                WriteSwitchSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, group, refreshMode)
+                ReadSwitchGroup(CommandSet.SelectedAddress, CommandSet.CurrentSlot, group, refreshMode)
             Next
 
             'Refresh AppTab
@@ -65,124 +65,124 @@ Module SwitchPageLoader
     '---------------------------------------------------------------------------------
 
     '---------------------------------------------------------------------------------
-    Sub WriteSwitchSlot(ByVal tType As Byte, ByVal tTg As Byte, ByVal tOrderNum As Byte, ByVal tTtg As Byte)
-        ' Nothing is read unless IsRefreshNeeded returns nonzero for this slot and tTtg.
-        If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
-            ' Group tOrderNum starts at entry tOrderNum * 4, so group 2 reads entries 8 to 11.
-            CommissioningModule.LoadCompactBlockTwo(tType, tTg, (tOrderNum * 4) + 0)
-            CommissioningModule.LoadCompactBlockTwo(tType, tTg, (tOrderNum * 4) + 1)
-            CommissioningModule.LoadCompactBlockTwo(tType, tTg, (tOrderNum * 4) + 2)
-            CommissioningModule.LoadCompactBlockTwo(tType, tTg, (tOrderNum * 4) + 3)
+    Sub ReadSwitchGroup(ByVal address As Byte, ByVal slot As Byte, ByVal group As Byte, ByVal refreshMode As Byte)
+        ' Nothing is read unless IsRefreshNeeded returns nonzero for this slot and refreshMode.
+        If (CommissioningModule.IsRefreshNeeded(slot, refreshMode) <> 0) Then
+            ' Group group starts at entry group * 4, so group 2 reads entries 8 to 11.
+            CommissioningModule.LoadCompactBlockTwo(address, slot, (group * 4) + 0)
+            CommissioningModule.LoadCompactBlockTwo(address, slot, (group * 4) + 1)
+            CommissioningModule.LoadCompactBlockTwo(address, slot, (group * 4) + 2)
+            CommissioningModule.LoadCompactBlockTwo(address, slot, (group * 4) + 3)
 
             ' Blocks three to five read only offsets 0 and 1, the short and the long command.
-            CommissioningModule.LoadCompactBlockThree(tType, tTg, (tOrderNum * 4) + 0)
-            CommissioningModule.LoadCompactBlockThree(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadCompactBlockThree(address, slot, (group * 4) + 0)
+            CommissioningModule.LoadCompactBlockThree(address, slot, (group * 4) + 1)
 
-            CommissioningModule.LoadCompactBlockFour(tType, tTg, (tOrderNum * 4) + 0)
-            CommissioningModule.LoadCompactBlockFour(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadCompactBlockFour(address, slot, (group * 4) + 0)
+            CommissioningModule.LoadCompactBlockFour(address, slot, (group * 4) + 1)
 
-            CommissioningModule.LoadCompactBlockFive(tType, tTg, (tOrderNum * 4) + 0)
-            CommissioningModule.LoadCompactBlockFive(tType, tTg, (tOrderNum * 4) + 1)
+            CommissioningModule.LoadCompactBlockFive(address, slot, (group * 4) + 0)
+            CommissioningModule.LoadCompactBlockFive(address, slot, (group * 4) + 1)
         End If
     End Sub
     '---------------------------------------------------------------------------------
 
     '---------------------------------------------------------------------------------
-    Sub RefreshSwitchComboBoxes(ByVal tType As Byte, ByVal tTg As Byte)
+    Sub RefreshSwitchComboBoxes(ByVal slot As Byte, ByVal group As Byte)
         ResetLayout()
 
-        Dim CmbBox As ComboBox
-        Dim CmbBox2 As ComboBox
-        Dim tTempData As Integer
-        Dim tTempData2 As Integer
+        Dim combo As ComboBox
+        Dim secondCombo As ComboBox
+        Dim value As Integer
+        Dim linkValue As Integer
 
         'Destination
         For t As Byte = 0 To 3
             If t = 0 Then
-                CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr1
+                combo = My.Forms.MainForm.Switch_ComboBox_DesAddr1
             ElseIf t = 1 Then
-                CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr2
+                combo = My.Forms.MainForm.Switch_ComboBox_DesAddr2
             ElseIf t = 2 Then
-                CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr3
+                combo = My.Forms.MainForm.Switch_ComboBox_DesAddr3
             Else
-                CmbBox = My.Forms.MainForm.Switch_ComboBox_DesAddr4
+                combo = My.Forms.MainForm.Switch_ComboBox_DesAddr4
             End If
             ' refreshMode selects the group, so refreshMode = 1 reads destinations 4 to 7.
-            tTempData = CommandSet.InputDeviceTable(tType).BlockTwoValues(tTg * 4 + t)
-            CmbBox.Items.Clear()
+            value = CommandSet.InputDeviceTable(slot).BlockTwoValues(group * 4 + t)
+            combo.Items.Clear()
             ' Code 102 must match the code ParseCodeByte uses on save, so the shown text parses
             ' back to the same address.
-            CmbBox.Items.Add(MainFormHelper.DescribeValue(102, tTempData))
-            CmbBox.SelectedIndex = 0
+            combo.Items.Add(MainFormHelper.DescribeValue(102, value))
+            combo.SelectedIndex = 0
         Next
 
         'Command 1 (Short)
-        CmbBox = My.Forms.MainForm.Switch_ComboBox_CommShort1
-        CmbBox2 = My.Forms.MainForm.Switch_ComboBox_CommShort2
-        tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + 0)
-        tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + 0)
-        CmbBox.Items.Clear()
-        CmbBox2.Items.Clear()
+        combo = My.Forms.MainForm.Switch_ComboBox_CommShort1
+        secondCombo = My.Forms.MainForm.Switch_ComboBox_CommShort2
+        value = CommandSet.InputDeviceTable(slot).BlockThreeValues(group * 4 + 0)
+        linkValue = CommandSet.InputDeviceTable(slot).BlockFourValues(group * 4 + 0)
+        combo.Items.Clear()
+        secondCombo.Items.Clear()
         ' Bit &H8 is tested before &H4, so a command with both bits set takes this branch.
-        If (tTempData And &H8) > 0 Then
-            CmbBox.Items.Add(StringTable.GetString(36282))
-            CmbBox.SelectedIndex = 0
+        If (value And &H8) > 0 Then
+            combo.Items.Add(StringTable.GetString(36282))
+            combo.SelectedIndex = 0
             ' A zero value adds no item, so the value box stays visible but empty. The &H4 branch
             ' below also accepts zero.
-            If tTempData2 > 0 Then
-                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), tTempData2))
-                CmbBox2.SelectedIndex = 0
+            If linkValue > 0 Then
+                secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), linkValue))
+                secondCombo.SelectedIndex = 0
             End If
-            CmbBox2.Visible = True
-        ElseIf (tTempData And &H4) > 0 Then
-            CmbBox.Items.Add(StringTable.GetString(36292))
-            CmbBox.SelectedIndex = 0
-            If tTempData2 >= 0 Then
-                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), tTempData2))
-                CmbBox2.SelectedIndex = 0
+            secondCombo.Visible = True
+        ElseIf (value And &H4) > 0 Then
+            combo.Items.Add(StringTable.GetString(36292))
+            combo.SelectedIndex = 0
+            If linkValue >= 0 Then
+                secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), linkValue))
+                secondCombo.SelectedIndex = 0
             End If
-            CmbBox2.Visible = True
+            secondCombo.Visible = True
         Else
             ' The stored value is shown only for command &H2. Any other command is displayed with
             ' &HFF.
-            If tTempData <> &H2 Then tTempData2 = &HFF
+            If value <> &H2 Then linkValue = &HFF
 
-            CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), tTempData2))
-            CmbBox.SelectedIndex = 0
-            CmbBox2.Visible = False
+            combo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), linkValue))
+            combo.SelectedIndex = 0
+            secondCombo.Visible = False
         End If
 
         'Command 2 (Long)
-        CmbBox = My.Forms.MainForm.Switch_ComboBox_CommLong1
-        CmbBox2 = My.Forms.MainForm.Switch_ComboBox_CommLong2
-        tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + 1)
-        tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + 1)
-        CmbBox.Items.Clear()
-        CmbBox2.Items.Clear()
+        combo = My.Forms.MainForm.Switch_ComboBox_CommLong1
+        secondCombo = My.Forms.MainForm.Switch_ComboBox_CommLong2
+        value = CommandSet.InputDeviceTable(slot).BlockThreeValues(group * 4 + 1)
+        linkValue = CommandSet.InputDeviceTable(slot).BlockFourValues(group * 4 + 1)
+        combo.Items.Clear()
+        secondCombo.Items.Clear()
         ' With bit &H8 the long command boxes get the same items as the short ones, and the
         ' value box stays hidden.
-        If (tTempData And &H8) > 0 Then
-            CmbBox.Items.Add(StringTable.GetString(36282))
-            CmbBox.SelectedIndex = 0
-            If tTempData2 > 0 Then
-                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), tTempData2))
-                CmbBox2.SelectedIndex = 0
+        If (value And &H8) > 0 Then
+            combo.Items.Add(StringTable.GetString(36282))
+            combo.SelectedIndex = 0
+            If linkValue > 0 Then
+                secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), linkValue))
+                secondCombo.SelectedIndex = 0
             End If
-            CmbBox2.Visible = False
-        ElseIf (tTempData And &H4) > 0 Then
-            CmbBox.Items.Add(StringTable.GetString(36292))
-            CmbBox.SelectedIndex = 0
-            If tTempData2 >= 0 Then
-                CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), tTempData2))
-                CmbBox2.SelectedIndex = 0
+            secondCombo.Visible = False
+        ElseIf (value And &H4) > 0 Then
+            combo.Items.Add(StringTable.GetString(36292))
+            combo.SelectedIndex = 0
+            If linkValue >= 0 Then
+                secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), linkValue))
+                secondCombo.SelectedIndex = 0
             End If
-            CmbBox2.Visible = True
+            secondCombo.Visible = True
         Else
-            If tTempData <> &H2 Then tTempData2 = &HFF
+            If value <> &H2 Then linkValue = &HFF
 
-            CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), tTempData2))
-            CmbBox.SelectedIndex = 0
-            CmbBox2.Visible = False
+            combo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), linkValue))
+            combo.SelectedIndex = 0
+            secondCombo.Visible = False
         End If
     End Sub
     '---------------------------------------------------------------------------------
@@ -219,9 +219,9 @@ Module SwitchPageLoader
         Call MainFormHelper.ResetOutputs()
         Call DeviceIO.WaitMilliseconds(100)
 
-        ' Passing 1 as tTtg reads the saved group back before the boxes are redrawn from the
+        ' Passing 1 as refreshMode reads the saved group back before the boxes are redrawn from the
         ' table.
-        Call WriteSwitchSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+        Call ReadSwitchGroup(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
         Call RefreshSwitchComboBoxes(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub
