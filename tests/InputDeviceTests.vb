@@ -172,7 +172,7 @@ Public Class InputDeviceTests
                    Open(3)
                    CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
                    CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, 3, 1, &HA)
-                   SwitchBPageLoader.WriteSwitchBSlot(CommandSet.SelectedAddress, 3, 0, 1)
+                   SwitchBPageLoader.ReadSwitchBChannel(CommandSet.SelectedAddress, 3, 0, 1)
                    SwitchBPageLoader.RefreshSwitchBComboBoxes(3, 0)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.Switch_B_ComboBox_CommLong1.Items.Cast(Of String)())
                End Sub)

@@ -17,19 +17,19 @@ Module SwitchBPageLoader
     ''' <summary>
     ''' Channel count from the last load, clamped to 8 and kept between calls.
     ''' </summary>
-    Dim SaveChanFound As Byte
+    Dim channelCount As Byte
 
     '---------------------------------------------------------------------------------
-    Sub LoadSwitchBPage(ByVal tType As String, ByVal tTg As Byte)
-        Dim tNum As Byte
-        Dim JApp As TabPage
+    Sub LoadSwitchBPage(ByVal model As String, ByVal refreshMode As Byte)
+        Dim matchCount As Byte
+        Dim page As TabPage
         ' Any exception ends the load, leaving tabs and boxes as far as they got, and is logged.
         Try
             My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_SwitchB
 
             ' This ordinal, case-sensitive match decides whether the A/C labels and both toggle
             ' panels appear.
-            If tType.Equals(StringTable.GetString(38148)) Then
+            If model.Equals(StringTable.GetString(38148)) Then
                 My.Forms.MainForm.Switch_B_Label_CommShort_A.Visible = True
                 My.Forms.MainForm.Switch_B_Label_CommLong_C.Visible = True
                 My.Forms.MainForm.Switch_B_Panel_ToggleAB.Visible = True
@@ -67,50 +67,50 @@ Module SwitchBPageLoader
             ' The count is the character code of the first character after the first separator in
             ' ProductType. If that part begins with Chr(3), three channels are shown. A ProductType without
             ' the separator, or with nothing after it, throws, and the outer Catch ends the load.
-            SaveChanFound = Asc(Split(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, StringTable.GetString(38010), , CompareMethod.Binary)(1))
-            DeviceIO.AppendDebugLog(StringTable.GetString(38016) & SaveChanFound)
+            channelCount = Asc(Split(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType, StringTable.GetString(38010), , CompareMethod.Binary)(1))
+            DeviceIO.AppendDebugLog(StringTable.GetString(38016) & channelCount)
             ' Eight is the most sub-tabs and progress steps this page handles.
-            If SaveChanFound > 8 Then SaveChanFound = 8
+            If channelCount > 8 Then channelCount = 8
 
-            ' Without this guard SaveChanFound - 1 would be -1, which does not fit the Byte loop
+            ' Without this guard channelCount - 1 would be -1, which does not fit the Byte loop
             ' bound.
-            If SaveChanFound > 0 Then
+            If channelCount > 0 Then
 
-                For t As Byte = 0 To SaveChanFound - 1
+                For channel As Byte = 0 To channelCount - 1
 
-                    tNum = 0
-                    For Each JApp In My.Forms.MainForm.TabControlT103SwitchBApp.TabPages
+                    matchCount = 0
+                    For Each page In My.Forms.MainForm.TabControlT103SwitchBApp.TabPages
                         ' A page for this channel is kept only when its text equals the localized
-                        ' title exactly. Near matches are removed, and tNum counts the exact
+                        ' title exactly. Near matches are removed, and matchCount counts the exact
                         ' matches.
-                        If JApp.Text.Contains(StringTable.GetString(38176) & (t + 1)) Then
-                            If JApp.Text.Equals(UiTextLocalizer.TranslateText(StringTable.GetString(38182)) & StringTable.GetString(38198) & (t + 1)) Then
-                                tNum += 1
+                        If page.Text.Contains(StringTable.GetString(38176) & (channel + 1)) Then
+                            If page.Text.Equals(UiTextLocalizer.TranslateText(StringTable.GetString(38182)) & StringTable.GetString(38198) & (channel + 1)) Then
+                                matchCount += 1
                             Else
-                                My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Remove(JApp)
+                                My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Remove(page)
                             End If
                         End If
                     Next
 
                     ' A page is added only when no exact title was found, so every channel up to
                     ' the count has at least one page.
-                    If tNum = 0 Then
-                        My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Add(UiTextLocalizer.TranslateText(StringTable.GetString(38182)) & StringTable.GetString(38198) & (t + 1))
+                    If matchCount = 0 Then
+                        My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Add(UiTextLocalizer.TranslateText(StringTable.GetString(38182)) & StringTable.GetString(38198) & (channel + 1))
                     End If
 
                     ' The bar is scaled to eight channels whatever the count. Three channels leave
                     ' it at 38, which is 37.5 rounded to even.
-                    My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((t + 1) * 100) / 8
-                    WriteSwitchBSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, t, tTg)
+                    My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((channel + 1) * 100) / 8
+                    ReadSwitchBChannel(CommandSet.SelectedAddress, CommandSet.CurrentSlot, channel, refreshMode)
 
                 Next
 
-                If SaveChanFound < 8 Then
+                If channelCount < 8 Then
                     ' Pages for channels beyond the count, up to the eighth, are removed.
-                    For t As Byte = SaveChanFound To 7
-                        For Each JApp In My.Forms.MainForm.TabControlT103SwitchBApp.TabPages
-                            If JApp.Text.Contains(StringTable.GetString(38176) & (t + 1)) Then
-                                My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Remove(JApp)
+                    For channel As Byte = channelCount To 7
+                        For Each page In My.Forms.MainForm.TabControlT103SwitchBApp.TabPages
+                            If page.Text.Contains(StringTable.GetString(38176) & (channel + 1)) Then
+                                My.Forms.MainForm.TabControlT103SwitchBApp.TabPages.Remove(page)
                             End If
                         Next
                     Next
@@ -133,29 +133,29 @@ Module SwitchBPageLoader
     '---------------------------------------------------------------------------------
 
     '---------------------------------------------------------------------------------
-    Sub WriteSwitchBSlot(ByVal tType As Byte, ByVal tTg As Byte, ByVal tOrderNum As Byte, ByVal tTtg As Byte)
+    Sub ReadSwitchBChannel(ByVal address As Byte, ByVal slot As Byte, ByVal channel As Byte, ByVal refreshMode As Byte)
         ' An exception is logged, and a failed read stops the remaining reads.
         Try
-            If (CommissioningModule.IsRefreshNeeded(tTg, tTtg) <> 0) Then
+            If (CommissioningModule.IsRefreshNeeded(slot, refreshMode) <> 0) Then
                 ' Block one is indexed by the channel itself rather than by a group of four. It
                 ' holds the toggle word that SaveSwitchBSettings writes.
-                CommissioningModule.LoadWideBlockOne(tType, tTg, tOrderNum)
+                CommissioningModule.LoadWideBlockOne(address, slot, channel)
 
-                ' Blocks two to four read all four offsets of group tOrderNum * 4.
-                CommissioningModule.LoadWideBlockTwo(tType, tTg, (tOrderNum * 4) + 0)
-                CommissioningModule.LoadWideBlockTwo(tType, tTg, (tOrderNum * 4) + 1)
-                CommissioningModule.LoadWideBlockTwo(tType, tTg, (tOrderNum * 4) + 2)
-                CommissioningModule.LoadWideBlockTwo(tType, tTg, (tOrderNum * 4) + 3)
+                ' Blocks two to four read all four offsets of group channel * 4.
+                CommissioningModule.LoadWideBlockTwo(address, slot, (channel * 4) + 0)
+                CommissioningModule.LoadWideBlockTwo(address, slot, (channel * 4) + 1)
+                CommissioningModule.LoadWideBlockTwo(address, slot, (channel * 4) + 2)
+                CommissioningModule.LoadWideBlockTwo(address, slot, (channel * 4) + 3)
 
-                CommissioningModule.LoadWideBlockThree(tType, tTg, (tOrderNum * 4) + 0)
-                CommissioningModule.LoadWideBlockThree(tType, tTg, (tOrderNum * 4) + 1)
-                CommissioningModule.LoadWideBlockThree(tType, tTg, (tOrderNum * 4) + 2)
-                CommissioningModule.LoadWideBlockThree(tType, tTg, (tOrderNum * 4) + 3)
+                CommissioningModule.LoadWideBlockThree(address, slot, (channel * 4) + 0)
+                CommissioningModule.LoadWideBlockThree(address, slot, (channel * 4) + 1)
+                CommissioningModule.LoadWideBlockThree(address, slot, (channel * 4) + 2)
+                CommissioningModule.LoadWideBlockThree(address, slot, (channel * 4) + 3)
 
-                CommissioningModule.LoadWideBlockFour(tType, tTg, (tOrderNum * 4) + 0)
-                CommissioningModule.LoadWideBlockFour(tType, tTg, (tOrderNum * 4) + 1)
-                CommissioningModule.LoadWideBlockFour(tType, tTg, (tOrderNum * 4) + 2)
-                CommissioningModule.LoadWideBlockFour(tType, tTg, (tOrderNum * 4) + 3)
+                CommissioningModule.LoadWideBlockFour(address, slot, (channel * 4) + 0)
+                CommissioningModule.LoadWideBlockFour(address, slot, (channel * 4) + 1)
+                CommissioningModule.LoadWideBlockFour(address, slot, (channel * 4) + 2)
+                CommissioningModule.LoadWideBlockFour(address, slot, (channel * 4) + 3)
             End If
         Catch ex As Exception
             DeviceIO.AppendDebugLog(StringTable.GetString(38112) & ex.ToString)
@@ -164,38 +164,38 @@ Module SwitchBPageLoader
     '---------------------------------------------------------------------------------
 
     '---------------------------------------------------------------------------------
-    Sub RefreshSwitchBComboBoxes(ByVal tType As Byte, ByVal tTg As Byte)
-        Dim CmbBox As ComboBox
-        Dim CmbBox2 As ComboBox
-        Dim tTempData As Integer
-        Dim tTempData2 As Integer
+    Sub RefreshSwitchBComboBoxes(ByVal slot As Byte, ByVal channel As Byte)
+        Dim combo As ComboBox
+        Dim secondCombo As ComboBox
+        Dim value As Integer
+        Dim linkValue As Integer
         Try
             'Destination
             For t As Byte = 0 To 3
                 If t = 0 Then
-                    CmbBox = My.Forms.MainForm.Switch_B_ComboBox_DesAddr1
+                    combo = My.Forms.MainForm.Switch_B_ComboBox_DesAddr1
                 ElseIf t = 1 Then
-                    CmbBox = My.Forms.MainForm.Switch_B_ComboBox_DesAddr2
+                    combo = My.Forms.MainForm.Switch_B_ComboBox_DesAddr2
                 ElseIf t = 2 Then
-                    CmbBox = My.Forms.MainForm.Switch_B_ComboBox_DesAddr3
+                    combo = My.Forms.MainForm.Switch_B_ComboBox_DesAddr3
                 Else
-                    CmbBox = My.Forms.MainForm.Switch_B_ComboBox_DesAddr4
+                    combo = My.Forms.MainForm.Switch_B_ComboBox_DesAddr4
                 End If
-                tTempData = CommandSet.InputDeviceTable(tType).BlockTwoValues(tTg * 4 + t)
-                CmbBox.Items.Clear()
-                CmbBox.Items.Add(MainFormHelper.DescribeValue(102, tTempData))
-                CmbBox.SelectedIndex = 0
+                value = CommandSet.InputDeviceTable(slot).BlockTwoValues(channel * 4 + t)
+                combo.Items.Clear()
+                combo.Items.Add(MainFormHelper.DescribeValue(102, value))
+                combo.SelectedIndex = 0
             Next
 
             'Toggle
-            If (CommandSet.InputDeviceTable(tType).BlockOneValues(tTg) And &H1) <> 0 Then
+            If (CommandSet.InputDeviceTable(slot).BlockOneValues(channel) And &H1) <> 0 Then
                 ' Bit 0 of the toggle word drives ToggleAB and bit 1 drives ToggleCD, the same
                 ' encoding used on save.
                 My.Forms.MainForm.Switch_B_CheckBox_ToggleAB.Checked = True
             Else
                 My.Forms.MainForm.Switch_B_CheckBox_ToggleAB.Checked = False
             End If
-            If (CommandSet.InputDeviceTable(tType).BlockOneValues(tTg) And &H2) <> 0 Then
+            If (CommandSet.InputDeviceTable(slot).BlockOneValues(channel) And &H2) <> 0 Then
                 My.Forms.MainForm.Switch_B_CheckBox_ToggleCD.Checked = True
             Else
                 My.Forms.MainForm.Switch_B_CheckBox_ToggleCD.Checked = False
@@ -205,85 +205,85 @@ Module SwitchBPageLoader
             For i As Byte = 0 To 1
                 ' Short commands come from offsets 0 and 2.
                 If i = 0 Then
-                    CmbBox = My.Forms.MainForm.Switch_B_ComboBox_CommShort1
-                    CmbBox2 = My.Forms.MainForm.Switch_B_ComboBox_CommShort2
-                    tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + i)
-                    tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + i)
+                    combo = My.Forms.MainForm.Switch_B_ComboBox_CommShort1
+                    secondCombo = My.Forms.MainForm.Switch_B_ComboBox_CommShort2
+                    value = CommandSet.InputDeviceTable(slot).BlockThreeValues(channel * 4 + i)
+                    linkValue = CommandSet.InputDeviceTable(slot).BlockFourValues(channel * 4 + i)
                 Else
-                    CmbBox = My.Forms.MainForm.Switch_B_ComboBox_CommShort3
-                    CmbBox2 = My.Forms.MainForm.Switch_B_ComboBox_CommShort4
-                    tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + 2)
-                    tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + 2)
+                    combo = My.Forms.MainForm.Switch_B_ComboBox_CommShort3
+                    secondCombo = My.Forms.MainForm.Switch_B_ComboBox_CommShort4
+                    value = CommandSet.InputDeviceTable(slot).BlockThreeValues(channel * 4 + 2)
+                    linkValue = CommandSet.InputDeviceTable(slot).BlockFourValues(channel * 4 + 2)
                 End If
-                CmbBox.Items.Clear()
-                CmbBox2.Items.Clear()
+                combo.Items.Clear()
+                secondCombo.Items.Clear()
                 ' Bit &H8 takes precedence over &H4 when both are set. Under &H8, a zero value
                 ' leaves the value box empty but visible.
-                If (tTempData And &H8) > 0 Then
-                    CmbBox.Items.Add(StringTable.GetString(36282))
-                    CmbBox.SelectedIndex = 0
-                    If tTempData2 > 0 Then
-                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), tTempData2))
-                        CmbBox2.SelectedIndex = 0
+                If (value And &H8) > 0 Then
+                    combo.Items.Add(StringTable.GetString(36282))
+                    combo.SelectedIndex = 0
+                    If linkValue > 0 Then
+                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), linkValue))
+                        secondCombo.SelectedIndex = 0
                     End If
-                    CmbBox2.Visible = True
-                ElseIf (tTempData And &H4) > 0 Then
-                    CmbBox.Items.Add(StringTable.GetString(36292))
-                    CmbBox.SelectedIndex = 0
-                    If tTempData2 >= 0 Then
-                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), tTempData2))
-                        CmbBox2.SelectedIndex = 0
+                    secondCombo.Visible = True
+                ElseIf (value And &H4) > 0 Then
+                    combo.Items.Add(StringTable.GetString(36292))
+                    combo.SelectedIndex = 0
+                    If linkValue >= 0 Then
+                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), linkValue))
+                        secondCombo.SelectedIndex = 0
                     End If
-                    CmbBox2.Visible = True
+                    secondCombo.Visible = True
                 Else
                     ' Only command &H2 keeps its stored value. Any other plain command is shown
                     ' with &HFF.
-                    If tTempData <> &H2 Then tTempData2 = &HFF
+                    If value <> &H2 Then linkValue = &HFF
 
-                    CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), tTempData2))
-                    CmbBox.SelectedIndex = 0
-                    CmbBox2.Visible = False
+                    combo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), linkValue))
+                    combo.SelectedIndex = 0
+                    secondCombo.Visible = False
                 End If
             Next
 
             'Command 2 (Long)
             For i As Byte = 0 To 1
                 If i = 0 Then
-                    CmbBox = My.Forms.MainForm.Switch_B_ComboBox_CommLong1
-                    CmbBox2 = My.Forms.MainForm.Switch_B_ComboBox_CommLong2
+                    combo = My.Forms.MainForm.Switch_B_ComboBox_CommLong1
+                    secondCombo = My.Forms.MainForm.Switch_B_ComboBox_CommLong2
                 Else
-                    CmbBox = My.Forms.MainForm.Switch_B_ComboBox_CommLong3
-                    CmbBox2 = My.Forms.MainForm.Switch_B_ComboBox_CommLong4
+                    combo = My.Forms.MainForm.Switch_B_ComboBox_CommLong3
+                    secondCombo = My.Forms.MainForm.Switch_B_ComboBox_CommLong4
                 End If
                 ' (i << 1) + 1 picks offsets 1 and 3, so group 2 with i = 1 reads entry 11.
-                tTempData = CommandSet.InputDeviceTable(tType).BlockThreeValues(tTg * 4 + (i << 1) + 1)
-                tTempData2 = CommandSet.InputDeviceTable(tType).BlockFourValues(tTg * 4 + (i << 1) + 1)
-                CmbBox.Items.Clear()
-                CmbBox2.Items.Clear()
+                value = CommandSet.InputDeviceTable(slot).BlockThreeValues(channel * 4 + (i << 1) + 1)
+                linkValue = CommandSet.InputDeviceTable(slot).BlockFourValues(channel * 4 + (i << 1) + 1)
+                combo.Items.Clear()
+                secondCombo.Items.Clear()
                 ' With bit &H8 the long command boxes get the same items as the short ones, and the
                 ' value box stays hidden.
-                If (tTempData And &H8) > 0 Then
-                    CmbBox.Items.Add(StringTable.GetString(36282))
-                    CmbBox.SelectedIndex = 0
-                    If tTempData2 > 0 Then
-                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), tTempData2))
-                        CmbBox2.SelectedIndex = 0
+                If (value And &H8) > 0 Then
+                    combo.Items.Add(StringTable.GetString(36282))
+                    combo.SelectedIndex = 0
+                    If linkValue > 0 Then
+                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36650), linkValue))
+                        secondCombo.SelectedIndex = 0
                     End If
-                    CmbBox2.Visible = False
-                ElseIf (tTempData And &H4) > 0 Then
-                    CmbBox.Items.Add(StringTable.GetString(36292))
-                    CmbBox.SelectedIndex = 0
-                    If tTempData2 >= 0 Then
-                        CmbBox2.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), tTempData2))
-                        CmbBox2.SelectedIndex = 0
+                    secondCombo.Visible = False
+                ElseIf (value And &H4) > 0 Then
+                    combo.Items.Add(StringTable.GetString(36292))
+                    combo.SelectedIndex = 0
+                    If linkValue >= 0 Then
+                        secondCombo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(36664), linkValue))
+                        secondCombo.SelectedIndex = 0
                     End If
-                    CmbBox2.Visible = True
+                    secondCombo.Visible = True
                 Else
-                    If tTempData <> &H2 Then tTempData2 = &HFF
+                    If value <> &H2 Then linkValue = &HFF
 
-                    CmbBox.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), tTempData2))
-                    CmbBox.SelectedIndex = 0
-                    CmbBox2.Visible = False
+                    combo.Items.Add(MainFormHelper.ConvertCodeToDisplay(StringTable.GetString(38128), linkValue))
+                    combo.SelectedIndex = 0
+                    secondCombo.Visible = False
                 End If
             Next
 
@@ -309,20 +309,20 @@ Module SwitchBPageLoader
             CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, (CommandSet.SelectedSourceIndex * 4) + 3, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Switch_B_ComboBox_DesAddr4.Text))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
 
-            Dim tTemp As Integer
+            Dim toggleBits As Integer
             ' ToggleAB sets bit 0 and ToggleCD adds bit 1, so both ticked give 3.
             If My.Forms.MainForm.Switch_B_CheckBox_ToggleAB.Checked Then
-                tTemp = &H1
+                toggleBits = &H1
             Else
-                tTemp = 0
+                toggleBits = 0
             End If
             If My.Forms.MainForm.Switch_B_CheckBox_ToggleCD.Checked Then
-                tTemp += &H2
+                toggleBits += &H2
             Else
-                tTemp += 0
+                toggleBits += 0
             End If
             ' The toggle word is written at the channel index itself, matching LoadWideBlockOne.
-            CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, tTemp)
+            CommissioningModule.SaveWideBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, toggleBits)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
             ' Offsets 0 to 3 take Short1, Long1, Short3 and Long3 in turn. This mirrors the
@@ -350,9 +350,9 @@ Module SwitchBPageLoader
             Call MainFormHelper.ResetOutputs()
             Call DeviceIO.WaitMilliseconds(100)
 
-            ' Passing 1 as tTtg reads the saved group back before the boxes are redrawn from the
+            ' Passing 1 as refreshMode reads the saved group back before the boxes are redrawn from the
             ' table.
-            Call WriteSwitchBSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+            Call ReadSwitchBChannel(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
             Call RefreshSwitchBComboBoxes(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 
