@@ -77,10 +77,10 @@ Module RotSwitchPanel
             'Always display the rest of the enabled sources
 
             ' As the firmware V1075.5.26,only master app or first app be use
-            For bc As Byte = 0 To 0 Step 1
+            For source As Byte = 0 To 0 Step 1
                 ' This loop reads only source 0, and (0 + 1) * 100 / 10 sets the bar to 10.
-                ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (bc + 1) * 100 / 10
-                ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, bc, refreshMode)
+                ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (source + 1) * 100 / 10
+                ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, source, refreshMode)
             Next
 
 
@@ -186,7 +186,7 @@ Module RotSwitchPanel
     ''' <param name="source"></param>
     ''' <param name="refreshMode"></param>
     ''' <remarks>ComProtocal</remarks>
-    Public Sub ProgramSlot(ByVal channel As Byte, ByVal slot As Byte, ByVal source As Byte, ByVal refreshMode As Byte) 'ReadRotSwitchSourceParam
+    Public Sub ProgramSlot(ByVal address As Byte, ByVal slot As Byte, ByVal source As Byte, ByVal refreshMode As Byte) 'ReadRotSwitchSourceParam
 
         Try
             ' When IsRefreshNeeded returns 0 nothing is read, and the table entries keep their
@@ -196,7 +196,7 @@ Module RotSwitchPanel
                 'App definition
 
                 'Reading the rotary switch configuration parameters
-                CommissioningModule.LoadStatusRegister(channel, slot)
+                CommissioningModule.LoadStatusRegister(address, slot)
 
                 'The source=0, it present master app (bus power supply/indepent supply) config
                 'The source=1..9, it present slave app (bus powered supply only) config
@@ -206,48 +206,48 @@ Module RotSwitchPanel
 
                     ' Both master sources read block one entries 0 to 7. These are the same
                     ' indices SaveToDevice writes with SaveCompactBlockOne.
-                    CommissioningModule.LoadWideBlockOne(channel, slot, 0)
-                    CommissioningModule.LoadWideBlockOne(channel, slot, 1)
-                    CommissioningModule.LoadWideBlockOne(channel, slot, 2)
-                    CommissioningModule.LoadWideBlockOne(channel, slot, 3)
-                    CommissioningModule.LoadWideBlockOne(channel, slot, 4)
-                    CommissioningModule.LoadWideBlockOne(channel, slot, 5)
-                    CommissioningModule.LoadWideBlockOne(channel, slot, 6)
-                    CommissioningModule.LoadWideBlockOne(channel, slot, 7)
+                    CommissioningModule.LoadWideBlockOne(address, slot, 0)
+                    CommissioningModule.LoadWideBlockOne(address, slot, 1)
+                    CommissioningModule.LoadWideBlockOne(address, slot, 2)
+                    CommissioningModule.LoadWideBlockOne(address, slot, 3)
+                    CommissioningModule.LoadWideBlockOne(address, slot, 4)
+                    CommissioningModule.LoadWideBlockOne(address, slot, 5)
+                    CommissioningModule.LoadWideBlockOne(address, slot, 6)
+                    CommissioningModule.LoadWideBlockOne(address, slot, 7)
 
                     ' Only two destination entries are read here, source * 4 and source * 4 + 1.
                     ' That is 0 and 1 for source 0, and 4 and 5 for source 1.
-                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockTwo(address, slot, source * 4 + 0)
 
-                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockTwo(address, slot, source * 4 + 1)
 
 
                 ElseIf (source < 12) Then
 
                     'Display the GUI for the long addr field selection
 
-                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockTwo(address, slot, source * 4 + 0)
 
                     ' Sources 2 to 11 use entries source * 4 to source * 4 + 3. For example,
                     ' source 2 reads 8 to 11 and source 9 reads 36 to 39. A source of 12 or more
                     ' reads only the status register.
-                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockTwo(address, slot, source * 4 + 1)
 
-                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 2)
+                    CommissioningModule.LoadWideBlockTwo(address, slot, source * 4 + 2)
 
-                    CommissioningModule.LoadWideBlockTwo(channel, slot, source * 4 + 3)
+                    CommissioningModule.LoadWideBlockTwo(address, slot, source * 4 + 3)
 
-                    CommissioningModule.LoadWideBlockThree(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockThree(address, slot, source * 4 + 0)
 
-                    CommissioningModule.LoadWideBlockThree(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockThree(address, slot, source * 4 + 1)
 
-                    CommissioningModule.LoadWideBlockFour(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockFour(address, slot, source * 4 + 0)
 
-                    CommissioningModule.LoadWideBlockFour(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockFour(address, slot, source * 4 + 1)
 
-                    CommissioningModule.LoadWideBlockFive(channel, slot, source * 4 + 0)
+                    CommissioningModule.LoadWideBlockFive(address, slot, source * 4 + 0)
 
-                    CommissioningModule.LoadWideBlockFive(channel, slot, source * 4 + 1)
+                    CommissioningModule.LoadWideBlockFive(address, slot, source * 4 + 1)
 
                 End If
 
