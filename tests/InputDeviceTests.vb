@@ -234,7 +234,7 @@ Public Class InputDeviceTests
                    Open(2)
                    CommandSet.DeviceEnableWriteMemory(CommandSet.SelectedAddress)
                    CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, 2, 9, &HA) ' source 2, long press
-                   RotSwitchPanel.ProgramSlot(CommandSet.SelectedAddress, 2, 2, 1)
+                   RotSwitchPanel.ReadSourceSettings(CommandSet.SelectedAddress, 2, 2, 1)
                    RotSwitchPanel.RefreshFields(2, 2)
                    Assert.Equal({StringTable.GetString(36282)}, MainForm.RotSwitch_ComboBox_CommLong1.Items.Cast(Of String)())
                End Sub)

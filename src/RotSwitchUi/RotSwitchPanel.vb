@@ -80,7 +80,7 @@ Module RotSwitchPanel
             For source As Byte = 0 To 0 Step 1
                 ' This loop reads only source 0, and (0 + 1) * 100 / 10 sets the bar to 10.
                 ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (source + 1) * 100 / 10
-                ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, source, refreshMode)
+                ReadSourceSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, source, refreshMode)
             Next
 
 
@@ -92,14 +92,14 @@ Module RotSwitchPanel
                 ' source 1 is never read here. For example, sourceCount 4 gives labels 1 to 3 for
                 ' sources 2 to 4. The literal 2 makes this Integer arithmetic, and the If above
                 ' keeps it at 0 or more.
-                For bc As Byte = Byte.MinValue To (sourceCount - 2) Step 1
+                For tabIndex As Byte = Byte.MinValue To (sourceCount - 2) Step 1
 
                     Dim matchCount As Byte = 0
 
                     ' Check the TabPages is exist or not
                     For Each page As System.Windows.Forms.TabPage In ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages
 
-                        If page.Text = StringTable.GetString(38040) & (bc + 1) Then
+                        If page.Text = StringTable.GetString(38040) & (tabIndex + 1) Then
                             matchCount += 1
                         End If
                     Next
@@ -107,16 +107,16 @@ Module RotSwitchPanel
                     ' Matching by label lets repeated calls reuse an existing tab instead of
                     ' adding a duplicate. Only a count of zero matters.
                     If matchCount = 0 Then
-                        ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Add(StringTable.GetString(38040) & (bc + 1))
+                        ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Add(StringTable.GetString(38040) & (tabIndex + 1))
                     End If
 
-                    ' Using bc + 2 keeps the bar past the 10 set for source 0. With sourceCount
+                    ' Using tabIndex + 2 keeps the bar past the 10 set for source 0. With sourceCount
                     ' capped at 9 it peaks at (7 + 2) * 100 / 10 = 90.
-                    ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (bc + 2) * 100 / 10
+                    ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (tabIndex + 2) * 100 / 10
 
                     ' Extra sources always use refreshMode 0, whatever this call was given. Only
                     ' the source 0 read above uses the caller's value.
-                    ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, bc + 2, 0)
+                    ReadSourceSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, tabIndex + 2, 0)
                 Next
 
                 'When there is a pulled out we must remove the tab out
@@ -128,22 +128,22 @@ Module RotSwitchPanel
                     'Remove the tab out
                     'As the instrunment change to trigger mode will bring the GUI to master tab
 
-                    For bc As Byte = (sourceCount - 1) To (9 - 2) Step 1
+                    For tabIndex As Byte = (sourceCount - 1) To (9 - 2) Step 1
 
                         ' This removes the tabs labelled sourceCount to 8, which lie beyond those
                         ' created above. For example, sourceCount 4 keeps labels 1 to 3 and
                         ' removes 4 to 8. A count of 9 skips this block because all eight labels
                         ' are in use.
-                        DeviceIO.AppendDebugLog(StringTable.GetString(38060) & bc)
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38060) & tabIndex)
 
                         For Each page As System.Windows.Forms.TabPage In ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages
 
-                            If page.Text = StringTable.GetString(38040) & (bc + 1) Then
+                            If page.Text = StringTable.GetString(38040) & (tabIndex + 1) Then
                                 ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Remove(page)
                             End If
                         Next
 
-                        DeviceIO.AppendDebugLog(StringTable.GetString(38086) & bc)
+                        DeviceIO.AppendDebugLog(StringTable.GetString(38086) & tabIndex)
                     Next
 
                 End If
@@ -186,7 +186,7 @@ Module RotSwitchPanel
     ''' <param name="source"></param>
     ''' <param name="refreshMode"></param>
     ''' <remarks>ComProtocal</remarks>
-    Public Sub ProgramSlot(ByVal address As Byte, ByVal slot As Byte, ByVal source As Byte, ByVal refreshMode As Byte) 'ReadRotSwitchSourceParam
+    Public Sub ReadSourceSettings(ByVal address As Byte, ByVal slot As Byte, ByVal source As Byte, ByVal refreshMode As Byte) 'ReadRotSwitchSourceParam
 
         Try
             ' When IsRefreshNeeded returns 0 nothing is read, and the table entries keep their
@@ -633,7 +633,7 @@ Module RotSwitchPanel
             '' As the firmware V1075.5.26,only master app configuration be use, the slave configuration set to "undefined" 
             '' i.e., the slave config = master config
 
-            ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.FirstSourceIndex, 1)
+            ReadSourceSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.FirstSourceIndex, 1)
             ' When FirstSourceIndex is 0 or 1 this redraw replaces the DesAddr1 to DesAddr4 combos and
             ' the eight value combos with what was just read back. Every later line that reads
             ' those controls therefore sees the read-back text and not the
@@ -643,7 +643,7 @@ Module RotSwitchPanel
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
             ' These are entries SelectedSourceIndex * 4 + 0 to + 3. SelectedSourceIndex 2, the first tab, gives 8
-            ' to 11, the same range ProgramSlot reads for source 2.
+            ' to 11, the same range ReadSourceSettings reads for source 2.
             CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
 
             CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
@@ -674,7 +674,7 @@ Module RotSwitchPanel
             DeviceIO.WaitMilliseconds(100)
             ' Read back with refreshMode 1 and redrawn as for FirstSourceIndex above, so the fields end
             ' up showing what the device returns.
-            ProgramSlot(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+            ReadSourceSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
             RefreshFields(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
