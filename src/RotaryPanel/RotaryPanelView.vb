@@ -44,7 +44,7 @@ Module RotaryPanelView
         For pageIndex As Byte = 0 To 1
             ' Example: pageIndex 0 gives 100 / 2 = 50, and pageIndex 1 gives 200 / 2 = 100.
             ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = ((pageIndex + 1) * 100) / 2
-            WriteChannelConfig(CommandSet.SelectedAddress, CommandSet.CurrentSlot, pageIndex, refreshMode)
+            ReadRotarySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, pageIndex, refreshMode)
         Next pageIndex
 
         ' The display always starts on page 0 after a load. The save writes the target entries of
@@ -58,24 +58,24 @@ Module RotaryPanelView
     ''' Reads the single register, block-one slots 0 to 7 and two block-two entries for the page.
     ''' Example: page 1 reads entries 4 and 5.
     ''' </summary>
-    Sub WriteChannelConfig(ByVal bus As Byte, ByVal slot As Byte, ByVal page As Byte, ByVal refreshMode As Byte)
+    Sub ReadRotarySettings(ByVal address As Byte, ByVal slot As Byte, ByVal page As Byte, ByVal refreshMode As Byte)
 
         ' Returns at once when IsRefreshNeeded gives 0, leaving the table values already held.
         If CommissioningModule.IsRefreshNeeded(slot, refreshMode) = 0 Then
             Exit Sub
         End If
 
-        CommissioningModule.LoadSingleRegister(bus, slot)
-        CommissioningModule.LoadCompactBlockOne(bus, slot, 0)
-        CommissioningModule.LoadCompactBlockOne(bus, slot, 1)
-        CommissioningModule.LoadCompactBlockOne(bus, slot, 2)
-        CommissioningModule.LoadCompactBlockOne(bus, slot, 3)
-        CommissioningModule.LoadCompactBlockOne(bus, slot, 4)
-        CommissioningModule.LoadCompactBlockOne(bus, slot, 5)
-        CommissioningModule.LoadCompactBlockOne(bus, slot, 6)
-        CommissioningModule.LoadCompactBlockOne(bus, slot, 7)
-        CommissioningModule.LoadCompactBlockTwo(bus, slot, page * 4 + 0)
-        CommissioningModule.LoadCompactBlockTwo(bus, slot, page * 4 + 1)
+        CommissioningModule.LoadSingleRegister(address, slot)
+        CommissioningModule.LoadCompactBlockOne(address, slot, 0)
+        CommissioningModule.LoadCompactBlockOne(address, slot, 1)
+        CommissioningModule.LoadCompactBlockOne(address, slot, 2)
+        CommissioningModule.LoadCompactBlockOne(address, slot, 3)
+        CommissioningModule.LoadCompactBlockOne(address, slot, 4)
+        CommissioningModule.LoadCompactBlockOne(address, slot, 5)
+        CommissioningModule.LoadCompactBlockOne(address, slot, 6)
+        CommissioningModule.LoadCompactBlockOne(address, slot, 7)
+        CommissioningModule.LoadCompactBlockTwo(address, slot, page * 4 + 0)
+        CommissioningModule.LoadCompactBlockTwo(address, slot, page * 4 + 1)
 
     End Sub
 
@@ -85,7 +85,7 @@ Module RotaryPanelView
     ''' </summary>
     Sub RefreshRotaryControls(ByVal slot As Byte, ByVal page As Byte)
 
-        Dim cmbb As ComboBox
+        Dim combo As ComboBox
         Dim i As Integer = 0
         Dim value As Integer
 
@@ -93,20 +93,20 @@ Module RotaryPanelView
         For i = 0 To 1
 
             If i = 0 Then
-                cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1
+                combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1
             ElseIf i = 1 Then
-                cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2
+                combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2
             ElseIf i = 2 Then
-                cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr3
+                combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr3
             Else
-                cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr4
+                combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr4
             End If
 
             value = CommandSet.InputDeviceTable(slot).BlockTwoValues(page * 4 + i)
 
-            cmbb.Items.Clear()
-            cmbb.Items.Add(MainFormHelper.DescribeValue(102, value))
-            cmbb.SelectedIndex = 0
+            combo.Items.Clear()
+            combo.Items.Add(MainFormHelper.DescribeValue(102, value))
+            combo.SelectedIndex = 0
 
         Next i
 
@@ -137,72 +137,72 @@ Module RotaryPanelView
 
         End If
 
-        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep
+        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(0)
-        cmbb.Items.Clear()
+        combo.Items.Clear()
         ' Colour-temperature values are stored in hundreds. Example: a stored 27 shows as 2700. A
         ' negative value leaves the combo empty.
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
-            cmbb.SelectedIndex = 0
+            combo.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
+            combo.SelectedIndex = 0
         End If
 
-        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest
+        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(1)
-        cmbb.Items.Clear()
+        combo.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
-            cmbb.SelectedIndex = 0
+            combo.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
+            combo.SelectedIndex = 0
         End If
 
-        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest
+        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(2)
-        cmbb.Items.Clear()
+        combo.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
-            cmbb.SelectedIndex = 0
+            combo.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
+            combo.SelectedIndex = 0
         End If
 
-        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime
+        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(3)
-        cmbb.Items.Clear()
+        combo.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(38002))
-            cmbb.SelectedIndex = 0
+            combo.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(38002))
+            combo.SelectedIndex = 0
         End If
 
-        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep
+        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(4)
-        cmbb.Items.Clear()
+        combo.Items.Clear()
         ' Level step is shown only in 1 to 100 and minimum level only in 0 to 100. Out-of-range
         ' values leave the combo empty.
         If value <= 100 And value >= 1 Then
-            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
-            cmbb.SelectedIndex = 0
+            combo.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
+            combo.SelectedIndex = 0
         End If
 
-        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel
+        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(5)
-        cmbb.Items.Clear()
+        combo.Items.Clear()
         If value <= 100 And value >= 0 Then
-            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
-            cmbb.SelectedIndex = 0
+            combo.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
+            combo.SelectedIndex = 0
         End If
 
-        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc
+        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(6)
-        cmbb.Items.Clear()
+        combo.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
-            cmbb.SelectedIndex = 0
+            combo.Items.Add(StringTable.GetString(36658) & CStr(value * 100) & StringTable.GetString(36632))
+            combo.SelectedIndex = 0
         End If
 
-        cmbb = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel
+        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(7)
-        cmbb.Items.Clear()
+        combo.Items.Clear()
         If value >= 0 Then
-            cmbb.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
-            cmbb.SelectedIndex = 0
+            combo.Items.Add(StringTable.GetString(36658) & CStr(value * 1) & StringTable.GetString(36638))
+            combo.SelectedIndex = 0
         End If
 
     End Sub
@@ -287,7 +287,7 @@ Module RotaryPanelView
         DeviceIO.WaitMilliseconds(500)
         MainFormHelper.ResetOutputs()
         DeviceIO.WaitMilliseconds(100)
-        WriteChannelConfig(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
+        ReadRotarySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
         RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
         ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
