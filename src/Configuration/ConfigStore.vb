@@ -396,7 +396,7 @@ Module ConfigStore
                 SaveConfig(SecondaryFilePath, dataString)
             End If
 
-            ' Re-reading from disk lets the fresh file and an existing file follow the same keyPair.
+            ' Re-reading from disk lets the fresh file and an existing file follow the same path.
             fileContent = LoadConfig(SecondaryFilePath)
             json = JObject.Parse(fileContent)
             If mode > 0 Then
