@@ -8,7 +8,7 @@ Namespace Device.Protocol
         ''' Shared by every query in this module, and each one overwrites it with its reply before
         ''' logging. It therefore only ever holds the reply of the most recent query of any kind. A
         ''' caller that needs the reply of a particular query should take it from that function's
-        ''' return instance, which equals LastResult at the moment of return.
+        ''' return value, which equals LastResult at the moment of return.
         ''' </summary>
         Public LastResult As Integer
         ''' <summary>
@@ -41,7 +41,7 @@ Namespace Device.Protocol
         ''' Sends the caller's address minus one, but the log line shows the address as passed in.
         ''' For example, address 5 goes out as 4 and is logged as 5. The subtraction is done in
         ''' Integer, so address 0 gives -1, and under the default overflow checking CByte throws
-        ''' OverflowException before anything is sent or logged. The instance byte goes through
+        ''' OverflowException before anything is sent or logged. The value byte goes through
         ''' unchanged.
         ''' </summary>
         Public Sub DirectArcPower(ByVal address As Byte, ByVal value As Byte)
@@ -55,7 +55,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Fixed-code family SwitchOff to ContinuousDown. Each passes 1 as the first argument,
         ''' the caller's address second and the code in its name third, then logs the address
-        ''' between two fragments of its own. The call discards SendCommand's return instance.
+        ''' between two fragments of its own. The call discards SendCommand's return value.
         ''' RecallMaxLevel(163) sends (1, 163, 5), the same call SetDtr0(5) makes, so log
         ''' wording is the only difference between such pairs.
         ''' </summary>
@@ -125,13 +125,13 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Adds 16 to the instance before sending, so the byte sent lies in 16 to 255 and never
+        ''' Adds 16 to the value before sending, so the byte sent lies in 16 to 255 and never
         ''' matches the codes 0 to 12 used by SwitchOff to ContinuousDown. Value 5 is sent as 21.
-        ''' A instance above 239 makes CByte throw OverflowException before anything is sent.
+        ''' A value above 239 makes CByte throw OverflowException before anything is sent.
         ''' </summary>
         Public Sub GoToScene(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(1, address, CByte(value + 16))
-            ' The log recomputes instance + 16 as an Integer instead of reusing the sent byte. The
+            ' The log recomputes value + 16 as an Integer instead of reusing the sent byte. The
             ' two agree whenever the send above did not throw.
             DeviceIO.AppendDebugLog(StringTable.GetString(1544) & address & StringTable.GetString(1606) & (value + 16) & StringTable.GetString(478))
         End Sub
@@ -139,7 +139,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Wide family: same shape as SendCommandN but with 2 as the first DeviceIO argument. The
         ''' codes covered are 32 to 37, 42 to 48, 128 and 129. Because the first argument differs,
-        ''' ResetGear is not the same call as GoToScene with instance 16, even though
+        ''' ResetGear is not the same call as GoToScene with value 16, even though
         ''' both carry the byte 32.
         ''' </summary>
         Public Sub ResetGear(ByVal address As Byte)
@@ -208,12 +208,12 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Offset family with bases 64, 80, 96 and 112. The caller's instance is added to the base
-        ''' before sending: instance 3 with base 64 goes out as 67. The accepted instance ranges are 0 to
+        ''' Offset family with bases 64, 80, 96 and 112. The caller's value is added to the base
+        ''' before sending: value 3 with base 64 goes out as 67. The accepted value ranges are 0 to
         ''' 191, 0 to 175, 0 to 159 and 0 to 143; anything larger throws OverflowException from
         ''' CByte. With values 0 to 15 the four results stay in separate bands (64 to 79, 80 to 95,
         ''' 96 to 111, 112 to 127). Larger values run into the next band: SetScene with
-        ''' instance 16 sends 80, the same call as RemoveFromScene with instance 0.
+        ''' value 16 sends 80, the same call as RemoveFromScene with value 0.
         ''' </summary>
         Public Sub SetScene(ByVal address As Byte, ByVal value As Byte)
             DeviceIO.SendCommand(2, address, CByte(value + 64))
@@ -231,7 +231,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' With instance 16 or 17 this sends 128 or 129 with first argument 2, which is exactly what
+        ''' With value 16 or 17 this sends 128 or 129 with first argument 2, which is exactly what
         ''' SetShortAddress and EnableWriteMemory send for the same address. Only the log
         ''' wording tells the two apart.
         ''' </summary>
@@ -251,7 +251,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Query family: first argument 3, and SendCommand's return instance is stored in LastResult,
+        ''' Query family: first argument 3, and SendCommand's return value is stored in LastResult,
         ''' logged and returned. The log must follow the send because the entry includes the reply.
         ''' The codes covered are 144 to 168, 170, 192 to 197 and 255.
         ''' </summary>
@@ -415,10 +415,10 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' Adds 176 to the instance, so only values 0 to 79 are accepted (255 minus 176). Value 4 is
-        ''' sent as 180. A larger instance makes CByte throw OverflowException before the query is
+        ''' Adds 176 to the value, so only values 0 to 79 are accepted (255 minus 176). Value 4 is
+        ''' sent as 180. A larger value makes CByte throw OverflowException before the query is
         ''' sent, and LastResult then keeps the previous reply. Values 16 to 21 produce 192 to 197
-        ''' and instance 79 produces 255. These are exactly the calls QueryGroups0To7 to
+        ''' and value 79 produces 255. These are exactly the calls QueryGroups0To7 to
         ''' ReadMemoryLocation and QueryExtendedVersionNumber make for the same address.
         ''' </summary>
         Public Function QuerySceneLevel(ByVal address As Byte, ByVal value As Byte) As Integer
@@ -471,7 +471,7 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' From here to WriteMemoryLocationNoReply there is no address parameter. The fixed number sits in
-        ''' DeviceIO's address position and the caller's instance, or 0, in the code position. This is
+        ''' DeviceIO's address position and the caller's value, or 0, in the code position. This is
         ''' the reverse of the per-address wrappers above, so the same triple can be produced from
         ''' either side. WriteMemoryLocation(144) and QueryStatus(199) both send (3, 199, 144).
         ''' </summary>
@@ -535,7 +535,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' The caller's instance fills the third position of a query, and the log shows it before the
+        ''' The caller's value fills the third position of a query, and the log shows it before the
         ''' reply using the same middle fragment as QuerySceneLevel.
         ''' </summary>
         Public Function VerifyShortAddress(ByVal value As Byte) As Integer
@@ -561,7 +561,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Sends and logs like the other number-first wrappers, then records the instance as Mode of
+        ''' Sends and logs like the other number-first wrappers, then records the value as Mode of
         ''' the ChannelStates entry selected by CurrentSlot. That entry must already hold a
         ''' ChannelState, and CurrentSlot must be 0 to 64. Otherwise the store throws
         ''' NullReferenceException or IndexOutOfRangeException after the command has already gone
@@ -571,7 +571,7 @@ Namespace Device.Protocol
             DeviceIO.SendCommand(1, 197, value)
             DeviceIO.AppendDebugLog(StringTable.GetString(9256) & value & StringTable.GetString(478))
             ' This write comes after SendCommand and AppendDebugLog have both returned, so an
-            ' exception from either leaves the stored Mode at its previous instance. Values stored
+            ' exception from either leaves the stored Mode at its previous value. Values stored
             ' this way always lie in 0 to 255 because the parameter is a Byte.
             ChannelStates(CurrentSlot).Mode = value
         End Sub
@@ -1095,8 +1095,8 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' ColourQueryGearFeaturesStatus to 252 send the same arguments and use the same closing
-        ''' fragments as EmergencyQueryEmergencyMinLevel to 252.
+        ''' ColourQueryGearFeaturesStatus to ColourQueryAssignedColour send the same arguments and use the same closing
+        ''' fragments as EmergencyQueryEmergencyMinLevel to EmergencyQueryFailureStatus.
         ''' </summary>
         Public Function ColourQueryGearFeaturesStatus(ByVal address As Byte) As Integer
             LastResult = DeviceIO.SendCommand(3, address, 247)
@@ -1232,7 +1232,7 @@ Namespace Device.Protocol
         ''' <summary>
         ''' Query counterpart of the Mode wrappers: the reply of SendExtendedCommand is kept in
         ''' LastResult, logged and returned. Modes 48 to 51 here use first argument 3, while
-        ''' SendPairedExtendedCommand48 to 51 with instance 254 would send first argument 2, so those
+        ''' SendPairedExtendedCommand48 to 51 with value 254 would send first argument 2, so those
         ''' do not coincide.
         ''' </summary>
         Public Function DeviceQueryStatus(ByVal address As Byte) As Integer
@@ -1386,13 +1386,13 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' In the paired extended wrappers the caller's instance goes in the third position and the
+        ''' In the paired extended wrappers the caller's value goes in the third position and the
         ''' fixed code in the fourth. These are the same positions that carry 254 and the mode
-        ''' number in the SendExtendedCommand254 wrappers above. Passing 254 as the instance therefore
+        ''' number in the SendExtendedCommand254 wrappers above. Passing 254 as the value therefore
         ''' reproduces a Mode call whenever the first argument and code match.
         ''' ButtonSetShortTimer(a, 254) equals DeviceIdentify(a), and
         ''' OccupancySetHoldTimer(a, 254) equals DeviceSavePersistentVariables(a).
-        ''' QueryPairedExtendedCommand60 to 63 with 254 equal DeviceReadMemoryLocation to 63.
+        ''' QueryPairedExtendedCommand60 to 63 with 254 equal DeviceReadMemoryLocation to DeviceQueryManufacturerSpecificMode.
         ''' </summary>
         Public Sub SetEventPriority(ByVal address As Byte, ByVal instance As Byte)
             DeviceIO.SendExtendedCommand(2, address, instance, 97)
@@ -1435,7 +1435,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Paired extended queries for codes 128 to 132, 134 and 136 to 146. The instance in the third
+        ''' Paired extended queries for codes 128 to 132, 134 and 136 to 146. The value in the third
         ''' position and the code in the fourth are logged around the shared middle fragment before
         ''' the reply.
         ''' </summary>
@@ -1543,9 +1543,9 @@ Namespace Device.Protocol
 
         ''' <summary>
         ''' In the 193 group, 193 occupies the address position, a sub-code the third and the
-        ''' caller's instance or 0 the fourth. The first argument is set per sub-code and does not
-        ''' follow from whether a instance is passed. Reset and Flag4 use 1 while Flag2 and Value1 use
-        ''' 2. Value5 to Value8, Value33 and Value48 to Value51 use 1, and sub-codes 3, 9, 10 and 32
+        ''' caller's value or 0 the fourth. The first argument is set per sub-code and does not
+        ''' follow from whether a value is passed. DeviceTerminate and DeviceWithdraw use 1 while DeviceRandomise and DeviceInitialise use
+        ''' 2. DeviceSearchAddrH to DeviceProgramShortAddress, DeviceWriteMemoryLocationNoReply and DeviceSetDtr0 to DeviceSendTestframe use 1, and sub-codes 3, 9, 10 and 32
         ''' are queries with 3.
         ''' </summary>
         Public Sub DeviceTerminate()
@@ -1599,7 +1599,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' The caller's instance is the fourth argument, logged before the reply. The sub-code 9 in
+        ''' The caller's value is the fourth argument, logged before the reply. The sub-code 9 in
         ''' the third position is fixed.
         ''' </summary>
         Public Function DeviceVerifyShortAddress(ByVal value As Byte) As Integer
@@ -1646,7 +1646,7 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' The index goes in the third position and the instance in the fourth. Both are logged,
+        ''' The index goes in the third position and the value in the fourth. Both are logged,
         ''' separated by the fragment that DeviceSetDtr1Dtr0 and 201 also use.
         ''' DeviceDirectWriteMemory goes through SendExtendedCommand, unlike SetDtr2AndStore,
         ''' and does not touch ChannelStates.
@@ -1673,8 +1673,8 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Codes 0 to 3 go in the fourth position with first argument 2. A0 and A1 with instance 254
-        ''' coincide with DeviceIdentify and Mode1 for the same address.
+        ''' Codes 0 to 3 go in the fourth position with first argument 2. ButtonSetShortTimer and ButtonSetDoubleTimer with value 254
+        ''' coincide with DeviceIdentify and DeviceResetPowerCycleSeen for the same address.
         ''' </summary>
         Public Sub ButtonSetShortTimer(ByVal address As Byte, ByVal instance As Byte)
             DeviceIO.SendExtendedCommand(2, address, instance, 0)
@@ -1822,7 +1822,7 @@ Namespace Device.Protocol
         End Function
 
         ''' <summary>
-        ''' Codes 48 to 51 are sent with first argument 2, while the Mode48 to Mode51 wrappers are
+        ''' Codes 48 to 51 are sent with first argument 2, while the DeviceQueryStatus to DeviceQueryMissingShortAddress wrappers are
         ''' queries with 3, so these never reproduce them.
         ''' </summary>
         Public Sub SendPairedExtendedCommand48(ByVal address As Byte, ByVal instance As Byte)
@@ -1846,8 +1846,8 @@ Namespace Device.Protocol
         End Sub
 
         ''' <summary>
-        ''' Codes 60 to 63 are queries with first argument 3. With instance 254 each makes exactly the
-        ''' call of DeviceReadMemoryLocation to 63.
+        ''' Codes 60 to 63 are queries with first argument 3. With value 254 each makes exactly the
+        ''' call of DeviceReadMemoryLocation to DeviceQueryManufacturerSpecificMode.
         ''' </summary>
         Public Function QueryPairedExtendedCommand60(ByVal address As Byte, ByVal instance As Byte) As Integer
             LastResult = DeviceIO.SendExtendedCommand(3, address, instance, 60)
@@ -1922,7 +1922,7 @@ Namespace Device.Protocol
             ''' </summary>
             Public SceneLevels(16) As Integer
             ''' <summary>
-            ''' Upper bound 256 gives 257 entries, so every Byte instance 0 to 255 is a valid index.
+            ''' Upper bound 256 gives 257 entries, so every Byte value 0 to 255 is a valid index.
             ''' The twelve tables of this size take 12 × 257 × 4 = 12,336 bytes per record, and
             ''' filling all 65 ChannelStates entries allocates about 802,000 bytes for them alone.
             ''' Each instance gets its own arrays.
@@ -1998,7 +1998,7 @@ Namespace Device.Protocol
         End Class
 
         ''' <summary>
-        ''' Mixes Integer and Long fields. SceneLevels and MemoryBank1 each hold 17 entries, indices 0 to 16,
+        ''' Mixes Integer and Long fields. TableA and SceneTc each hold 17 entries, indices 0 to 16,
         ''' allocated per instance.
         ''' </summary>
         Public Class ChannelColour
@@ -2029,7 +2029,7 @@ Namespace Device.Protocol
         End Class
 
         ''' <summary>
-        ''' BoundA and StampA start at -1 and ModeA at 222, the same starting values as SlotIndex,
+        ''' ShortAddress and CommittedRandomAddress start at -1 and ModeA at 222, the same starting values as ShortAddress,
         ''' CommittedRandomAddress and Mode in ChannelState. Arrays with bound 32 hold 33 entries and those with
         ''' bound 48 hold 49.
         ''' </summary>
