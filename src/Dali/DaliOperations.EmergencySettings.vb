@@ -54,8 +54,8 @@ Namespace Dali
 
 		''' <summary>
 		''' Only reads, and only for type 1. Each value is selected with SetDtr0 and
-		''' 193(1), then read with 242: 7 goes to sr, 0 and 1 to ss, 4 to su, 2 and 3 to st, 5 to sv
-		''' and 6 to sw. Other types keep their old values.
+		''' 193(1), then read with 242: 7 goes to ProlongTime, 0 and 1 to NextFunctionTestTime, 4 to FunctionTestInterval, 2 and 3 to NextDurationTestTime, 5 to DurationTestInterval
+		''' and 6 to TestExecutionTimeout. Other types keep their old values.
 		''' </summary>
 		Public Sub ReadEmergencySettings(ByVal busAddress As Byte, ByVal addr As Byte)
 			MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))

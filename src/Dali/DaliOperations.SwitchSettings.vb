@@ -7,7 +7,7 @@ Namespace Dali
 	Partial Module DaliOperations
 		''' <summary>
 		''' Each ticked box writes its track bar level, and an unticked box writes 255. Writes and
-		''' read fields pair as 225 with tu, 228 with tx, 226 with tv and 227 with tw. The levels
+		''' read fields pair as 225 with RouteB, 228 with RouteE, 226 with RouteC and 227 with RouteD. The levels
 		''' are read back at the end.
 		''' </summary>
 		Public Sub WriteSwitchSettings()

@@ -27,7 +27,7 @@ Namespace Dali
 			Dim searchActive As Boolean
 			Dim index As Byte
 			' Subfunction 0 sends the commands with 255 and the 16 offset commands first, then
-			' marks every slot free with qu = -1. Subfunction 255 leaves the slots as they are and
+			' marks every slot free with ShortAddress = -1. Subfunction 255 leaves the slots as they are and
 			' only starts the search with 255.
 			If subfunction = 0 Then
 				CommandSet.RecallMaxLevel(255)
@@ -200,7 +200,7 @@ Namespace Dali
 							addressByte = CByte(addressedCount * 2 + 1)
 						ElseIf subfunction = 255 Then
 							' Subfunction 255 keeps the slots already in use and takes the first
-							' slot whose qu is negative. The test for 63 comes after the free
+							' slot whose ShortAddress is negative. The test for 63 comes after the free
 							' test, so a free slot 63 is still taken. The search stops only when
 							' all 64 slots are in use.
 							For slot As Byte = 0 To 63
@@ -307,9 +307,9 @@ Namespace Dali
 				ShowDeviceType(CommandSet.CurrentSlot)
 				ReadDeviceInfo(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 				ShowDeviceVersion(CommandSet.CurrentSlot)
-				' The image source follows the same order as the qx and qy texts in
-				' ReadDeviceDetails. It uses qw when qw holds the cax(38330) text, then qv cut
-				' before cax(36644), then qv whole.
+				' The image source follows the same order as the StatusText and NameFour texts in
+				' ReadDeviceDetails. It uses TypeName when TypeName holds the GetString(38330) text, then Caption cut
+				' before GetString(36644), then Caption whole.
 				If CommandSet.ChannelStates(CommandSet.CurrentSlot).TypeName.Contains(StringTable.GetString(38330)) Then
 					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).TypeName)
 				ElseIf CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption.Contains(StringTable.GetString(36644)) Then
@@ -376,8 +376,8 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102A_General
 				MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr102)
 				' CommitSnapshot must come after all the reads above. They call NeedsRefresh, and
-				' once ra equals rt, later views skip the re-read until the identity changes or
-				' ResetSnapshots clears ra.
+				' once CommittedRandomAddress equals RandomAddress, later views skip the re-read until the identity changes or
+				' ResetSnapshots clears CommittedRandomAddress.
 				CommitSnapshot(CommandSet.CurrentSlot)
 				MainFormHelper.HideWaitCircle()
 			End If
@@ -385,7 +385,7 @@ Namespace Dali
 
 		''' <summary>
 		''' Reads status, identity, group flags, device type and two name texts for addr, and
-		''' returns qu: addr when the status query answered, otherwise -1. forceRead forces only
+		''' returns ShortAddress: addr when the status query answered, otherwise -1. forceRead forces only
 		''' the group flag read; everything after that follows NeedsRefresh(addr, 0).
 		''' </summary>
 		Public Function ReadDeviceDetails(ByVal busAddress As Byte, ByVal addr As Byte, ByVal forceRead As Byte) As Integer
@@ -400,7 +400,7 @@ Namespace Dali
 			Dim index As Byte
 			Dim highestType As Integer
 			' The identity is read before any NeedsRefresh call, because NeedsRefresh compares
-			' this new rt with the committed ra.
+			' this new RandomAddress with the committed CommittedRandomAddress.
 			Dim idHigh As Integer = CommandSet.QueryRandomAddressH(busAddress)
 			Dim idLow As Integer
 			Dim idMid As Integer = CommandSet.QueryRandomAddressM(busAddress)
@@ -423,7 +423,7 @@ Namespace Dali
 				groupsLow = CommandSet.LastResult
 				CommandSet.QueryGroups8To15(busAddress)
 				groupsHigh = CommandSet.LastResult
-				' rv holds 16 flags, one per button in ShowDeviceType, and is -1 if either byte is
+				' GroupMask holds 16 flags, one per button in ShowDeviceType, and is -1 if either byte is
 				' missing. Example: high 1 and low 128 give 384, which sets flags 7 and 8.
 				If groupsLow >= 0 And groupsHigh >= 0 Then
 					CommandSet.ChannelStates(addr).GroupMask = CInt((groupsHigh << 8) + groupsLow)
@@ -436,7 +436,7 @@ Namespace Dali
 				' An answer of 0 to 8 is the type itself. 255 means several types follow, read one
 				' at a time with 167. Anything else, no answer included, gives -1.
 				If (CommandSet.LastResult >= 0 And CommandSet.LastResult < 9) Or (CommandSet.LastResult = 255) Then
-					' sk is cleared first, so entries past the end of the list read below stay -1.
+					' DeviceTypes is cleared first, so entries past the end of the list read below stay -1.
 					For index = 0 To 8
 						CommandSet.ChannelStates(addr).DeviceTypes(index) = -1
 					Next
@@ -448,9 +448,9 @@ Namespace Dali
 							If CommandSet.LastResult = 254 Then
 								Exit For
 							End If
-							' The highest entry below 9 becomes sj and also overwrites sk(0).
-							' Example: a list of 1 and 6 gives sj 6. Entries of 9 or more are kept
-							' in sk but never chosen.
+							' The highest entry below 9 becomes DeviceType and also overwrites DeviceTypes(0).
+							' Example: a list of 1 and 6 gives DeviceType 6. Entries of 9 or more are kept
+							' in DeviceTypes but never chosen.
 							If (highestType < CommandSet.LastResult And CommandSet.LastResult < 9) Then highestType = CommandSet.LastResult
 							CommandSet.ChannelStates(addr).DeviceTypes(index) = CommandSet.LastResult
 						Next
@@ -468,13 +468,13 @@ Namespace Dali
 					CommandSet.ChannelStates(addr).DeviceType = -1
 				End If
 				' SaveCurrentTab uses SelectedDeviceType to choose the dimming writer (8) or the level
-				' writer, so SelectedDeviceType must take the sj set above.
+				' writer, so SelectedDeviceType must take the DeviceType set above.
 				CommandSet.SelectedDeviceType = CommandSet.ChannelStates(addr).DeviceType
 				Dim text As String = ""
 				CommandSet.SetDtr1(2)
 				CommandSet.SetDtr0(12)
 				' The loop variable only limits the count to 12 reads; the start position is the
-				' 12 sent just before. A character equal to cax(38886), or a 0, ends the text. A
+				' 12 sent just before. A character equal to GetString(38886), or a 0, ends the text. A
 				' negative answer discards what was read so far.
 				For position As Integer = 12 To 23
 					CommandSet.ReadMemoryLocation(busAddress)
@@ -495,7 +495,7 @@ Namespace Dali
 				text = ""
 				CommandSet.SetDtr1(2)
 				CommandSet.SetDtr0(24)
-				' Same rules as above, for at most 8 characters from position 24, stored in qw.
+				' Same rules as above, for at most 8 characters from position 24, stored in TypeName.
 				For position As Integer = 24 To 31
 					CommandSet.ReadMemoryLocation(busAddress)
 					If CommandSet.LastResult > 0 Then
@@ -513,7 +513,7 @@ Namespace Dali
 				Next
 				CommandSet.ChannelStates(addr).TypeName = text
 				' For a valid type, the device texts are replaced by the group label and a type
-				' text ending in sj + 1 (type 6 gives 7), unless qw contains cax(38892). Without a
+				' text ending in DeviceType + 1 (type 6 gives 7), unless TypeName contains GetString(38892). Without a
 				' valid type, both get fixed texts.
 				If CommandSet.ChannelStates(addr).DeviceType >= 0 And CommandSet.ChannelStates(addr).DeviceType < 9 Then
 					If Not CommandSet.ChannelStates(addr).TypeName.Contains(StringTable.GetString(38892)) Then
@@ -524,8 +524,8 @@ Namespace Dali
 					CommandSet.ChannelStates(addr).Caption = StringTable.GetString(38906)
 					CommandSet.ChannelStates(addr).TypeName = StringTable.GetString(38924)
 				End If
-				' qx and qy take their base text in the same order RefreshDeviceView uses for the
-				' image: qw first, then qv before cax(36644), then qv.
+				' StatusText and NameFour take their base text in the same order RefreshDeviceView uses for the
+				' image: TypeName first, then Caption before GetString(36644), then Caption.
 				If CommandSet.ChannelStates(addr).TypeName.Contains(StringTable.GetString(38330)) Then
 					CommandSet.ChannelStates(addr).StatusText = CommandSet.ChannelStates(addr).TypeName & StringTable.GetString(38340)
 					CommandSet.ChannelStates(addr).NameFour = CommandSet.ChannelStates(addr).TypeName & StringTable.GetString(38936)
@@ -552,8 +552,8 @@ Namespace Dali
 			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))
 			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.SelectedIndex = 0
 			Dim index As Byte
-			' Button n lights when bit n of rv is set. Example: rv 5 lights buttons 0 and 2. A
-			' negative rv (failed read) turns all 16 grey.
+			' Button n lights when bit n of GroupMask is set. Example: GroupMask 5 lights buttons 0 and 2. A
+			' negative GroupMask (failed read) turns all 16 grey.
 			If CommandSet.ChannelStates(addr).GroupMask < 0 Then
 				For index = 0 To 15
 					MainFormHelper.Tab102Buttons(index).BackColor = Color.Gainsboro
@@ -648,7 +648,7 @@ Namespace Dali
 			If CommandSet.ChannelStates(addr).VersionNumber < 0 Then
 				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = StringTable.GetString(36178)
 			Else
-				' si splits into si \ 4 and si Mod 4 around the cax(38948) text. Example: si 9
+				' VersionNumber splits into VersionNumber \ 4 and VersionNumber Mod 4 around the GetString(38948) text. Example: VersionNumber 9
 				' gives 2 and 1.
 				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).VersionNumber \ 4) & StringTable.GetString(38948) & CStr(CommandSet.ChannelStates(addr).VersionNumber Mod 4)
 			End If
@@ -682,7 +682,7 @@ Namespace Dali
 		End Sub
 
 		''' <summary>
-		''' rb, and tn for type 6, are read on every call. The other settings are read only when
+		''' ActualLevel, and CurveType for type 6, are read on every call. The other settings are read only when
 		''' NeedsRefresh(addr, forceRead) allows, so passing forceRead 1 forces a full read.
 		''' </summary>
 		Public Sub ReadLightSettings(ByVal busAddress As Byte, ByVal addr As Byte, ByVal forceRead As Byte, ByVal deviceType As Byte)
@@ -696,7 +696,7 @@ Namespace Dali
 			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
 			If NeedsRefresh(addr, forceRead) <> 0 Then
 				CommandSet.QueryPhysicalMinimum(busAddress)
-				' A positive answer is stored. Otherwise sh keeps its old value, raised to at
+				' A positive answer is stored. Otherwise PhysicalMinLevel keeps its old value, raised to at
 				' least 1.
 				If CommandSet.LastResult > 0 Then
 					CommandSet.ChannelStates(addr).PhysicalMinLevel = CommandSet.LastResult
@@ -712,8 +712,8 @@ Namespace Dali
 				CommandSet.QuerySystemFailureLevel(busAddress)
 				CommandSet.ChannelStates(addr).SystemFailureLevel = CommandSet.LastResult
 				CommandSet.QueryFadeTimeFadeRate(busAddress)
-				' One answer carries two 4-bit fields: the high nibble goes to rp and the low
-				' nibble to ro. Example: 122 (0x7A) gives rp 7 and ro 10.
+				' One answer carries two 4-bit fields: the high nibble goes to FadeTime and the low
+				' nibble to FadeRate. Example: 122 (0x7A) gives FadeTime 7 and FadeRate 10.
 				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
 				CommandSet.ChannelStates(addr).FadeRate = CommandSet.LastResult Mod 16
 				For index = 0 To 15
@@ -730,7 +730,7 @@ Namespace Dali
 			Dim index As Byte
 			Try
 				If deviceType = 6 Then
-					' tn 0 selects log and 1 selects linear. Any other value, -1 for no answer
+					' CurveType 0 selects log and 1 selects linear. Any other value, -1 for no answer
 					' included, clears both buttons and formats levels as log (levelMode 0).
 					If CommandSet.ChannelLevelTable(addr).CurveType >= 0 And CommandSet.ChannelLevelTable(addr).CurveType <= 255 Then levelMode = CByte(CommandSet.ChannelLevelTable(addr).CurveType) Else levelMode = 255
 					If levelMode = 0 Then
@@ -786,7 +786,7 @@ Namespace Dali
 					Application.DoEvents()
 				Next
 				' A level of 255 is not put on the track bar. A level of 0 shows the fixed
-				' cax(36730) text instead of a formatted value.
+				' GetString(36730) text instead of a formatted value.
 				If CommandSet.ChannelStates(addr).ActualLevel >= 0 And CommandSet.ChannelStates(addr).ActualLevel < 255 Then
 					ApplicationHost.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).ActualLevel
 					If CommandSet.ChannelStates(addr).ActualLevel = 0 Then
@@ -815,7 +815,7 @@ Namespace Dali
 			Dim highByte, lowByte As Long
 			CommandSet.QueryActualLevel(busAddress)
 			CommandSet.ChannelStates(addr).ActualLevel = CommandSet.LastResult
-			' ug is read on every call, selected with 2; the other values are read only when
+			' ColourTemperature is read on every call, selected with 2; the other values are read only when
 			' NeedsRefresh allows.
 			CommandSet.SetDtr0(2)
 			CommandSet.EnableDeviceType(8)
@@ -843,8 +843,8 @@ Namespace Dali
 				CommandSet.ChannelStates(addr).MinLevel = CommandSet.LastResult
 				CommandSet.QueryPowerOnLevel(busAddress)
 				CommandSet.ChannelStates(addr).PowerOnLevel = CommandSet.LastResult
-				' This 226 read follows the rk query and is stored in uw. The same read after rl
-				' goes to uy, and after each offset it goes to uu(index). ShowDimmingSettings
+				' This 226 read follows the PowerOnLevel query and is stored in PowerOnTc. The same read after SystemFailureLevel
+				' goes to SystemFailureTc, and after each offset it goes to SceneTc(index). ShowDimmingSettings
 				' pairs them the same way, so keep each read right after its level query.
 				CommandSet.SetDtr0(226)
 				CommandSet.EnableDeviceType(8)
@@ -873,8 +873,8 @@ Namespace Dali
 				CommandSet.QueryFadeTimeFadeRate(busAddress)
 				CommandSet.ChannelStates(addr).FadeTime = CommandSet.LastResult \ 16
 				CommandSet.ChannelStates(addr).FadeRate = CommandSet.LastResult Mod 16
-				' Selectors 129, 131, 128 and 130 fill ur, us, up and uq. ShowDimmingSettings
-				' turns ur and us into the bounds of the Tc track bar.
+				' Selectors 129, 131, 128 and 130 fill PhysicalCoolestTc, PhysicalWarmestTc, CoolestTc and WarmestTc. ShowDimmingSettings
+				' turns PhysicalCoolestTc and PhysicalWarmestTc into the bounds of the Tc track bar.
 				CommandSet.SetDtr0(129)
 				CommandSet.EnableDeviceType(8)
 				CommandSet.ColourQueryColourValue(busAddress)
@@ -983,7 +983,7 @@ Namespace Dali
 				End If
 				ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Clear()
 				If CommandSet.ChannelColourTable(addr).PhysicalCoolestTc > 0 Then
-					' un and uo are updated only when ur and us are positive. Otherwise the track
+					' PhysicalCoolestTcKelvin and PhysicalWarmestTcKelvin are updated only when PhysicalCoolestTc and PhysicalWarmestTc are positive. Otherwise the track
 					' bar bounds below keep their earlier values.
 					CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).PhysicalCoolestTc)
 					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PhysicalCoolestTc))
@@ -1011,7 +1011,7 @@ Namespace Dali
 					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					MainFormHelper.Tab209Combos(index).Items.Clear()
 					' Tab209Combos 0 to 15 hold the offset levels, and 16 to 31 hold the matching
-					' periods from uu.
+					' periods from SceneTc.
 					MainFormHelper.Tab209Combos(index + 16).Items.Clear()
 					If CommandSet.ChannelStates(addr).SceneLevels(index) >= 0 And CommandSet.ChannelStates(addr).SceneLevels(index) <= 255 Then
 						MainFormHelper.Tab209Combos(index).Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).SceneLevels(index))))
@@ -1031,11 +1031,11 @@ Namespace Dali
 						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).ActualLevel))
 					End If
 				End If
-				' Only a positive ug moves the track bar; -1 leaves it where it was.
+				' Only a positive ColourTemperature moves the track bar; -1 leaves it where it was.
 				If CommandSet.ChannelColourTable(addr).ColourTemperature > 0 Then
 					CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).ColourTemperature)
-					' TrackBar.Value throws outside Minimum..Maximum, so ud is clamped into uo..un
-					' first. Example: ud 120 with uo 150 and un 370 becomes 150.
+					' TrackBar.Value throws outside Minimum..Maximum, so ColourTemperatureKelvin is clamped into PhysicalWarmestTcKelvin..PhysicalCoolestTcKelvin
+					' first. Example: ColourTemperatureKelvin 120 with PhysicalWarmestTcKelvin 150 and PhysicalCoolestTcKelvin 370 becomes 150.
 					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin
 					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin
 					If CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin < CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin Then
@@ -1160,9 +1160,9 @@ Namespace Dali
 		End Sub
 
 		''' <summary>
-		''' Returns 1 when the stored data for addr must be read again. That happens when ra differs
-		''' from rt, ra was cleared to a negative value, rt is &amp;HFFFFFF, or the caller passes
-		''' forceRead &gt; 0. Only CommitSnapshot sets ra.
+		''' Returns 1 when the stored data for addr must be read again. That happens when CommittedRandomAddress differs
+		''' from RandomAddress, CommittedRandomAddress was cleared to a negative value, RandomAddress is &amp;HFFFFFF, or the caller passes
+		''' forceRead &gt; 0. Only CommitSnapshot sets CommittedRandomAddress.
 		''' </summary>
 		Public Function NeedsRefresh(ByVal addr As Byte, ByVal forceRead As Byte) As Byte
 			'if the stored identity differs, read all data again
@@ -1177,7 +1177,7 @@ Namespace Dali
 		End Sub
 
 		''' <summary>
-		''' An addr of 64 or more clears all 64 slots; below 64, only that slot. Clearing ra makes
+		''' An addr of 64 or more clears all 64 slots; below 64, only that slot. Clearing CommittedRandomAddress makes
 		''' the next NeedsRefresh return 1.
 		''' </summary>
 		Public Sub ResetSnapshots(ByVal addr As Byte)
@@ -1191,7 +1191,7 @@ Namespace Dali
 		End Sub
 
 		''' <summary>
-		''' Same addressing rule as ResetSnapshots. qu = -1 marks a slot as free for
+		''' Same addressing rule as ResetSnapshots. ShortAddress = -1 marks a slot as free for
 		''' CommissionDevices with forceRead 255.
 		''' </summary>
 		Public Sub ResetDeviceMap(ByVal addr As Byte)
@@ -1205,7 +1205,7 @@ Namespace Dali
 		End Sub
 
 		Public Function GetGroupName(ByVal index As Byte) As String
-			' A Byte cannot be negative, so only 0 to 8 reach Labels. Other values get cax(38906),
+			' A Byte cannot be negative, so only 0 to 8 reach Labels. Other values get GetString(38906),
 			' the same text ReadDeviceDetails uses for an unknown type.
 			If index >= 0 And index < 9 Then
 				Return MainFormHelper.Labels(index)
@@ -1276,7 +1276,7 @@ Namespace Dali
 		End Sub
 
 		''' <summary>
-		''' ri is read for every type; extra values are read only for type 1 (eight) and type 7
+		''' GearStatus is read for every type; extra values are read only for type 1 (eight) and type 7
 		''' (one). Each query is preceded by its own EnableDeviceType with the type.
 		''' </summary>
 		Public Sub ReadDeviceStatus(ByVal busAddress As Byte, ByVal addr As Byte)
@@ -1322,7 +1322,7 @@ Namespace Dali
 			Dim labels As Label()
 			Dim value As Short = CShort(CommandSet.ChannelStates(addr).GearStatus)
 			labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status102_Gear_b0, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b1, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b2, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b3, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b4, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b5, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b6, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b7}
-			' A negative value (failed read) sets all eight labels to cax(36178); otherwise label
+			' A negative value (failed read) sets all eight labels to GetString(36178); otherwise label
 			' n shows bit n. Example: 5 sets bits 0 and 2.
 			If value < 0 Then
 				For index As Integer = 0 To labels.Length - 1
@@ -1455,8 +1455,8 @@ Namespace Dali
 			CommandSet.ChannelStates(addr).MemoryBank201(0) = CommandSet.ReadMemoryLocation(busAddress)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank201(0)
-			' sa(0) is the block length. The rest is read only when at least 6 entries follow,
-			' because ShowPowerSupplyBlock reads up to sa(6). A shorter block leaves sa(1) onward
+			' MemoryBank201(0) is the block length. The rest is read only when at least 6 entries follow,
+			' because ShowPowerSupplyBlock reads up to MemoryBank201(6). A shorter block leaves MemoryBank201(1) onward
 			' holding earlier values.
 			If length >= 6 Then
 				For cnt = 1 To CUShort(length)
@@ -1473,7 +1473,7 @@ Namespace Dali
 			Else
 				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
 			End If
-			' Values below 50 show cax(36178).
+			' Values below 50 show GetString(36178).
 			If CommandSet.ChannelStates(addr).MemoryBank201(4) >= 50 Then
 				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank201(4))
 			Else
@@ -1493,8 +1493,8 @@ Namespace Dali
 			CommandSet.ChannelStates(addr).MemoryBank1(0) = CommandSet.ReadMemoryLocation(busAddress)
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank1(0)
-			' 119 is the last position ShowLuminaireBlock reads without checking rx(0). Later
-			' fields are checked against rx(0) one at a time.
+			' 119 is the last position ShowLuminaireBlock reads without checking MemoryBank1(0). Later
+			' fields are checked against MemoryBank1(0) one at a time.
 			If length >= 119 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank1(cnt) = CommandSet.ReadMemoryLocation(busAddress)
@@ -1508,8 +1508,8 @@ Namespace Dali
 			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_gtin.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 3, 8)
 			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_iden_num.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 9, 16)
 			ApplicationHost.Forms.MainForm.Label_B251_Format_id.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 17, 18)
-			' rx(19) up to 99 and rx(20) up to 53 are shown. Negative or larger values show
-			' cax(36178).
+			' MemoryBank1(19) up to 99 and MemoryBank1(20) up to 53 are shown. Negative or larger values show
+			' GetString(36178).
 			If CommandSet.ChannelStates(addr).MemoryBank1(19) >= 0 And CommandSet.ChannelStates(addr).MemoryBank1(20) >= 0 Then
 				If CommandSet.ChannelStates(addr).MemoryBank1(19) <= 99 And CommandSet.ChannelStates(addr).MemoryBank1(20) <= 53 Then
 					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank1(19)) & StringTable.GetString(36644) & CStr(CommandSet.ChannelStates(addr).MemoryBank1(20)) & StringTable.GetString(39240)
@@ -1520,7 +1520,7 @@ Namespace Dali
 				ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
 			End If
 			' ToBase256String returns text that CULng parses for the range checks. 65535 or more
-			' shows cax(36178).
+			' shows GetString(36178).
 			Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 21, 22))
 			If value > 65534UL Then
 				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = StringTable.GetString(36178)
@@ -1567,7 +1567,7 @@ Namespace Dali
 			ApplicationHost.Forms.MainForm.Label_B251_Light_distribution_type.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 35, 35)
 			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_body_colour.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 36, 59)
 			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_identification.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 60, 119)
-			' Each optional text is shown only when rx(0) reaches its last position (143, 175, 191
+			' Each optional text is shown only when MemoryBank1(0) reaches its last position (143, 175, 191
 			' or 193). A shorter block leaves the label's earlier text in place.
 			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 143 Then
 				ApplicationHost.Forms.MainForm.Label_B251_Light_distribution.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 120, 143)
@@ -1639,7 +1639,7 @@ Namespace Dali
 				Else
 					' The scale byte, at position 11 for power and 4 for energy, is a power of
 					' ten. Scales 0 to 6 multiply, and 250 to 255 divide by 10 ^ (256 - scale).
-					' Example: 1234 with scale 254 gives 12.34. Any other scale shows cax(36178).
+					' Example: 1234 with scale 254 gives 12.34. Any other scale shows GetString(36178).
 					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank202(11))
 					If scale >= 0 And scale <= 6 Then
 						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = CStr(value * 10 ^ scale)
@@ -1728,7 +1728,7 @@ Namespace Dali
 			Dim cnt As UShort
 			Dim length As Integer = CommandSet.ChannelStates(addr).MemoryBank205(0)
 			' Minimum lengths 28, 32 and 7 are the last positions ShowOperatingBlock reads from
-			' se, sf and sg.
+			' MemoryBank205, MemoryBank206 and MemoryBank207.
 			If length >= 28 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank205(cnt) = CommandSet.ReadMemoryLocation(busAddress)
@@ -1870,7 +1870,7 @@ Namespace Dali
 				If value > 253UL Then
 					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
-					' Stored with an offset of 60, so 85 gives 25. Values below 60 show cax(36644)
+					' Stored with an offset of 60, so 85 gives 25. Values below 60 show GetString(36644)
 					' before 60 - value, so 50 gives that text followed by 10. CByte fails above
 					' 255 and ends the method in the Catch.
 					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = CStr(value - 60)
