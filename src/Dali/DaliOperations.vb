@@ -19,8 +19,8 @@ Namespace Dali
 			Dim addressByte As Byte
 			DeviceIO.AppendDebugLog(StringTable.GetString(38594) & subfunction & StringTable.GetString(38634))
 			Dim addressedCount As Byte = 0
-			' These two commands go out before forceRead is checked, so an unsupported
-			' forceRead that returns 0 below has already sent them.
+			' These two commands go out before subfunction is checked, so an unsupported
+			' subfunction that returns 0 below has already sent them.
 			CommandSet.DeviceStartQuiescentMode(255)
 			CommandSet.Terminate()
 			Dim pass As Byte
@@ -71,7 +71,7 @@ Namespace Dali
 				' At most 64 devices are addressed in one call, matching the 64 ChannelStates
 				' slots. Each round of this loop addresses at most one device.
 				Do While addressedCount < 64
-					' All three bytes pass at 0 and are sent before the bit steps, so every
+					' All three bytes restart at 0 and are sent before the bit steps, so every
 					' round searches the full range again.
 					searchHigh = 0
 					searchMiddle = 0
@@ -87,7 +87,7 @@ Namespace Dali
 					' The 25 steps walk the value searchHigh:searchMiddle:searchLow from its top bit down.
 					' Steps 0-7 try the bits of searchHigh (sent with 177), steps 8-15 those of searchMiddle
 					' (179) and steps 16-23 those of searchLow (181). Step 24 only settles the last
-					' bit. The exponents searchStep - 8 and searchStep - 16 pass at bit 7 for each
+					' bit. The exponents searchStep - 8 and searchStep - 16 restart at bit 7 for each
 					' byte.
 					For searchStep As Byte = 0 To 24
 						If searchActive = False Then
@@ -219,7 +219,7 @@ Namespace Dali
 						DeviceIO.SendCommand(1, 183, addressByte)
 						reply = DeviceIO.SendCommand(3, 185, addressByte)
 						' Only an answer of 255 to the check with 185 counts the device. Otherwise
-						' the count stays the same, so with forceRead 0 the next round offers
+						' the count stays the same, so with subfunction 0 the next round offers
 						' the same address again.
 						If reply = 255 Then
 							'write terminate
@@ -299,7 +299,7 @@ Namespace Dali
 					End If
 				End If
 			End If
-			' index is still 0 when forceRead is not 1 or no status sub-tab is selected, and
+			' tabHandled is still 0 when forceRead is not 1 or no status sub-tab is selected, and
 			' then everything is read again.
 			If tabHandled = 0 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38862))
@@ -1192,7 +1192,7 @@ Namespace Dali
 
 		''' <summary>
 		''' Same addressing rule as ResetSnapshots. ShortAddress = -1 marks a slot as free for
-		''' CommissionDevices with forceRead 255.
+		''' CommissionDevices with subfunction 255.
 		''' </summary>
 		Public Sub ResetDeviceMap(ByVal addr As Byte)
 			If addr < 64 Then
@@ -1214,7 +1214,7 @@ Namespace Dali
 		End Function
 
 		Public Sub SaveCurrentTab(ByVal busAddress As Byte)
-			' Only forceRead 1 to 127 writes anything; 0 and 128 to 255 do nothing.
+			' Only busAddress 1 to 127 writes anything; 0 and 128 to 255 do nothing.
 			If busAddress >= 1 And busAddress <= 127 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
 				Dim tabHandled As Byte = 0

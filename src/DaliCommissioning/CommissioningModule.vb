@@ -945,7 +945,7 @@ Module CommissioningModule
     Public Sub ReadGroupAssignments(ByVal busAddress As Byte, ByVal addr As Byte, ByVal instance As Byte, ByVal forceRead As Byte)
         'Query settings
         If IsRefreshNeeded(addr, forceRead) Then
-            ' Read only when the DeviceTypes entry at index name is 1. Otherwise the buffer values
+            ' Read only when the InstanceTypes entry at index instance is 1. Otherwise the buffer values
             ' are left as they were.
             If CommandSet.InputDeviceTable(addr).InstanceTypes(instance) = 1 Then
                 Call CommandSet.ButtonQueryShortTimerMin(busAddress, instance)
@@ -967,7 +967,7 @@ Module CommissioningModule
     Public Sub ReadDeviceFlags(ByVal busAddress As Byte, ByVal addr As Byte, ByVal instance As Byte, ByVal forceRead As Byte)
         'Query flags
         If IsRefreshNeeded(addr, forceRead) Then
-            ' Read only when the DeviceTypes entry at index name is 3.
+            ' Read only when the InstanceTypes entry at index instance is 3.
             If CommandSet.InputDeviceTable(addr).InstanceTypes(instance) = 3 Then
                 Call CommandSet.QuerySensitivity(busAddress, instance)
                 CommandSet.ChannelFilterTable(addr).SensitivityValues(instance) = CommandSet.LastResult

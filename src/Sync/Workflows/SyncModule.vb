@@ -32,7 +32,7 @@ Namespace Sync.Workflows
 
                 lastPass = &H1
                 ' The first pass reads all 64 slots. The second pass re-reads only slots whose
-                ' Address is still negative after the first pass.
+                ' ShortAddress is still negative after the first pass.
                 For pass = 0 To lastPass
                     For slot = 0 To 63
                         ' The Cancel button turning red is the cancel signal. Exit For leaves only
@@ -54,7 +54,7 @@ Namespace Sync.Workflows
                             My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((slot) * 15 / 63) + (pass * 15)
 
                             ' These reset values are set before the query, so a slot that gives no
-                            ' reply keeps a negative Address and is retried on the second pass.
+                            ' reply keeps a negative ShortAddress and is retried on the second pass.
                             CommandSet.ChannelStates(slot).ShortAddress = -1 : CommandSet.ChannelStates(slot).Caption = "" : CommandSet.ChannelStates(slot).StatusText = StringTable.GetString(38310)
 
                             ' The bus address is twice the slot plus one, so slot 5 is queried at
@@ -102,7 +102,7 @@ Namespace Sync.Workflows
 
                                 If DaliOperations.ReadDeviceDetails(busAddress, slot, 0) >= 0 Then
                                     ' Devices whose TypeName contains this text are labelled with
-                                    ' their group name, and the others with their DisplayName.
+                                    ' their group name, and the others with their Caption.
                                     If CommandSet.ChannelStates(slot).TypeName.Contains(StringTable.GetString(38330)) Then
                                         DeviceTreeHelper.CreateNode(StringTable.GetString(37602), StringTable.GetString(38352) & CStr(slot), DaliOperations.GetGroupName(CommandSet.ChannelStates(slot).DeviceType), CommandSet.ChannelStates(slot).StatusText)
                                     Else
@@ -188,7 +188,7 @@ Namespace Sync.Workflows
                                     inputCount += 1
                                     If CommandSet.InputDeviceTable(slot).GroupMask > 0 Then
                                         For bit = 0 To 31
-                                            ' EventMask is tested over 32 bits, unlike the 8-bit
+                                            ' GroupMask is tested over 32 bits, unlike the 8-bit
                                             ' indicator and error masks.
                                             If ((CommandSet.InputDeviceTable(slot).GroupMask And (CLng(2 ^ bit))) / (2 ^ bit)) = 1 Then
                                                 DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38442) & CStr(slot), StringTable.GetString(38450) & CStr(bit), CommandSet.InputDeviceTable(slot).ProductName)
@@ -215,7 +215,7 @@ Namespace Sync.Workflows
             ' Commands are ignored while the tab control is disabled.
             If My.Forms.MainForm.TabControlForm.Enabled = True Then
                 Application.DoEvents()
-                ' The first two characters choose the device kind. Mid(command, 3, 3) reads up to
+                ' The first two characters choose the device kind. Mid(nodeName, 3, 3) reads up to
                 ' three digits of slot number, and Val gives 0 when no digits follow.
                 If Left(nodeName, 2) = StringTable.GetString(38504) Then
                     If mode = 1 Then                                                                        '本機選動
