@@ -109,7 +109,7 @@ Partial Public Class DeviceConfigForm
     End Sub
 
     ''' <summary>
-    ''' Toggles the current slot's membership in group answer, where answer is the clicked button's position
+    ''' Toggles the current slot's membership in group i, where i is the clicked button's position
     ''' in Tab102Buttons. Any colour other than Gainsboro takes the RemoveFromGroup path, which
     ''' expects the bit to clear. Gainsboro takes the AddToGroup path, which expects it to
     ''' set.
@@ -124,8 +124,8 @@ Partial Public Class DeviceConfigForm
             If sender.Equals(MainFormHelper.Tab102Buttons(i)) Then
                 If MainFormHelper.Tab102Buttons(i).BackColor <> Color.Gainsboro Then
                     CommandSet.RemoveFromGroup(CommandSet.SelectedAddress, i)
-                    ' Groups 0 to 7 are read back with QueryGroups0To7 using bit answer, and groups 8
-                    ' to 15 with QueryGroups8To15 using bit answer - 8. For example, answer = 10 uses
+                    ' Groups 0 to 7 are read back with QueryGroups0To7 using bit i, and groups 8
+                    ' to 15 with QueryGroups8To15 using bit i - 8. For example, i = 10 uses
                     ' QueryGroups8To15 and mask 2^(10-8) = 4.
                     If i < 8 Then
                         CommandSet.QueryGroups0To7(CommandSet.SelectedAddress)
@@ -150,7 +150,7 @@ Partial Public Class DeviceConfigForm
                         CommandSet.QueryGroups8To15(CommandSet.SelectedAddress)
                         groupBit = CommandSet.LastResult And Math.Pow(2, i - 8)
                     End If
-                    ' A nonzero groupBit means bit answer is set in the reply.
+                    ' A nonzero groupBit means bit i is set in the reply.
                     If groupBit <> 0 And CommandSet.LastResult >= 0 Then
                         DeviceTreeHelper.EnsureNodeAdded(StringTable.GetString(38352) & CommandSet.CurrentSlot, StringTable.GetString(38360) & i, CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption)
                         MainFormHelper.Tab102Buttons(i).BackColor = Color.SkyBlue

@@ -445,7 +445,7 @@ Partial Public Class DeviceConfigForm
                 ' runs either way.
                 MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
             End If
-            ' A address of 0 sends nothing.
+            ' An address of 0 sends nothing.
             address = MainFormHelper.ParseCodeByte(102, addressText)
             If address > 0 And address <= 255 Then
                 WaitCircle_ProgressBar.Value = 100
@@ -456,7 +456,7 @@ Partial Public Class DeviceConfigForm
                     DeviceIO.LogAndWait(700)
                 End If
                 If Ctrl_CheckBox_DelectAddrT102.Checked Then
-                    ' 255 is sent as the value just before the command for address; keep this order.
+                    ' 255 is sent as the value just before the command for this address; keep this order.
                     CommandSet.SetDtr0(255)
                     CommandSet.SetShortAddress(address)
                 End If
@@ -485,7 +485,7 @@ Partial Public Class DeviceConfigForm
                     DeviceIO.LogAndWait(700)
                 End If
                 If Ctrl_CheckBox_DelectAddrT103.Checked Then
-                    ' 255 goes out before the address command for address, as in the T102 path.
+                    ' 255 goes out before the address command for this address, as in the T102 path.
                     CommandSet.DeviceSetDtr0(255)
                     CommandSet.DeviceSetShortAddress(address)
                 End If
