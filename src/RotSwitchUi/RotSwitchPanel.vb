@@ -181,7 +181,7 @@ Module RotSwitchPanel
     ''' <summary>
     ''' This subroutine reads the destination addresses, lux Vs tc mode, sync dim speed, sync level and tc  
     ''' </summary>
-    ''' <param name="channel"></param>
+    ''' <param name="address"></param>
     ''' <param name="slot"></param>
     ''' <param name="source"></param>
     ''' <param name="refreshMode"></param>

@@ -141,7 +141,7 @@ Module SwitchBPageLoader
                 ' holds the toggle word that SaveSwitchBSettings writes.
                 CommissioningModule.LoadWideBlockOne(address, slot, channel)
 
-                ' Blocks two to four read all four offsets of group channel * 4.
+                ' Blocks two to four read all four offsets of the group at channel * 4.
                 CommissioningModule.LoadWideBlockTwo(address, slot, (channel * 4) + 0)
                 CommissioningModule.LoadWideBlockTwo(address, slot, (channel * 4) + 1)
                 CommissioningModule.LoadWideBlockTwo(address, slot, (channel * 4) + 2)

@@ -68,7 +68,7 @@ Module SwitchPageLoader
     Sub ReadSwitchGroup(ByVal address As Byte, ByVal slot As Byte, ByVal group As Byte, ByVal refreshMode As Byte)
         ' Nothing is read unless IsRefreshNeeded returns nonzero for this slot and refreshMode.
         If (CommissioningModule.IsRefreshNeeded(slot, refreshMode) <> 0) Then
-            ' Group group starts at entry group * 4, so group 2 reads entries 8 to 11.
+            ' A group starts at entry group * 4, so group 2 reads entries 8 to 11.
             CommissioningModule.LoadCompactBlockTwo(address, slot, (group * 4) + 0)
             CommissioningModule.LoadCompactBlockTwo(address, slot, (group * 4) + 1)
             CommissioningModule.LoadCompactBlockTwo(address, slot, (group * 4) + 2)
@@ -107,7 +107,7 @@ Module SwitchPageLoader
             Else
                 combo = My.Forms.MainForm.Switch_ComboBox_DesAddr4
             End If
-            ' refreshMode selects the group, so refreshMode = 1 reads destinations 4 to 7.
+            ' Entries start at group * 4, so group = 1 reads destinations 4 to 7.
             value = CommandSet.InputDeviceTable(slot).BlockTwoValues(group * 4 + t)
             combo.Items.Clear()
             ' Code 102 must match the code ParseCodeByte uses on save, so the shown text parses
