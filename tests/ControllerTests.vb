@@ -63,7 +63,7 @@ Public Class ControllerTests
         Ui.Run(Sub()
                    OpenGroup(0)
                    Pick(MainForm.G102_ComboBox_T102MaxLevel, 200)
-                   ' ApplyT102Settings cuts the level text at GetString(36644), which it does not hold.
+                   ' SaveGroupParameters cuts the level text at GetString(36644), which it does not hold.
                    Assert.Throws(Of ArgumentOutOfRangeException)(Sub() MainForm.G102_Button_T102Save.PerformClick())
                    MainFormHelper.HideWaitCircle()
                    Assert.Equal(254, CommandSet.QueryMaxLevel(1))
@@ -107,7 +107,7 @@ Public Class ControllerTests
         Ui.Run(Sub()
                    OpenController(MainForm.Ctrl_ComboBox_T102Addr)
                    Pick(MainForm.Ctrl_ComboBox_T102MaxLevel, 200)
-                   ' SendChannelLimits cuts the level text at GetString(36644), which it does not hold.
+                   ' SaveAddressParameters cuts the level text at GetString(36644), which it does not hold.
                    Assert.Throws(Of ArgumentOutOfRangeException)(Sub() MainForm.Ctrl_Button_T102Save.PerformClick())
                    MainFormHelper.HideWaitCircle()
                End Sub)

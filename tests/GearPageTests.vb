@@ -53,7 +53,7 @@ Public Class GearPageTests
         Bus.Fresh()
         Ui.Run(Sub()
                    Open(0)
-                   ' SetPresetLevel cuts the button text "1" at GetString(36644), which it does not hold.
+                   ' RecallSceneFromButton cuts the button text "1" at GetString(36644), which it does not hold.
                    Assert.Throws(Of ArgumentOutOfRangeException)(Sub() MainForm.T207_Button_Scene1.PerformClick())
                    Assert.Equal(254, Level(0))
                End Sub)

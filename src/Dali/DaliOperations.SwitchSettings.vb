@@ -7,7 +7,7 @@ Namespace Dali
 	Partial Module DaliOperations
 		''' <summary>
 		''' Each ticked box writes its track bar level, and an unticked box writes 255. Writes and
-		''' read fields pair as 225 with RouteB, 228 with RouteE, 226 with RouteC and 227 with RouteD. The levels
+		''' read fields pair as 225 with UpSwitchOnThreshold, 228 with DownSwitchOffThreshold, 226 with UpSwitchOffThreshold and 227 with DownSwitchOnThreshold. The levels
 		''' are read back at the end.
 		''' </summary>
 		Public Sub WriteSwitchSettings()

@@ -40,7 +40,7 @@ Module PirSettingsPage
             My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
         End If
 
-        ' QueryExtendedCommand254Mode69(StatusFlagA) is copied into PowerCycleFlag for this device, and 255 means power-cycle behaviour is
+        ' DeviceQueryPowerCycleNotification(SelectedAddress) is copied into PowerCycleFlag for this device, and 255 means power-cycle behaviour is
         ' enabled.
         CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
         If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
@@ -54,14 +54,14 @@ Module PirSettingsPage
                 CommissioningModule.ReadDeviceFlags(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(index), readMode)
             Next
         End If
-        ' Group 0 is passed here, while SavePirSettings passes StatusFlagB. Both stay equal only while StatusFlagB
+        ' Group 0 is passed here, while SavePirSettings passes SelectedSourceIndex. Both stay equal only while SelectedSourceIndex
         ' is 0.
         WritePirConfigBlocks(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, readMode)
         If features.Contains(StringTable.GetString(39154)) Then
             WritePirInputBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, readMode)
         End If
 
-        ' The page always loads group 0. StatusFlagB holds the group that SavePirSettings writes back.
+        ' The page always loads group 0. SelectedSourceIndex holds the group that SavePirSettings writes back.
         CommandSet.SelectedSourceIndex = 0
         PopulatePirControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
         If features.Contains(StringTable.GetString(39154)) Then
@@ -91,7 +91,7 @@ Module PirSettingsPage
             CommissioningModule.LoadWideBlockTwo(channel, device, CByte(group * 4 + 2))
             CommissioningModule.LoadWideBlockTwo(channel, device, CByte(group * 4 + 3))
             My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
-            ' Only three slots are handled here and by LoadBlockFourSlot, while LoadBlockTwoSlot handles all four.
+            ' Only three slots are handled here and by LoadWideBlockFour, while LoadWideBlockTwo handles all four.
             CommissioningModule.LoadWideBlockThree(channel, device, CByte(group * 4 + 0))
             CommissioningModule.LoadWideBlockThree(channel, device, CByte(group * 4 + 1))
             CommissioningModule.LoadWideBlockThree(channel, device, CByte(group * 4 + 2))
@@ -326,7 +326,7 @@ Module PirSettingsPage
         CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 3), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
         My.Forms.MainForm.WaitCircle_ProgressBar.Value = 35
         ' Text containing cie(39170) stores mode 0, and anything else stores 6. The level itself
-        ' is written separately by SaveBlockFourSlot.
+        ' is written separately by SaveWideBlockFour.
         If My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text.Contains(StringTable.GetString(39170)) Then
             CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CByte(CommandSet.SelectedSourceIndex * 4 + 0), &H0)
         Else
@@ -346,7 +346,7 @@ Module PirSettingsPage
         value = MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644))
         part = MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text)
         ' Only fade codes below 16 are sent, and only to target addresses whose ParseCodeByte result is
-        ' non-zero. Each call to SendCommand163Value is followed by SendWideCommand46 for that address.
+        ' non-zero. Each call to SetDtr0 is followed by SetFadeTime for that address.
         If value < 16 And part <> 0 Then
             CommandSet.SetDtr0(CByte(value))
             CommandSet.SetFadeTime(CByte(part))
