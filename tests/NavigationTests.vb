@@ -20,7 +20,7 @@ Public Class NavigationTests
     End Sub
 
     <Fact>
-    Public Sub ATreeClickReachesHandleCommandOnlyWhileThePagesAreEnabled()
+    Public Sub ATreeClickReachesSelectDeviceNodeOnlyWhileThePagesAreEnabled()
         Ui.Start()
         Ui.Run(Sub()
                    Dim node As TreeNode = AppTests.AddNode()
