@@ -10,7 +10,7 @@ Public Class DebugTests
 
     Private Shared ReadOnly Property Info As DeviceTester.DebugForm
         Get
-            Return AppModel.ApplicationHost.Forms.DebugForm
+            Return Global.My.MyProject.Forms.DebugForm
         End Get
     End Property
 

@@ -185,10 +185,10 @@ Public Class InputDeviceTests
                    AddressButtons()
                    Open(3)
                    SwitchBPageLoader.LoadSwitchBPage(StringTable.GetString(38148), 1)
-                   AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text = ""
+                   Global.My.MyProject.Forms.DebugForm.RichTextBoxDebug2.Text = ""
                    MainForm.Switch_B_ComboBox_DesAddr1.Text = "Groupe x"
                    SwitchBPageLoader.SaveSwitchBSettings()
-                   Assert.Contains(StringTable.GetString(38112), AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text)
+                   Assert.Contains(StringTable.GetString(38112), Global.My.MyProject.Forms.DebugForm.RichTextBoxDebug2.Text)
                End Sub)
     End Sub
 

@@ -1,7 +1,7 @@
 Public Class StartTests
     <Fact>
     Public Sub StartOpensTheMainWindowOnHome()
-        Ui.Run(Sub() AppModel.ApplicationHost.Forms.DeviceConfigForm = Nothing)
+        Ui.Run(Sub() Global.My.MyProject.Forms.DeviceConfigForm = Nothing)
         Ui.Start()
         Ui.Run(Sub()
                    Assert.True(MainForm.Visible)

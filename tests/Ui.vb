@@ -6,7 +6,7 @@ Friend Module Ui
 
     Friend ReadOnly Property MainForm As LightingControl.DeviceConfigForm
         Get
-            Return AppModel.ApplicationHost.Forms.MainForm
+            Return Global.My.MyProject.Forms.MainForm
         End Get
     End Property
 

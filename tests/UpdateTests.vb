@@ -1,6 +1,6 @@
 Public Class UpdateTests
     Private Shared Function DebugLog() As String
-        Return AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text
+        Return Global.My.MyProject.Forms.DebugForm.RichTextBoxDebug2.Text
     End Function
 
     <Fact>
@@ -42,7 +42,7 @@ Public Class UpdateTests
                                  End Sub, Nothing)
             Ui.Start()
             Ui.Run(Sub()
-                       AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text = ""
+                       Global.My.MyProject.Forms.DebugForm.RichTextBoxDebug2.Text = ""
                        My.MySettings.Default("UpdateUrl") = "http://127.0.0.1:18767/update.json"
                        Ui.Answer(DialogResult.No)
                        App.Updating.UpdateChecker.CheckForUpdate()

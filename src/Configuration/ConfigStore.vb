@@ -328,7 +328,7 @@ Module ConfigStore
                 json.Add(BasicHeaders.BASIC_HEADER_SECUREKEY, secureKey)
                 json.Add("SYSTEM_NAME", BasicDefines.APP_NAME)
 
-                Dim osInfo As String = AppModel.ApplicationHost.Computer.Info.OSFullName
+                Dim osInfo As String = My.Computer.Info.OSFullName
                 Dim osVersion As String = Environment.OSVersion.VersionString()
                 Dim is64 As Boolean = Environment.Is64BitOperatingSystem()
 

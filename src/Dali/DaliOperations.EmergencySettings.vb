@@ -1,6 +1,5 @@
 Imports TextResources
 Imports App.Panels
-Imports AppModel
 Imports Device.Protocol
 
 Namespace Dali
@@ -13,14 +12,14 @@ Namespace Dali
 		Public Sub WriteEmergencyTimers()
 			Try
 				Dim timerValue As Byte
-				If ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text <> "" Then
-					timerValue = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text))
+				If My.Forms.MainForm.T202_TextBox_ProlongTime.Text <> "" Then
+					timerValue = CByte(Val(My.Forms.MainForm.T202_TextBox_ProlongTime.Text))
 					CommandSet.SetDtr0(timerValue)
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreProlongTime(CommandSet.SelectedAddress)
 				End If
-				If ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text <> "" Then
-					timerValue = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text))
+				If My.Forms.MainForm.T202_TextBox_FunctionInterval.Text <> "" Then
+					timerValue = CByte(Val(My.Forms.MainForm.T202_TextBox_FunctionInterval.Text))
 					' Raised to at least 1. ShowEmergencySettings shows values below 1 as an empty
 					' box, and an empty box writes nothing.
 					If timerValue < 1 Then
@@ -30,8 +29,8 @@ Namespace Dali
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreFunctionTestInterval(CommandSet.SelectedAddress)
 				End If
-				If ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text <> "" Then
-					timerValue = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text))
+				If My.Forms.MainForm.T202_TextBox_DurationInterval.Text <> "" Then
+					timerValue = CByte(Val(My.Forms.MainForm.T202_TextBox_DurationInterval.Text))
 					' Capped at 97, the same cap ShowEmergencySettings applies.
 					If timerValue > 97 Then
 						timerValue = 97
@@ -40,8 +39,8 @@ Namespace Dali
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreDurationTestInterval(CommandSet.SelectedAddress)
 				End If
-				If ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text <> "" Then
-					timerValue = CByte(Val(ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text))
+				If My.Forms.MainForm.T202_TextBox_TestDelayTime.Text <> "" Then
+					timerValue = CByte(Val(My.Forms.MainForm.T202_TextBox_TestDelayTime.Text))
 					CommandSet.SetDtr0(timerValue)
 					CommandSet.EnableDeviceType(1)
 					CommandSet.EmergencyStoreTestExecutionTimeout(CommandSet.SelectedAddress)
@@ -119,77 +118,77 @@ Namespace Dali
 		Public Sub ShowEmergencySettings(ByVal addr As Byte)
 			Dim value As Integer = CommandSet.ChannelEmergencyTable(addr).ProlongTime
 			If value < 0 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(0)
+				My.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(0)
 			ElseIf value > 255 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(255)
+				My.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(255)
 			Else
-				ApplicationHost.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(value)
+				My.Forms.MainForm.T202_TextBox_ProlongTime.Text = CStr(value)
 			End If
 			value = CommandSet.ChannelEmergencyTable(addr).NextFunctionTestTime
 			If value < 0 Then
-				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = CStr(0)
+				My.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = CStr(0)
 			ElseIf value > 65535 Then
-				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = CStr(682.6)
+				My.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = CStr(682.6)
 			Else
 				' Shown as value / 4 with two decimals. Example: 600 gives 150.
-				ApplicationHost.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = Math.Round(value / 4, 2).ToString()
+				My.Forms.MainForm.T202_Label_FunctionNextTestHours.Text = Math.Round(value / 4, 2).ToString()
 			End If
 			value = CommandSet.ChannelEmergencyTable(addr).FunctionTestInterval
 			' Values below 1 leave the box empty, so WriteEmergencyTimers skips this write.
 			If value < 1 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = ""
+				My.Forms.MainForm.T202_TextBox_FunctionInterval.Text = ""
 			ElseIf value > 255 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = CStr(255)
+				My.Forms.MainForm.T202_TextBox_FunctionInterval.Text = CStr(255)
 			Else
-				ApplicationHost.Forms.MainForm.T202_TextBox_FunctionInterval.Text = CStr(value)
+				My.Forms.MainForm.T202_TextBox_FunctionInterval.Text = CStr(value)
 			End If
 			value = CommandSet.ChannelEmergencyTable(addr).NextDurationTestTime
 			If value < 0 Then
-				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = CStr(0)
+				My.Forms.MainForm.T202_Label_DurationNextTestHours.Text = CStr(0)
 			ElseIf value > 65535 Then
-				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = CStr(682.6)
+				My.Forms.MainForm.T202_Label_DurationNextTestHours.Text = CStr(682.6)
 			Else
-				ApplicationHost.Forms.MainForm.T202_Label_DurationNextTestHours.Text = Math.Round(value / 4, 2).ToString()
+				My.Forms.MainForm.T202_Label_DurationNextTestHours.Text = Math.Round(value / 4, 2).ToString()
 			End If
 			value = CommandSet.ChannelEmergencyTable(addr).DurationTestInterval
 			If value < 1 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = ""
+				My.Forms.MainForm.T202_TextBox_DurationInterval.Text = ""
 			ElseIf value > 97 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = CStr(97)
+				My.Forms.MainForm.T202_TextBox_DurationInterval.Text = CStr(97)
 			Else
-				ApplicationHost.Forms.MainForm.T202_TextBox_DurationInterval.Text = CStr(value)
+				My.Forms.MainForm.T202_TextBox_DurationInterval.Text = CStr(value)
 			End If
 			value = CommandSet.ChannelEmergencyTable(addr).TestExecutionTimeout
 			If value < 0 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = ""
+				My.Forms.MainForm.T202_TextBox_TestDelayTime.Text = ""
 			ElseIf value > 255 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = CStr(255)
+				My.Forms.MainForm.T202_TextBox_TestDelayTime.Text = CStr(255)
 			Else
-				ApplicationHost.Forms.MainForm.T202_TextBox_TestDelayTime.Text = CStr(value)
+				My.Forms.MainForm.T202_TextBox_TestDelayTime.Text = CStr(value)
 			End If
 			value = CommandSet.ChannelEmergencyTable(addr).EmergencyLevel
 			If value < 0 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = ""
+				My.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = ""
 			ElseIf value > 255 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = CStr(255)
+				My.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = CStr(255)
 			Else
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = CStr(value)
+				My.Forms.MainForm.T202_TextBox_EmergencyLevel.Text = CStr(value)
 			End If
 			value = CommandSet.ChannelEmergencyTable(addr).EmergencyMinLevel
 			If value < 0 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = ""
+				My.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = ""
 			ElseIf value > 255 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = CStr(255)
+				My.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = CStr(255)
 			Else
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = CStr(value)
+				My.Forms.MainForm.T202_TextBox_EmergencyMinLevel.Text = CStr(value)
 			End If
 			value = CommandSet.ChannelEmergencyTable(addr).EmergencyMaxLevel
 			If value < 0 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = ""
+				My.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = ""
 			ElseIf value > 255 Then
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = CStr(255)
+				My.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = CStr(255)
 			Else
-				ApplicationHost.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = CStr(value)
+				My.Forms.MainForm.T202_TextBox_EmergencyMaxLevel.Text = CStr(value)
 			End If
 		End Sub
 	End Module

@@ -1,6 +1,5 @@
 Imports TextResources
 Imports App.Panels
-Imports AppModel
 Imports Device.Protocol
 
 Namespace Dali
@@ -13,32 +12,32 @@ Namespace Dali
 		Public Sub WriteSwitchSettings()
 			Try
 				Dim level As Byte
-				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = True Then
-					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Value)
+				If My.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = True Then
+					level = CByte(My.Forms.MainForm.T208_TrackBar_Level_1.Value)
 				Else
 					level = 255
 				End If
 				CommandSet.SetDtr0(level)
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingStoreUpSwitchOnThreshold(CommandSet.SelectedAddress)
-				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True Then
-					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value)
+				If My.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True Then
+					level = CByte(My.Forms.MainForm.T208_TrackBar_Level_2.Value)
 				Else
 					level = 255
 				End If
 				CommandSet.SetDtr0(level)
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingStoreDownSwitchOffThreshold(CommandSet.SelectedAddress)
-				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True Then
-					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value)
+				If My.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True Then
+					level = CByte(My.Forms.MainForm.T208_TrackBar_Level_3.Value)
 				Else
 					level = 255
 				End If
 				CommandSet.SetDtr0(level)
 				CommandSet.EnableDeviceType(7)
 				CommandSet.SwitchingStoreUpSwitchOffThreshold(CommandSet.SelectedAddress)
-				If ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True Then
-					level = CByte(ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value)
+				If My.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True Then
+					level = CByte(My.Forms.MainForm.T208_TrackBar_Level_4.Value)
 				Else
 					level = 255
 				End If
@@ -89,51 +88,51 @@ Namespace Dali
 			' sends for an unticked box. TrackBar.Value throws outside its range, and this method
 			' has no Try.
 			If level > 0 And level < 255 Then
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Value = level
-				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Text = MainFormHelper.FormatValue(0, CByte(level))
-				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = True
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = True
-				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = True
+				My.Forms.MainForm.T208_TrackBar_Level_1.Value = level
+				My.Forms.MainForm.T208_Label_Level_1.Text = MainFormHelper.FormatValue(0, CByte(level))
+				My.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = True
+				My.Forms.MainForm.T208_TrackBar_Level_1.Enabled = True
+				My.Forms.MainForm.T208_Label_Level_1.Enabled = True
 			Else
-				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = False
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_1.Enabled = False
-				ApplicationHost.Forms.MainForm.T208_Label_Level_1.Enabled = False
+				My.Forms.MainForm.T208_CheckBox_DimUpSwitchOn.Checked = False
+				My.Forms.MainForm.T208_TrackBar_Level_1.Enabled = False
+				My.Forms.MainForm.T208_Label_Level_1.Enabled = False
 			End If
 			level = CommandSet.ChannelSwitchingTable(addr).DownSwitchOffThreshold
 			If level >= 0 And level < 255 Then
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Value = level
-				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Text = MainFormHelper.FormatValue(0, CByte(level))
-				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = True
-				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = True
+				My.Forms.MainForm.T208_TrackBar_Level_2.Value = level
+				My.Forms.MainForm.T208_Label_Level_2.Text = MainFormHelper.FormatValue(0, CByte(level))
+				My.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = True
+				My.Forms.MainForm.T208_TrackBar_Level_2.Enabled = True
+				My.Forms.MainForm.T208_Label_Level_2.Enabled = True
 			Else
-				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = False
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_2.Enabled = False
-				ApplicationHost.Forms.MainForm.T208_Label_Level_2.Enabled = False
+				My.Forms.MainForm.T208_CheckBox_DimDownSwitchOff.Checked = False
+				My.Forms.MainForm.T208_TrackBar_Level_2.Enabled = False
+				My.Forms.MainForm.T208_Label_Level_2.Enabled = False
 			End If
 			level = CommandSet.ChannelSwitchingTable(addr).UpSwitchOffThreshold
 			If level > 0 And level < 255 Then
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Value = level
-				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Text = MainFormHelper.FormatValue(0, CByte(level))
-				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = True
-				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = True
+				My.Forms.MainForm.T208_TrackBar_Level_3.Value = level
+				My.Forms.MainForm.T208_Label_Level_3.Text = MainFormHelper.FormatValue(0, CByte(level))
+				My.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = True
+				My.Forms.MainForm.T208_TrackBar_Level_3.Enabled = True
+				My.Forms.MainForm.T208_Label_Level_3.Enabled = True
 			Else
-				ApplicationHost.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = False
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_3.Enabled = False
-				ApplicationHost.Forms.MainForm.T208_Label_Level_3.Enabled = False
+				My.Forms.MainForm.T208_CheckBox_DimUpSwitchOff.Checked = False
+				My.Forms.MainForm.T208_TrackBar_Level_3.Enabled = False
+				My.Forms.MainForm.T208_Label_Level_3.Enabled = False
 			End If
 			level = CommandSet.ChannelSwitchingTable(addr).DownSwitchOnThreshold
 			If level >= 0 And level < 255 Then
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Value = level
-				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Text = MainFormHelper.FormatValue(0, CByte(level))
-				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Enabled = True
-				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Enabled = True
+				My.Forms.MainForm.T208_TrackBar_Level_4.Value = level
+				My.Forms.MainForm.T208_Label_Level_4.Text = MainFormHelper.FormatValue(0, CByte(level))
+				My.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = True
+				My.Forms.MainForm.T208_TrackBar_Level_4.Enabled = True
+				My.Forms.MainForm.T208_Label_Level_4.Enabled = True
 			Else
-				ApplicationHost.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = False
-				ApplicationHost.Forms.MainForm.T208_TrackBar_Level_4.Enabled = False
-				ApplicationHost.Forms.MainForm.T208_Label_Level_4.Enabled = False
+				My.Forms.MainForm.T208_CheckBox_DimDownSwitchOn.Checked = False
+				My.Forms.MainForm.T208_TrackBar_Level_4.Enabled = False
+				My.Forms.MainForm.T208_Label_Level_4.Enabled = False
 			End If
 		End Sub
 	End Module

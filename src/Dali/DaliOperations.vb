@@ -2,7 +2,6 @@ Imports TextResources
 Imports App.Formatting
 Imports App.Localization
 Imports App.Panels
-Imports AppModel
 Imports Device
 Imports Device.Protocol
 Imports Imaging
@@ -97,7 +96,7 @@ Namespace Dali
 						' Three passes of 24 steps make 72 steps in all, so the bar reaches 100 at
 						' step 24 of the third pass. Example: pass 1, step 12 gives (24 + 12) *
 						' 100 / 72 = 50.
-						ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((pass * 24 + searchStep) * 100 / 72)
+						My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((pass * 24 + searchStep) * 100 / 72)
 						If searchStep = 24 Then
 							'if reply is positive, I have found a device to handle
 							'else reply is negative and I have stop the send
@@ -263,35 +262,35 @@ Namespace Dali
 			Dim deviceType As Integer
 			Dim tabHandled As Byte = 0
 			If forceRead = 1 Then
-				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
-					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
-						If ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
+				If My.Forms.MainForm.TabControlForm.SelectedTab Is My.Forms.MainForm.App_TabPage_Addr102 Then
+					If My.Forms.MainForm.TabControlT102.SelectedTab Is My.Forms.MainForm.TabControlT102_A Then
+						If My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_Status Then
 							ReadDeviceStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowStatusFlags(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_B250 Then
 							ReadPowerSupplyBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowPowerSupplyBlock(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_B251 Then
 							ReadLuminaireBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowLuminaireBlock(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_B252 Then
 							ReadMeasurementBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowMeasurementBlock(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_B253 Then
 							ReadOperatingBlock(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowOperatingBlock(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_EM Then
 							' For the emergency tab this call only queries the stored timer
 							' values; ReadEmergencySettings sends no writes.
 							ReadEmergencySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowEmergencySettings(CommandSet.CurrentSlot)
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_Relais Then
 							ReadSwitchStatus(CommandSet.SelectedAddress, CommandSet.CurrentSlot)
 							ShowSwitchStatus(CommandSet.CurrentSlot)
 							tabHandled = 1
@@ -311,11 +310,11 @@ Namespace Dali
 				' ReadDeviceDetails. It uses TypeName when TypeName holds the GetString(38330) text, then Caption cut
 				' before GetString(36644), then Caption whole.
 				If CommandSet.ChannelStates(CommandSet.CurrentSlot).TypeName.Contains(StringTable.GetString(38330)) Then
-					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).TypeName)
+					ImageLoader.ShowScaledImage(My.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).TypeName)
 				ElseIf CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption.Contains(StringTable.GetString(36644)) Then
-					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption, StringTable.GetString(36644)))
+					ImageLoader.ShowScaledImage(My.Forms.MainForm.PictureBoxT102, MainFormHelper.TextBeforeMarker(CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption, StringTable.GetString(36644)))
 				Else
-					ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption)
+					ImageLoader.ShowScaledImage(My.Forms.MainForm.PictureBoxT102, CommandSet.ChannelStates(CommandSet.CurrentSlot).Caption)
 				End If
 				' deviceType is the device type that ReadDeviceDetails leaves at -1 or 0 to 8. It picks the
 				' tabs below and which settings loader runs.
@@ -323,47 +322,47 @@ Namespace Dali
 				' Types 0 to 8 use the common page; any other value, -1 included, goes to the NC
 				' page.
 				If (deviceType >= 0 And deviceType < 9) Then
-					ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102_A
+					My.Forms.MainForm.TabControlT102.SelectedTab = My.Forms.MainForm.TabControlT102_A
 				Else
-					ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102_NC
+					My.Forms.MainForm.TabControlT102.SelectedTab = My.Forms.MainForm.TabControlT102_NC
 				End If
 				If deviceType = 8 Then
-					ApplicationHost.Forms.MainForm.TabControlT102AGeneral.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AGeneral_T8
+					My.Forms.MainForm.TabControlT102AGeneral.SelectedTab = My.Forms.MainForm.TabControlT102AGeneral_T8
 				Else
-					ApplicationHost.Forms.MainForm.TabControlT102AGeneral.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AGeneral_T6
+					My.Forms.MainForm.TabControlT102AGeneral.SelectedTab = My.Forms.MainForm.TabControlT102AGeneral_T6
 				End If
 				If deviceType = 1 Then
-					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T1
+					My.Forms.MainForm.TabControlT102AStatus.SelectedTab = My.Forms.MainForm.TabControlT102AStatus_T1
 				ElseIf deviceType = 6 Then
-					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T6
+					My.Forms.MainForm.TabControlT102AStatus.SelectedTab = My.Forms.MainForm.TabControlT102AStatus_T6
 				ElseIf deviceType = 7 Then
-					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T7
+					My.Forms.MainForm.TabControlT102AStatus.SelectedTab = My.Forms.MainForm.TabControlT102AStatus_T7
 				ElseIf deviceType = 8 Then
-					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_T8
+					My.Forms.MainForm.TabControlT102AStatus.SelectedTab = My.Forms.MainForm.TabControlT102AStatus_T8
 				Else
-					ApplicationHost.Forms.MainForm.TabControlT102AStatus.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102AStatus_Tx
+					My.Forms.MainForm.TabControlT102AStatus.SelectedTab = My.Forms.MainForm.TabControlT102AStatus_Tx
 				End If
 				' The emergency tab exists only for type 1 and the switch tab only for type 7.
 				' Contains stops a page being added twice, and removing a page that is not there
 				' does nothing.
 				If deviceType = 1 Then
-					If Not ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_EM) Then
-						ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
+					If Not My.Forms.MainForm.TabControlT102A.TabPages.Contains(My.Forms.MainForm.TabControlT102A_EM) Then
+						My.Forms.MainForm.TabControlT102A.TabPages.Add(My.Forms.MainForm.TabControlT102A_EM)
 					End If
 				Else
-					ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_EM)
+					My.Forms.MainForm.TabControlT102A.TabPages.Remove(My.Forms.MainForm.TabControlT102A_EM)
 				End If
 				If deviceType = 7 Then
-					If Not ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Contains(ApplicationHost.Forms.MainForm.TabControlT102A_Relais) Then
-						ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
+					If Not My.Forms.MainForm.TabControlT102A.TabPages.Contains(My.Forms.MainForm.TabControlT102A_Relais) Then
+						My.Forms.MainForm.TabControlT102A.TabPages.Add(My.Forms.MainForm.TabControlT102A_Relais)
 					End If
 				Else
-					ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_Relais)
+					My.Forms.MainForm.TabControlT102A.TabPages.Remove(My.Forms.MainForm.TabControlT102A_Relais)
 				End If
 				If deviceType = 6 Then
-					ApplicationHost.Forms.MainForm.T102_Panel_Log_Linear.Visible = True
+					My.Forms.MainForm.T102_Panel_Log_Linear.Visible = True
 				Else
-					ApplicationHost.Forms.MainForm.T102_Panel_Log_Linear.Visible = False
+					My.Forms.MainForm.T102_Panel_Log_Linear.Visible = False
 				End If
 				' Type 8 has its own dimming loader; every other known type, 0 included, uses the
 				' level loader. A negative deviceType loads neither, so the level controls keep their
@@ -373,8 +372,8 @@ Namespace Dali
 				ElseIf (deviceType >= 0) Then
 					LoadLevelSettings(forceRead, CByte(deviceType))
 				End If
-				ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT102A_General
-				MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr102)
+				My.Forms.MainForm.TabControlT102A.SelectedTab = My.Forms.MainForm.TabControlT102A_General
+				MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Addr102)
 				' CommitSnapshot must come after all the reads above. They call NeedsRefresh, and
 				' once CommittedRandomAddress equals RandomAddress, later views skip the re-read until the identity changes or
 				' ResetSnapshots clears CommittedRandomAddress.
@@ -542,15 +541,15 @@ Namespace Dali
 
 		Public Sub ShowDeviceType(ByVal addr As Byte)
 			If CommandSet.ChannelStates(addr).DeviceType < 0 Then
-				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.T102_Label_DeviceType.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.T102_Label_DeviceType.Text = CStr(CommandSet.ChannelStates(addr).DeviceType)
+				My.Forms.MainForm.T102_Label_DeviceType.Text = CStr(CommandSet.ChannelStates(addr).DeviceType)
 			End If
 			ShowStatusFlags(addr)
-			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Clear()
+			My.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Clear()
 			' The combo gets a single entry for the current slot and lists no other addresses.
-			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))
-			ApplicationHost.Forms.MainForm.T102_ComboBox_ShortAddr.SelectedIndex = 0
+			My.Forms.MainForm.T102_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))
+			My.Forms.MainForm.T102_ComboBox_ShortAddr.SelectedIndex = 0
 			Dim index As Byte
 			' Button n lights when bit n of GroupMask is set. Example: GroupMask 5 lights buttons 0 and 2. A
 			' negative GroupMask (failed read) turns all 16 grey.
@@ -646,33 +645,33 @@ Namespace Dali
 
 		Public Sub ShowDeviceVersion(ByVal addr As Byte)
 			If CommandSet.ChannelStates(addr).VersionNumber < 0 Then
-				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.T102_Label_DaliVersion.Text = StringTable.GetString(36178)
 			Else
 				' VersionNumber splits into VersionNumber \ 4 and VersionNumber Mod 4 around the GetString(38948) text. Example: VersionNumber 9
 				' gives 2 and 1.
-				ApplicationHost.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).VersionNumber \ 4) & StringTable.GetString(38948) & CStr(CommandSet.ChannelStates(addr).VersionNumber Mod 4)
+				My.Forms.MainForm.T102_Label_DaliVersion.Text = CStr(CommandSet.ChannelStates(addr).VersionNumber \ 4) & StringTable.GetString(38948) & CStr(CommandSet.ChannelStates(addr).VersionNumber Mod 4)
 			End If
-			ApplicationHost.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).GtinText
+			My.Forms.MainForm.T102_Label_Gtin.Text = CommandSet.ChannelStates(addr).GtinText
 			' All four block tabs are removed first, so the adds below never create a duplicate
 			' page.
-			ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
-			ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
-			ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
-			ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Remove(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
+			My.Forms.MainForm.TabControlT102A.TabPages.Remove(My.Forms.MainForm.TabControlT102A_B250)
+			My.Forms.MainForm.TabControlT102A.TabPages.Remove(My.Forms.MainForm.TabControlT102A_B251)
+			My.Forms.MainForm.TabControlT102A.TabPages.Remove(My.Forms.MainForm.TabControlT102A_B252)
+			My.Forms.MainForm.TabControlT102A.TabPages.Remove(My.Forms.MainForm.TabControlT102A_B253)
 			' These thresholds match the minimum lengths in ReadPowerSupplyBlock (6),
 			' ReadLuminaireBlock (119), ReadMeasurementBlock (15) and ReadOperatingBlock (28, 32,
 			' 7). Keep them equal, or a tab can open on a block its reader refused to read.
 			If CommandSet.ChannelStates(addr).MemoryBank201(0) >= 6 Then
-				ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B250)
+				My.Forms.MainForm.TabControlT102A.TabPages.Add(My.Forms.MainForm.TabControlT102A_B250)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 119 Then
-				ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B251)
+				My.Forms.MainForm.TabControlT102A.TabPages.Add(My.Forms.MainForm.TabControlT102A_B251)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank202(0) >= 15 And CommandSet.ChannelStates(addr).MemoryBank203(0) >= 15 And CommandSet.ChannelStates(addr).MemoryBank204(0) >= 15 Then
-				ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B252)
+				My.Forms.MainForm.TabControlT102A.TabPages.Add(My.Forms.MainForm.TabControlT102A_B252)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank205(0) >= 28 And CommandSet.ChannelStates(addr).MemoryBank206(0) >= 32 And CommandSet.ChannelStates(addr).MemoryBank207(0) >= 7 Then
-				ApplicationHost.Forms.MainForm.TabControlT102A.TabPages.Add(ApplicationHost.Forms.MainForm.TabControlT102A_B253)
+				My.Forms.MainForm.TabControlT102A.TabPages.Add(My.Forms.MainForm.TabControlT102A_B253)
 			End If
 		End Sub
 
@@ -718,7 +717,7 @@ Namespace Dali
 				CommandSet.ChannelStates(addr).FadeRate = CommandSet.LastResult Mod 16
 				For index = 0 To 15
 					' Progress runs from 0 to 100 over the 16 reads, as index * 100 / 15.
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					CommandSet.QuerySceneLevel(busAddress, index)
 					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 				Next
@@ -734,48 +733,48 @@ Namespace Dali
 					' included, clears both buttons and formats levels as log (levelMode 0).
 					If CommandSet.ChannelLevelTable(addr).CurveType >= 0 And CommandSet.ChannelLevelTable(addr).CurveType <= 255 Then levelMode = CByte(CommandSet.ChannelLevelTable(addr).CurveType) Else levelMode = 255
 					If levelMode = 0 Then
-						ApplicationHost.Forms.MainForm.T207_RadioButton_Log.Checked = True
+						My.Forms.MainForm.T207_RadioButton_Log.Checked = True
 					ElseIf levelMode = 1 Then
-						ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked = True
+						My.Forms.MainForm.T207_RadioButton_Linear.Checked = True
 					Else
 						levelMode = 0
-						ApplicationHost.Forms.MainForm.T207_RadioButton_Log.Checked = False
-						ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked = False
+						My.Forms.MainForm.T207_RadioButton_Log.Checked = False
+						My.Forms.MainForm.T207_RadioButton_Linear.Checked = False
 					End If
 				Else
 					levelMode = 0
 				End If
-				ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Clear()
+				My.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Clear()
 				' Each combo is cleared and given only the current value. An out-of-range value,
 				' -1 included, leaves it empty.
 				If CommandSet.ChannelStates(addr).MaxLevel >= 0 And CommandSet.ChannelStates(addr).MaxLevel <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).MaxLevel)))
-					ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.SelectedIndex = 0
+					My.Forms.MainForm.T207_ComboBox_Maxlevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).MaxLevel)))
+					My.Forms.MainForm.T207_ComboBox_Maxlevel.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Items.Clear()
+				My.Forms.MainForm.T207_ComboBox_MinLevel.Items.Clear()
 				If CommandSet.ChannelStates(addr).MinLevel >= 0 And CommandSet.ChannelStates(addr).MinLevel <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).MinLevel)))
-					ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.SelectedIndex = 0
+					My.Forms.MainForm.T207_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).MinLevel)))
+					My.Forms.MainForm.T207_ComboBox_MinLevel.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Clear()
+				My.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Clear()
 				If CommandSet.ChannelStates(addr).PowerOnLevel >= 0 And CommandSet.ChannelStates(addr).PowerOnLevel <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).PowerOnLevel)))
-					ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.SelectedIndex = 0
+					My.Forms.MainForm.T207_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).PowerOnLevel)))
+					My.Forms.MainForm.T207_ComboBox_PowerOnLevel.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Clear()
+				My.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Clear()
 				If CommandSet.ChannelStates(addr).SystemFailureLevel >= 0 And CommandSet.ChannelStates(addr).SystemFailureLevel <= 255 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).SystemFailureLevel)))
-					ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.SelectedIndex = 0
+					My.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(levelMode, CByte(CommandSet.ChannelStates(addr).SystemFailureLevel)))
+					My.Forms.MainForm.T207_ComboBox_SystemFailureLevel.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Clear()
+				My.Forms.MainForm.T207_ComboBox_FadeTime.Items.Clear()
 				If CommandSet.ChannelStates(addr).FadeTime >= 0 And CommandSet.ChannelStates(addr).FadeTime <= 15 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).FadeTime)))
-					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.SelectedIndex = 0
+					My.Forms.MainForm.T207_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).FadeTime)))
+					My.Forms.MainForm.T207_ComboBox_FadeTime.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Clear()
+				My.Forms.MainForm.T207_ComboBox_FadeRate.Items.Clear()
 				If CommandSet.ChannelStates(addr).FadeRate >= 0 And CommandSet.ChannelStates(addr).FadeRate <= 15 Then
-					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).FadeRate)))
-					ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.SelectedIndex = 0
+					My.Forms.MainForm.T207_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).FadeRate)))
+					My.Forms.MainForm.T207_ComboBox_FadeRate.SelectedIndex = 0
 				End If
 				For index = 0 To 15
 					MainFormHelper.Tab207Combos(index).Items.Clear()
@@ -788,13 +787,13 @@ Namespace Dali
 				' A level of 255 is not put on the track bar. A level of 0 shows the fixed
 				' GetString(36730) text instead of a formatted value.
 				If CommandSet.ChannelStates(addr).ActualLevel >= 0 And CommandSet.ChannelStates(addr).ActualLevel < 255 Then
-					ApplicationHost.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).ActualLevel
+					My.Forms.MainForm.T207_TrackBar_Level.Value = CommandSet.ChannelStates(addr).ActualLevel
 					If CommandSet.ChannelStates(addr).ActualLevel = 0 Then
-						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = StringTable.GetString(36730)
-					ElseIf ApplicationHost.Forms.MainForm.T207_RadioButton_Linear.Checked Then
-						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(1, CByte(CommandSet.ChannelStates(addr).ActualLevel))
+						My.Forms.MainForm.T207_Label_Level.Text = StringTable.GetString(36730)
+					ElseIf My.Forms.MainForm.T207_RadioButton_Linear.Checked Then
+						My.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(1, CByte(CommandSet.ChannelStates(addr).ActualLevel))
 					Else
-						ApplicationHost.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).ActualLevel))
+						My.Forms.MainForm.T207_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).ActualLevel))
 					End If
 				End If
 			Catch ex As Exception
@@ -920,7 +919,7 @@ Namespace Dali
 					CommandSet.ChannelColourTable(addr).WarmestTc = highByte * 256 + lowByte
 				End If
 				For index = 0 To 15
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					CommandSet.QuerySceneLevel(busAddress, index)
 					CommandSet.ChannelStates(addr).SceneLevels(index) = CommandSet.LastResult
 					CommandSet.SetDtr0(226)
@@ -941,74 +940,74 @@ Namespace Dali
 		Public Sub ShowDimmingSettings(ByVal addr As Byte)
 			Dim index As Byte
 			Try
-				ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Clear()
 				If CommandSet.ChannelStates(addr).MaxLevel >= 0 And CommandSet.ChannelStates(addr).MaxLevel <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).MaxLevel)))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_MaxLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).MaxLevel)))
+					My.Forms.MainForm.T209_ComboBox_MaxLevel.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_MinLevel.Items.Clear()
 				If CommandSet.ChannelStates(addr).MinLevel >= 0 And CommandSet.ChannelStates(addr).MinLevel <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).MinLevel)))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_MinLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).MinLevel)))
+					My.Forms.MainForm.T209_ComboBox_MinLevel.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Clear()
 				If CommandSet.ChannelStates(addr).PowerOnLevel >= 0 And CommandSet.ChannelStates(addr).PowerOnLevel <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).PowerOnLevel)))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_PowerOnLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).PowerOnLevel)))
+					My.Forms.MainForm.T209_ComboBox_PowerOnLevel.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Clear()
 				If CommandSet.ChannelColourTable(addr).PowerOnTc > 0 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PowerOnTc))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_PowerOnTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PowerOnTc))
+					My.Forms.MainForm.T209_ComboBox_PowerOnTc.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Clear()
 				If CommandSet.ChannelStates(addr).SystemFailureLevel >= 0 And CommandSet.ChannelStates(addr).SystemFailureLevel <= 255 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).SystemFailureLevel)))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Items.Add(MainFormHelper.BuildDescription(0, CByte(CommandSet.ChannelStates(addr).SystemFailureLevel)))
+					My.Forms.MainForm.T209_ComboBox_SystemFailureLevel.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Clear()
 				If CommandSet.ChannelColourTable(addr).SystemFailureTc > 0 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).SystemFailureTc))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_SystemFailureTc.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).SystemFailureTc))
+					My.Forms.MainForm.T209_ComboBox_SystemFailureTc.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_FadeTime.Items.Clear()
 				If CommandSet.ChannelStates(addr).FadeTime >= 0 And CommandSet.ChannelStates(addr).FadeTime <= 15 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).FadeTime)))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_FadeTime.Items.Add(MainFormHelper.BuildCodeText(CByte(CommandSet.ChannelStates(addr).FadeTime)))
+					My.Forms.MainForm.T209_ComboBox_FadeTime.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_FadeRate.Items.Clear()
 				If CommandSet.ChannelStates(addr).FadeRate >= 0 And CommandSet.ChannelStates(addr).FadeRate <= 15 Then
-					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).FadeRate)))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_FadeRate.Items.Add(MainFormHelper.BuildCodeTextInverse(CByte(CommandSet.ChannelStates(addr).FadeRate)))
+					My.Forms.MainForm.T209_ComboBox_FadeRate.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_CoolLed.Items.Clear()
 				If CommandSet.ChannelColourTable(addr).PhysicalCoolestTc > 0 Then
 					' PhysicalCoolestTcKelvin and PhysicalWarmestTcKelvin are updated only when PhysicalCoolestTc and PhysicalWarmestTc are positive. Otherwise the track
 					' bar bounds below keep their earlier values.
 					CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).PhysicalCoolestTc)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PhysicalCoolestTc))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_CoolLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PhysicalCoolestTc))
+					My.Forms.MainForm.T209_ComboBox_CoolLed.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_WarmLed.Items.Clear()
 				If CommandSet.ChannelColourTable(addr).PhysicalWarmestTc > 0 Then
 					CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).PhysicalWarmestTc)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PhysicalWarmestTc))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_WarmLed.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).PhysicalWarmestTc))
+					My.Forms.MainForm.T209_ComboBox_WarmLed.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_Coolest.Items.Clear()
 				If CommandSet.ChannelColourTable(addr).CoolestTc > 0 Then
 					CommandSet.ChannelColourTable(addr).CoolestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).CoolestTc)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).CoolestTc))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_Coolest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).CoolestTc))
+					My.Forms.MainForm.T209_ComboBox_Coolest.SelectedIndex = 0
 				End If
-				ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Clear()
+				My.Forms.MainForm.T209_ComboBox_Warmest.Items.Clear()
 				If CommandSet.ChannelColourTable(addr).WarmestTc > 0 Then
 					CommandSet.ChannelColourTable(addr).WarmestTcKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).WarmestTc)
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).WarmestTc))
-					ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.SelectedIndex = 0
+					My.Forms.MainForm.T209_ComboBox_Warmest.Items.Add(MainFormHelper.FormatPeriod(CommandSet.ChannelColourTable(addr).WarmestTc))
+					My.Forms.MainForm.T209_ComboBox_Warmest.SelectedIndex = 0
 				End If
 				For index = 0 To 15
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 					MainFormHelper.Tab209Combos(index).Items.Clear()
 					' Tab209Combos 0 to 15 hold the offset levels, and 16 to 31 hold the matching
 					' periods from SceneTc.
@@ -1024,11 +1023,11 @@ Namespace Dali
 					Application.DoEvents()
 				Next
 				If CommandSet.ChannelStates(addr).ActualLevel >= 0 And CommandSet.ChannelStates(addr).ActualLevel < 255 Then
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Level.Value = CommandSet.ChannelStates(addr).ActualLevel
+					My.Forms.MainForm.T209_TrackBar_Level.Value = CommandSet.ChannelStates(addr).ActualLevel
 					If CommandSet.ChannelStates(addr).ActualLevel = 0 Then
-						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = StringTable.GetString(36730)
+						My.Forms.MainForm.T209_Label_Level.Text = StringTable.GetString(36730)
 					Else
-						ApplicationHost.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).ActualLevel))
+						My.Forms.MainForm.T209_Label_Level.Text = MainFormHelper.FormatValue(0, CByte(CommandSet.ChannelStates(addr).ActualLevel))
 					End If
 				End If
 				' Only a positive ColourTemperature moves the track bar; -1 leaves it where it was.
@@ -1036,16 +1035,16 @@ Namespace Dali
 					CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin = MainFormHelper.PeriodToInt(CommandSet.ChannelColourTable(addr).ColourTemperature)
 					' TrackBar.Value throws outside Minimum..Maximum, so ColourTemperatureKelvin is clamped into PhysicalWarmestTcKelvin..PhysicalCoolestTcKelvin
 					' first. Example: ColourTemperatureKelvin 120 with PhysicalWarmestTcKelvin 150 and PhysicalCoolestTcKelvin 370 becomes 150.
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin
+					My.Forms.MainForm.T209_TrackBar_Tc.Minimum = CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin
+					My.Forms.MainForm.T209_TrackBar_Tc.Maximum = CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin
 					If CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin < CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin Then
 						CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin = CommandSet.ChannelColourTable(addr).PhysicalWarmestTcKelvin
 					End If
 					If CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin > CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin Then
 						CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin = CommandSet.ChannelColourTable(addr).PhysicalCoolestTcKelvin
 					End If
-					ApplicationHost.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin
-					ApplicationHost.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin)
+					My.Forms.MainForm.T209_TrackBar_Tc.Value = CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin
+					My.Forms.MainForm.T209_Label_Tc.Text = CStr(CommandSet.ChannelColourTable(addr).ColourTemperatureKelvin)
 				End If
 			Catch ex As Exception
 			End Try
@@ -1056,20 +1055,20 @@ Namespace Dali
 		''' so each pair must stay together and in this order.
 		''' </summary>
 		Public Sub WriteLevelSettings(ByVal deviceType As Byte)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T207_ComboBox_Maxlevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetMaxLevel(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T207_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetMinLevel(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T207_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetPowerOnLevel(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T207_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetSystemFailureLevel(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T207_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeTime(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T207_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeRate(CommandSet.SelectedAddress)
 			For scene As Byte = 0 To 15
-				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(scene * 100 / 15)
+				My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(scene * 100 / 15)
 				' An offset value of 255 uses command 80 instead of storing 255 with 64.
 				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab207Combos(scene).Text, StringTable.GetString(36644)) = 255 Then
 					CommandSet.RemoveFromScene(CommandSet.SelectedAddress, scene)
@@ -1084,12 +1083,12 @@ Namespace Dali
 		End Sub
 
 		Public Sub WriteDimmingSettings()
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T209_ComboBox_MaxLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetMaxLevel(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T209_ComboBox_MinLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetMinLevel(CommandSet.SelectedAddress)
 			Dim index As Byte
-			Dim period As Integer = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnTc.Text, StringTable.GetString(36644))
+			Dim period As Integer = MainFormHelper.ParseIntBeforeMarker(My.Forms.MainForm.T209_ComboBox_PowerOnTc.Text, StringTable.GetString(36644))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
 			' A period is sent as two bytes: the high byte with 195 and the low byte with 163.
 			' Example: 500 gives 1 and 244. A period outside 0 to 65535 makes CByte fail, and this
@@ -1098,21 +1097,21 @@ Namespace Dali
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.EnableDeviceType(8)
 			CommandSet.ColourSetTemporaryColourTemperature(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T209_ComboBox_PowerOnLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetPowerOnLevel(CommandSet.SelectedAddress)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.GetString(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(My.Forms.MainForm.T209_ComboBox_SystemFailureTc.Text, StringTable.GetString(36644))
 			DeviceIO.AppendDebugLog(StringTable.GetString(38954) & CStr(period))
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.EnableDeviceType(8)
 			CommandSet.ColourSetTemporaryColourTemperature(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T209_ComboBox_SystemFailureLevel.Text, StringTable.GetString(36644)))
 			CommandSet.SetSystemFailureLevel(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T209_ComboBox_FadeTime.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeTime(CommandSet.SelectedAddress)
-			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
+			CommandSet.SetDtr0(MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.T209_ComboBox_FadeRate.Text, StringTable.GetString(36644)))
 			CommandSet.SetFadeRate(CommandSet.SelectedAddress)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_CoolLed.Text, StringTable.GetString(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(My.Forms.MainForm.T209_ComboBox_CoolLed.Text, StringTable.GetString(36644))
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			' The value given to SetDtr2AndStore picks which colour period 242 stores: 2
@@ -1120,26 +1119,26 @@ Namespace Dali
 			CommandSet.SetDtr2AndStore(2)
 			CommandSet.EnableDeviceType(8)
 			CommandSet.ColourStoreColourTemperatureLimit(CommandSet.SelectedAddress)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_WarmLed.Text, StringTable.GetString(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(My.Forms.MainForm.T209_ComboBox_WarmLed.Text, StringTable.GetString(36644))
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.SetDtr2AndStore(3)
 			CommandSet.EnableDeviceType(8)
 			CommandSet.ColourStoreColourTemperatureLimit(CommandSet.SelectedAddress)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Coolest.Text, StringTable.GetString(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(My.Forms.MainForm.T209_ComboBox_Coolest.Text, StringTable.GetString(36644))
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.SetDtr2AndStore(0)
 			CommandSet.EnableDeviceType(8)
 			CommandSet.ColourStoreColourTemperatureLimit(CommandSet.SelectedAddress)
-			period = MainFormHelper.ParseIntBeforeMarker(ApplicationHost.Forms.MainForm.T209_ComboBox_Warmest.Text, StringTable.GetString(36644))
+			period = MainFormHelper.ParseIntBeforeMarker(My.Forms.MainForm.T209_ComboBox_Warmest.Text, StringTable.GetString(36644))
 			CommandSet.SetDtr1(CByte(period \ 256))
 			CommandSet.SetDtr0(CByte(period Mod 256))
 			CommandSet.SetDtr2AndStore(1)
 			CommandSet.EnableDeviceType(8)
 			CommandSet.ColourStoreColourTemperatureLimit(CommandSet.SelectedAddress)
 			For index = 0 To 15
-				ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
+				My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt(index * 100 / 15)
 				' A level of 255 sends command 80 and skips the period. Otherwise the period from
 				' combo index + 16 is written before the level.
 				If MainFormHelper.ParseByteBeforeMarker(MainFormHelper.Tab209Combos(index).Text, StringTable.GetString(36644)) = 255 Then
@@ -1218,11 +1217,11 @@ Namespace Dali
 			If busAddress >= 1 And busAddress <= 127 Then
 				MainFormHelper.ShowWaitCircle(False, StringTable.GetString(38974))
 				Dim tabHandled As Byte = 0
-				If ApplicationHost.Forms.MainForm.TabControlForm.SelectedTab Is ApplicationHost.Forms.MainForm.App_TabPage_Addr102 Then
-					If ApplicationHost.Forms.MainForm.TabControlT102.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102_A Then
-						If ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Status Then
+				If My.Forms.MainForm.TabControlForm.SelectedTab Is My.Forms.MainForm.App_TabPage_Addr102 Then
+					If My.Forms.MainForm.TabControlT102.SelectedTab Is My.Forms.MainForm.TabControlT102_A Then
+						If My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_Status Then
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B250 Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_B250 Then
 							' Sends the checkbox state as 1 or 0 with WriteMemoryLocation, then ticks
 							' the box only if the last answer was 1. Any other answer, including
 							' none, unticks it.
@@ -1231,29 +1230,29 @@ Namespace Dali
 							CommandSet.EnableWriteMemory(CommandSet.SelectedAddress)
 							CommandSet.WriteMemoryLocation(85)
 							CommandSet.SetDtr0(6)
-							If ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True Then
+							If My.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True Then
 								CommandSet.WriteMemoryLocation(1)
 							Else
 								CommandSet.WriteMemoryLocation(0)
 							End If
 							If CommandSet.LastResult = 1 Then
-								ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
+								My.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
 							Else
-								ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
+								My.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
 							End If
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B251 Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_B251 Then
 							' These tabs hold read-only data. They are marked as handled so the
 							' level writers below do not run.
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B252 Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_B252 Then
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_B253 Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_B253 Then
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_EM Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_EM Then
 							WriteEmergencyTimers()
 							tabHandled = 1
-						ElseIf ApplicationHost.Forms.MainForm.TabControlT102A.SelectedTab Is ApplicationHost.Forms.MainForm.TabControlT102A_Relais Then
+						ElseIf My.Forms.MainForm.TabControlT102A.SelectedTab Is My.Forms.MainForm.TabControlT102A_Relais Then
 							WriteSwitchSettings()
 							tabHandled = 1
 						End If
@@ -1321,7 +1320,7 @@ Namespace Dali
 		Public Sub ShowStatusFlags(ByVal addr As Byte)
 			Dim labels As Label()
 			Dim value As Short = CShort(CommandSet.ChannelStates(addr).GearStatus)
-			labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status102_Gear_b0, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b1, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b2, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b3, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b4, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b5, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b6, ApplicationHost.Forms.MainForm.Label_Status102_Gear_b7}
+			labels = New Label() {My.Forms.MainForm.Label_Status102_Gear_b0, My.Forms.MainForm.Label_Status102_Gear_b1, My.Forms.MainForm.Label_Status102_Gear_b2, My.Forms.MainForm.Label_Status102_Gear_b3, My.Forms.MainForm.Label_Status102_Gear_b4, My.Forms.MainForm.Label_Status102_Gear_b5, My.Forms.MainForm.Label_Status102_Gear_b6, My.Forms.MainForm.Label_Status102_Gear_b7}
 			' A negative value (failed read) sets all eight labels to GetString(36178); otherwise label
 			' n shows bit n. Example: 5 sets bits 0 and 2.
 			If value < 0 Then
@@ -1339,7 +1338,7 @@ Namespace Dali
 			End If
 			If CommandSet.ChannelStates(addr).DeviceType = 1 Then
 				value = CShort(CommandSet.ChannelEmergencyTable(addr).EmergencyMode)
-				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b0, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b1, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b2, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b3, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b4, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b5, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b6, ApplicationHost.Forms.MainForm.Label_Status202_OperatingMode_b7}
+				labels = New Label() {My.Forms.MainForm.Label_Status202_OperatingMode_b0, My.Forms.MainForm.Label_Status202_OperatingMode_b1, My.Forms.MainForm.Label_Status202_OperatingMode_b2, My.Forms.MainForm.Label_Status202_OperatingMode_b3, My.Forms.MainForm.Label_Status202_OperatingMode_b4, My.Forms.MainForm.Label_Status202_OperatingMode_b5, My.Forms.MainForm.Label_Status202_OperatingMode_b6, My.Forms.MainForm.Label_Status202_OperatingMode_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
 						labels(index).Text = StringTable.GetString(36178)
@@ -1354,7 +1353,7 @@ Namespace Dali
 					Next
 				End If
 				value = CShort(CommandSet.ChannelEmergencyTable(addr).EmergencyStatus)
-				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b0, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b1, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b2, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b3, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b4, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b5, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b6, ApplicationHost.Forms.MainForm.Label_Status202_LightingStatus_b7}
+				labels = New Label() {My.Forms.MainForm.Label_Status202_LightingStatus_b0, My.Forms.MainForm.Label_Status202_LightingStatus_b1, My.Forms.MainForm.Label_Status202_LightingStatus_b2, My.Forms.MainForm.Label_Status202_LightingStatus_b3, My.Forms.MainForm.Label_Status202_LightingStatus_b4, My.Forms.MainForm.Label_Status202_LightingStatus_b5, My.Forms.MainForm.Label_Status202_LightingStatus_b6, My.Forms.MainForm.Label_Status202_LightingStatus_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
 						labels(index).Text = StringTable.GetString(36178)
@@ -1369,7 +1368,7 @@ Namespace Dali
 					Next
 				End If
 				value = CShort(CommandSet.ChannelEmergencyTable(addr).FailureStatus)
-				labels = New Label() {ApplicationHost.Forms.MainForm.Label_Status202_Faults_b0, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b1, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b2, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b3, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b4, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b5, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b6, ApplicationHost.Forms.MainForm.Label_Status202_Faults_b7}
+				labels = New Label() {My.Forms.MainForm.Label_Status202_Faults_b0, My.Forms.MainForm.Label_Status202_Faults_b1, My.Forms.MainForm.Label_Status202_Faults_b2, My.Forms.MainForm.Label_Status202_Faults_b3, My.Forms.MainForm.Label_Status202_Faults_b4, My.Forms.MainForm.Label_Status202_Faults_b5, My.Forms.MainForm.Label_Status202_Faults_b6, My.Forms.MainForm.Label_Status202_Faults_b7}
 				If value < 0 Then
 					For index As Integer = 0 To labels.Length - 1
 						labels(index).Text = StringTable.GetString(36178)
@@ -1385,64 +1384,64 @@ Namespace Dali
 				End If
 				value = CShort(CommandSet.ChannelEmergencyTable(addr).BatteryCharge)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(37266)
+					My.Forms.MainForm.Label_Status202_BatteryChargingState.Text = StringTable.GetString(37266)
 				Else
 					' Scales 0 to 254 into a percentage with one decimal. Example: 127 gives 50.
 					' 255 shows a fixed text.
-					ApplicationHost.Forms.MainForm.Label_Status202_BatteryChargingState.Text = CStr(Math.Round(value * 100 / 254, 1)) & StringTable.GetString(39014)
+					My.Forms.MainForm.Label_Status202_BatteryChargingState.Text = CStr(Math.Round(value * 100 / 254, 1)) & StringTable.GetString(39014)
 				End If
 				value = CShort(CommandSet.ChannelEmergencyTable(addr).DurationTestResult)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(39022)
+					My.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = StringTable.GetString(39022)
 				Else
 					' The raw value times 2. Example: 30 gives 60.
-					ApplicationHost.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = CStr(value * 2) & StringTable.GetString(37822)
+					My.Forms.MainForm.Label_Status202_TimeSpanDurationTest.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
 				value = CShort(CommandSet.ChannelEmergencyTable(addr).LampEmergencyTime)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(39042)
+					My.Forms.MainForm.Label_Status202_LampBurningHours.Text = StringTable.GetString(39042)
 				Else
-					ApplicationHost.Forms.MainForm.Label_Status202_LampBurningHours.Text = CStr(value) & StringTable.GetString(39058)
+					My.Forms.MainForm.Label_Status202_LampBurningHours.Text = CStr(value) & StringTable.GetString(39058)
 				End If
 				value = CShort(CommandSet.ChannelEmergencyTable(addr).LampTotalOperationTime)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(39066)
+					My.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = StringTable.GetString(39066)
 				Else
 					' The raw value times 4. Example: 30 gives 120.
-					ApplicationHost.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = CStr(value * 4) & StringTable.GetString(39058)
+					My.Forms.MainForm.Label_Status202_TotalLampBurningHours.Text = CStr(value * 4) & StringTable.GetString(39058)
 				End If
 				value = CShort(CommandSet.ChannelEmergencyTable(addr).RatedDuration)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(36178)
 				ElseIf value > 254 Then
-					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(39022)
+					My.Forms.MainForm.Label_Status202_RatedDuration.Text = StringTable.GetString(39022)
 				Else
-					ApplicationHost.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.GetString(37822)
+					My.Forms.MainForm.Label_Status202_RatedDuration.Text = CStr(value * 2) & StringTable.GetString(37822)
 				End If
 			ElseIf CommandSet.ChannelStates(addr).DeviceType = 7 Then
 				value = CShort(CommandSet.ChannelSwitchingTable(addr).SwitchStatus)
 				If value < 0 Then
-					ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(36178)
 				Else
 					' Only bits 2 and 3 matter. And 12 leaves 0, 4, 8 or 12, each with its own
 					' text. Example: 13 gives 12.
 					value = CShort(value And 12)
 					If value = 0 Then
-						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39084)
+						My.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39084)
 					ElseIf value = 4 Then
-						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39120)
+						My.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39120)
 					ElseIf value = 8 Then
-						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39158)
+						My.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39158)
 					ElseIf value = 12 Then
-						ApplicationHost.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39198)
+						My.Forms.MainForm.Label_Status208_SwitchStatus_b2_3.Text = StringTable.GetString(39198)
 					End If
 				End If
 			End If
@@ -1461,7 +1460,7 @@ Namespace Dali
 			If length >= 6 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank201(cnt) = CommandSet.ReadMemoryLocation(busAddress)
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
 			MainFormHelper.HideWaitCircle()
@@ -1469,20 +1468,20 @@ Namespace Dali
 
 		Public Sub ShowPowerSupplyBlock(ByVal addr As Byte)
 			If CommandSet.ChannelStates(addr).MemoryBank201(6) = 1 Then
-				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
+				My.Forms.MainForm.CheckBox_B250_EnablePS.Checked = True
 			Else
-				ApplicationHost.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
+				My.Forms.MainForm.CheckBox_B250_EnablePS.Checked = False
 			End If
 			' Values below 50 show GetString(36178).
 			If CommandSet.ChannelStates(addr).MemoryBank201(4) >= 50 Then
-				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank201(4))
+				My.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank201(4))
 			Else
-				ApplicationHost.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B250_Guaranteed_output_current.Text = StringTable.GetString(36178)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank201(5) >= 50 Then
-				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank201(5))
+				My.Forms.MainForm.Label_B250_Maximum_output_current.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank201(5))
 			Else
-				ApplicationHost.Forms.MainForm.Label_B250_Maximum_output_current.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B250_Maximum_output_current.Text = StringTable.GetString(36178)
 			End If
 		End Sub
 
@@ -1498,92 +1497,92 @@ Namespace Dali
 			If length >= 119 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank1(cnt) = CommandSet.ReadMemoryLocation(busAddress)
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 100) / length)
 				Next
 			End If
 			MainFormHelper.HideWaitCircle()
 		End Sub
 
 		Public Sub ShowLuminaireBlock(ByVal addr As Byte)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_gtin.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 3, 8)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_iden_num.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 9, 16)
-			ApplicationHost.Forms.MainForm.Label_B251_Format_id.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 17, 18)
+			My.Forms.MainForm.Label_B251_Luminaire_gtin.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 3, 8)
+			My.Forms.MainForm.Label_B251_Luminaire_iden_num.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 9, 16)
+			My.Forms.MainForm.Label_B251_Format_id.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 17, 18)
 			' MemoryBank1(19) up to 99 and MemoryBank1(20) up to 53 are shown. Negative or larger values show
 			' GetString(36178).
 			If CommandSet.ChannelStates(addr).MemoryBank1(19) >= 0 And CommandSet.ChannelStates(addr).MemoryBank1(20) >= 0 Then
 				If CommandSet.ChannelStates(addr).MemoryBank1(19) <= 99 And CommandSet.ChannelStates(addr).MemoryBank1(20) <= 53 Then
-					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank1(19)) & StringTable.GetString(36644) & CStr(CommandSet.ChannelStates(addr).MemoryBank1(20)) & StringTable.GetString(39240)
+					My.Forms.MainForm.Label_B251_Luminaire_Date.Text = CStr(CommandSet.ChannelStates(addr).MemoryBank1(19)) & StringTable.GetString(36644) & CStr(CommandSet.ChannelStates(addr).MemoryBank1(20)) & StringTable.GetString(39240)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
 				End If
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B251_Luminaire_Date.Text = StringTable.GetString(36178)
 			End If
 			' ToBase256String returns text that CULng parses for the range checks. 65535 or more
 			' shows GetString(36178).
 			Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 21, 22))
 			If value > 65534UL Then
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B251_Nominal_input_power.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_input_power.Text = CStr(value)
+				My.Forms.MainForm.Label_B251_Nominal_input_power.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 23, 24))
 			If value > 65534UL Then
-				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = CStr(value)
+				My.Forms.MainForm.Label_B251_Power_at_minimum_dim_level.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 25, 26))
 			' Only 90 to 480 is accepted.
 			If value < 90 Or value > 480 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = CStr(value)
+				My.Forms.MainForm.Label_B251_Nominal_minimum_AC_mains_voltage.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 27, 28))
 			If value < 90 Or value > 480 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = CStr(value)
+				My.Forms.MainForm.Label_B251_Nominal_maximum_AC_mains_voltage.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 29, 31))
 			If value > 16777214UL Then
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B251_Nominal_light_output.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_Nominal_light_output.Text = CStr(value)
+				My.Forms.MainForm.Label_B251_Nominal_light_output.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 32, 32))
 			If value > 100 Then
-				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B251_CRI.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_CRI.Text = CStr(value)
+				My.Forms.MainForm.Label_B251_CRI.Text = CStr(value)
 			End If
 			value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 33, 34))
 			If value > 17000 Then
-				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = StringTable.GetString(36178)
+				My.Forms.MainForm.Label_B251_CCT.Text = StringTable.GetString(36178)
 			Else
-				ApplicationHost.Forms.MainForm.Label_B251_CCT.Text = CStr(value)
+				My.Forms.MainForm.Label_B251_CCT.Text = CStr(value)
 			End If
-			ApplicationHost.Forms.MainForm.Label_B251_Light_distribution_type.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 35, 35)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_body_colour.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 36, 59)
-			ApplicationHost.Forms.MainForm.Label_B251_Luminaire_identification.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 60, 119)
+			My.Forms.MainForm.Label_B251_Light_distribution_type.Text = ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 35, 35)
+			My.Forms.MainForm.Label_B251_Luminaire_body_colour.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 36, 59)
+			My.Forms.MainForm.Label_B251_Luminaire_identification.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 60, 119)
 			' Each optional text is shown only when MemoryBank1(0) reaches its last position (143, 175, 191
 			' or 193). A shorter block leaves the label's earlier text in place.
 			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 143 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Light_distribution.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 120, 143)
+				My.Forms.MainForm.Label_B251_Light_distribution.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 120, 143)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 175 Then
-				ApplicationHost.Forms.MainForm.Label_B251_OEM_name.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 144, 175)
+				My.Forms.MainForm.Label_B251_OEM_name.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 144, 175)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 191 Then
-				ApplicationHost.Forms.MainForm.Label_B251_Customer_stocking_number.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 176, 191)
+				My.Forms.MainForm.Label_B251_Customer_stocking_number.Text = ValueFormatter.DecodeAsciiField(CommandSet.ChannelStates(addr).MemoryBank1, 176, 191)
 			End If
 			If CommandSet.ChannelStates(addr).MemoryBank1(0) >= 193 Then
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank1, 192, 193))
 				If value > 65534UL Then
-					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B251_Lamp_current_max.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B251_Lamp_current_max.Text = CStr(value)
+					My.Forms.MainForm.Label_B251_Lamp_current_max.Text = CStr(value)
 				End If
 			End If
 		End Sub
@@ -1601,7 +1600,7 @@ Namespace Dali
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank202(cnt) = CommandSet.ReadMemoryLocation(busAddress)
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length)
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length)
 				Next
 			End If
 			CommandSet.SetDtr1(203)
@@ -1611,7 +1610,7 @@ Namespace Dali
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank203(cnt) = CommandSet.ReadMemoryLocation(busAddress)
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SetDtr1(204)
@@ -1621,7 +1620,7 @@ Namespace Dali
 			If length >= 15 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank204(cnt) = CommandSet.ReadMemoryLocation(busAddress)
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
 			MainFormHelper.HideWaitCircle()
@@ -1635,85 +1634,85 @@ Namespace Dali
 				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank202, 12, 15))
 				' 4294967294 and 4294967295 count as no value.
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
 				Else
 					' The scale byte, at position 11 for power and 4 for energy, is a power of
 					' ten. Scales 0 to 6 multiply, and 250 to 255 divide by 10 ^ (256 - scale).
 					' Example: 1234 with scale 254 gives 12.34. Any other scale shows GetString(36178).
 					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank202(11))
 					If scale >= 0 And scale <= 6 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = CStr(value * 10 ^ scale)
+						My.Forms.MainForm.Label_B252_Active_Power.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
+						My.Forms.MainForm.Label_B252_Active_Power.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
+						My.Forms.MainForm.Label_B252_Active_Power.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank202, 5, 10))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank202(4))
 					If scale >= 0 And scale <= 6 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(value * 10 ^ scale)
+						My.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
 						' Energy is also divided by 1000 and kept to six decimals. Example: 5000
 						' with scale 255 gives 5000 / (10 * 1000) = 0.5.
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
+						My.Forms.MainForm.Label_B252_Active_Energy.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
+						My.Forms.MainForm.Label_B252_Active_Energy.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank203, 12, 15))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank203(11))
 					If scale >= 0 And scale <= 6 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(value * 10 ^ scale)
+						My.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
+						My.Forms.MainForm.Label_B252_Apparent_Power.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
+						My.Forms.MainForm.Label_B252_Apparent_Power.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank203, 5, 10))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank203(4))
 					If scale >= 0 And scale <= 6 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(value * 10 ^ scale)
+						My.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
+						My.Forms.MainForm.Label_B252_Apparent_Energy.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
+						My.Forms.MainForm.Label_B252_Apparent_Energy.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank204, 12, 15))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank204(11))
 					If scale >= 0 And scale <= 6 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(value * 10 ^ scale)
+						My.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
+						My.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = CStr(Math.Round(value / 10 ^ (255 - scale + 1), 3))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
+						My.Forms.MainForm.Label_B252_Active_Power_Load_side.Text = StringTable.GetString(36178)
 					End If
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank204, 5, 10))
 				If value > 4294967293UL Then
-					ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.GetString(36178)
 				Else
 					scale = CByte(CommandSet.ChannelStates(addr).MemoryBank204(4))
 					If scale >= 0 And scale <= 6 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(value * 10 ^ scale)
+						My.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(value * 10 ^ scale)
 					ElseIf scale >= 250 And scale <= 255 Then
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
+						My.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = CStr(Math.Round(value / (10 ^ (255 - scale + 1) * 1000), 6))
 					Else
-						ApplicationHost.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.GetString(36178)
+						My.Forms.MainForm.Label_B252_Active_Energy_Load_side.Text = StringTable.GetString(36178)
 					End If
 				End If
 			Catch ex As Exception
@@ -1732,7 +1731,7 @@ Namespace Dali
 			If length >= 28 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank205(cnt) = CommandSet.ReadMemoryLocation(busAddress)
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 0)
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 0)
 				Next
 			End If
 			CommandSet.SetDtr1(206)
@@ -1742,7 +1741,7 @@ Namespace Dali
 			If length >= 32 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank206(cnt) = CommandSet.ReadMemoryLocation(busAddress)
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 30) / length + 30) '30 percent to 60
 				Next
 			End If
 			CommandSet.SetDtr1(207)
@@ -1752,7 +1751,7 @@ Namespace Dali
 			If length >= 7 Then
 				For cnt = 1 To CUShort(length)
 					CommandSet.ChannelStates(addr).MemoryBank207(cnt) = CommandSet.ReadMemoryLocation(busAddress)
-					ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
+					My.Forms.MainForm.WaitCircle_ProgressBar.Value = CInt((cnt * 40) / length + 60) '60 percent to 100
 				Next
 			End If
 			MainFormHelper.HideWaitCircle()
@@ -1762,253 +1761,253 @@ Namespace Dali
 			Try
 				Dim value As ULong = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 4, 7))
 				If value > 4294967294UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Operating_time.Text = StringTable.GetString(36178)
 				Else
 					' Divided by 3600 and rounded to two decimals. Example: 5400 gives 1.5. The
 					' two on-time fields below use the same rule.
-					ApplicationHost.Forms.MainForm.Label_B253_Operating_time.Text = CStr(Math.Round(value / 3600, 2))
+					My.Forms.MainForm.Label_B253_Operating_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 8, 10))
 				If value > 16777214UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Start_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Start_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Start_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 11, 12))
 				If value > 65533UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Supply_voltage.Text = StringTable.GetString(36178)
 				Else
 					' Shown in tenths: 2305 gives 230.5.
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage.Text = CStr(Math.Round(value / 10, 1))
+					My.Forms.MainForm.Label_B253_Supply_voltage.Text = CStr(Math.Round(value / 10, 1))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 13, 13))
 				If value > 253UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Supply_voltage_frequency.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 14, 14))
 				If value > 100 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Powerfactor.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Powerfactor.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Powerfactor.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 15, 15))
 				' Flag fields accept only 0 or 1; counter fields accept values up to 254.
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Overall_failure_condition.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Overall_failure_condition.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 16, 16))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Overall_failure_condition_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 17, 17))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Supply_undervoltage.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Supply_undervoltage.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 18, 18))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Supply_undervoltage_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 19, 19))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Supply_overvoltage.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Supply_overvoltage.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 20, 20))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Supply_overvoltage_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 21, 21))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Output_power_limitation.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Output_power_limitation.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 22, 22))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Output_power_limitation_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 23, 23))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Thermal_derating.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Thermal_derating.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 24, 24))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Thermal_derating_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 25, 25))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Thermal_shutdown.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Thermal_shutdown.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 26, 26))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Thermal_shutdown_counter.Text = CStr(value)
 				End If
 				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 27, 27))
 				If value > 253UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
 					' Stored with an offset of 60, so 85 gives 25. Values below 60 show GetString(36644)
 					' before 60 - value, so 50 gives that text followed by 10. CByte fails above
 					' 255 and ends the method in the Catch.
-					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = CStr(value - 60)
+					My.Forms.MainForm.Label_B253_Temperature.Text = CStr(value - 60)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
+					My.Forms.MainForm.Label_B253_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank205, 28, 28))
 				If value > 100 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Output_current_percentage.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Output_current_percentage.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Output_current_percentage.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 4, 6))
 				If value > 16777214UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Start_counter_resettable.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 7, 9))
 				If value > 16777214UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Start_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Start_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Start_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 10, 13))
 				If value > 4294967294UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = CStr(Math.Round(value / 3600, 2))
+					My.Forms.MainForm.Label_B253_Light_On_time_resettable.Text = CStr(Math.Round(value / 3600, 2))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 14, 17))
 				If value > 4294967294UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_On_time.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_On_time.Text = CStr(Math.Round(value / 3600, 2))
+					My.Forms.MainForm.Label_B253_Light_On_time.Text = CStr(Math.Round(value / 3600, 2))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 18, 19))
 				If value > 65533UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = CStr(Math.Round(value / 10, 1))
+					My.Forms.MainForm.Label_B253_Light_Light_source_voltage.Text = CStr(Math.Round(value / 10, 1))
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 20, 21))
 				If value > 65533UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Light_source_current.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Light_source_current.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Light_source_current.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 22, 22))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Overall_failure_condition.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 23, 23))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Overall_failure_condition_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 24, 24))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Short_circuit.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Short_circuit.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 25, 25))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Short_circuit_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 26, 26))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Open_circuit.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Open_circuit.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 27, 27))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Open_circuit_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 28, 28))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Thermal_derating.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 29, 29))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Thermal_derating_counter.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 30, 30))
 				If value > 1 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Thermal_shutdown.Text = CStr(value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 31, 31))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = CStr(value)
+					My.Forms.MainForm.Label_B253_Light_Thermal_shutdown_counter.Text = CStr(value)
 				End If
 				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank206, 32, 32))
 				If value > 253UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = CStr(value - 60)
+					My.Forms.MainForm.Label_B253_Light_Temperature.Text = CStr(value - 60)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
+					My.Forms.MainForm.Label_B253_Light_Temperature.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank207, 4, 4))
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = StringTable.GetString(36178)
 				Else
 					' Scaled by 1000; the start count at the end of this method is scaled by 100.
-					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = CStr(value * 1000)
+					My.Forms.MainForm.Label_B253_Median_useful_Luminaire_life.Text = CStr(value * 1000)
 				End If
 				value = CByte(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank207, 5, 5))
 				' This reference temperature rejects only 255, while the two temperatures above
 				' reject both 254 and 255.
 				If value > 254UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.GetString(36178)
 				ElseIf value >= 60 Then
-					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = CStr(value - 60)
+					My.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = CStr(value - 60)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.GetString(36644) & CStr(60 - value)
+					My.Forms.MainForm.Label_B253_Controlgear_reference_temp.Text = StringTable.GetString(36644) & CStr(60 - value)
 				End If
 				value = CULng(ValueFormatter.ToBase256String(CommandSet.ChannelStates(addr).MemoryBank207, 6, 7))
 				If value > 65534UL Then
-					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = StringTable.GetString(36178)
+					My.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = StringTable.GetString(36178)
 				Else
-					ApplicationHost.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = CStr(value * 100)
+					My.Forms.MainForm.Label_B253_Median_useful_Lightsource_starts.Text = CStr(value * 100)
 				End If
 			Catch ex As Exception
 			End Try

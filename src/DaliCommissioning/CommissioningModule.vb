@@ -2,7 +2,6 @@ Imports App.Localization
 Imports App.Panels
 Imports App.PirV1
 Imports App.PirV2
-Imports AppModel
 Imports Device
 Imports Device.Protocol
 Imports Imaging
@@ -97,7 +96,7 @@ Module CommissioningModule
 
                     ' Progress spans all three passes, with 72 steps mapped to 0–100. Pass 1, step
                     ' 12 gives 36 * 100 / 72 = 50; pass 2, step 24 gives exactly 100.
-                    ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (pass * 24 + searchStep) * 100 / 72
+                    My.Forms.MainForm.WaitCircle_ProgressBar.Value = (pass * 24 + searchStep) * 100 / 72
 
                     ' Step 24 turns the largest search value that got no answer into the smallest
                     ' one that does. If the last trial (searchLow Or 1) answered, searchLow + 1 equals that
@@ -289,9 +288,9 @@ Module CommissioningModule
             System.Windows.Forms.Application.DoEvents()
         Next
         If text = "" Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.Ctrl_Label_Manufacturer.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_Manufacturer.Text = text
+            My.Forms.MainForm.Ctrl_Label_Manufacturer.Text = text
         End If
 
         'Read Article number (bytes)
@@ -313,9 +312,9 @@ Module CommissioningModule
             System.Windows.Forms.Application.DoEvents()
         Next
         If text = "" Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = text
+            My.Forms.MainForm.Ctrl_Label_ArticleNumber.Text = text
         End If
 
         'Read Product ASCII
@@ -335,12 +334,12 @@ Module CommissioningModule
             System.Windows.Forms.Application.DoEvents()
         Next
         If text = "" Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = StringTable.GetString(36178)
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, StringTable.GetString(39628))
+            My.Forms.MainForm.Ctrl_Label_Product.Text = StringTable.GetString(36178)
+            ImageLoader.ShowScaledImage(My.Forms.MainForm.Ctrl_PictureBox, StringTable.GetString(39628))
 
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_Product.Text = text
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.Ctrl_PictureBox, StringTable.GetString(39646))
+            My.Forms.MainForm.Ctrl_Label_Product.Text = text
+            ImageLoader.ShowScaledImage(My.Forms.MainForm.Ctrl_PictureBox, StringTable.GetString(39646))
         End If
 
         'Read Firmware Version
@@ -364,9 +363,9 @@ Module CommissioningModule
             System.Windows.Forms.Application.DoEvents()
         Next
         If text = "" Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = text
+            My.Forms.MainForm.Ctrl_Label_FirewareVersion.Text = text
         End If
 
 
@@ -376,14 +375,14 @@ Module CommissioningModule
         ' 0 and 1 are the only recognised states. Anything else, including a failed read, shows
         ' the unknown text in black.
         If CommandSet.LastResult = 0 Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(39816)
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Red
+            My.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(39816)
+            My.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Red
         ElseIf CommandSet.LastResult = 1 Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(39826)
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Green
+            My.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(39826)
+            My.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Green
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(36178)
-            ApplicationHost.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Black
+            My.Forms.MainForm.Ctrl_Label_InternalPower.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.Ctrl_Label_InternalPower.ForeColor = Color.Black
         End If
 
 
@@ -391,17 +390,17 @@ Module CommissioningModule
         CommandSet.LastResult = DeviceIO.SendCommand(4, 11, 2)
         Call DeviceIO.AppendDebugLog(StringTable.GetString(39834) & CommandSet.LastResult)
         If CommandSet.LastResult = 0 Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(39914)
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Red
+            My.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(39914)
+            My.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Red
         ElseIf CommandSet.LastResult = 1 Then
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(39932)
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Green
+            My.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(39932)
+            My.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Green
         Else
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(36178)
-            ApplicationHost.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Black
+            My.Forms.MainForm.Ctrl_Label_DaliBus.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.Ctrl_Label_DaliBus.ForeColor = Color.Black
         End If
 
-        Call MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Controller)
+        Call MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Controller)
         Call MainFormHelper.HideWaitCircle()
     End Sub
 
@@ -659,9 +658,9 @@ Module CommissioningModule
         Call ShowDeviceVersionLabels(CommandSet.CurrentSlot)
 
         If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName.Contains(StringTable.GetString(36644)) Then
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName, StringTable.GetString(36644)))
+            ImageLoader.ShowScaledImage(My.Forms.MainForm.T103_PictureBox, MainFormHelper.TextBeforeMarker(CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName, StringTable.GetString(36644)))
         Else
-            ImageLoader.ShowScaledImage(ApplicationHost.Forms.MainForm.T103_PictureBox, CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName)
+            ImageLoader.ShowScaledImage(My.Forms.MainForm.T103_PictureBox, CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductName)
         End If
 
         'Query Addr103 according product
@@ -688,11 +687,11 @@ Module CommissioningModule
         ElseIf CommandSet.InputDeviceTable(CommandSet.CurrentSlot).ProductType = StringTable.GetString(40142) Then
             PirPageModuleV2.LoadPirPageByModel(StringTable.GetString(40158), forceRead)
         Else
-            ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_T3x
-            Call MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr103)
+            My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_T3x
+            Call MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Addr103)
         End If
 
-        Call MainFormHelper.SelectTab(ApplicationHost.Forms.MainForm.App_TabPage_Addr103)
+        Call MainFormHelper.SelectTab(My.Forms.MainForm.App_TabPage_Addr103)
         ' Must come after all reads, because marking earlier would make ReadDeviceIdentity skip
         ' the bus. Until InvalidateCache runs or the reserve count changes, later calls for this
         ' slot reuse the cached product data.
@@ -887,7 +886,7 @@ Module CommissioningModule
             Dim text As String = ""
             ' Read only while its label is visible. Otherwise ManufacturerName stays empty and is
             ' shown as unknown.
-            If ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Visible = True Then
+            If My.Forms.MainForm.T103_Label_Manufacturer.Visible = True Then
                 Call CommandSet.DeviceSetDtr1Dtr0(2, 7)
                 For position = 7 To 18
                     Call CommandSet.DeviceReadMemoryLocation(busAddress)
@@ -910,7 +909,7 @@ Module CommissioningModule
             'Query Article Number
             text = ""
             ' Read only while its label is visible. Otherwise ArticleNumber stays empty.
-            If ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Visible = True Then
+            If My.Forms.MainForm.T103_Label_ArticleNumber.Visible = True Then
                 Call CommandSet.DeviceSetDtr1Dtr0(2, 19)
                 For position = 19 To 22
                     Call CommandSet.DeviceReadMemoryLocation(busAddress)
@@ -977,21 +976,21 @@ Module CommissioningModule
 
     Public Sub ShowDeviceType(ByVal slot As Byte)
         If CommandSet.InputDeviceTable(slot).InstanceTypes(0) < 0 Then
-            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.T103_Label_DeviceType.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.InputDeviceTable(slot).InstanceTypes(0)
+            My.Forms.MainForm.T103_Label_DeviceType.Text = CommandSet.InputDeviceTable(slot).InstanceTypes(0)
         End If
 
         If CommandSet.InputDeviceTable(slot).ProductName = "" Then
-            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.T103_Label_Product.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_Product.Text = CommandSet.InputDeviceTable(slot).ProductName
+            My.Forms.MainForm.T103_Label_Product.Text = CommandSet.InputDeviceTable(slot).ProductName
         End If
 
-        ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Clear()
+        My.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Clear()
         ' Holds a single entry for the current slot and selects it.
-        ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))                                                       'Default Addr103
-        ApplicationHost.Forms.MainForm.T103_ComboBox_ShortAddr.SelectedIndex = 0
+        My.Forms.MainForm.T103_ComboBox_ShortAddr.Items.Add(MainFormHelper.DescribeChannel(CommandSet.SelectedNodeKind, CommandSet.CurrentSlot))                                                       'Default Addr103
+        My.Forms.MainForm.T103_ComboBox_ShortAddr.SelectedIndex = 0
 
         'Display Control Gear available status
         If CommandSet.InputDeviceTable(slot).GroupMask < 0 Then
@@ -1017,26 +1016,26 @@ Module CommissioningModule
     Public Sub ShowDeviceVersionLabels(ByVal slot As Byte)
         'Device information
         If (CommandSet.InputDeviceTable(slot).VersionNumber < 0) Then
-            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.T103_Label_DaliVersion.Text = StringTable.GetString(36178)
         Else
             ' Splits the version into v \ 4 and v Mod 4, so 9 shows as 2 and 1 around the
             ' separator.
-            ApplicationHost.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.InputDeviceTable(slot).VersionNumber \ 4 & StringTable.GetString(38948) & CommandSet.InputDeviceTable(slot).VersionNumber Mod 4
+            My.Forms.MainForm.T103_Label_DaliVersion.Text = CommandSet.InputDeviceTable(slot).VersionNumber \ 4 & StringTable.GetString(38948) & CommandSet.InputDeviceTable(slot).VersionNumber Mod 4
         End If
 
-        ApplicationHost.Forms.MainForm.T103_Label_Gtin.Text = CommandSet.InputDeviceTable(slot).GtinText
+        My.Forms.MainForm.T103_Label_Gtin.Text = CommandSet.InputDeviceTable(slot).GtinText
 
 
         If CommandSet.InputDeviceTable(slot).ManufacturerName = "" Then
-            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.T103_Label_Manufacturer.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_Manufacturer.Text = CommandSet.InputDeviceTable(slot).ManufacturerName
+            My.Forms.MainForm.T103_Label_Manufacturer.Text = CommandSet.InputDeviceTable(slot).ManufacturerName
         End If
 
         If CommandSet.InputDeviceTable(slot).ArticleNumber = "" Then
-            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = StringTable.GetString(36178)
+            My.Forms.MainForm.T103_Label_ArticleNumber.Text = StringTable.GetString(36178)
         Else
-            ApplicationHost.Forms.MainForm.T103_Label_ArticleNumber.Text = CommandSet.InputDeviceTable(slot).ArticleNumber
+            My.Forms.MainForm.T103_Label_ArticleNumber.Text = CommandSet.InputDeviceTable(slot).ArticleNumber
         End If
     End Sub
 

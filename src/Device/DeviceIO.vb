@@ -37,14 +37,14 @@ Module DeviceIO
         Dim lineCount As Integer
         ' The line count is read before the append, so it is the line index where this message
         ' starts.
-        lineCount = AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.GetLineFromCharIndex(AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.TextLength)
-        AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text = AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text & StringTable.GetString(37306) & DateTime.Now.ToString(StringTable.GetString(37316)) & StringTable.GetString(37344) & CStr(lineCount) & StringTable.GetString(37352) & message
-        AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.SelectionStart = AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.TextLength
-        AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.ScrollToCaret()
+        lineCount = My.Forms.DebugForm.RichTextBoxDebug2.GetLineFromCharIndex(My.Forms.DebugForm.RichTextBoxDebug2.TextLength)
+        My.Forms.DebugForm.RichTextBoxDebug2.Text = My.Forms.DebugForm.RichTextBoxDebug2.Text & StringTable.GetString(37306) & DateTime.Now.ToString(StringTable.GetString(37316)) & StringTable.GetString(37344) & CStr(lineCount) & StringTable.GetString(37352) & message
+        My.Forms.DebugForm.RichTextBoxDebug2.SelectionStart = My.Forms.DebugForm.RichTextBoxDebug2.TextLength
+        My.Forms.DebugForm.RichTextBoxDebug2.ScrollToCaret()
         If PendingCommands = 0 Then Application.DoEvents()
         ' Past 800 lines the whole log is cleared, including the message just written.
         If lineCount > 800 Then
-            AppModel.ApplicationHost.Forms.DebugForm.RichTextBoxDebug2.Text = ""
+            My.Forms.DebugForm.RichTextBoxDebug2.Text = ""
         End If
     End Sub
     Public Sub FindDevicePort()
@@ -56,9 +56,9 @@ Module DeviceIO
         For attempt = 0 To 0
             For Each portName In portNames
                 Dim response As Integer
-                If AppModel.ApplicationHost.Forms.MainForm.AdapterPort.IsOpen Then
+                If My.Forms.MainForm.AdapterPort.IsOpen Then
                     Try
-                        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Close()
+                        My.Forms.MainForm.AdapterPort.Close()
                         AppendDebugLog(portName & StringTable.GetString(37368))
                     Catch ex As Exception
                         AppendDebugLog(portName & StringTable.GetString(37422))
@@ -66,23 +66,23 @@ Module DeviceIO
                 Else
                     AppendDebugLog(portName & StringTable.GetString(37478))
                 End If
-                If Not AppModel.ApplicationHost.Forms.MainForm.AdapterPort.IsOpen Then
+                If Not My.Forms.MainForm.AdapterPort.IsOpen Then
                     Try
                         ' Settings are applied only while the port is closed, so each candidate is
                         ' closed first.
-                        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.PortName = portName
-                        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.BaudRate = 19200
-                        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.DataBits = 8
-                        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.StopBits = StopBits.One
-                        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Parity = Parity.None
-                        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Open()
+                        My.Forms.MainForm.AdapterPort.PortName = portName
+                        My.Forms.MainForm.AdapterPort.BaudRate = 19200
+                        My.Forms.MainForm.AdapterPort.DataBits = 8
+                        My.Forms.MainForm.AdapterPort.StopBits = StopBits.One
+                        My.Forms.MainForm.AdapterPort.Parity = Parity.None
+                        My.Forms.MainForm.AdapterPort.Open()
                     Catch exx As Exception
-                        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Close()
+                        My.Forms.MainForm.AdapterPort.Close()
                         AppendDebugLog(portName & StringTable.GetString(37500))
                     End Try
 
                 End If
-                If AppModel.ApplicationHost.Forms.MainForm.AdapterPort.IsOpen Then
+                If My.Forms.MainForm.AdapterPort.IsOpen Then
                     AppendDebugLog(portName & StringTable.GetString(37518))
                     Try
                         response = SendCommand(4, 10, 23)
@@ -97,7 +97,7 @@ Module DeviceIO
                             App.DeviceTree.DeviceTreeHelper.CreateNode(StringTable.GetString(37588), StringTable.GetString(37602), nodeText, StringTable.GetString(37616))
                             Exit For
                         Else
-                            AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Close()
+                            My.Forms.MainForm.AdapterPort.Close()
                         End If
                     Catch e2 As Exception
                     End Try
@@ -115,9 +115,9 @@ Module DeviceIO
         For attempt = 0 To 2
             portName = DeviceIO.LastPortName
             Dim response As Integer
-            If AppModel.ApplicationHost.Forms.MainForm.AdapterPort.IsOpen Then
+            If My.Forms.MainForm.AdapterPort.IsOpen Then
                 Try
-                    AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Close()
+                    My.Forms.MainForm.AdapterPort.Close()
                     DeviceIO.AppendDebugLog(portName & StringTable.GetString(37368))
                 Catch ex As Exception
                     DeviceIO.AppendDebugLog(portName & StringTable.GetString(37422))
@@ -126,21 +126,21 @@ Module DeviceIO
                 DeviceIO.AppendDebugLog(portName & StringTable.GetString(37478))
             End If
 
-            If Not AppModel.ApplicationHost.Forms.MainForm.AdapterPort.IsOpen Then
+            If Not My.Forms.MainForm.AdapterPort.IsOpen Then
                 Try
-                    AppModel.ApplicationHost.Forms.MainForm.AdapterPort.PortName = portName
-                    AppModel.ApplicationHost.Forms.MainForm.AdapterPort.BaudRate = 19200
-                    AppModel.ApplicationHost.Forms.MainForm.AdapterPort.DataBits = 8
-                    AppModel.ApplicationHost.Forms.MainForm.AdapterPort.StopBits = StopBits.One
-                    AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Parity = Parity.None
-                    AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Open()
+                    My.Forms.MainForm.AdapterPort.PortName = portName
+                    My.Forms.MainForm.AdapterPort.BaudRate = 19200
+                    My.Forms.MainForm.AdapterPort.DataBits = 8
+                    My.Forms.MainForm.AdapterPort.StopBits = StopBits.One
+                    My.Forms.MainForm.AdapterPort.Parity = Parity.None
+                    My.Forms.MainForm.AdapterPort.Open()
                 Catch ex As Exception
-                    AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Close()
+                    My.Forms.MainForm.AdapterPort.Close()
                     DeviceIO.AppendDebugLog(portName & StringTable.GetString(37500))
                 End Try
             End If
             DeviceIO.LogAndWait(100)
-            If AppModel.ApplicationHost.Forms.MainForm.AdapterPort.IsOpen Then
+            If My.Forms.MainForm.AdapterPort.IsOpen Then
                 DeviceIO.AppendDebugLog(portName & StringTable.GetString(37518))
                 Try
                     ' This probe goes through SendCommand, so it replaces the saved last command
@@ -157,7 +157,7 @@ Module DeviceIO
         Next attempt
         DeviceIO.LastCommandCode = lastCommand(0) : DeviceIO.LastOperand1 = lastCommand(1) : DeviceIO.LastOperand2 = lastCommand(2)
         ' Leftover probe bytes are dropped so the next ReadWord does not take them as a reply.
-        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.DiscardInBuffer()
+        My.Forms.MainForm.AdapterPort.DiscardInBuffer()
     End Sub
     ''' <summary>
     ''' Returns the two waiting bytes as one value, low byte first. Returns -1 when fewer than two
@@ -170,9 +170,9 @@ Module DeviceIO
             received(0) = -1
             received(1) = -1
             DeviceIO.WaitMilliseconds(1)
-            If AppModel.ApplicationHost.Forms.MainForm.AdapterPort.BytesToRead > 1 Then
-                received(0) = AppModel.ApplicationHost.Forms.MainForm.AdapterPort.ReadByte
-                received(1) = AppModel.ApplicationHost.Forms.MainForm.AdapterPort.ReadByte
+            If My.Forms.MainForm.AdapterPort.BytesToRead > 1 Then
+                received(0) = My.Forms.MainForm.AdapterPort.ReadByte
+                received(1) = My.Forms.MainForm.AdapterPort.ReadByte
                 If received(1) = 128 And received(0) = 0 Then
                     Return -2
                 ElseIf received(1) >= 0 And received(0) >= 0 Then
@@ -202,7 +202,7 @@ Module DeviceIO
         PendingCommands += 1
         Try
             result = -1
-            If Not AppModel.ApplicationHost.Forms.MainForm.AdapterPort.IsOpen Then ReopenPort()
+            If Not My.Forms.MainForm.AdapterPort.IsOpen Then ReopenPort()
 
             ' Only commands 3 and 4 are saved, because ReadWord resends them after a read failure.
             Select Case command
@@ -325,7 +325,7 @@ ErrorHandler:
 
         ' Chr of values under 128 are plain ASCII characters, so the port's default ASCII encoding
         ' sends each one as the same single byte.
-        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Write(Chr(startByte) & Chr(header) & Chr(low1) & Chr(low2) & Chr(checksum))
+        My.Forms.MainForm.AdapterPort.Write(Chr(startByte) & Chr(header) & Chr(low1) & Chr(low2) & Chr(checksum))
         Exit Sub
 ErrorHandler:
         DeviceIO.AppendDebugLog(StringTable.GetString(37742) & CStr(Err.Number))
@@ -352,7 +352,7 @@ ErrorHandler:
         header = (((command * &H8) + (highBit3 * &H4) + (highBit2 * &H2) + highBit1) And &H7F)
         checksum = (startByte Xor header Xor low1 Xor low2 Xor low3)
 
-        AppModel.ApplicationHost.Forms.MainForm.AdapterPort.Write(Chr(startByte) & Chr(header) & Chr(low1) & Chr(low2) & Chr(low3) & Chr(checksum))
+        My.Forms.MainForm.AdapterPort.Write(Chr(startByte) & Chr(header) & Chr(low1) & Chr(low2) & Chr(low3) & Chr(checksum))
         Exit Sub
 ErrorHandler:
         DeviceIO.AppendDebugLog(StringTable.GetString(37780) & CStr(Err.Number))

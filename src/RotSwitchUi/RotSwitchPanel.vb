@@ -1,5 +1,4 @@
 Imports TextResources
-Imports AppModel
 Imports App.Panels
 Imports DaliCommissioning
 Imports Device
@@ -24,7 +23,7 @@ Module RotSwitchPanel
     Sub LoadRotSwitch(ByVal refreshMode As Byte) 'DisplayRotSwitch
         Try
             'Select the correct tab
-            ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_RotSwitch
+            My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_RotSwitch
 
             'Read the DALI GTIP parameters
             If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits >= 0) Then
@@ -33,14 +32,14 @@ Module RotSwitchPanel
                 If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits And 8) Then
                     ' Only bit 8 of StatusBits drives this box. A negative StatusBits is taken as not read and
                     ' clears it.
-                    ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked = True
+                    My.Forms.MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked = True
                 Else
-                    ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked = False
+                    My.Forms.MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked = False
                 End If
 
             Else
                 'Default
-                ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked = False
+                My.Forms.MainForm.RotSwitch_CheckBox_AppCtrlEnable.Checked = False
             End If
 
             'Read the power cycle time
@@ -50,9 +49,9 @@ Module RotSwitchPanel
 
             ' Only exactly 255 ticks the power cycle box. Every other result clears it.
             If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
-                ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_PowerCycEnable.Checked = True
+                My.Forms.MainForm.RotSwitch_CheckBox_PowerCycEnable.Checked = True
             Else
-                ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_PowerCycEnable.Checked = False
+                My.Forms.MainForm.RotSwitch_CheckBox_PowerCycEnable.Checked = False
             End If
 
             'Enquire the number of sources
@@ -79,7 +78,7 @@ Module RotSwitchPanel
             ' As the firmware V1075.5.26,only master app or first app be use
             For source As Byte = 0 To 0 Step 1
                 ' This loop reads only source 0, and (0 + 1) * 100 / 10 sets the bar to 10.
-                ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (source + 1) * 100 / 10
+                My.Forms.MainForm.WaitCircle_ProgressBar.Value = (source + 1) * 100 / 10
                 ReadSourceSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, source, refreshMode)
             Next
 
@@ -97,7 +96,7 @@ Module RotSwitchPanel
                     Dim matchCount As Byte = 0
 
                     ' Check the TabPages is exist or not
-                    For Each page As System.Windows.Forms.TabPage In ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages
+                    For Each page As System.Windows.Forms.TabPage In My.Forms.MainForm.TabControlT103RotSwitchApp.TabPages
 
                         If page.Text = StringTable.GetString(38040) & (tabIndex + 1) Then
                             matchCount += 1
@@ -107,12 +106,12 @@ Module RotSwitchPanel
                     ' Matching by label lets repeated calls reuse an existing tab instead of
                     ' adding a duplicate. Only a count of zero matters.
                     If matchCount = 0 Then
-                        ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Add(StringTable.GetString(38040) & (tabIndex + 1))
+                        My.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Add(StringTable.GetString(38040) & (tabIndex + 1))
                     End If
 
                     ' Using tabIndex + 2 keeps the bar past the 10 set for source 0. With sourceCount
                     ' capped at 9 it peaks at (7 + 2) * 100 / 10 = 90.
-                    ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = (tabIndex + 2) * 100 / 10
+                    My.Forms.MainForm.WaitCircle_ProgressBar.Value = (tabIndex + 2) * 100 / 10
 
                     ' Extra sources always use refreshMode 0, whatever this call was given. Only
                     ' the source 0 read above uses the caller's value.
@@ -136,10 +135,10 @@ Module RotSwitchPanel
                         ' are in use.
                         DeviceIO.AppendDebugLog(StringTable.GetString(38060) & tabIndex)
 
-                        For Each page As System.Windows.Forms.TabPage In ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages
+                        For Each page As System.Windows.Forms.TabPage In My.Forms.MainForm.TabControlT103RotSwitchApp.TabPages
 
                             If page.Text = StringTable.GetString(38040) & (tabIndex + 1) Then
-                                ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Remove(page)
+                                My.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Remove(page)
                             End If
                         Next
 
@@ -148,14 +147,14 @@ Module RotSwitchPanel
 
                 End If
 
-                ApplicationHost.Forms.MainForm.GroupBoxRotSwitchApp2.Visible = True
+                My.Forms.MainForm.GroupBoxRotSwitchApp2.Visible = True
 
             Else
                 'Only one source
-                ApplicationHost.Forms.MainForm.GroupBoxRotSwitchApp2.Visible = False
+                My.Forms.MainForm.GroupBoxRotSwitchApp2.Visible = False
 
                 'Clear the tab pages
-                ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Clear()
+                My.Forms.MainForm.TabControlT103RotSwitchApp.TabPages.Clear()
             End If
 
 
@@ -163,7 +162,7 @@ Module RotSwitchPanel
             CommandSet.FirstSourceIndex = 0
 
             'Update the pointer to the source control value registers
-            CommandSet.SelectedSourceIndex = ApplicationHost.Forms.MainForm.TabControlT103RotSwitchApp.SelectedIndex + 2
+            CommandSet.SelectedSourceIndex = My.Forms.MainForm.TabControlT103RotSwitchApp.SelectedIndex + 2
 
             'Update the GUI to reflect the destination address for the selected source
             RefreshFields(CommandSet.CurrentSlot, CommandSet.FirstSourceIndex)
@@ -279,13 +278,13 @@ Module RotSwitchPanel
                 For idx = 0 To 3 Step 1
                     'Display
                     If (idx = 0) Then
-                        combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr1
+                        combo = My.Forms.MainForm.RotSwitch_ComboBox_DesAddr1
                     ElseIf (idx = 1) Then
-                        combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2
+                        combo = My.Forms.MainForm.RotSwitch_ComboBox_DesAddr2
                     ElseIf (idx = 2) Then
-                        combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr3
+                        combo = My.Forms.MainForm.RotSwitch_ComboBox_DesAddr3
                     Else
-                        combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr4
+                        combo = My.Forms.MainForm.RotSwitch_ComboBox_DesAddr4
                     End If
 
                     ' Each source owns four consecutive BlockTwoValues entries; for example, source 1 with idx
@@ -303,31 +302,31 @@ Module RotSwitchPanel
                     'Check the lux Vs temp control mode
                     If (CommandSet.InputDeviceTable(slot).OptionFlags And 1) Then
                         ' luxT/temp
-                        ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressOnOff.Checked = False
+                        My.Forms.MainForm.RotSwitch_Radio_PressOnOff.Checked = False
                         ' Bits 1, 2 and 4 of OptionFlags match the modeFlags built in SaveToDevice, so the
                         ' two must change together.
-                        ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressLuxTc.Checked = True
+                        My.Forms.MainForm.RotSwitch_Radio_PressLuxTc.Checked = True
                     Else
                         'on/off
-                        ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressLuxTc.Checked = False
-                        ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressOnOff.Checked = True
+                        My.Forms.MainForm.RotSwitch_Radio_PressLuxTc.Checked = False
+                        My.Forms.MainForm.RotSwitch_Radio_PressOnOff.Checked = True
                     End If
 
                     If (CommandSet.InputDeviceTable(slot).OptionFlags And 2) Then
-                        ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = True
+                        My.Forms.MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = True
                     Else
-                        ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = False
+                        My.Forms.MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = False
                     End If
 
                     If (CommandSet.InputDeviceTable(slot).OptionFlags And 4) Then
-                        ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = True
+                        My.Forms.MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = True
                     Else
-                        ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = False
+                        My.Forms.MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = False
                     End If
 
                 End If
 
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_TcStep
                 value = CommandSet.InputDeviceTable(slot).BlockOneValues(0)
                 combo.Items.Clear()
 
@@ -341,7 +340,7 @@ Module RotSwitchPanel
 
 
                 'Display the coolest
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_Coolest
                 value = CommandSet.InputDeviceTable(slot).BlockOneValues(1)
                 combo.Items.Clear()
 
@@ -351,7 +350,7 @@ Module RotSwitchPanel
                 End If
 
                 'Display the Warmest
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_Warmest
                 value = CommandSet.InputDeviceTable(slot).BlockOneValues(2)
                 combo.Items.Clear()
 
@@ -361,7 +360,7 @@ Module RotSwitchPanel
                 End If
 
                 'Display the sync speed fade time
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime
                 value = CommandSet.InputDeviceTable(slot).BlockOneValues(3)
                 combo.Items.Clear()
 
@@ -373,7 +372,7 @@ Module RotSwitchPanel
                 End If
 
                 'Display the Level step
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_LevelStep
                 value = CommandSet.InputDeviceTable(slot).BlockOneValues(4)
                 combo.Items.Clear()
 
@@ -385,7 +384,7 @@ Module RotSwitchPanel
                 End If
 
                 'Display the Minimun Level
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_MinLevel
                 value = CommandSet.InputDeviceTable(slot).BlockOneValues(5)
                 combo.Items.Clear()
 
@@ -396,7 +395,7 @@ Module RotSwitchPanel
                 End If
 
                 'Display the Sync tc
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_SyncTc
                 value = CommandSet.InputDeviceTable(slot).BlockOneValues(6)
                 combo.Items.Clear()
 
@@ -406,7 +405,7 @@ Module RotSwitchPanel
                 End If
 
                 'Display the Sync Level
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_SyncLevel
                 value = CommandSet.InputDeviceTable(slot).BlockOneValues(7)
                 combo.Items.Clear()
 
@@ -423,13 +422,13 @@ Module RotSwitchPanel
                 For idx = 0 To 3 Step 1
                     'Display
                     If (idx = 0) Then
-                        combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5
+                        combo = My.Forms.MainForm.RotSwitch_ComboBox_DesAddr5
                     ElseIf (idx = 1) Then
-                        combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6
+                        combo = My.Forms.MainForm.RotSwitch_ComboBox_DesAddr6
                     ElseIf (idx = 2) Then
-                        combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7
+                        combo = My.Forms.MainForm.RotSwitch_ComboBox_DesAddr7
                     Else
-                        combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8
+                        combo = My.Forms.MainForm.RotSwitch_ComboBox_DesAddr8
                     End If
 
                     value = CommandSet.InputDeviceTable(slot).BlockTwoValues((source * 4) + idx)
@@ -440,8 +439,8 @@ Module RotSwitchPanel
                 Next
 
                 'Display the Short Address Status
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1
-                secondCombo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_CommShort1
+                secondCombo = My.Forms.MainForm.RotSwitch_ComboBox_CommShort2
                 value = CommandSet.InputDeviceTable(slot).BlockThreeValues((source * 4) + 0)
                 ' BlockThreeValues holds the status bits and BlockFourValues the linked value for the same index: source * 4
                 ' for the short address, source * 4 + 1 for the long address.
@@ -478,8 +477,8 @@ Module RotSwitchPanel
                 End If
 
                 'Display the Long Address Status
-                combo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1
-                secondCombo = ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2
+                combo = My.Forms.MainForm.RotSwitch_ComboBox_CommLong1
+                secondCombo = My.Forms.MainForm.RotSwitch_ComboBox_CommLong2
                 value = CommandSet.InputDeviceTable(slot).BlockThreeValues((source * 4) + 1)
                 linkValue = CommandSet.InputDeviceTable(slot).BlockFourValues((source * 4) + 1)
                 combo.Items.Clear()
@@ -533,21 +532,21 @@ Module RotSwitchPanel
 
             MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
 
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
             ' As the firmware V1087,support master app only, It temporarily scalar the managerment of user level/tc through the master app
             ' As the firmware V1090,user can manage by the multi touch button under the master app or slave app
             modeFlags = 0
 
-            If ApplicationHost.Forms.MainForm.RotSwitch_Radio_PressLuxTc.Checked = True Then
+            If My.Forms.MainForm.RotSwitch_Radio_PressLuxTc.Checked = True Then
                 modeFlags += 1
             End If
 
-            If ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = True Then
+            If My.Forms.MainForm.RotSwitch_CheckBox_SyncDimSpeed.Checked = True Then
                 modeFlags += 2
             End If
 
-            If ApplicationHost.Forms.MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = True Then
+            If My.Forms.MainForm.RotSwitch_CheckBox_SyncLevelTc.Checked = True Then
                 modeFlags += 4
             End If
 
@@ -559,70 +558,70 @@ Module RotSwitchPanel
             '' i.e., the slave config = master config
 
             'Write the color tc rate
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
 
             'Write the tc step
 
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text.Contains(StringTable.GetString(36632))) Then
+            If (My.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text.Contains(StringTable.GetString(36632))) Then
 
                 ' Each value is written only when its combo text holds the unit text RefreshFields
                 ' appends. For example, 6500 is written as 65.
-                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(My.Forms.MainForm.RotSwitch_ComboBox_TcStep.Text) / 100)
             End If
 
             'Write the coolest
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632))) Then
+            If (My.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(My.Forms.MainForm.RotSwitch_ComboBox_Coolest.Text) / 100)
             End If
 
             'Write the warmest
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632))) Then
+            If (My.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(My.Forms.MainForm.RotSwitch_ComboBox_Warmest.Text) / 100)
             End If
 
             'Write the Sync Fading time
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002))) Then
+            If (My.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002))) Then
 
-                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(My.Forms.MainForm.RotSwitch_ComboBox_SyncFadetime.Text) / 100)
             End If
 
             'Write the Level step
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638))) Then
+            If (My.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text) / 1)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(My.Forms.MainForm.RotSwitch_ComboBox_LevelStep.Text) / 1)
             End If
 
             'Write the Minimun Level
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638))) Then
+            If (My.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text) / 1)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(My.Forms.MainForm.RotSwitch_ComboBox_MinLevel.Text) / 1)
             End If
 
             'Write the Sync tc
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632))) Then
+            If (My.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632))) Then
 
-                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text) / 100)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(My.Forms.MainForm.RotSwitch_ComboBox_SyncTc.Text) / 100)
             End If
 
             'Write the Sync Level
-            If (ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638))) Then
+            If (My.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638))) Then
 
-                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text) / 1)
+                CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(My.Forms.MainForm.RotSwitch_ComboBox_SyncLevel.Text) / 1)
             End If
 
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 30
 
             'Set the directed addr 1 and 2 registers
-            CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr1.Text))
+            CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.RotSwitch_ComboBox_DesAddr1.Text))
             ' These are entries 0 and 1 offset by FirstSourceIndex * 4. With FirstSourceIndex left at 0 by
             ' LoadRotSwitch they are entries 0 and 1.
-            CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
+            CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.FirstSourceIndex * 4), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.RotSwitch_ComboBox_DesAddr2.Text))
 
             CommandSet.DeviceSavePersistentVariables(CommandSet.SelectedAddress)
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
             ' The waits are fixed times and finish before the read-back of source FirstSourceIndex
             ' below.
             DeviceIO.WaitMilliseconds(500)
@@ -640,31 +639,31 @@ Module RotSwitchPanel
             ' text present when the save began.
             RefreshFields(CommandSet.CurrentSlot, CommandSet.FirstSourceIndex)
 
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
             ' These are entries SelectedSourceIndex * 4 + 0 to + 3. SelectedSourceIndex 2, the first tab, gives 8
             ' to 11, the same range ReadSourceSettings reads for source 2.
-            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.RotSwitch_ComboBox_DesAddr5.Text))
 
-            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.RotSwitch_ComboBox_DesAddr6.Text))
 
-            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.RotSwitch_ComboBox_DesAddr7.Text))
 
-            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
+            CommissioningModule.SaveWideBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.RotSwitch_ComboBox_DesAddr8.Text))
 
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
             '' Short Address and Long Address Mask
 
-            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text))
-            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text))
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(My.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text))
+            CommissioningModule.SaveWideBlockThree(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.GetModeCode(My.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text))
 
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
             '' Long Address Status
-            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommShort2.Text))
+            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.RotSwitch_ComboBox_CommShort1.Text, My.Forms.MainForm.RotSwitch_ComboBox_CommShort2.Text))
             ' Block four combines each status combo with its second combo into one code.
-            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text, ApplicationHost.Forms.MainForm.RotSwitch_ComboBox_CommLong2.Text))
+            CommissioningModule.SaveWideBlockFour(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1 + (CommandSet.SelectedSourceIndex * 4), MainFormHelper.ConvertDisplayToCode(My.Forms.MainForm.RotSwitch_ComboBox_CommLong1.Text, My.Forms.MainForm.RotSwitch_ComboBox_CommLong2.Text))
 
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
             'Add some time
             DeviceIO.WaitMilliseconds(500)
@@ -677,7 +676,7 @@ Module RotSwitchPanel
             ReadSourceSettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
             RefreshFields(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 
 
         Catch ex As Exception

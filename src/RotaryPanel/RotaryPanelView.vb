@@ -1,4 +1,3 @@
-Imports AppModel
 Imports App.Panels
 Imports Device
 Imports Device.Protocol
@@ -15,18 +14,18 @@ Module RotaryPanelView
     ''' </summary>
     Sub LoadRotaryPage(ByVal refreshMode As Byte)
 
-        ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = ApplicationHost.Forms.MainForm.TabControlT103_Rot
+        My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_Rot
 
         ' A negative StatusBits is treated as not read, so the box is cleared rather than tested.
         ' Otherwise bit &H8 drives the box.
         If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits >= 0 Then
             If (CommandSet.InputDeviceTable(CommandSet.CurrentSlot).StatusBits And &H8) Then
-                ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = True
+                My.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = True
             Else
-                ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
+                My.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
             End If
         Else
-            ApplicationHost.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
+            My.Forms.MainForm.Rot_CheckBox_AppCtrlEnable.Checked = False
         End If
 
         CommandSet.DeviceQueryPowerCycleNotification(CommandSet.SelectedAddress)
@@ -36,14 +35,14 @@ Module RotaryPanelView
         CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = CommandSet.LastResult
         ' Only 255 ticks the box. Any other result clears it.
         If CommandSet.InputDeviceTable(CommandSet.CurrentSlot).PowerCycleFlag = 255 Then
-            ApplicationHost.Forms.MainForm.Rot_CheckBox_PowerCycEnable.Checked = True
+            My.Forms.MainForm.Rot_CheckBox_PowerCycEnable.Checked = True
         Else
-            ApplicationHost.Forms.MainForm.Rot_CheckBox_PowerCycEnable.Checked = False
+            My.Forms.MainForm.Rot_CheckBox_PowerCycEnable.Checked = False
         End If
 
         For pageIndex As Byte = 0 To 1
             ' Example: pageIndex 0 gives 100 / 2 = 50, and pageIndex 1 gives 200 / 2 = 100.
-            ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = ((pageIndex + 1) * 100) / 2
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = ((pageIndex + 1) * 100) / 2
             ReadRotarySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, pageIndex, refreshMode)
         Next pageIndex
 
@@ -93,13 +92,13 @@ Module RotaryPanelView
         For i = 0 To 1
 
             If i = 0 Then
-                combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1
+                combo = My.Forms.MainForm.Rot_ComboBox_DesAddr1
             ElseIf i = 1 Then
-                combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2
+                combo = My.Forms.MainForm.Rot_ComboBox_DesAddr2
             ElseIf i = 2 Then
-                combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr3
+                combo = My.Forms.MainForm.Rot_ComboBox_DesAddr3
             Else
-                combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr4
+                combo = My.Forms.MainForm.Rot_ComboBox_DesAddr4
             End If
 
             value = CommandSet.InputDeviceTable(slot).BlockTwoValues(page * 4 + i)
@@ -115,29 +114,29 @@ Module RotaryPanelView
         If CommandSet.InputDeviceTable(slot).OptionFlags >= 0 Then
 
             If (CommandSet.InputDeviceTable(slot).OptionFlags And &H1) Then
-                ApplicationHost.Forms.MainForm.Rot_Radio_PressOnOff.Checked = False
-                ApplicationHost.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = True
+                My.Forms.MainForm.Rot_Radio_PressOnOff.Checked = False
+                My.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = True
             Else
-                ApplicationHost.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = False
-                ApplicationHost.Forms.MainForm.Rot_Radio_PressOnOff.Checked = True
+                My.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = False
+                My.Forms.MainForm.Rot_Radio_PressOnOff.Checked = True
             End If
 
 
             If (CommandSet.InputDeviceTable(slot).OptionFlags And &H2) Then
-                ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = True
+                My.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = True
             Else
-                ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = False
+                My.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = False
             End If
 
             If (CommandSet.InputDeviceTable(slot).OptionFlags And &H4) Then
-                ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = True
+                My.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = True
             Else
-                ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = False
+                My.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = False
             End If
 
         End If
 
-        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep
+        combo = My.Forms.MainForm.Rot_ComboBox_TcStep
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(0)
         combo.Items.Clear()
         ' Colour-temperature values are stored in hundreds. Example: a stored 27 shows as 2700. A
@@ -147,7 +146,7 @@ Module RotaryPanelView
             combo.SelectedIndex = 0
         End If
 
-        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest
+        combo = My.Forms.MainForm.Rot_ComboBox_Coolest
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(1)
         combo.Items.Clear()
         If value >= 0 Then
@@ -155,7 +154,7 @@ Module RotaryPanelView
             combo.SelectedIndex = 0
         End If
 
-        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest
+        combo = My.Forms.MainForm.Rot_ComboBox_Warmest
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(2)
         combo.Items.Clear()
         If value >= 0 Then
@@ -163,7 +162,7 @@ Module RotaryPanelView
             combo.SelectedIndex = 0
         End If
 
-        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime
+        combo = My.Forms.MainForm.Rot_ComboBox_SyncFadetime
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(3)
         combo.Items.Clear()
         If value >= 0 Then
@@ -171,7 +170,7 @@ Module RotaryPanelView
             combo.SelectedIndex = 0
         End If
 
-        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep
+        combo = My.Forms.MainForm.Rot_ComboBox_LevelStep
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(4)
         combo.Items.Clear()
         ' Level step is shown only in 1 to 100 and minimum level only in 0 to 100. Out-of-range
@@ -181,7 +180,7 @@ Module RotaryPanelView
             combo.SelectedIndex = 0
         End If
 
-        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel
+        combo = My.Forms.MainForm.Rot_ComboBox_MinLevel
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(5)
         combo.Items.Clear()
         If value <= 100 And value >= 0 Then
@@ -189,7 +188,7 @@ Module RotaryPanelView
             combo.SelectedIndex = 0
         End If
 
-        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc
+        combo = My.Forms.MainForm.Rot_ComboBox_SyncTc
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(6)
         combo.Items.Clear()
         If value >= 0 Then
@@ -197,7 +196,7 @@ Module RotaryPanelView
             combo.SelectedIndex = 0
         End If
 
-        combo = ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel
+        combo = My.Forms.MainForm.Rot_ComboBox_SyncLevel
         value = CommandSet.InputDeviceTable(slot).BlockOneValues(7)
         combo.Items.Clear()
         If value >= 0 Then
@@ -216,71 +215,71 @@ Module RotaryPanelView
         Dim value As Integer
 
         MainFormHelper.SendChannelLevel(CommandSet.SelectedAddress)
-        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
         ' Builds the mode byte: +1 for the LuxTc press mode, +2 for sync dim speed, +4 for sync
         ' level/Tc. Example: all three set gives 7.
         value = 0
 
-        If ApplicationHost.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = True Then
+        If My.Forms.MainForm.Rot_Radio_PressLuxTc.Checked = True Then
             value = value + 1
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = True Then
+        If My.Forms.MainForm.Rot_CheckBox_SyncDimSpeed.Checked = True Then
             value = value + 2
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = True Then
+        If My.Forms.MainForm.Rot_CheckBox_SyncLevelTc.Checked = True Then
             value = value + 4
         End If
 
         CommissioningModule.SaveSingleRegister(CommandSet.SelectedAddress, CommandSet.CurrentSlot, value)
-        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
         ' A slot is written only when its combo text carries the unit string, so an empty combo is
         ' never sent. Val reads the number and / 100 undoes the display scale. Example: 2700 gives
         ' 27.
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_TcStep.Text) / 100)
+        If My.Forms.MainForm.Rot_ComboBox_TcStep.Text.Contains(StringTable.GetString(36632)) Then
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 0, Val(My.Forms.MainForm.Rot_ComboBox_TcStep.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Coolest.Text) / 100)
+        If My.Forms.MainForm.Rot_ComboBox_Coolest.Text.Contains(StringTable.GetString(36632)) Then
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 1, Val(My.Forms.MainForm.Rot_ComboBox_Coolest.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_Warmest.Text) / 100)
+        If My.Forms.MainForm.Rot_ComboBox_Warmest.Text.Contains(StringTable.GetString(36632)) Then
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 2, Val(My.Forms.MainForm.Rot_ComboBox_Warmest.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002)) Then
-            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text) / 100)
+        If My.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text.Contains(StringTable.GetString(38002)) Then
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 3, Val(My.Forms.MainForm.Rot_ComboBox_SyncFadetime.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_LevelStep.Text) / 1)
+        If My.Forms.MainForm.Rot_ComboBox_LevelStep.Text.Contains(StringTable.GetString(36638)) Then
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 4, Val(My.Forms.MainForm.Rot_ComboBox_LevelStep.Text) / 1)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_MinLevel.Text) / 1)
+        If My.Forms.MainForm.Rot_ComboBox_MinLevel.Text.Contains(StringTable.GetString(36638)) Then
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 5, Val(My.Forms.MainForm.Rot_ComboBox_MinLevel.Text) / 1)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632)) Then
-            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncTc.Text) / 100)
+        If My.Forms.MainForm.Rot_ComboBox_SyncTc.Text.Contains(StringTable.GetString(36632)) Then
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 6, Val(My.Forms.MainForm.Rot_ComboBox_SyncTc.Text) / 100)
         End If
 
-        If ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638)) Then
-            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(ApplicationHost.Forms.MainForm.Rot_ComboBox_SyncLevel.Text) / 1)
+        If My.Forms.MainForm.Rot_ComboBox_SyncLevel.Text.Contains(StringTable.GetString(36638)) Then
+            CommissioningModule.SaveCompactBlockOne(CommandSet.SelectedAddress, CommandSet.CurrentSlot, 7, Val(My.Forms.MainForm.Rot_ComboBox_SyncLevel.Text) / 1)
         End If
 
 
-        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' The entry indices match the ones RefreshRotaryControls reads for page SelectedSourceIndex.
-        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 0, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
-        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 1, MainFormHelper.ParseCodeByte(102, ApplicationHost.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
+        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 0, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Rot_ComboBox_DesAddr1.Text))
+        CommissioningModule.SaveCompactBlockTwo(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex * 4 + 1, MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Rot_ComboBox_DesAddr2.Text))
 
         CommandSet.DeviceSavePersistentVariables(CommandSet.SelectedAddress)
-        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
         ' After the closing command, the code pauses, resets the outputs and reads back with
         ' refresh mode 1, so the display shows what the device reports.
@@ -290,7 +289,7 @@ Module RotaryPanelView
         ReadRotarySettings(CommandSet.SelectedAddress, CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex, 1)
         RefreshRotaryControls(CommandSet.CurrentSlot, CommandSet.SelectedSourceIndex)
 
-        ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
 
     End Sub
 

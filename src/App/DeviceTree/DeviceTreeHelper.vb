@@ -164,7 +164,7 @@ Module DeviceTreeHelper
             If (Microsoft.VisualBasic.Left(parentAddress, 2) = StringTable.GetString(40422)) Then
                 newNode.Name = BuildNodeKey(address)
                 newNode.Text = label
-                AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Nodes.Add(newNode)
+                My.Forms.MainForm.App_TreeView_Device.Nodes.Add(newNode)
             Else
                 If (Microsoft.VisualBasic.Left(parentAddress, 2) = StringTable.GetString(38504)) Then
                     newNode.Name = BuildNodeKey(address)
@@ -192,7 +192,7 @@ Module DeviceTreeHelper
             Device.DeviceIO.AppendDebugLog(StringTable.GetString(40430) & parentKey & StringTable.GetString(40488) & newNode.Name & StringTable.GetString(40504) & newNode.Text & StringTable.GetString(40520) & newNode.StateImageKey)
 
             ' Sorting can reorder siblings, so expansion is done afterwards over a fresh list.
-            AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Sort()
+            My.Forms.MainForm.App_TreeView_Device.Sort()
 
             For Each node In GetAllNodes()
                 If (Microsoft.VisualBasic.Left(node.Name, 2) = StringTable.GetString(38504)) Then
@@ -238,7 +238,7 @@ Module DeviceTreeHelper
                 ' Only top-level entries are removed from the root collection, and the node named
                 ' by the fixed root key is kept.
                 If Microsoft.VisualBasic.Left(node.Name, 5) <> StringTable.GetString(37602) Then
-                    AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Nodes.Remove(node)
+                    My.Forms.MainForm.App_TreeView_Device.Nodes.Remove(node)
                 End If
                 System.Windows.Forms.Application.DoEvents()
             Next
@@ -266,8 +266,8 @@ Module DeviceTreeHelper
             ' Substring match that does not stop at the first hit, so the last matching node in
             ' tree order ends up selected.
             If (node.Text.IndexOf(text) >= 0) Then
-                AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.SelectedNode = node
-                AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Focus()
+                My.Forms.MainForm.App_TreeView_Device.SelectedNode = node
+                My.Forms.MainForm.App_TreeView_Device.Focus()
             End If
         Next
     End Sub
@@ -276,14 +276,14 @@ Module DeviceTreeHelper
         For Each node In GetAllNodes()
             ' The last node whose name contains the text wins, as in SelectNodeByText.
             If (node.Name.IndexOf(name) >= 0) Then
-                AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.SelectedNode = node
-                AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Focus()
+                My.Forms.MainForm.App_TreeView_Device.SelectedNode = node
+                My.Forms.MainForm.App_TreeView_Device.Focus()
             End If
         Next
     End Sub
     Public Sub ReloadNodeList()
         FlatNodes.Clear()
-        CollectNodes(AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Nodes)
+        CollectNodes(My.Forms.MainForm.App_TreeView_Device.Nodes)
     End Sub
     ''' <summary>
     ''' Returns the shared FlatNodes list, cleared and refilled from the tree on every call. Any
@@ -292,7 +292,7 @@ Module DeviceTreeHelper
     ''' </summary>
     Public Function GetAllNodes() As ArrayList
         FlatNodes.Clear()
-        CollectNodes(AppModel.ApplicationHost.Forms.MainForm.App_TreeView_Device.Nodes)
+        CollectNodes(My.Forms.MainForm.App_TreeView_Device.Nodes)
         Return FlatNodes
     End Function
     ''' <summary>

@@ -9,29 +9,29 @@ Module PirPageModule
     ''' The sensitivity and light controls are always made visible here, unlike in the V2 loader.
     ''' </summary>
     Public Sub LoadPirPage(ByVal refreshMode As Byte)
-        AppModel.ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = AppModel.ApplicationHost.Forms.MainForm.TabControlT103_Pir
-        AppModel.ApplicationHost.Forms.MainForm.A103_Label_Pir_App_Sensitivity.Visible = True
-        AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = True
-        AppModel.ApplicationHost.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = True
+        My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_Pir
+        My.Forms.MainForm.A103_Label_Pir_App_Sensitivity.Visible = True
+        My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = True
+        My.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = True
         ' A negative StatusBits means the register holds no reading. In that case the box is
         ' cleared instead of testing bit 3.
         If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits >= 0) Then
             If ((Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits And &H8) <> 0) Then
-                AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = True
+                My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = True
             Else
-                AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
+                My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
             End If
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
         End If
         ' The reply arrives in LastResult rather than as a return value. It is copied at once
         ' because the light-level query later in this module also reports through LastResult.
         Device.Protocol.CommandSet.DeviceQueryPowerCycleNotification(Device.Protocol.CommandSet.SelectedAddress)
         Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.LastResult
         If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
+            My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
         End If
 
         LoadSensorConfig(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, refreshMode)
@@ -54,30 +54,30 @@ Module PirPageModule
         If (DaliCommissioning.CommissioningModule.IsRefreshNeeded(slot, refreshMode) <> 0) Then
             DaliCommissioning.CommissioningModule.LoadSingleRegister(deviceAddress, slot)
 
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
             DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 0)
             DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 1)
             DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 2)
             DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 3)
             DaliCommissioning.CommissioningModule.LoadCompactBlockOne(deviceAddress, slot, 7)
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
 
             DaliCommissioning.CommissioningModule.LoadCompactBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 0))
             DaliCommissioning.CommissioningModule.LoadCompactBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 1))
             DaliCommissioning.CommissioningModule.LoadCompactBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 2))
             DaliCommissioning.CommissioningModule.LoadCompactBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 3))
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
 
             DaliCommissioning.CommissioningModule.LoadCompactBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 0))
             DaliCommissioning.CommissioningModule.LoadCompactBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 1))
             DaliCommissioning.CommissioningModule.LoadCompactBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 2))
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
             DaliCommissioning.CommissioningModule.LoadCompactBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 0))
             DaliCommissioning.CommissioningModule.LoadCompactBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 1))
             DaliCommissioning.CommissioningModule.LoadCompactBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 2))
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
         End If
     End Sub
 
@@ -94,13 +94,13 @@ Module PirPageModule
 
         Do
             If (index = 0) Then
-                targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1
+                targetBox = My.Forms.MainForm.Pir_ComboBox_DesAddr1
             ElseIf (index = 1) Then
-                targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2
+                targetBox = My.Forms.MainForm.Pir_ComboBox_DesAddr2
             ElseIf (index = 2) Then
-                targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3
+                targetBox = My.Forms.MainForm.Pir_ComboBox_DesAddr3
             Else
-                targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4
+                targetBox = My.Forms.MainForm.Pir_ComboBox_DesAddr4
             End If
 
             ' Each of the four boxes holds a single item, which is the stored address for this
@@ -112,18 +112,18 @@ Module PirPageModule
             index = index + 1
         Loop While (index <= &H3)
         If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 1) <> 0 Then
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True
+            My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = False
         End If
         If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 2) <> 0 Then
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True
+            My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = False
         End If
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
-        secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
+        targetBox = My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
+        secondBox = My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(0)
         targetBox.Items.Clear()
         secondBox.Items.Clear()
@@ -139,13 +139,13 @@ Module PirPageModule
             secondBox.SelectedIndex = 0
         End If
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
-        secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
+        targetBox = My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
+        secondBox = My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(1)
         If (value >= 0) Then
             ' 255 marks never off. In that case the minute and second boxes are left as they were.
             If (value = 255) Then
-                AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True
+                My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True
             Else
                 targetBox.Items.Clear()
                 secondBox.Items.Clear()
@@ -155,7 +155,7 @@ Module PirPageModule
                 targetBox.SelectedIndex = 0
                 secondBox.Items.Add(StringTable.GetString(36658) & CStr(remainder * 10) & StringTable.GetString(37834))
                 secondBox.SelectedIndex = 0
-                AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = False
+                My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = False
             End If
         Else
             targetBox.Items.Clear()
@@ -163,7 +163,7 @@ Module PirPageModule
         End If
 
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime
+        targetBox = My.Forms.MainForm.Pir_ComboBox_Fadetime
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(2)
         targetBox.Items.Clear()
         ' Codes 0-15 are shown through BuildCodeText, and 16 is shown as a separate fixed text.
@@ -176,7 +176,7 @@ Module PirPageModule
             targetBox.SelectedIndex = 0
         End If
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity
+        targetBox = My.Forms.MainForm.Pir_ComboBox_Sensitivity
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(7)
         targetBox.Items.Clear()
         If (value >= 0) Then
@@ -191,7 +191,7 @@ Module PirPageModule
         End If
 
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel
+        targetBox = My.Forms.MainForm.Pir_ComboBox_PresenceLevel
         ' Presence and absence are entries +0 and +1 of the group. Entry +2, which
         ' LoadSensorConfig loads, is not shown.
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockFourValues(groupIndex * 4 + 0)
@@ -201,7 +201,7 @@ Module PirPageModule
             targetBox.SelectedIndex = 0
         End If
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel
+        targetBox = My.Forms.MainForm.Pir_ComboBox_AbsenceLevel
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockFourValues(groupIndex * 4 + 1)
         targetBox.Items.Clear()
         If (value >= 0) Then
@@ -217,10 +217,10 @@ Module PirPageModule
                 If (Device.Protocol.CommandSet.InputDeviceTable(slot).InstanceTypes(index) = 4) Then
                     Device.Protocol.CommandSet.QueryInputValue(Device.Protocol.CommandSet.SelectedAddress, index)
                     If (Device.Protocol.CommandSet.LastResult >= 0) Then
-                        AppModel.ApplicationHost.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658) & CStr(Device.Protocol.CommandSet.LastResult)
+                        My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658) & CStr(Device.Protocol.CommandSet.LastResult)
                         Exit For
                     Else
-                        AppModel.ApplicationHost.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658)
+                        My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658)
                         Exit For
                     End If
                 End If
@@ -236,68 +236,68 @@ Module PirPageModule
     ''' </summary>
     Public Sub SavePirConfig()
         App.Panels.MainFormHelper.SendChannelLevel(Device.Protocol.CommandSet.SelectedAddress)
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
         Dim value As Integer
         Dim seconds As Integer
         value = 0
-        If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True) Then
+        If (My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True) Then
             value = value + 1
         End If
-        If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True) Then
+        If (My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True) Then
             value = value + 2
         End If
 
         ' The register is rebuilt from the two checkboxes alone, with bit 0 for sensor enable and
         ' bit 1 for power-up sync. Any other bit that was set in OptionFlags is written as zero.
         DaliCommissioning.CommissioningModule.SaveSingleRegister(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(value))
-        value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
-        seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
+        value = Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
+        seconds = Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
         ' Run-on time is stored as one byte counting 10-second steps: minutes times 6 plus seconds
         ' divided by 10. For example, 3 min 50 s becomes 3*6+5 = 23. A total above 255 steps (past
         ' 42 min 30 s), or a negative entry, makes CByte throw OverflowException before anything
         ' is sent.
         DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
 
-        If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True) Then
+        If (My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True) Then
             DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
         Else
-            value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
-            seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
+            value = Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
+            seconds = Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
             ' This uses the same encoding as run-on time. A delay of exactly 42 min 30 s encodes
             ' to 255, which DisplayPirConfig reads back as never off. An empty minute or second
             ' box gives Val 0, so it contributes nothing to the stored delay.
             DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
         End If
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
-        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
-        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_LihtControl.Text.Replace(StringTable.GetString(37924), "")) / 1))
-        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 7, CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(37876), "")) / 1))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 3, CByte(Val(My.Forms.MainForm.Pir_ComboBox_LihtControl.Text.Replace(StringTable.GetString(37924), "")) / 1))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 7, CByte(Val(My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(37876), "")) / 1))
 
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
         ' Entries SelectedSourceIndex*4+0 to +3 must match the group that DisplayPirConfig showed. Code
         ' 102 must be the same code DescribeValue used, so the displayed text parses back to the
         ' stored address.
-        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
+        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' Entries +0 and +1 of block three are always written with the fixed value 6, whatever was
         ' read. Entry +2 is loaded but never written here.
         DaliCommissioning.CommissioningModule.SaveCompactBlockThree(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), 6)
         DaliCommissioning.CommissioningModule.SaveCompactBlockThree(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), 6)
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-        DaliCommissioning.CommissioningModule.SaveCompactBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DaliCommissioning.CommissioningModule.SaveCompactBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveCompactBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         ' This is sent after all block writes. The 100 ms wait below follows it, before outputs
         ' are reset and the settings are read back.
         Device.Protocol.CommandSet.DeviceSavePersistentVariables(Device.Protocol.CommandSet.SelectedAddress)
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
         Device.DeviceIO.WaitMilliseconds(100)
 
@@ -308,7 +308,7 @@ Module PirPageModule
         LoadSensorConfig(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex, 1)
         DisplayPirConfig(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex)
 
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub
 End Module
 End Namespace

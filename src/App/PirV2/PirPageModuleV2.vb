@@ -11,37 +11,37 @@ Module PirPageModuleV2
     ''' SavePirConfigV2 sends sensitivity at all.
     ''' </summary>
     Public Sub LoadPirPageByModel(ByVal model As String, ByVal refreshMode As Byte)
-        AppModel.ApplicationHost.Forms.MainForm.TabControlT103.SelectedTab = AppModel.ApplicationHost.Forms.MainForm.TabControlT103_Pir
+        My.Forms.MainForm.TabControlT103.SelectedTab = My.Forms.MainForm.TabControlT103_Pir
 
         If (model.Contains(StringTable.GetString(37936)) = True) Then
-            AppModel.ApplicationHost.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = True
+            My.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = False
+            My.Forms.MainForm.A103_GroupBox_Pir_App_Light.Visible = False
         End If
 
         If (model.Contains(StringTable.GetString(37962)) = True) Then
-            AppModel.ApplicationHost.Forms.MainForm.A103_Label_Pir_App_Sensitivity.Visible = True
-            AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = True
+            My.Forms.MainForm.A103_Label_Pir_App_Sensitivity.Visible = True
+            My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.A103_Label_Pir_App_Sensitivity.Visible = False
-            AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = False
+            My.Forms.MainForm.A103_Label_Pir_App_Sensitivity.Visible = False
+            My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = False
         End If
         If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits >= 0) Then
             If ((Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).StatusBits And &H8) <> 0) Then
-                AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = True
+                My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = True
             Else
-                AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
+                My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
             End If
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_AppCtrlEnable.Checked = False
         End If
 
         ' Here the query's return value is stored directly, and 255 ticks the power-cycle box.
         Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = Device.Protocol.CommandSet.DeviceQueryPowerCycleNotification(Device.Protocol.CommandSet.SelectedAddress)
         If (Device.Protocol.CommandSet.InputDeviceTable(Device.Protocol.CommandSet.CurrentSlot).PowerCycleFlag = 255) Then
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
+            My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_PowerCycEnable.Checked = False
         End If
 
         ' Per-instance flags are read with the caller's refreshMode before the block registers are
@@ -69,7 +69,7 @@ Module PirPageModuleV2
         If (DaliCommissioning.CommissioningModule.IsRefreshNeeded(slot, refreshMode) <> 0) Then
             DaliCommissioning.CommissioningModule.LoadStatusRegister(deviceAddress, slot)
 
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
             DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 0)
             DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 1)
@@ -80,23 +80,23 @@ Module PirPageModuleV2
             ' Entry 8 is the shift applied to the light-level reading. Entries 3 and 4 together
             ' form the light threshold.
             DaliCommissioning.CommissioningModule.LoadWideBlockOne(deviceAddress, slot, 8)
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 40
 
             DaliCommissioning.CommissioningModule.LoadWideBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 0))
             DaliCommissioning.CommissioningModule.LoadWideBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 1))
             DaliCommissioning.CommissioningModule.LoadWideBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 2))
             DaliCommissioning.CommissioningModule.LoadWideBlockTwo(deviceAddress, slot, CByte(groupIndex * 4 + 3))
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 60
 
             DaliCommissioning.CommissioningModule.LoadWideBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 0))
             DaliCommissioning.CommissioningModule.LoadWideBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 1))
             DaliCommissioning.CommissioningModule.LoadWideBlockThree(deviceAddress, slot, CByte(groupIndex * 4 + 2))
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
             DaliCommissioning.CommissioningModule.LoadWideBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 0))
             DaliCommissioning.CommissioningModule.LoadWideBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 1))
             DaliCommissioning.CommissioningModule.LoadWideBlockFour(deviceAddress, slot, CByte(groupIndex * 4 + 2))
-            AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
+            My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
         End If
     End Sub
 
@@ -113,13 +113,13 @@ Module PirPageModuleV2
 
         Do
             If (index = 0) Then
-                targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1
+                targetBox = My.Forms.MainForm.Pir_ComboBox_DesAddr1
             ElseIf (index = 1) Then
-                targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2
+                targetBox = My.Forms.MainForm.Pir_ComboBox_DesAddr2
             ElseIf (index = 2) Then
-                targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3
+                targetBox = My.Forms.MainForm.Pir_ComboBox_DesAddr3
             Else
-                targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4
+                targetBox = My.Forms.MainForm.Pir_ComboBox_DesAddr4
             End If
 
             value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockTwoValues(groupIndex * 4 + index)
@@ -129,25 +129,25 @@ Module PirPageModuleV2
             index = index + 1
         Loop While (index <= &H3)
         If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 1) <> 0 Then
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True
+            My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = False
         End If
         If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 2) <> 0 Then
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True
+            My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = False
         End If
 
         ' Bit 3 holds the status LED, and SavePirConfigV2 adds it back as 8.
         If (Device.Protocol.CommandSet.InputDeviceTable(slot).OptionFlags And 8) <> 0 Then
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = True
+            My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = True
         Else
-            AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = False
+            My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = False
         End If
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
-        secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
+        targetBox = My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min
+        secondBox = My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(0)
         targetBox.Items.Clear()
         secondBox.Items.Clear()
@@ -161,8 +161,8 @@ Module PirPageModuleV2
             secondBox.SelectedIndex = 0
         End If
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
-        secondBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
+        targetBox = My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min
+        secondBox = My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(1)
         If (value >= 0) Then
             ' 255 marks never off, and both time boxes are cleared. If never off is then unticked
@@ -170,7 +170,7 @@ Module PirPageModuleV2
             If (value = 255) Then
                 targetBox.Items.Clear()
                 secondBox.Items.Clear()
-                AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True
+                My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True
             Else
                 targetBox.Items.Clear()
                 secondBox.Items.Clear()
@@ -180,7 +180,7 @@ Module PirPageModuleV2
                 targetBox.SelectedIndex = 0
                 secondBox.Items.Add(StringTable.GetString(36658) & CStr(auxValue * 10) & StringTable.GetString(37834))
                 secondBox.SelectedIndex = 0
-                AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = False
+                My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = False
             End If
         Else
             targetBox.Items.Clear()
@@ -188,7 +188,7 @@ Module PirPageModuleV2
         End If
 
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime
+        targetBox = My.Forms.MainForm.Pir_ComboBox_Fadetime
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(2)
         targetBox.Items.Clear()
         If (value <= &HF And value >= 0) Then
@@ -203,9 +203,9 @@ Module PirPageModuleV2
         ' Entry 4 is the high byte and entry 3 the low byte. For example, 1 and 44 give 1*256+44 =
         ' 300. The save splits the text box back into the same two entries.
         value = value * 256 + Device.Protocol.CommandSet.InputDeviceTable(slot).BlockOneValues(3)
-        AppModel.ApplicationHost.Forms.MainForm.Pir_TextBox_LihtControl.Text = CStr(value)
+        My.Forms.MainForm.Pir_TextBox_LihtControl.Text = CStr(value)
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity
+        targetBox = My.Forms.MainForm.Pir_ComboBox_Sensitivity
         value = Device.Protocol.CommandSet.ChannelFilterTable(slot).SensitivityValues(0)
         targetBox.Items.Clear()
         ' Values up to 100 show as a number with suffix 36638. Anything above that shows text
@@ -218,7 +218,7 @@ Module PirPageModuleV2
         targetBox.SelectedIndex = 0
 
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel
+        targetBox = My.Forms.MainForm.Pir_ComboBox_PresenceLevel
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockFourValues(groupIndex * 4 + 0)
         targetBox.Items.Clear()
         If (value >= 0) Then
@@ -226,7 +226,7 @@ Module PirPageModuleV2
             targetBox.SelectedIndex = 0
         End If
 
-        targetBox = AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel
+        targetBox = My.Forms.MainForm.Pir_ComboBox_AbsenceLevel
         value = Device.Protocol.CommandSet.InputDeviceTable(slot).BlockFourValues(groupIndex * 4 + 1)
         targetBox.Items.Clear()
         If (value >= 0) Then
@@ -258,10 +258,10 @@ Module PirPageModuleV2
                             ' returns no reading, only the 140 byte is shifted and shown.
                             value = value * 256 + Device.Protocol.CommandSet.LastResult
                         End If
-                        AppModel.ApplicationHost.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658) & CStr(value >> auxValue)
+                        My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658) & CStr(value >> auxValue)
                         Exit For
                     Else
-                        AppModel.ApplicationHost.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658)
+                        My.Forms.MainForm.Pir_Label_LightLevel.Text = StringTable.GetString(36658)
                         Exit For
                     End If
 
@@ -279,47 +279,47 @@ Module PirPageModuleV2
     Public Sub SavePirConfigV2()
         App.Panels.MainFormHelper.SendChannelLevel(Device.Protocol.CommandSet.SelectedAddress)
 
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 10
 
         Dim value As Integer
         Dim seconds As Integer
         value = 0
-        If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True) Then
+        If (My.Forms.MainForm.Pir_CheckBox_EnableSensor.Checked = True) Then
             value = value + 1
         End If
-        If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True) Then
+        If (My.Forms.MainForm.Pir_CheckBox_PowerUpSync.Checked = True) Then
             value = value + 2
         End If
-        If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = True) Then
+        If (My.Forms.MainForm.Pir_CheckBox_StatusLed.Checked = True) Then
             value = value + 8
         End If
 
         ' The register is rebuilt from the checkboxes alone: bit 0 for sensor enable, bit 1 for
         ' power-up sync and bit 3 for status LED. Any other bit is written as zero.
         DaliCommissioning.CommissioningModule.SaveStatusRegister(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(value))
-        value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
-        seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
+        value = Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
+        seconds = Val(My.Forms.MainForm.Pir_ComboBox_RunOnTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
         ' This uses the same encoding the display reverses, minutes*6 plus seconds/10, so 3 min 50
         ' s becomes 23. Totals above 255 or below 0 make CByte throw before the write.
         DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 0, CByte(value * 6 + seconds))
 
-        If (AppModel.ApplicationHost.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True) Then
+        If (My.Forms.MainForm.Pir_CheckBox_NeverOff.Checked = True) Then
             DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, 255)
         Else
-            value = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
-            seconds = Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
+            value = Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Min.Text.Replace(StringTable.GetString(37822), "")) / 1
+            seconds = Val(My.Forms.MainForm.Pir_ComboBox_DelayOffTime_Sec.Text.Replace(StringTable.GetString(37834), "")) / 10
             ' A delay of 42 min 30 s encodes to 255, which reads back as never off.
             DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 1, CByte(value * 6 + seconds))
         End If
 
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 20
 
-        DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
+        DaliCommissioning.CommissioningModule.SaveWideBlockOne(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, 2, CByte(App.Panels.MainFormHelper.ParseByteBeforeMarker(My.Forms.MainForm.Pir_ComboBox_Fadetime.Text, StringTable.GetString(36644)) / 1))
 
         ' Negative text makes CUInt throw OverflowException, and non-numeric text gives Val 0.
         ' Values above 65535 are capped so both bytes fit. For example, 300 is written as 44 in
         ' entry 3 and 1 in entry 4.
-        value = CUInt(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_TextBox_LihtControl.Text) / 1)
+        value = CUInt(Val(My.Forms.MainForm.Pir_TextBox_LihtControl.Text) / 1)
         If (value > 65535) Then
             value = 65535
         End If
@@ -329,10 +329,10 @@ Module PirPageModuleV2
         ' Sensitivity is sent only while its box is visible, which is when the model contains
         ' 37962. It does not go through block one. The value is sent first, then command 38 for
         ' instance 0 of the device.
-        If (AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = True) Then
+        If (My.Forms.MainForm.Pir_ComboBox_Sensitivity.Visible = True) Then
 
-            If (AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Contains(StringTable.GetString(36638))) Then
-                value = CByte(Val(AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(36638), "")) / 1)
+            If (My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Contains(StringTable.GetString(36638))) Then
+                value = CByte(Val(My.Forms.MainForm.Pir_ComboBox_Sensitivity.Text.Replace(StringTable.GetString(36638), "")) / 1)
             Else
                 value = 255
             End If
@@ -340,26 +340,26 @@ Module PirPageModuleV2
             Device.Protocol.CommandSet.SetSensitivity(Device.Protocol.CommandSet.SelectedAddress, 0)
         End If
 
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 50
 
         ' SelectedSourceIndex must be the group that is being shown. Code 102 must match the code
         ' DescribeValue used for display.
-        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
-        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
-        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
-        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
+        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr1.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr2.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 2), App.Panels.MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr3.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockTwo(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 3), App.Panels.MainFormHelper.ParseCodeByte(102, My.Forms.MainForm.Pir_ComboBox_DesAddr4.Text))
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 70
 
         ' The fixed value 6 is written to entries +0 and +1 of block three, regardless of what was
         ' read.
         DaliCommissioning.CommissioningModule.SaveWideBlockThree(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), 6)
         DaliCommissioning.CommissioningModule.SaveWideBlockThree(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), 6)
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 80
 
-        DaliCommissioning.CommissioningModule.SaveWideBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
-        DaliCommissioning.CommissioningModule.SaveWideBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), AppModel.ApplicationHost.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 0), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_PresenceLevel.Text))
+        DaliCommissioning.CommissioningModule.SaveWideBlockFour(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, CByte(Device.Protocol.CommandSet.SelectedSourceIndex * 4 + 1), App.Panels.MainFormHelper.ConvertDisplayToCode(StringTable.GetString(36292), My.Forms.MainForm.Pir_ComboBox_AbsenceLevel.Text))
         Device.Protocol.CommandSet.DeviceSavePersistentVariables(Device.Protocol.CommandSet.SelectedAddress)
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 90
 
         ' This waits 100 ms after the final command before outputs are reset and the settings are
         ' read back.
@@ -379,7 +379,7 @@ Module PirPageModuleV2
         LoadSensorConfigV2(Device.Protocol.CommandSet.SelectedAddress, Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex, 1)
 
         DisplayPirConfigV2(Device.Protocol.CommandSet.CurrentSlot, Device.Protocol.CommandSet.SelectedSourceIndex)
-        AppModel.ApplicationHost.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
+        My.Forms.MainForm.WaitCircle_ProgressBar.Value = 100
     End Sub
 End Module
 End Namespace
